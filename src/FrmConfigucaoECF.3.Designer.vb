@@ -1,0 +1,4 @@
+Partial Class FrmConfigucaoECF
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmDadosICMS_IP_BlocoC190
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class FrmGeracaoArquivoEFDReinf
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lvEventosLote As System.Windows.Forms.ListView
+    Friend WithEvents eventosLote_id As System.Windows.Forms.ColumnHeader
+    Friend WithEvents eventosLote_evento As System.Windows.Forms.ColumnHeader
+    Friend WithEvents eventosLote_retorno As System.Windows.Forms.ColumnHeader
+    Friend WithEvents eventosLote_codigo_erro As System.Windows.Forms.ColumnHeader
+    Friend WithEvents eventosLote_descricao As System.Windows.Forms.ColumnHeader
+    Friend WithEvents codigo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvEventosIdentificacao As System.Windows.Forms.ListView
+    Friend WithEvents lvEventos As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btConsultarEventos As System.Windows.Forms.Button
+    Friend WithEvents btExcluir As System.Windows.Forms.Button
+    Friend WithEvents btRetificar As System.Windows.Forms.Button
+    Friend WithEvents btLimpar As System.Windows.Forms.Button
+    Friend WithEvents btPesquisa As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtLote As System.Windows.Forms.TextBox
+    Friend WithEvents txtMesAno As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents gbPesquisa As System.Windows.Forms.GroupBox
+    Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMenuPrincipal As System.Windows.Forms.ToolStrip
+    Friend WithEvents processamento As System.Windows.Forms.ColumnHeader
+    Friend WithEvents recibo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents id_envio As System.Windows.Forms.ColumnHeader
+    Friend WithEvents layout As System.Windows.Forms.ColumnHeader
+    Friend WithEvents id_evento As System.Windows.Forms.ColumnHeader
+    Friend WithEvents evento As System.Windows.Forms.ColumnHeader
+    Friend WithEvents id_lote As System.Windows.Forms.ColumnHeader
+    Friend WithEvents complemento As System.Windows.Forms.ColumnHeader
+    Friend WithEvents data As System.Windows.Forms.ColumnHeader
+    Friend WithEvents evento_exclusao As System.Windows.Forms.ColumnHeader
+    Friend WithEvents recibo_retorno As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnEnviar As System.Windows.Forms.MenuItem
+    Friend WithEvents mnReenviar As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnEnviarExclusao As System.Windows.Forms.MenuItem
+    Friend WithEvents mnEnviarExclusaoEvento As System.Windows.Forms.MenuItem
+    Friend WithEvents mnRetificacao As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnRetorno As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnGerar2ArquivoXML As System.Windows.Forms.MenuItem
+    Friend WithEvents mnGerarArquivoXML As System.Windows.Forms.MenuItem
+    Friend WithEvents mnVisualizarEvento As System.Windows.Forms.MenuItem
+    Friend WithEvents btAtualizar As System.Windows.Forms.Button
+    Friend WithEvents nome As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnGerarArquivoXML_Retorno As System.Windows.Forms.MenuItem
+    Friend WithEvents mnGerar2ArquivoXML_Retorno As System.Windows.Forms.MenuItem
+    Friend WithEvents btGerar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btEnviar As System.Windows.Forms.ToolStripButton
+    Public WithEvents frameDados1 As System.Windows.Forms.Panel
+    Public WithEvents Frame1 As System.Windows.Forms.Panel
+    Friend WithEvents txtDescricao As System.Windows.Forms.RichTextBox
+    Public WithEvents cmdCancelar As System.Windows.Forms.Button
+    Public WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Public WithEvents labelNF As System.Windows.Forms.Label
+    Public WithEvents labelObservacao As System.Windows.Forms.Label
+    Public WithEvents cmdFechar As System.Windows.Forms.Button
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FrmImportacaoNota
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmCadastroDimeLivroInventario
+    Inherits System.Windows.Forms.Form
+
+End Class
