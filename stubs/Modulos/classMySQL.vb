@@ -1,0 +1,80 @@
+' Stand-in for the maker's Modulos library, which can't be had here: runs the program's SQL on the
+' MariaDB/MySQL server named in fiscal.ini through MySqlConnector, over one connection that is reused.
+Imports System.Data
+Imports MySqlConnector
+
+Namespace Modulos
+
+    Public Class classMySQL
+        Private Shared _conexao As MySqlConnection
+
+        ''' <summary>The one open connection; opened on first use and again after it drops.</summary>
+        Friend Shared Function Conexao() As MySqlConnection
+            If _conexao Is Nothing OrElse _conexao.State <> ConnectionState.Open Then
+                Dim texto As New MySqlConnectionStringBuilder With {
+                    .Server = Configuracao.Valor("servidor", "127.0.0.1"),
+                    .Port = CUInt(Configuracao.Valor("porta", "3306")),
+                    .UserID = Configuracao.Valor("usuario", "root"),
+                    .Password = Configuracao.Valor("senha", ""),
+                    .Database = Configuracao.Valor("mySqlDataBase", "fiscal"),
+                    .CharacterSet = "utf8mb4",
+                    .AllowUserVariables = True,
+                    .ConvertZeroDateTime = True,
+                    .AllowZeroDateTime = False}
+                _conexao = New MySqlConnection(texto.ConnectionString)
+                _conexao.Open()
+            End If
+            Return _conexao
+        End Function
+
+        Private Shared Function Comando(ByVal sql As String, ByVal parametros As Object()) As MySqlCommand
+            Dim cmd As New MySqlCommand(sql, Conexao())
+            If parametros IsNot Nothing Then
+                For i = 0 To parametros.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, If(parametros(i), DBNull.Value))
+                Next
+            End If
+            Return cmd
+        End Function
+
+        ''' <summary>Runs a query and opens rs on its rows. Values of new SQL go in parametros as @p0, @p1 ...
+        ''' Returns False when the query fails (mostrarErro shows the server's message).</summary>
+        Public Shared Function Consultar(ByVal sql As String, ByRef rs As ADODB.Recordset, Optional ByVal mostrarErro As Boolean = True,
+                                         Optional ByVal registrarErro As Boolean = True, Optional ByVal parametros As Object() = Nothing) As Boolean
+            Try
+                Dim tabela As New DataTable()
+                Using cmd = Comando(sql, parametros), leitor As New MySqlDataAdapter(cmd)
+                    leitor.Fill(tabela)
+                End Using
+                If rs Is Nothing Then rs = New ADODB.Recordset
+                rs.Open(tabela)
+                Return True
+            Catch ex As Exception
+                Erro(ex, sql, mostrarErro)
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>Runs a statement; linhasAfetadas gets the rows it changed. Values of new SQL go in parametros.</summary>
+        Public Shared Function Executar(ByVal sql As String, Optional ByVal mostrarErro As Boolean = True, Optional ByVal registrarErro As Boolean = True,
+                                        Optional ByRef linhasAfetadas As Object = Nothing, Optional ByVal parametros As Object() = Nothing) As Boolean
+            Try
+                Using cmd = Comando(sql, parametros)
+                    linhasAfetadas = cmd.ExecuteNonQuery()
+                End Using
+                Return True
+            Catch ex As Exception
+                Erro(ex, sql, mostrarErro)
+                Return False
+            End Try
+        End Function
+
+        Private Shared Sub Erro(ByVal ex As Exception, ByVal sql As String, ByVal mostrar As Boolean)
+            Console.Error.WriteLine("classMySQL: " & ex.Message & Environment.NewLine & sql)
+            If mostrar AndAlso Environment.UserInteractive Then
+                MsgBox("Erro ao acessar o banco de dados:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MySQL")
+            End If
+        End Sub
+    End Class
+
+End Namespace
