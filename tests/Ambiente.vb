@@ -1,0 +1,42 @@
+' Test helpers: the database the tests run against (the private MariaDB of .ci/run) and
+' the answer to the program's message boxes, which would otherwise block a test.
+Imports MySqlConnector
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Ambiente
+
+    ''' <summary>Runs SQL straight on the test server, outside the program (to arrange or check data).</summary>
+    Public Function Sql(ByVal texto As String, ParamArray valores As Object()) As Object
+        Using cn As New MySqlConnection("Server=127.0.0.1;Port=3307;User ID=root;Database=fiscal;AllowUserVariables=true")
+            cn.Open()
+            Using cmd As New MySqlCommand(texto, cn)
+                For i = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Answers every message box that opens while acao runs (with Enter) and returns their texts.</summary>
+    Public Function ResponderMensagens(ByVal acao As Action) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
+                                           textos.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            acao()
+        Finally
+            timer.Stop()
+        End Try
+        Return textos
+    End Function
+End Module
