@@ -399,7 +399,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 sql += "'" & mCnpjParaSalvar & "', "
             End If
             sql += "'" & Replace(Replace(vPerApur, "\", "\\"), "'", "''") & "', "
-            sql += "'" & usuario.login & "', "
+            sql += "'" & classPrincipal.usuario.login & "', "
             sql += "'" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql += "'" & mCodigoRetorno & "', "
             sql += "'" & Replace(Replace(mDescricaoRetorno, "\", "\\"), "'", "''") & "', "

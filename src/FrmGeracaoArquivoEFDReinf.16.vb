@@ -593,7 +593,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             sql &= "'" & Replace(Replace(classtrib, "\", "\\"), "'", "''") & "', "
             sql &= "'" & Replace(Replace(id, "\", "\\"), "'", "''") & "', "
-            sql &= "'" & Replace(Replace(usuario.login, "\", "\\"), "'", "''") & "', "
+            sql &= "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql &= "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql &= "'" & vstatus & "', "
             sql &= "'" & Replace(Replace(verro, "\", "\\"), "'", "''") & "', "

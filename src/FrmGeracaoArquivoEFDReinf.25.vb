@@ -513,14 +513,4 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Doubles backslashes, since MySQL treats them as escapes inside string literals, and doubles
-    ''' single quotes. For example, O'Brien\x becomes O''Brien\\x, and Nothing becomes an empty
-    ''' string.
-    ''' </summary>
-    Private Function TextoSQL(ByVal valor As String) As String
-        If valor Is Nothing Then Return String.Empty
-        Return valor.Replace("\", "\\").Replace("'", "''")
-    End Function
-
 End Class

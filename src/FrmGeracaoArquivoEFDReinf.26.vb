@@ -306,16 +306,6 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
     End Sub
 
-    ''' <summary>
-    ''' Makes a value fit inside a single-quoted MySQL literal, and turns Nothing into an empty
-    ''' string. Backslashes are doubled first so the quotes added next are not altered; for example
-    ''' a'b\c becomes a''b\\c.
-    ''' </summary>
-    Private Function EscaparTextoSQL(ByVal valor As String) As String
-        If valor Is Nothing Then Return String.Empty
-        Return valor.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub mnRetorno_Click(sender As System.Object, e As System.EventArgs) Handles mnRetorno.Click
         Try
 

@@ -508,7 +508,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & "'" & CLASSTRIB & "', "
             sql = sql & "'" & INDACORDOISENMULTA & "', "
             sql = sql & "'" & INDSITPJ & "', "
-            sql = sql & "'" & Replace(Replace(usuario.login, "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             ' The generation time is read again here, so it can differ from the time used in the
             ' file name and directory.
             sql = sql & "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "

@@ -535,7 +535,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
             sql &= "'" & class_tributaria & "', "
             sql &= "'" & idRetencaoRecebimento & "', "
-            sql &= "'" & usuario.login & "', "
+            sql &= "'" & classPrincipal.usuario.login & "', "
             sql &= "'" & Format(System.DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             ' codigo_geracao stores the send status: 201 when a batch id came back, 500 on a
             ' communication error.

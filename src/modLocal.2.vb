@@ -406,13 +406,6 @@ Partial Module modLocal
     End Function
 
     ''' <summary>
-    ''' Doubles backslashes and quotes for a MySQL string literal. Nothing and DBNull become "".
-    ''' </summary>
-    Private Function EscaparSql(valor As Object) As String
-        Return Replace(Replace(Convert.ToString(valor), "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' The grau is the number of segments left after trailing zeros are removed. "1.01.00" has grau
     ''' 2.
     ''' </summary>
