@@ -73,7 +73,8 @@ Namespace ADODB
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal index As Object) As Field
+        ''' <summary>rs(name) and rs!name: the field, typed Object so that it converts as its value wherever the code passes it.</summary>
+        Default Public ReadOnly Property Item(ByVal index As Object) As Object
             Get
                 Return Fields(index)
             End Get
