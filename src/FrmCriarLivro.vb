@@ -156,10 +156,10 @@ Public Class FrmCriarLivro
     End Sub
 
     Private Sub txtLivro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLivro.KeyPress
-        Call NumeroInteger(e.KeyChar, txtLivro, False)
+        Call SomenteInteger(e.KeyChar, txtLivro, False)
     End Sub
 
     Private Sub txtPagina_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPagina.KeyPress
-        Call NumeroInteger(e.KeyChar, txtPagina, False)
+        Call SomenteInteger(e.KeyChar, txtPagina, False)
     End Sub
 End Class

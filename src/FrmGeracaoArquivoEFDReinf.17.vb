@@ -9,6 +9,8 @@ Imports Modulos.classTSReinf
 
 Partial Public Class FrmGeracaoArquivoEFDReinf
     Inherits System.Windows.Forms.Form
+    Private _blnHabilitaSelecao As Boolean
+    Private vTipoRegistro, vTipoRegistroSeq As Integer
 
 #Region "REINF - EVENTOS PERIODICOS"
 

@@ -44,8 +44,7 @@ Public Class FrmTransacao
         ' leaves an empty form with no hidden key.
         Call classPrincipal.LimparForm(Me)
 
-        With classMySQL
-            If Not .Consultar(sqlSel, rstTemp, True, True) Then
+            If Not classMySQL.Consultar(sqlSel, rstTemp, True, True) Then
                 Exit Sub
             End If
 
@@ -121,7 +120,6 @@ Public Class FrmTransacao
 
             End If
 
-        End With
     End Sub
     Private Sub Importar()
 
@@ -388,8 +386,7 @@ Public Class FrmTransacao
             sqlSave = sqlSave & " where `id`=" & txtCodigoPrincipal.Text
         End If
 
-        With classMySQL
-            If Not .Executar(sqlSave, True, True, 0) Then
+            If Not classMySQL.Executar(sqlSave, True, True, 0) Then
                 Exit Sub
             Else
 
@@ -404,7 +401,6 @@ Public Class FrmTransacao
 
                 MsgBox("Transação incluída com sucesso.", vbInformation, "Salvo com sucesso")
             End If
-        End With
 
     End Sub
 

@@ -759,4 +759,18 @@ Public Class frmFornecedor
         classMySQL.Executar(_sql, True, True, 0)
     End Sub
 
+    ''' <summary>Opens the account search over ctb.plano_contas; the chosen id goes to metodo of frmOrigem.</summary>
+    Private Sub PesquisarConta(ByVal frmOrigem As Form, ByVal metodo As String, ByVal criterio As String)
+        Dim frmPP As New Apoio.UI.frmPesquisaSimples
+        frmPP.p1FormOrigem = frmOrigem
+        frmPP.p2MetodoOrigem = metodo
+        frmPP.p3Tabela = "ctb.plano_contas"
+        frmPP.p4CriterioOpcional = criterio
+        frmPP.p5OrdemListagem = "`id`"
+        frmPP.p6Colunas = contaPesqP6
+        frmPP.p7ColunasLista = contaPesqP7
+        frmPP.p8ColunasFiltro = contaPesqP8
+        frmPP.Show(frmOrigem)
+    End Sub
+
 End Class

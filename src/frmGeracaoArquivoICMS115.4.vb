@@ -655,4 +655,11 @@ Partial Public Class frmGeracaoArquivoICMS115
 #End Region
 
 #End Region
+    ''' <summary>Deletes a file of DiretorioIcms115 when it exists; file number 1 is closed first.</summary>
+    Public Sub ExcluirArquivo(ByVal nomeArquivo As String)
+        If IO.File.Exists(DiretorioIcms115 & "\" & nomeArquivo) Then
+            FileClose(1)
+            IO.File.Delete(DiretorioIcms115 & "\" & nomeArquivo)
+        End If
+    End Sub
 End Class

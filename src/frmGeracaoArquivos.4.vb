@@ -74,21 +74,6 @@ Partial Public Class frmGeracaoArquivos
     End Sub
 
     ''' <summary>
-    ''' Only these seven characters are removed; spaces stay, so "(11) 1234-5678" becomes "11
-    ''' 12345678". The parameter and result are untyped Objects.
-    ''' </summary>
-    Public Function DesFormatar(ByVal texto)
-        texto = Replace(texto, "(", "")
-        texto = Replace(texto, ")", "")
-        texto = Replace(texto, ".", "")
-        texto = Replace(texto, "-", "")
-        texto = Replace(texto, "/", "")
-        texto = Replace(texto, ":", "")
-        texto = Replace(texto, ",", "")
-        Return texto
-    End Function
-
-    ''' <summary>
     ''' Items appear in the order added, not sorted by code: 1220 follows 2102. Codes 2100 and 2102
     ''' share one description.
     ''' </summary>

@@ -235,6 +235,21 @@ Partial Module modLocal
         Return Replace(Replace(texto, "\", "\\"), "'", "''")
     End Function
 
+    ''' <summary>
+    ''' Only these seven characters are removed; spaces stay, so "(11) 1234-5678" becomes "11
+    ''' 12345678". The parameter and result are untyped Objects.
+    ''' </summary>
+    Public Function DesFormatar(ByVal texto)
+        texto = Replace(texto, "(", "")
+        texto = Replace(texto, ")", "")
+        texto = Replace(texto, ".", "")
+        texto = Replace(texto, "-", "")
+        texto = Replace(texto, "/", "")
+        texto = Replace(texto, ":", "")
+        texto = Replace(texto, ",", "")
+        Return texto
+    End Function
+
     Public Function formatHoras(ByVal pHoras As Double) As String
         Dim mHoras, mMinutos As Double
         ' Minutes are truncated, not rounded: 2.75 gives "02:45hs", and 1.999 gives "01:59hs".

@@ -26,7 +26,8 @@ Public Module Ambiente
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
-                                           textos.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                           textos.Add(f.Text & ": " & If(campo?.GetValue(f), ""))
                                            f.Close()
                                        End If
                                    Next

@@ -1,14 +1,48 @@
 Public Class PrincipalTests
 
+    Private Function AbrirJanelaPrincipal() As Global.fiscal.NET.frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
     <Fact>
     Public Sub JanelaPrincipalMostraOsMenus()
-        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
-        frm.Show()
-        Application.DoEvents()
+        Dim frm = AbrirJanelaPrincipal()
         Dim menus = frm.MenuStrip1.Items.Cast(Of ToolStripItem).Where(Function(i) i.Visible).Select(Function(i) i.Text.Replace("&", "")).ToList()
         For Each nome In {"Cadastro", "Escrita Fiscal", "Nota", "Ciap", "Apuração", "Configuração", "Arquivos"}
             Assert.Contains(nome, menus)
         Next
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BarraDeStatusMostraServidorBancoUsuarioEEmpresa()
+        Sql("DELETE FROM empresa")
+        Sql("INSERT INTO empresa (razao_social) VALUES ('Empresa do Teste Ltda')")
+        Try
+            Dim frm = AbrirJanelaPrincipal()
+            Assert.Equal("127.0.0.1", frm.labelHostname.Text)
+            Assert.Equal("fiscal", frm.labelNomeDatabase.Text)
+            Assert.Equal("Administrador", frm.labelUsername.Text)
+            Assert.Equal("Empresa do Teste Ltda", frm.labelNomeEmpresa.Text)
+            frm.Close()
+        Finally
+            Sql("DELETE FROM empresa")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SemEmpresaCadastradaOProgramaAvisa()
+        Sql("DELETE FROM empresa")
+        Dim frm As Global.fiscal.NET.frmPrincipal = Nothing
+        Dim mensagens = ResponderMensagens(Sub()
+                                               frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+                                               frm.Show()
+                                           End Sub)
+        Assert.Contains(mensagens, Function(m) m.Contains("Informação da empresa não encontrada"))
+        Assert.Equal("", frm.labelNomeEmpresa.Text)
         frm.Close()
     End Sub
 End Class

@@ -8,6 +8,8 @@ Namespace Modulos
 
     Public Module classPrincipal
 
+        ''' <summary>The database server the program works on.</summary>
+        Public strServidor As String = Configuracao.Valor("servidor", "127.0.0.1")
         Public mySqlDataBase As String = Configuracao.Valor("mySqlDataBase", "fiscal")
         Public strBancoDados As String = Configuracao.Valor("strBancoDados", mySqlDataBase)
         Public strBD_Faturamento As String = Configuracao.Valor("strBD_Faturamento", "faturamento")
