@@ -1656,3 +1656,35 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
+
+-- Escrita Fiscal › Cadastros: the adjustments, the adjustment types and the ICMS special debits (searched with
+-- ajustePesq, ajusteTipoPesq and debEspecialPesq), and the energy-note item settings the items of nota_energia_item take.
+CREATE TABLE IF NOT EXISTS `ajuste` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
+CREATE TABLE IF NOT EXISTS `ajuste_tipo` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
+CREATE TABLE IF NOT EXISTS `debito_especial` (
+  `id` INT,
+  `codigo` VARCHAR(100),
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
+CREATE TABLE IF NOT EXISTS `config_nota_energia` (
+  `codigo_item` VARCHAR(100),
+  `descricao_item` VARCHAR(255),
+  `id_unidade` INT,
+  `cst_icms` VARCHAR(10),
+  `cst_pis` VARCHAR(10),
+  `cst_cofins` VARCHAR(10),
+  `cst_ipi` VARCHAR(10),
+  `conta_contabil` VARCHAR(100),
+  `natureza_receita` VARCHAR(100),
+  `sintegra` VARCHAR(100),
+  PRIMARY KEY (`codigo_item`)
+);
