@@ -1656,3 +1656,27 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
+
+-- FrmConfigBloco1: the answers of register 1010 for a month (S/N).
+CREATE TABLE IF NOT EXISTS `config_bloco_1010` (
+  `ano_mes` INT,
+  `ind_exp` CHAR(1),
+  `ind_ccrf` CHAR(1),
+  `ind_comb` CHAR(1),
+  `ind_usina` CHAR(1),
+  `ind_va` CHAR(1),
+  `ind_ee` CHAR(1),
+  `ind_cart` CHAR(1),
+  `ind_form` CHAR(1),
+  `ind_aer` CHAR(1),
+  `ind_giaf1` CHAR(1),
+  `ind_giaf3` CHAR(1),
+  `ind_giaf4` CHAR(1),
+  `ind_rest_ressarc_compl_icms` CHAR(1)
+);
+
+-- FrmAssociarNaturezaOperacao: the natureza de operação (block 0400) of each CFOP.
+CREATE TABLE IF NOT EXISTS `natureza_operacao_cfop` (
+  `cfop` INT,
+  `id_natureza_operacao` INT
+);

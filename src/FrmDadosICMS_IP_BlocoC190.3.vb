@@ -271,7 +271,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub FrmDadosICMS_IP_BlocoC190_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FrmDadosICMS_IP_BlocoC190_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         carregarCompetencia()
     End Sub
     Private Sub carregarCompetencia()

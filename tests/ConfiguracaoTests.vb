@@ -1,0 +1,209 @@
+Imports System.Reflection
+Imports fiscal.NET
+
+''' <summary>Menu Configuração: the ICMS-IPI and EFD Contribuições registers and information forms.</summary>
+Public Class ConfiguracaoTests
+
+    Private Function AbrirJanelaPrincipal() As frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Function Aberto(Of T As Form)(ByVal main As frmPrincipal) As T
+        Return main.OwnedForms.OfType(Of T)().Single()
+    End Function
+
+    Private Sub Clicar(ByVal controle As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
+    <Theory>
+    <InlineData("BlocoC700ToolStripMenuItem", "FrmConfigBlocoC700")>
+    <InlineData("BlocoC700DetalheToolStripMenuItem", "FrmDadosICMS_IP_BlocoC190")>
+    <InlineData("BlocoMToolStripMenuItem", "FrmCadastroDadosFinanceiro")>
+    <InlineData("FornToolStripMenuItem", "FrmCadastroTipoFornecedor")>
+    <InlineData("menuInformacaoBlocoHToolStripMenuItem", "FrmInformacaoBlocoH")>
+    <InlineData("ClienteBlocoF600ToolStripMenuItem", "FrmCadastroTipoCliente")>
+    <InlineData("menuConsumoProprioToolStripMenuItem", "FrmCadastroCosumoProprio")>
+    <InlineData("menuContaContabilBloco0500ToolStripMenuItem", "FrmTipoContaContabil")>
+    <InlineData("menuInformacoesBlocoFToolStripMenuItem", "FrmInformacaoBlocoF")>
+    Public Sub ItemDoMenuAbreSeuFormulario(ByVal item As String, ByVal formulario As String)
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            Dim menu = DirectCast(main.GetType().GetProperty(item, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(main), ToolStripMenuItem)
+            ResponderMensagens(Sub() menu.PerformClick())
+            Assert.Contains(main.OwnedForms, Function(f) f.GetType().Name = formulario)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Bloco1010GuardaERelêAsRespostasDoMes()
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ' As frmPrincipal.Bloco1010ToolStripMenuItem_Click does (that file is out of the build).
+            Dim frm As New FrmConfigBloco1 : frm.Show(main)
+            frm.txtMesAno.Text = "112099"
+            frm.chkIndExp.Checked = True
+            frm.chkIndGiaf3.Checked = True
+            Dim msgs = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains(msgs, Function(m) m.Contains("salvo com sucesso"))
+            Assert.Equal("S|N|S", Sql("SELECT CONCAT_WS('|', ind_exp, ind_ccrf, ind_giaf3) FROM config_bloco_1010 WHERE ano_mes = 209911"))
+
+            frm.btNovo.PerformClick()
+            frm.txtMesAno.Text = "112099"
+            frm.Localizar(209911)
+            Assert.True(frm.chkIndExp.Checked)
+            Assert.False(frm.chkIndCcrf.Checked)
+
+            frm.chkIndExp.Checked = False
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM config_bloco_1010 WHERE ano_mes = 209911"))
+            Assert.Equal("N", Sql("SELECT ind_exp FROM config_bloco_1010 WHERE ano_mes = 209911"))
+
+            ResponderMensagens(Sub() frm.btExcluir.PerformClick())
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM config_bloco_1010 WHERE ano_mes = 209911"))
+        Finally
+            Sql("DELETE FROM config_bloco_1010 WHERE ano_mes = 209911")
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Bloco1010SemCompetenciaNaoGrava()
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            Dim frm As New FrmConfigBloco1 : frm.Show(main)
+            Dim antes = Sql("SELECT COUNT(*) FROM config_bloco_1010")
+            Dim msgs = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains(msgs, Function(m) m.Contains("competência é obrigatório"))
+            Assert.Equal(antes, Sql("SELECT COUNT(*) FROM config_bloco_1010"))
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NaturezaBloco0400AssociaCFOPANatureza()
+        Sql("INSERT INTO cfop (id, cfop, descricao) VALUES (99017, 9917, 'CFOP do teste 17')")
+        Sql("INSERT INTO naturezaoperacao (id, descricao) VALUES (99017, 'Natureza do teste 17'), (99018, 'Outra natureza 18')")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ' As frmPrincipal.NaturezaOperaçãoBloco0400ToolStripMenuItem_Click does (that file is out of the build).
+            Dim frm As New FrmAssociarNaturezaOperacao : frm.Show(main)
+            frm.Localizar(99017)
+            Assert.Equal("9917", frm.txtCFOP.Text)
+            frm.LocalizarNaturezaOperacao(99017)
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal(99017, Sql("SELECT id_natureza_operacao FROM natureza_operacao_cfop WHERE cfop = 9917"))
+            Assert.Contains(frm.dgvAssociacao.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(4).Value) = "Natureza do teste 17")
+
+            frm.LocalizarNaturezaOperacao(99018)
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM natureza_operacao_cfop WHERE cfop = 9917"))
+
+            frm.btNovo.PerformClick()
+            frm.Localizar(99017)
+            Assert.Equal("Outra natureza 18", frm.txtNatureza.Text)
+            ResponderMensagens(Sub() frm.btExcluir.PerformClick())
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM natureza_operacao_cfop WHERE cfop = 9917"))
+        Finally
+            Sql("DELETE FROM natureza_operacao_cfop WHERE cfop = 9917")
+            Sql("DELETE FROM cfop WHERE id = 99017")
+            Sql("DELETE FROM naturezaoperacao WHERE id IN (99017, 99018)")
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NaturezaBloco0400SemNaturezaNaoGrava()
+        Sql("INSERT INTO cfop (id, cfop, descricao) VALUES (99019, 9919, 'CFOP do teste 19')")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            Dim frm As New FrmAssociarNaturezaOperacao : frm.Show(main)
+            frm.Localizar(99019)
+            frm.LocalizarNaturezaOperacao(99999999)
+            Dim msgs = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains(msgs, Function(m) m.Contains("Natureza de operação obrigatória"))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM natureza_operacao_cfop WHERE cfop = 9919"))
+        Finally
+            Sql("DELETE FROM cfop WHERE id = 99019")
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InformacoesBlocoCListaAsNotasDoMesESomaOsItens()
+        Sql("INSERT INTO almox.entrada (id, cfop, data_entrada, data_nf, id_fornecedor, nome_fornecedor, natureza, numero_nf, serie_nf, valor_nf) " &
+            "VALUES (990017, 1102, '2099-11-15', '2099-11-10', 17, 'Fornecedor 17', 'Compras', 1717, '1', 300), " &
+            "(990018, 1102, '2099-12-01', '2099-12-01', 17, 'Fornecedor 17', 'Compras', 1718, '1', 50)")
+        Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, cst_icms, aliquota_icms, valor_total, valor_total_semimposto, icms, ipi) " &
+            "VALUES (990017, 1, '000', 12, 100, 100, 12, 0), (990017, 2, '000', 12, 200, 200, 24, 0)")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            Dim menu = main.InformaçõesBlocoCToolStripMenuItem
+            ResponderMensagens(Sub() menu.PerformClick())
+            Dim frm = Aberto(Of FrmDadosICMS_IP_BlocoC190)(main)
+            frm.txtMesAno.Text = "112099"
+            ResponderMensagens(Sub() frm.btImportar.PerformClick())
+            Assert.Equal(1, frm.dgvBlocoC100.Rows.Count)
+            Assert.Equal(990017, CInt(frm.dgvBlocoC100(0, 0).Value))
+
+            frm.dgvBlocoC100.CurrentCell = frm.dgvBlocoC100(0, 0)
+            ResponderMensagens(Sub() Clicar(frm.dgvBlocoC100))
+            Assert.Equal(2, frm.dgvBlocoC170.Rows.Count)
+            Assert.Equal(1, frm.dgvBlocoC190.Rows.Count)
+            Assert.Equal(Format(300, "Standard"), frm.dgvBlocoC190(2, 0).Value)
+        Finally
+            Sql("DELETE FROM almox.entrada_det WHERE id_entrada IN (990017, 990018)")
+            Sql("DELETE FROM almox.entrada WHERE id IN (990017, 990018)")
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CodigoItemBlocos1400GuardaUmSoTipo()
+        Dim antes = Sql("SELECT CONCAT(id, '|', descricao) FROM tipo_material LIMIT 1")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.MaterialBlocos02001400ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmCadastroTipoMaterial)(main)
+            frm.txtCodigoArquivo.Text = "17"
+            frm.txtDescricaoArquivo.Text = "Tipo do teste 17"
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal("17|Tipo do teste 17", Sql("SELECT GROUP_CONCAT(CONCAT(id, '|', descricao)) FROM tipo_material"))
+        Finally
+            Sql("DELETE FROM tipo_material")
+            If antes IsNot Nothing AndAlso antes IsNot DBNull.Value Then
+                Dim p = CStr(antes).Split("|"c)
+                Sql("INSERT INTO tipo_material (id, descricao) VALUES (@p0, @p1)", p(0), p(1))
+            End If
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RendaBruta0111GuardaOValorDoMes()
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ' As frmPrincipal.menuRendaBrutaBloco0111ToolStripMenuItem_Click does (that file is out of the build).
+            Dim frm As New FrmCadastroReceitaBruta : frm.Show(main)
+            frm.txtMesAno.Text = "112099"
+            frm.txtValor.Text = "1.234,56"
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal(1234.56D, Sql("SELECT valor FROM renda_bruta WHERE ano_mes = 209911"))
+            Dim msgs = ResponderMensagens(Sub()
+                                              frm.txtMesAno.Text = "112099"
+                                              frm.txtValor.Text = "1,00"
+                                              frm.btSalvar.PerformClick()
+                                          End Sub)
+            Assert.Contains(msgs, Function(m) m.Contains("Existe um registro cadastrado com essa competência"))
+        Finally
+            Sql("DELETE FROM renda_bruta WHERE ano_mes = 209911")
+            main.Close()
+        End Try
+    End Sub
+End Class
