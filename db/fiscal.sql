@@ -1687,6 +1687,8 @@ CREATE TABLE IF NOT EXISTS `config_nota_energia` (
   `natureza_receita` VARCHAR(100),
   `sintegra` VARCHAR(100),
   PRIMARY KEY (`codigo_item`)
+);
+
 -- FrmConfigBloco1: the answers of register 1010 for a month (S/N).
 CREATE TABLE IF NOT EXISTS `config_bloco_1010` (
   `ano_mes` INT,

@@ -50,6 +50,9 @@ Partial Public Class frmPrincipal
 
     Private Sub PorNotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorNotaToolStripMenuItem.Click
         Dim frm As New FrmImpostoLancado(True)
+        frm.Show(Me)
+    End Sub
+
     Private Sub BlocoC700ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BlocoC700ToolStripMenuItem.Click
         Dim frm As New FrmConfigBlocoC700
         frm.Show(Me)
