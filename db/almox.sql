@@ -34,7 +34,7 @@ CREATE TABLE IF NOT EXISTS `entrada_det` (
   `id_material` INT,
   `ipi` DECIMAL(15,2),
   `ipi_base_calc_icms` DECIMAL(15,2),
-  `parcela_icms` DECIMAL(15,2),
+  `parcela_icms` INT,
   `quantidade` DECIMAL(15,4),
   `unidade` VARCHAR(100),
   `valor_base_pis_cofins` DECIMAL(15,2),
@@ -115,3 +115,12 @@ CREATE TABLE IF NOT EXISTS `setor` (
   `descricao` VARCHAR(255),
   PRIMARY KEY (`id`)
 );
+CREATE TABLE IF NOT EXISTS `entrada_servicos_det` (
+  `id_entrada_servicos` INT,
+  `id_material` INT,
+  `descricao` VARCHAR(255),
+  `unidade` VARCHAR(100),
+  `quantidade` DECIMAL(15,4),
+  `valor_total` DECIMAL(15,2)
+);
+ALTER TABLE `material` ADD COLUMN IF NOT EXISTS `descricao_localizacao` VARCHAR(255);

@@ -12,4 +12,72 @@ Partial Public Class frmPrincipal
         labelNomeEmpresa.Text = BuscarDadosEmpresa("razao_social")
         labelVersaoSistema.Text = My.Application.Info.Version.ToString
     End Sub
+
+    Private Sub NotasDeEnergiaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotasDeEnergiaToolStripMenuItem.Click
+        Dim frm As New FrmNotaEnergia
+        frm.Show(Me)
+    End Sub
+
+    Private Sub NumeraçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NumeraçãoToolStripMenuItem.Click
+        Dim frm As New FrmNumeracaoNota
+        frm.Show(Me)
+    End Sub
+
+    Private Sub menuEntradaNotasCiapToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuEntradaNotasCiapToolStripMenuItem.Click
+        Dim frm As New FrmEntradaNotaCiap
+        frm.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Appropriates the CIAP installments of a month: the share of each installment given by the
+    ''' month's credit percentage (taxable exits over all exits) is the credit (valor_parcela_paga,
+    ''' summed by the E110 block), the rest is lost; the paid, short-term (next 12) and long-term
+    ''' installments of each item are brought up to that month.
+    ''' </summary>
+    Private Sub menuGerarCreditosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuGerarCreditosToolStripMenuItem.Click
+        Dim mesAno As String = InputBox("Informe o mês/ano (MM/AAAA) dos créditos do CIAP:", "Gerar Créditos CIAP", Format(Today, "MM/yyyy"))
+        If mesAno = "" Then Exit Sub
+        If Not mesAno Like "##/####" OrElse Not IsDate("01/" & mesAno) Then
+            MsgBox("Mês/Ano não está com o dados corretos.", MsgBoxStyle.Exclamation, "Fiscal.NET")
+            Exit Sub
+        End If
+        Dim taxa As String = InputBox("Informe o % de crédito do mês (saídas tributadas / total das saídas):", "Gerar Créditos CIAP", "100")
+        If Not IsNumeric(taxa) OrElse CDbl(taxa) < 0 OrElse CDbl(taxa) > 100 Then
+            MsgBox("O % de crédito deve ser um número de 0 a 100.", MsgBoxStyle.Exclamation, "Fiscal.NET")
+            Exit Sub
+        End If
+        Dim linhas As Object = 0
+        Dim valores As Object() = {CInt(Mid(mesAno, 4, 4) & Mid(mesAno, 1, 2)), CDbl(taxa)}
+        Dim mesmoItem As String = "FROM `ciap` `p` WHERE `p`.`id_material` = `c`.`id_material` AND `p`.`numero_nf` = `c`.`numero_nf` AND `p`.`parcela` "
+        Dim ok As Boolean = classMySQL.Executar("UPDATE `ciap` SET `taxa_credito` = @p1, `valor_parcela_paga` = ROUND(`valor_parcela` * @p1 / 100, 2), " &
+            "`valor_perdas` = `valor_parcela` - ROUND(`valor_parcela` * @p1 / 100, 2), `parcelas_pagas` = `parcela`, " &
+            "`parcelas_curto_prazo` = LEAST(`total_parcelas` - `parcela`, 12), `parcelas_longo_prazo` = GREATEST(`total_parcelas` - `parcela` - 12, 0) " &
+            "WHERE `ano_mes_parcela` = @p0", True, True, linhas, valores) AndAlso
+            classMySQL.Executar("UPDATE `ciap` `c` SET `valor_total_pago` = (SELECT IFNULL(SUM(`p`.`valor_parcela_paga`), 0) " & mesmoItem & "<= `c`.`parcela`), " &
+            "`valor_curto_prazo` = (SELECT IFNULL(SUM(`p`.`valor_parcela`), 0) " & mesmoItem & "BETWEEN `c`.`parcela` + 1 AND `c`.`parcela` + 12), " &
+            "`valor_longo_prazo` = (SELECT IFNULL(SUM(`p`.`valor_parcela`), 0) " & mesmoItem & "> `c`.`parcela` + 12) " &
+            "WHERE `c`.`ano_mes_parcela` = @p0", True, True, 0, valores)
+        If Not ok Then
+            MsgBox("Problemas ao gerar os créditos do CIAP.", MsgBoxStyle.Exclamation, "Fiscal")
+        ElseIf linhas = 0 Then
+            MsgBox("Não existem parcelas do CIAP no mês " & mesAno & ".", MsgBoxStyle.Information, "Fiscal")
+        Else
+            MsgBox("Créditos do CIAP gerados: " & linhas & " parcela(s).", MsgBoxStyle.Information, "Fiscal")
+        End If
+    End Sub
+
+    Private Sub ResumoCiapToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResumoCiapToolStripMenuItem.Click
+        Dim frm As New FrmResumoCiap
+        frm.Show(Me)
+    End Sub
+
+    Private Sub ApuraçãoICMSE110ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ApuraçãoICMSE110ToolStripMenuItem.Click
+        Dim frm As New FrmApuracaoE110
+        frm.Show(Me)
+    End Sub
+
+    Private Sub menuConsultaDeSaldosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuConsultaDeSaldosToolStripMenuItem.Click
+        Dim frm As New FrmConsultaSaldos
+        frm.Show(Me)
+    End Sub
 End Class
