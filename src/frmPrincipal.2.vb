@@ -12,4 +12,9 @@ Partial Public Class frmPrincipal
         labelNomeEmpresa.Text = BuscarDadosEmpresa("razao_social")
         labelVersaoSistema.Text = My.Application.Info.Version.ToString
     End Sub
+
+    Private Sub FechamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FechamentoToolStripMenuItem.Click
+        Dim frm As New FrmFechamentoCompetencia
+        frm.Show(Me)
+    End Sub
 End Class
