@@ -1,5 +1,4 @@
 Partial Public Class frmPrincipal
-
     ''' <summary>
     ''' Brings the database up to date (db_update.txt beside the program) and fills the status bar with
     ''' the server, database, user and company the program works on, and its version.
@@ -175,6 +174,11 @@ Partial Public Class frmPrincipal
 
     Private Sub menuConsultaDeSaldosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuConsultaDeSaldosToolStripMenuItem.Click
         Dim frm As New FrmConsultaSaldos
+        frm.Show(Me)
+    End Sub
+
+    Private Sub FechamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FechamentoToolStripMenuItem.Click
+        Dim frm As New FrmFechamentoCompetencia
         frm.Show(Me)
     End Sub
 End Class
