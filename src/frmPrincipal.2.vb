@@ -1,4 +1,5 @@
 Partial Public Class frmPrincipal
+
     ''' <summary>
     ''' Brings the database up to date (db_update.txt beside the program) and fills the status bar with
     ''' the server, database, user and company the program works on, and its version.
