@@ -1656,3 +1656,6 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
+
+-- The states search (estadoPesqP7/P8) lists and filters estado.descricao.
+ALTER TABLE `estado` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
