@@ -1712,3 +1712,6 @@ CREATE TABLE IF NOT EXISTS `natureza_operacao_cfop` (
   `cfop` INT,
   `id_natureza_operacao` INT
 );
+
+-- The states search (estadoPesqP7/P8) lists and filters estado.descricao.
+ALTER TABLE `estado` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
