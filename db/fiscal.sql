@@ -1656,3 +1656,10 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
+
+-- FrmCofingLivroEntradaTipo: the note types (almox.entrada_servicos.id_tipo_nota) the entry book takes.
+CREATE TABLE IF NOT EXISTS `tipo_nota_livro_entrada` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);

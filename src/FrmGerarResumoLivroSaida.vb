@@ -1,6 +1,15 @@
 Imports Modulos
 
 Public Class FrmGerarResumoLivroSaida
+    ''' <summary>True when opened to generate the totals by rate, CFOP and ICMS ST; else it imports the month's billing.</summary>
+    Dim blnTotais As Boolean = False
+
+    Public Sub New(Optional ByVal totais As Boolean = False)
+        ' Chamada necessária para o Windows Form Designer.
+        InitializeComponent()
+
+        blnTotais = totais
+    End Sub
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()
@@ -29,10 +38,20 @@ Public Class FrmGerarResumoLivroSaida
             ' The form stays disabled while the waiting window is shown.
             Me.Enabled = False
             apoio.Show(Me)
-            classMySQL.Executar("START TRANSACTION;", True, True, 0)
+            iniciouTransacao = classMySQL.Executar("START TRANSACTION;", True, True, 0)
+            If (iniciouTransacao = True) Then
+                If blnTotais Then
+                    iniciouTransacao = gerarTotalAliquota(anomes) AndAlso gerarTotalCFOP(anomes) AndAlso gerarTotalICMS_ST(anomes)
+                Else
+                    iniciouTransacao = importarFaturamento(anomes) AndAlso importarIsentas(anomes) AndAlso importarDiferidos(anomes)
+                End If
+            End If
             If (iniciouTransacao = True) Then
                 classMySQL.Executar("COMMIT;", True, True, 0)
                 MsgBox("Importação finalizada com sucesso.", MsgBoxStyle.Information, "Fiscal")
+            Else
+                classMySQL.Executar("ROLLBACK;", True, True, 0)
+                MsgBox("Erro na importação.", MsgBoxStyle.Critical, "Fiscal")
             End If
             Me.Enabled = True
             apoio.Close()

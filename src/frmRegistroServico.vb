@@ -135,6 +135,8 @@ Partial Public Class FrmRegistroServico
             imprimirNotas(livro, pengina)
         Else
             MsgBox("Falta fazer a configuração do livro e pagina.", MsgBoxStyle.Exclamation, "Fiscal.NET")
+            Dim frm As New FrmCriarLivro(Mid(txtMesAno.Text, 3, 4))
+            frm.ShowDialog(Me)
         End If
     End Sub
 
@@ -241,6 +243,7 @@ Partial Public Class FrmRegistroServico
 
 
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton1.Click
+        importarGrupoA()
         importarGrupoB()
     End Sub
 End Class
