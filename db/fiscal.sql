@@ -1715,3 +1715,10 @@ CREATE TABLE IF NOT EXISTS `natureza_operacao_cfop` (
 
 -- The states search (estadoPesqP7/P8) lists and filters estado.descricao.
 ALTER TABLE `estado` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
+
+-- FrmCofingLivroEntradaTipo: the note types (almox.entrada_servicos.id_tipo_nota) the entry book takes.
+CREATE TABLE IF NOT EXISTS `tipo_nota_livro_entrada` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
