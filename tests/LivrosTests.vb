@@ -9,7 +9,6 @@ Public Class LivrosTests
     Private Const MES As String = "072031"
     Private Const ANO_MES As Integer = 203107
     Private ReadOnly principal As Global.fiscal.NET.frmPrincipal
-    Private ReadOnly pastaRel As String = Path.Combine(Path.GetDirectoryName(GetType(Global.fiscal.NET.FrmRegistroEntrada).Assembly.Location), "rel")
 
     Public Sub New()
         Limpar()
@@ -26,10 +25,6 @@ Public Class LivrosTests
         Sql("INSERT INTO faturamento.classe (codigo, descricao) VALUES (9199, 'CLASSE LIVROS TESTE')")
         Sql("INSERT INTO bsmunicipio (codibge, nome) VALUES (9999991, 'MUNICIPIO LIVROS TESTE')")
         Sql("INSERT INTO empresa (razao_social, inscricao_estadual) VALUES ('LIVROS TESTE', '999888777')")
-        Directory.CreateDirectory(pastaRel)
-        For Each rel In {"RelRegistroApuracao", "RelRegistroEntrada", "RelRegistroSaida", "RelRegistroServico"}
-            File.WriteAllText(Path.Combine(pastaRel, rel & ".rpt"), "")
-        Next
         principal = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
         ResponderMensagens(Sub() principal.Show())
     End Sub
@@ -53,9 +48,6 @@ Public Class LivrosTests
     Public Sub Dispose() Implements IDisposable.Dispose
         principal.Close()
         Limpar()
-        For Each rel In Directory.GetFiles(pastaRel)
-            File.Delete(rel)
-        Next
     End Sub
 
     Private Function Aberto(Of T As Form)() As T
