@@ -1656,3 +1656,17 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
+
+-- The closing terms of the books (FrmConfigEncerramentoServico and the four forms derived from it): tipo_livro
+-- names the book (Servico, Entrada, Saida, ApuracaoICMS, Inventario); id_contador is the accountant who signs.
+CREATE TABLE IF NOT EXISTS `termo_encerramento` (
+  `id` INT AUTO_INCREMENT,
+  `tipo_livro` VARCHAR(20),
+  `livro` INT,
+  `folha_inicial` INT,
+  `folha_final` INT,
+  `data_inicial` DATE,
+  `data_final` DATE,
+  `id_contador` INT,
+  PRIMARY KEY (`id`)
+);

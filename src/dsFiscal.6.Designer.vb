@@ -91,6 +91,9 @@ Partial Public Class dsFiscal
             Me.tableDataTableDemostrativoDime_Pag1.InitVars
         End If
         Me.tableDataTableEncerramentoServico = CType(MyBase.Tables("DataTableEncerramentoServico"),DataTableEncerramentoServicoDataTable)
+        If (Not (Me.tableDataTableEncerramentoServico) Is Nothing) Then
+            Me.tableDataTableEncerramentoServico.InitVars
+        End If
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -1529,11 +1532,99 @@ Partial Public Class dsFiscal
     Partial Public Class DataTableEncerramentoServicoDataTable
         Inherits Global.System.Data.TypedTableBase(Of DataTableEncerramentoServicoRow)
         
+        Private columnrazao_social As Global.System.Data.DataColumn
+        
+        Private columncnpj As Global.System.Data.DataColumn
+        
+        Private columninscricao_estadual As Global.System.Data.DataColumn
+        
+        Private columnendereco As Global.System.Data.DataColumn
+        
+        Private columncidade As Global.System.Data.DataColumn
+        
+        Private columnestado As Global.System.Data.DataColumn
+        
+        Private columnlivro As Global.System.Data.DataColumn
+        
+        Private columnfolha_inicial As Global.System.Data.DataColumn
+        
+        Private columnfolha_final As Global.System.Data.DataColumn
+        
+        Private columndata_inicial As Global.System.Data.DataColumn
+        
+        Private columndata_final As Global.System.Data.DataColumn
+        
+        Private columnresponsavel As Global.System.Data.DataColumn
+        
+        Private columncpf_responsavel As Global.System.Data.DataColumn
+        
+        Private columncontador As Global.System.Data.DataColumn
+        
+        Private columncpf_contador As Global.System.Data.DataColumn
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
         Public Sub New()
             MyBase.New
             Me.TableName = "DataTableEncerramentoServico"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Friend Sub InitVars()
+            Me.columnrazao_social = MyBase.Columns("razao_social")
+            Me.columncnpj = MyBase.Columns("cnpj")
+            Me.columninscricao_estadual = MyBase.Columns("inscricao_estadual")
+            Me.columnendereco = MyBase.Columns("endereco")
+            Me.columncidade = MyBase.Columns("cidade")
+            Me.columnestado = MyBase.Columns("estado")
+            Me.columnlivro = MyBase.Columns("livro")
+            Me.columnfolha_inicial = MyBase.Columns("folha_inicial")
+            Me.columnfolha_final = MyBase.Columns("folha_final")
+            Me.columndata_inicial = MyBase.Columns("data_inicial")
+            Me.columndata_final = MyBase.Columns("data_final")
+            Me.columnresponsavel = MyBase.Columns("responsavel")
+            Me.columncpf_responsavel = MyBase.Columns("cpf_responsavel")
+            Me.columncontador = MyBase.Columns("contador")
+            Me.columncpf_contador = MyBase.Columns("cpf_contador")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "16.0.0.0")>  _
+        Private Sub InitClass()
+            Me.columnrazao_social = New Global.System.Data.DataColumn("razao_social", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnrazao_social)
+            Me.columncnpj = New Global.System.Data.DataColumn("cnpj", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncnpj)
+            Me.columninscricao_estadual = New Global.System.Data.DataColumn("inscricao_estadual", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columninscricao_estadual)
+            Me.columnendereco = New Global.System.Data.DataColumn("endereco", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnendereco)
+            Me.columncidade = New Global.System.Data.DataColumn("cidade", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncidade)
+            Me.columnestado = New Global.System.Data.DataColumn("estado", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnestado)
+            Me.columnlivro = New Global.System.Data.DataColumn("livro", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnlivro)
+            Me.columnfolha_inicial = New Global.System.Data.DataColumn("folha_inicial", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnfolha_inicial)
+            Me.columnfolha_final = New Global.System.Data.DataColumn("folha_final", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnfolha_final)
+            Me.columndata_inicial = New Global.System.Data.DataColumn("data_inicial", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columndata_inicial)
+            Me.columndata_final = New Global.System.Data.DataColumn("data_final", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columndata_final)
+            Me.columnresponsavel = New Global.System.Data.DataColumn("responsavel", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnresponsavel)
+            Me.columncpf_responsavel = New Global.System.Data.DataColumn("cpf_responsavel", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncpf_responsavel)
+            Me.columncontador = New Global.System.Data.DataColumn("contador", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncontador)
+            Me.columncpf_contador = New Global.System.Data.DataColumn("cpf_contador", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncpf_contador)
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

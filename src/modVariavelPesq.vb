@@ -145,6 +145,10 @@ Module modVariavelPesq
     Public signatarioPesqP7() As String = {"id", "nome", "cpf"}
     Public signatarioPesqP8() As String = {"id", "nome", "cpf"}
 
+    Public encerramentoPesqP6(,) As String = {{"Código", "D"}, {"Livro", "D"}, {"Data Inicial", "E"}, {"Data Final", "E"}}
+    Public encerramentoPesqP7() As String = {"id", "livro", "data_inicial", "data_final"}
+    Public encerramentoPesqP8() As String = {"id", "livro", "data_inicial", "data_final"}
+
 
     Public naturezaJuridicaPesqP6(,) As String = {{"ID", "D"}, {"Código", "E"}, {"Descrição", "E"}}
     Public naturezaJuridicaPesqP7() As String = {"id", "codigo", "descricao"}

@@ -1,0 +1,3 @@
+' The closing term of another book: FrmConfigEncerramentoServico with TipoLivro = "ApuracaoICMS".
+Public Class FrmConfigEncerramentoApuracaoICMS1
+End Class

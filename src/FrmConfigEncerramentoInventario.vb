@@ -1,0 +1,3 @@
+' The closing term of another book: FrmConfigEncerramentoServico with TipoLivro = "Inventario".
+Public Class FrmConfigEncerramentoInventario
+End Class
