@@ -1722,3 +1722,17 @@ CREATE TABLE IF NOT EXISTS `tipo_nota_livro_entrada` (
   `descricao` VARCHAR(255),
   PRIMARY KEY (`id`)
 );
+
+-- The closing terms of the books (FrmConfigEncerramentoServico and the four forms derived from it): tipo_livro
+-- names the book (Servico, Entrada, Saida, ApuracaoICMS, Inventario); id_contador is the accountant who signs.
+CREATE TABLE IF NOT EXISTS `termo_encerramento` (
+  `id` INT AUTO_INCREMENT,
+  `tipo_livro` VARCHAR(20),
+  `livro` INT,
+  `folha_inicial` INT,
+  `folha_final` INT,
+  `data_inicial` DATE,
+  `data_final` DATE,
+  `id_contador` INT,
+  PRIMARY KEY (`id`)
+);
