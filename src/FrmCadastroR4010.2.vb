@@ -97,7 +97,7 @@ Partial Public Class FrmCadastroR4010
     ''' the last values written.
     ''' </summary>
     Private Sub FrmCadastroR4010_Load(ByVal sender As System.Object,
-                                      ByVal e As System.EventArgs)
+                                      ByVal e As System.EventArgs) Handles MyBase.Load
         carregarCombos()
         iniciarCamposValores()
         verificarDeducao()

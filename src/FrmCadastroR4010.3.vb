@@ -51,6 +51,10 @@ Partial Public Class FrmCadastroR4010
         limpaDependente()
     End Sub
 
+    Private Sub btDelFilho_Click(sender As Object, e As EventArgs) Handles btDelFilho.Click
+        If dgvDependente.CurrentRow IsNot Nothing Then dgvDependente.Rows.Remove(dgvDependente.CurrentRow)
+    End Sub
+
     Private Sub verificarDeducao()
         If chkDeducao.Checked Then
             txtValorDeducao.Enabled = True

@@ -265,4 +265,30 @@ Partial Public Class frmPrincipal
     Private Sub SairToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem1.Click
         Me.Close()
     End Sub
+
+    Private Sub menuR1050TabelaDeEntidadesLigadasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuR1050TabelaDeEntidadesLigadasToolStripMenuItem.Click
+        Dim frm As New FrmCadastroR1050
+        frm.Show(Me)
+    End Sub
+
+    Private Sub R1070TabelaDeProcessosAdministrativosJudiciaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles R1070TabelaDeProcessosAdministrativosJudiciaisToolStripMenuItem.Click
+        Dim frm As New FrmCadastroR1070
+        frm.Show(Me)
+    End Sub
+
+    Private Sub R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem.Click
+        Dim frm As New FrmCadastroR2010
+        frm.Show(Me)
+    End Sub
+
+    Private Sub R4010ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles R4010ToolStripMenuItem.Click
+        Dim frm As New FrmCadastroR4010
+        frm.Show(Me)
+    End Sub
+
+    Private Sub menuR4080RetencaoNoRecebimentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuR4080RetencaoNoRecebimentoToolStripMenuItem.Click
+        Dim frm As New FrmcadastroR4080
+        frm.Show(Me)
+    End Sub
+
 End Class

@@ -1,0 +1,158 @@
+' Tests of the Geração - EFD-Reinf registers and configuration, driven from the main window, and the database after.
+Imports fiscal.NET
+
+Public Class ReinfCadastrosTests
+
+    Private Function AbrirJanelaPrincipal() As frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Function AbrirPeloMenu(Of T As Form)(ByVal principal As frmPrincipal, ByVal item As ToolStripMenuItem) As T
+        item.PerformClick()
+        Application.DoEvents()
+        Return principal.OwnedForms.OfType(Of T)().Last()
+    End Function
+
+    Private Function Clicar(ByVal botao As ToolStripItem) As String
+        Return String.Join("|", ResponderMensagens(Sub() botao.PerformClick()))
+    End Function
+
+    Private Sub ApagarEntidadesDeTeste()
+        Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-1050%' AND evento LIKE '%99888777000166'")
+        Sql("DELETE FROM entidade_ligada WHERE cnpj='99888777000166'")
+    End Sub
+
+    <Fact>
+    Public Sub ConfiguracaoReinfGuardaOQueAGeracaoLe()
+        Dim guardadas = Sql("SELECT COUNT(*) FROM configuracoes_reinf")
+        Sql("CREATE TABLE IF NOT EXISTS configuracoes_reinf_reinfteste AS SELECT * FROM configuracoes_reinf")
+        Sql("DELETE FROM configuracoes_reinf")
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            ' Opened as frmPrincipal.vb's ConfiguraçãoToolStripMenuItem1_Click does (that file is out of the build).
+            Dim frm As New FrmConfiguracaoReinf : frm.Show(principal)
+            frm.cboAmbiente.SelectedIndex = 1
+            frm.cboTipoInscricao.SelectedIndex = 0
+            frm.txtCnpjCpf.Text = "11222333000181"
+            frm.txtPrefixo.Text = "2"
+            Assert.Contains("Certificado digital obrigatório.", Clicar(frm.btSalvar))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM configuracoes_reinf"))
+            frm.txtCertificado.Text = "CERTIFICADO REINFTESTE"
+            Assert.Contains("Configuração salva com sucesso.", Clicar(frm.btSalvar))
+            frm.Close()
+            Dim reaberto As New FrmConfiguracaoReinf : reaberto.Show(principal)
+            reaberto.txtPrefixo.Text = "1"
+            Clicar(reaberto.btSalvar)
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM configuracoes_reinf"))
+            ' The generation takes tpAmb from the first two characters and the CNPJ from the sixth on.
+            Assert.Equal("2 ", Sql("SELECT LEFT(ambiente,2) FROM configuracoes_reinf"))
+            Assert.Equal("11222333000181", Sql("SELECT SUBSTRING(cnpj_cpf,6) FROM configuracoes_reinf"))
+            Assert.Equal("CERTIFICADO REINFTESTE|1", Sql("SELECT CONCAT(certificado,'|',prefixo) FROM configuracoes_reinf"))
+        Finally
+            principal.Close()
+            Sql("DELETE FROM configuracoes_reinf")
+            Sql("INSERT INTO configuracoes_reinf SELECT * FROM configuracoes_reinf_reinfteste")
+            Sql("DROP TABLE configuracoes_reinf_reinfteste")
+        End Try
+        Assert.Equal(guardadas, Sql("SELECT COUNT(*) FROM configuracoes_reinf"))
+    End Sub
+
+    <Fact>
+    Public Sub R1050SalvaDeixaEventoPendenteAlteraEExclui()
+        ApagarEntidadesDeTeste()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR1050)(principal, principal.menuR1050TabelaDeEntidadesLigadasToolStripMenuItem)
+            frm.cboTipo.SelectedIndex = 3
+            frm.txtCnpj.Text = "99888777000166"
+            Assert.Contains("Início da validade obrigatório.", Clicar(frm.btSalvar))
+            frm.txtInicioValidade.Text = "01032024"
+            Assert.Contains("Entidade ligada salva com sucesso.", Clicar(frm.btSalvar))
+            Dim id = frm.txtCodigoPrincipal.Text
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM entidade_ligada WHERE id=@p0 AND tipo='4' AND inicio_validade='01/03/2024' AND fim_validade IS NULL", id))
+            ' The generation sends pending R-1050 events of the month, passing info_complementar as the entity's id.
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-1050' AND status='PendenteEnvio' AND info_complementar=@p0 AND pkey<>'' AND replace(substring(data,1,7),'-','')=DATE_FORMAT(NOW(),'%Y%m')", id))
+            Clicar(frm.btNovo)
+            frm.Localizar(CDbl(id))
+            Assert.Equal("4 - Sociedade em conta de participação", frm.cboTipo.Text)
+            frm.txtFimValidade.Text = "31122024"
+            Clicar(frm.btSalvar)
+            Assert.Equal("31/12/2024", Sql("SELECT fim_validade FROM entidade_ligada WHERE id=@p0", id))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE info_complementar=@p0 AND evento LIKE 'R-1050%99888777000166'", id))
+            Clicar(frm.btExcluir)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM entidade_ligada WHERE id=@p0", id))
+        Finally
+            principal.Close()
+            ApagarEntidadesDeTeste()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R1070SalvaOProcessoComOsCodigosQueAGeracaoEnvia()
+        Dim apagar = Sub()
+                         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-1070%REINFTESTE-77'")
+                         Sql("DELETE FROM processos_adm_judiciais WHERE numero_processo='REINFTESTE-77'")
+                     End Sub
+        apagar()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR1070)(principal, principal.R1070TabelaDeProcessosAdministrativosJudiciaisToolStripMenuItem)
+            frm.cboTipoProcesso.SelectedIndex = 1
+            frm.txtNumeroProcesso.Text = "REINFTESTE-77"
+            frm.txtInicioValidade.Text = "01012024"
+            frm.cboAutoria.SelectedIndex = 0
+            frm.cboIndSuspensao.SelectedIndex = 1
+            frm.txtDataDecisao.Value = New Date(2024, 1, 15)
+            frm.chkDeposito.Checked = True
+            frm.txtUfVara.Text = "sc"
+            frm.txtCodigoMunicipio.Text = "4209300"
+            Assert.Contains("Identificação da vara obrigatória.", Clicar(frm.btSalvar))
+            frm.txtIdVara.Text = "12"
+            Assert.Contains("Processo salvo com sucesso.", Clicar(frm.btSalvar))
+            Dim id = frm.txtCodigoPrincipal.Text
+            Assert.Equal("2|1|2|2024-01-15|1|SC|12", Sql("SELECT CONCAT_WS('|',tipo_processo,ind_auditoria,ind_suspensao,data_descisao,ind_deposito,uf_vara,id_vara) FROM processos_adm_judiciais WHERE id=@p0", id))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-1070' AND status='PendenteEnvio' AND info_complementar=@p0", id))
+            frm.Localizar(CDbl(id))
+            Assert.Equal("02 - Depósito judicial do montante integral", frm.cboIndSuspensao.Text)
+        Finally
+            principal.Close()
+            apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R4010CarregaAoAbrirERemoveODependenteEscolhido()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR4010)(principal, principal.R4010ToolStripMenuItem)
+            ' The Load (now handled) puts the zero amounts in.
+            Assert.Equal("0,00", frm.txtRendimentotributaval.Text)
+            frm.gbImopstos.SelectedTab = frm.Dependente
+            Application.DoEvents()
+            frm.dgvDependente.Rows.Add("FILHO A", "11144477735", "01", "FILHO", "1,00", "NÃO", "0,00", "NÃO", "0,00")
+            frm.dgvDependente.Rows.Add("FILHO B", "52998224725", "01", "FILHO", "1,00", "NÃO", "0,00", "NÃO", "0,00")
+            frm.dgvDependente.CurrentCell = frm.dgvDependente.Rows(0).Cells(0)
+            frm.btDelFilho.PerformClick()
+            Assert.Equal(1, frm.dgvDependente.Rows.Count)
+            Assert.Equal("FILHO B", frm.dgvDependente.Rows(0).Cells(0).Value)
+        Finally
+            principal.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R2010ER4080AbremPeloMenuEExigemOsCampos()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim r2010 = AbrirPeloMenu(Of FrmCadastroR2010)(principal, principal.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem)
+            Assert.StartsWith("Informação requerida: ", Clicar(r2010.btSalvar))
+            Dim r4080 = AbrirPeloMenu(Of FrmcadastroR4080)(principal, principal.menuR4080RetencaoNoRecebimentoToolStripMenuItem)
+            Assert.StartsWith("Informação requerida: ", Clicar(r4080.btSalvar))
+        Finally
+            principal.Close()
+        End Try
+    End Sub
+End Class
