@@ -1715,3 +1715,11 @@ CREATE TABLE IF NOT EXISTS `natureza_operacao_cfop` (
 
 -- The states search (estadoPesqP7/P8) lists and filters estado.descricao.
 ALTER TABLE `estado` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(255);
+
+-- The month's summary of EFD Contribuições (FrmRelatorioContribuicoes.montarResumos; the file's block M reads it)
+-- and the month's invoices with no PIS/COFINS base (salvarIsentas).
+ALTER TABLE `resumo_sped_contribuicao` ADD COLUMN IF NOT EXISTS `codigo` VARCHAR(3), ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS `base` DECIMAL(15,2), ADD COLUMN IF NOT EXISTS `aliquota_pis` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_pis` DECIMAL(15,2),
+  ADD COLUMN IF NOT EXISTS `aliquota_cofins` DECIMAL(15,4), ADD COLUMN IF NOT EXISTS `valor_cofins` DECIMAL(15,2);
+ALTER TABLE `resumo_sped_contribuicao_isentas` ADD COLUMN IF NOT EXISTS `cfop` VARCHAR(10), ADD COLUMN IF NOT EXISTS `classe` INT,
+  ADD COLUMN IF NOT EXISTS `valor` DECIMAL(15,2);

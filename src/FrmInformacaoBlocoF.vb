@@ -110,22 +110,7 @@ Public Class FrmInformacaoBlocoF
 
         End Try
 
-        ' The '1', '0' and '' literal columns are selected but never read. The grid writes its own
-        ' fixed indicator texts instead.
-        sql = "Select `r`.`IdLancamento`, '1' vIND_OPER_F100, `f`.`nome` vCOD_PART_F100, '' vCOD_ITEM_F100, " & vbCrLf
-        sql = sql & "`r`.`dataEmissao` vDT_OPER_F100, `r`.`valorDocumento` vVL_OPER_F100, `r`.`situacaotribpis` vCST_PIS_F100, " & vbCrLf
-        sql = sql & "`r`.`basecalcpis` vVL_BC_PIS_F100, `r`.`aliqpis` vALIQ_PIS_F100, `r`.`valorpis` vVL_PIS_F100, " & vbCrLf
-        sql = sql & "`r`.`situacaotribcof` vCST_COFINS_F100, `r`.`basecalccof` vVL_BC_COFINS_F100, " & vbCrLf
-        sql = sql & "`r`.`aliqcof` vALIQ_COFINS_F100, `r`.`valorcof` vVL_COFINS_F100, '' vNAT_BC_CRED_F100, " & vbCrLf
-        sql = sql & "'0' vIND_ORIG_CRED_F100, '' vCOD_CCUS_F100, `r`.`descricao` vDESC_DOC_OPER_F100 " & vbCrLf
-        sql = sql & "FROM `" & classPrincipal.strBD_Financeiro & "`.`receber` `r` " & vbCrLf
-        ' An inner join means a receivable appears once for each matching recebervalor row, and
-        ' not at all without one.
-        sql = sql & "INNER JOIN `" & classPrincipal.strBD_Financeiro & "`.`recebervalor` `c` On (`r`.`idLancamento` = `c`.`idLancamento`) " & vbCrLf
-        sql = sql & "INNER JOIN `" & classPrincipal.strBD_Almox & "`.`fornecedor` `f` On (`r`.`fornecedor` = `f`.`id`) " & vbCrLf
-        ' Only suppliers with associado = 'N' are listed. Both bounds of BETWEEN are inclusive.
-        sql = sql & "WHERE `r`.`dataemissao` BETWEEN '" & vData1 & "' AND '" & vData2 & "' AND `f`.`associado` = 'N' " & vbCrLf
-        sql = sql & "AND `c`.`idChave` = 17 ORDER BY `r`.`idLancamento` "
+        sql = sqlBlocoF100(vData1, vData2)
 
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
@@ -302,4 +287,26 @@ Public Class FrmInformacaoBlocoF
         dgvBlocoF600detalhe.SelectionMode = DataGridViewSelectionMode.FullRowSelect
 
     End Sub
+
+    ''' <summary>The F100 operations of a month (vData1 to vData2, yyyy-mm-dd); the EFD Contribuicoes file reads them too.</summary>
+    Friend Shared Function sqlBlocoF100(ByVal vData1 As String, ByVal vData2 As String) As String
+        Dim sql As String
+        ' The '1', '0' and '' literal columns are selected but never read. The grid writes its own
+        ' fixed indicator texts instead.
+        sql = "Select `r`.`IdLancamento`, '1' vIND_OPER_F100, `f`.`nome` vCOD_PART_F100, '' vCOD_ITEM_F100, " & vbCrLf
+        sql = sql & "`r`.`dataEmissao` vDT_OPER_F100, `r`.`valorDocumento` vVL_OPER_F100, `r`.`situacaotribpis` vCST_PIS_F100, " & vbCrLf
+        sql = sql & "`r`.`basecalcpis` vVL_BC_PIS_F100, `r`.`aliqpis` vALIQ_PIS_F100, `r`.`valorpis` vVL_PIS_F100, " & vbCrLf
+        sql = sql & "`r`.`situacaotribcof` vCST_COFINS_F100, `r`.`basecalccof` vVL_BC_COFINS_F100, " & vbCrLf
+        sql = sql & "`r`.`aliqcof` vALIQ_COFINS_F100, `r`.`valorcof` vVL_COFINS_F100, '' vNAT_BC_CRED_F100, " & vbCrLf
+        sql = sql & "'0' vIND_ORIG_CRED_F100, '' vCOD_CCUS_F100, `r`.`descricao` vDESC_DOC_OPER_F100 " & vbCrLf
+        sql = sql & "FROM `" & classPrincipal.strBD_Financeiro & "`.`receber` `r` " & vbCrLf
+        ' An inner join means a receivable appears once for each matching recebervalor row, and
+        ' not at all without one.
+        sql = sql & "INNER JOIN `" & classPrincipal.strBD_Financeiro & "`.`recebervalor` `c` On (`r`.`idLancamento` = `c`.`idLancamento`) " & vbCrLf
+        sql = sql & "INNER JOIN `" & classPrincipal.strBD_Almox & "`.`fornecedor` `f` On (`r`.`fornecedor` = `f`.`id`) " & vbCrLf
+        ' Only suppliers with associado = 'N' are listed. Both bounds of BETWEEN are inclusive.
+        sql = sql & "WHERE `r`.`dataemissao` BETWEEN '" & vData1 & "' AND '" & vData2 & "' AND `f`.`associado` = 'N' " & vbCrLf
+        sql = sql & "AND `c`.`idChave` = 17 ORDER BY `r`.`idLancamento` "
+        Return sql
+    End Function
 End Class

@@ -233,28 +233,7 @@ Partial Public Class FrmRelatorioContribuicoes
                 ' Busca o corpo das entradas
                 ' **************************************************************
 
-                strSQL = "SELECT 'entrada' grupo, `a`.`id`, `a`.`data_entrada`, `a`.`numero_nf`, `a`.`serie_nf`, `a`.`data_nf`, `a`.`valor_nf`, " & vbCrLf
-                ' Item values are summed per entry and CFOP. An invoice whose items carry several
-                ' CFOPs yields one row per CFOP.
-                strSQL &= "SUM(`b`.`valor_base_pis_cofins`) valor_base_pis_cofins, SUM(`b`.`valor_pis`) valor_pis, SUM(`b`.`valor_cofins`) valor_cofins, " & vbCrLf
-                strSQL &= "`b`.`cfop`, IF(`a`.`id_centrocusto` IS NULL, 'DRML', 'DRM') sistema " & vbCrLf
-                strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada` `a` " & vbCrLf
-                strSQL &= "INNER JOIN `" & classPrincipal.strBD_Almox & "`.`entrada_det` `b` ON (`b`.`id_entrada` = `a`.`id`)" & vbCrLf
-                strSQL &= "WHERE `a`.`data_entrada`  BETWEEN '" & strDataInicial & "' AND '" & strDataFinal & "' " & vbCrLf
-                ' Only entries of natureza Compras with a positive PIS/COFINS base are listed.
-                strSQL &= "AND `a`.`natureza` = 'Compras' AND `b`.`valor_base_pis_cofins` > 0 " & vbCrLf
-                strSQL &= "GROUP BY `a`.`id`, `a`.`data_entrada`, `a`.`numero_nf`, `a`.`serie_nf`, `a`.`data_nf`, `a`.`valor_nf`, `b`.`cfop` " & vbCrLf
-                ' Both SELECTs must keep the same column count and order. The column names of the
-                ' combined result come from the first SELECT.
-                strSQL &= "UNION ALL " & vbCrLf
-                strSQL &= "SELECT 'entrada' grupo, `s`.`id`, `s`.`data_lancamento` data_entrada, `s`.`numero_nf`, `s`.`serie_nf`, `s`.`data_nf`, " & vbCrLf
-                strSQL &= "`s`.`valor_nf`, `s`.`base_pis_cofins` valor_base_pis_cofins, `s`.`valor_pis`, `s`.`valor_cofins`, `s`.`cfop`, 'DRS' sistema " & vbCrLf
-                strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada_servicos` `s` " & vbCrLf
-                strSQL &= "WHERE `s`.`data_lancamento`  BETWEEN '" & strDataInicial & "' AND '" & strDataFinal & "' " & vbCrLf
-                strSQL &= "AND `s`.`base_pis_cofins` > 0 " & vbCrLf
-                ' The ORDER BY applies to the whole union and uses the data_entrada alias shared
-                ' by both parts.
-                strSQL &= "ORDER BY data_entrada, numero_nf "
+                strSQL = sqlEntradas(strDataInicial, strDataFinal)
 
                 If classMySQL.Consultar(strSQL, rsRel, True, True) Then
                     ' An empty result skips SetDataSource, so this method gives the subreport no
@@ -371,5 +350,33 @@ Partial Public Class FrmRelatorioContribuicoes
 
 
     End Sub
+
+    ''' <summary>The month's purchases with a PIS/COFINS base (dataInicial to dataFinal, yyyy-mm-dd), per entry and CFOP.</summary>
+    Friend Shared Function sqlEntradas(ByVal dataInicial As String, ByVal dataFinal As String) As String
+        Dim strSQL As String
+        strSQL = "SELECT 'entrada' grupo, `a`.`id`, `a`.`data_entrada`, `a`.`numero_nf`, `a`.`serie_nf`, `a`.`data_nf`, `a`.`valor_nf`, " & vbCrLf
+        ' Item values are summed per entry and CFOP. An invoice whose items carry several
+        ' CFOPs yields one row per CFOP.
+        strSQL &= "SUM(`b`.`valor_base_pis_cofins`) valor_base_pis_cofins, SUM(`b`.`valor_pis`) valor_pis, SUM(`b`.`valor_cofins`) valor_cofins, " & vbCrLf
+        strSQL &= "`b`.`cfop`, IF(`a`.`id_centrocusto` IS NULL, 'DRML', 'DRM') sistema " & vbCrLf
+        strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada` `a` " & vbCrLf
+        strSQL &= "INNER JOIN `" & classPrincipal.strBD_Almox & "`.`entrada_det` `b` ON (`b`.`id_entrada` = `a`.`id`)" & vbCrLf
+        strSQL &= "WHERE `a`.`data_entrada`  BETWEEN '" & dataInicial & "' AND '" & dataFinal & "' " & vbCrLf
+        ' Only entries of natureza Compras with a positive PIS/COFINS base are listed.
+        strSQL &= "AND `a`.`natureza` = 'Compras' AND `b`.`valor_base_pis_cofins` > 0 " & vbCrLf
+        strSQL &= "GROUP BY `a`.`id`, `a`.`data_entrada`, `a`.`numero_nf`, `a`.`serie_nf`, `a`.`data_nf`, `a`.`valor_nf`, `b`.`cfop` " & vbCrLf
+        ' Both SELECTs must keep the same column count and order. The column names of the
+        ' combined result come from the first SELECT.
+        strSQL &= "UNION ALL " & vbCrLf
+        strSQL &= "SELECT 'entrada' grupo, `s`.`id`, `s`.`data_lancamento` data_entrada, `s`.`numero_nf`, `s`.`serie_nf`, `s`.`data_nf`, " & vbCrLf
+        strSQL &= "`s`.`valor_nf`, `s`.`base_pis_cofins` valor_base_pis_cofins, `s`.`valor_pis`, `s`.`valor_cofins`, `s`.`cfop`, 'DRS' sistema " & vbCrLf
+        strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada_servicos` `s` " & vbCrLf
+        strSQL &= "WHERE `s`.`data_lancamento`  BETWEEN '" & dataInicial & "' AND '" & dataFinal & "' " & vbCrLf
+        strSQL &= "AND `s`.`base_pis_cofins` > 0 " & vbCrLf
+        ' The ORDER BY applies to the whole union and uses the data_entrada alias shared
+        ' by both parts.
+        strSQL &= "ORDER BY data_entrada, numero_nf "
+        Return strSQL
+    End Function
 
 End Class

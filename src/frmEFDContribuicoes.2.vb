@@ -33,4 +33,176 @@ Partial Public Class frmEFDContribuicoes
         Aguarde.Close()
     End Sub
 
+    Private Sub frmEFDContribuicoes_Load(sender As Object, e As EventArgs) Handles Me.Load
+        cbFinalidade.Items.Clear()
+        cbFinalidade.Items.AddRange(New Object() {"[0] - Remessa do arquivo original", "[1] - Remessa do arquivo retificador"})
+        cbFinalidade.SelectedIndex = 0
+        classPrincipal.CarregaTabelaComboBox(cmbResponsavel, "`contador`", "`id`", "`nome`", "", "`nome`", "", Nothing, True)
+        If cmbResponsavel.Items.Count > 0 Then cmbResponsavel.SelectedIndex = 0
+        txtMesAno.Text = Format(Date.Now, "MM") + Format(Date.Now, "yyyy")
+    End Sub
+
+    Private Sub cbFinalidade_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbFinalidade.SelectedIndexChanged
+        ' A correcting file ("1") names the receipt of the file it corrects.
+        GroupBox3.Visible = (Mid(cbFinalidade.SelectedItem, 2, 1) = "1")
+    End Sub
+
+    Private linhasEFD As New List(Of String)
+
+    ''' <summary>Adds one record: its fields between separators.</summary>
+    Private Sub Registro(ParamArray campos() As Object)
+        linhasEFD.Add(SEPARADOR & String.Join(CStr(SEPARADOR), campos) & SEPARADOR)
+    End Sub
+
+    ''' <summary>Closes the block opened at line inicio with its x990 record, which counts the block's lines.</summary>
+    Private Sub FecharBloco(ByVal bloco As String, ByVal inicio As Integer)
+        Registro(bloco & "990", linhasEFD.Count - inicio + 2)
+    End Sub
+
+    ''' <summary>A value as the layout writes it: decimal comma, no thousands separator.</summary>
+    Private Shared Function Valor(ByVal numero As Object, Optional ByVal casas As Integer = 2) As String
+        Return CDbl(If(IsDBNull(numero), 0, numero)).ToString("0." & New String("0"c, casas), New Globalization.CultureInfo("pt-BR"))
+    End Function
+
+    ''' <summary>Writes the month's EFD Contribuições file (txtArquivo) in the public layout, from the month's summary
+    ''' (FrmRelatorioContribuicoes.resumoSaidas/montarResumos at the rates of aliquota_pis_cofins), the Bloco F100
+    ''' operations and the retention of the month. empresaFiscal "S" marks a cooperative; finalidade "1" is a
+    ''' correcting file.</summary>
+    Private Sub EFDContribuicoes_Gerar(ByVal mesAno As String, ByVal empresaFiscal As String, ByVal siglaPIS As String, ByVal finalidade As String)
+        Dim mes As String = Mid(mesAno, 1, 2)
+        Dim ano As String = Mid(mesAno, 3, 4)
+        Dim anoMes As String = ano & mes
+        Dim inicio As New Date(CInt(ano), CInt(mes), 1)
+        Dim fim As Date = inicio.AddMonths(1).AddDays(-1)
+        Dim rs As New ADODB.Recordset
+        Dim rsEmpresa As New ADODB.Recordset
+
+        If Not classMySQL.Consultar("SELECT * FROM `aliquota_pis_cofins` WHERE `ano_mes` = @p0", rs, True, True, {anoMes}) OrElse rs.RecordCount = 0 Then
+            MsgBox("Não existe informações referente as alíquotas de PIS e COFINS para essa competência.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        End If
+        FrmRelatorioContribuicoes.resumoSaidas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value)
+        FrmRelatorioContribuicoes.montarResumos(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value,
+                                                rs.Fields("aliquota_pis_diferenciada").Value, rs.Fields("aliquota_cofins_diferenciada").Value)
+        rs.Close()
+        classMySQL.Consultar("SELECT * FROM `empresa` ORDER BY `id` DESC LIMIT 1", rsEmpresa, True, True)
+        Dim cnpj As String = If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("cnpj").Value & ""))
+        Dim nome As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("razao_social").Value & "")
+
+        linhasEFD.Clear()
+        ' Bloco 0: the company, its accountant (Responsável) and its regime.
+        Registro("0000", "006", finalidade, "", If(finalidade = "1", txtRecibo.Text, ""), Format(inicio, "ddMMyyyy"), Format(fim, "ddMMyyyy"), nome, cnpj, "", "", "", If(empresaFiscal = "S", "01", "00"), "9")
+        Registro("0001", "0")
+        If classMySQL.Consultar("SELECT * FROM `contador` WHERE `id` = @p0", rs, True, True, {classPrincipal.GetValorComboBoxDDS(cmbResponsavel)}) AndAlso Not rs.EOF Then
+            Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
+        End If
+        Registro("0110", "1", "1", "1", "")
+        Registro("0140", "", nome, cnpj, "", If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), "", "", "")
+        FecharBloco("0", 1)
+        For Each bloco In {"A", "C", "D"}
+            Dim linha = linhasEFD.Count + 1
+            Registro(bloco & "001", "1")
+            FecharBloco(bloco, linha)
+        Next
+
+        ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the month's retention (F600).
+        Dim inicioF = linhasEFD.Count + 1
+        Dim linhasF As New List(Of String)
+        Registro("F001", "0")
+        Registro("F010", cnpj)
+        If classMySQL.Consultar(FrmInformacaoBlocoF.sqlBlocoF100(Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")), rs, True, True) Then
+            Do Until rs.EOF
+                Registro("F100", "1", "", "", Format(rs.Fields("vDT_OPER_F100").Value, "ddMMyyyy"), Valor(rs.Fields("vVL_OPER_F100").Value),
+                         rs.Fields("vCST_PIS_F100").Value & "", Valor(rs.Fields("vVL_BC_PIS_F100").Value), Valor(rs.Fields("vALIQ_PIS_F100").Value, 4), Valor(rs.Fields("vVL_PIS_F100").Value),
+                         rs.Fields("vCST_COFINS_F100").Value & "", Valor(rs.Fields("vVL_BC_COFINS_F100").Value), Valor(rs.Fields("vALIQ_COFINS_F100").Value, 4), Valor(rs.Fields("vVL_COFINS_F100").Value),
+                         "", "0", "", "", rs.Fields("vDESC_DOC_OPER_F100").Value & "")
+                rs.MoveNext()
+            Loop
+        End If
+        If classMySQL.Consultar("SELECT * FROM `retencao_pis_cofins` WHERE `anomes` = @p0", rs, True, True, {anoMes}) Then
+            Do Until rs.EOF
+                Registro("F600", "01", Format(fim, "ddMMyyyy"), Valor(rs.Fields("base").Value), Valor(rs.Fields("valor_pis").Value + rs.Fields("valor_cofins").Value),
+                         "", "0", cnpj, Valor(rs.Fields("valor_pis").Value), Valor(rs.Fields("valor_cofins").Value), "0")
+                rs.MoveNext()
+            Loop
+        End If
+        FecharBloco("F", inicioF)
+        Dim inicioI = linhasEFD.Count + 1
+        Registro("I001", "1")
+        FecharBloco("I", inicioI)
+
+        ' Bloco M: credits (M100/M500 with their bases M105/M505), what is due (M200/M600, M205/M605) and the
+        ' contributions by code (M210/M610), from resumo_sped_contribuicao.
+        Dim inicioM = linhasEFD.Count + 1
+        Registro("M001", "0")
+        For Each tributo In {"pis|M100|M105|M200|M205|M210|6912", "cofins|M500|M505|M600|M605|M610|5856"}
+            Dim t = tributo.Split("|"c)
+            Dim credito, debito, retencao As Double
+            classMySQL.Consultar("SELECT `tipo`, SUM(`valor_" & t(0) & "`) `valor` FROM `resumo_sped_contribuicao` WHERE `ano_mes` = @p0 GROUP BY `tipo`", rs, True, True, {anoMes})
+            credito = 0 : debito = 0 : retencao = 0
+            Do Until rs.EOF
+                Select Case rs.Fields("tipo").Value
+                    Case "CREDITO" : credito = rs.Fields("valor").Value
+                    Case "DEBITO" : debito = rs.Fields("valor").Value
+                    Case "RETENCAO" : retencao = rs.Fields("valor").Value
+                End Select
+                rs.MoveNext()
+            Loop
+            Dim descontado As Double = Math.Min(credito, debito)
+            Dim devido As Double = debito - descontado
+            Dim retido As Double = Math.Min(retencao, devido)
+            classMySQL.Consultar("SELECT `codigo`, `aliquota_" & t(0) & "` `aliquota`, SUM(`base`) `base`, SUM(`valor_" & t(0) & "`) `valor` FROM `resumo_sped_contribuicao` " &
+                                 "WHERE `ano_mes` = @p0 AND `tipo` = 'CREDITO' GROUP BY `codigo`, `aliquota_" & t(0) & "` ORDER BY `codigo`", rs, True, True, {anoMes})
+            If Not rs.EOF Then
+                Dim baseCredito As Double = 0
+                Do Until rs.EOF
+                    baseCredito += rs.Fields("base").Value
+                    rs.MoveNext()
+                Loop
+                rs.MoveFirst()
+                Registro(t(1), "101", "0", Valor(baseCredito), Valor(rs.Fields("aliquota").Value, 4), "", "", Valor(credito), "0,00", "0,00", "0,00", Valor(credito),
+                         If(descontado = credito, "0", "1"), Valor(descontado), Valor(credito - descontado))
+                Do Until rs.EOF
+                    Registro(t(2), rs.Fields("codigo").Value, "50", Valor(rs.Fields("base").Value), "", Valor(rs.Fields("base").Value), Valor(rs.Fields("base").Value), "", "", "")
+                    rs.MoveNext()
+                Loop
+            End If
+            Registro(t(3), Valor(debito), Valor(descontado), "0,00", Valor(devido), Valor(retido), "0,00", Valor(devido - retido), "0,00", "0,00", "0,00", "0,00", Valor(devido - retido))
+            If devido - retido > 0 Then Registro(t(4), "08", t(6), Valor(devido - retido))
+            classMySQL.Consultar("SELECT `codigo`, `aliquota_" & t(0) & "` `aliquota`, SUM(`base`) `base`, SUM(`valor_" & t(0) & "`) `valor` FROM `resumo_sped_contribuicao` " &
+                                 "WHERE `ano_mes` = @p0 AND `tipo` = 'DEBITO' GROUP BY `codigo`, `aliquota_" & t(0) & "` ORDER BY `codigo`", rs, True, True, {anoMes})
+            Do Until rs.EOF
+                Registro(t(5), rs.Fields("codigo").Value, Valor(rs.Fields("base").Value), Valor(rs.Fields("base").Value), "0,00", "0,00", Valor(rs.Fields("base").Value),
+                         Valor(rs.Fields("aliquota").Value, 4), "", "", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
+                rs.MoveNext()
+            Loop
+        Next
+        FecharBloco("M", inicioM)
+        For Each bloco In {"P", "1"}
+            Dim linha = linhasEFD.Count + 1
+            Registro(bloco & "001", "1")
+            FecharBloco(bloco, linha)
+        Next
+
+        ' Bloco 9: each record type with its count, then the totals.
+        Dim inicio9 = linhasEFD.Count + 1
+        Dim tipos = linhasEFD.GroupBy(Function(l) l.Split(CChar(SEPARADOR))(1)).Select(Function(g) New With {.Tipo = g.Key, .Quantidade = g.Count()}).ToList()
+        Registro("9001", "0")
+        For Each tipo In tipos
+            Registro("9900", tipo.Tipo, tipo.Quantidade)
+        Next
+        Registro("9900", "9001", 1)
+        Registro("9900", "9900", tipos.Count + 4)
+        Registro("9900", "9990", 1)
+        Registro("9900", "9999", 1)
+        Registro("9990", linhasEFD.Count - inicio9 + 3)
+        Registro("9999", linhasEFD.Count + 1)
+
+        NOME_ARQUIVO = txtArquivo.Text
+        DIRETORIO_EFD = IO.Path.GetDirectoryName(NOME_ARQUIVO)
+        ExcluirArquivo(NOME_ARQUIVO)
+        IO.File.WriteAllText(NOME_ARQUIVO, String.Join(vbCrLf, linhasEFD) & vbCrLf, System.Text.Encoding.GetEncoding("ISO-8859-1"))
+        MsgBox("Arquivo gerado com sucesso." & vbCrLf & NOME_ARQUIVO, MsgBoxStyle.Information, "Fiscal.Net")
+    End Sub
+
 End Class

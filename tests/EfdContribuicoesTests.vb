@@ -1,0 +1,189 @@
+Imports fiscal.NET
+
+''' <summary>
+''' Arquivos › Geração - EFD Contribuições (the file, its reports, the PIS/COFINS retention), driven from the main
+''' window on the month 05/2033, which only these tests use (invoices 9933001-9933002).
+''' </summary>
+Public Class EfdContribuicoesTests
+
+    Private Function AbrirJanelaPrincipal() As frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Sub Apagar()
+        For Each tabela In {"aliquota_pis_cofins", "dados_financeiro_bloco_m", "config_m105", "resumo_sped_contribuicao", "resumo_sped_contribuicao_isentas",
+                            "total_contribuicoes_saida_cfop", "total_contribuicoes_saida_classe"}
+            Sql("DELETE FROM " & tabela & " WHERE ano_mes = 203305")
+        Next
+        Sql("DELETE FROM retencao_pis_cofins WHERE anomes = 203305")
+        Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
+    End Sub
+
+    ''' <summary>Rates 1,65/7,6 (0,65/4 for financial income), one taxed invoice of base 10.000,00, one with no base,
+    ''' financial income 1.000,00, fixed assets 2.000,00 and a retention of 3,25/15,00.</summary>
+    Private Sub Arranjar()
+        Apagar()
+        Sql("INSERT INTO aliquota_pis_cofins (ano_mes, aliquota_pis, aliquota_cofins, aliquota_pis_diferenciada, aliquota_cofins_diferenciada) VALUES (203305, 1.65, 7.6, 0.65, 4)")
+        Sql("INSERT INTO dados_financeiro_bloco_m (ano_mes, aplicacao_financeira, baixa_renda, cde) VALUES (203305, 1000, 0, 0)")
+        Sql("INSERT INTO config_m105 (ano_mes, nat_base_credito, valor_base) VALUES (203305, 9, 2000)")
+        Sql("INSERT INTO retencao_pis_cofins (anomes, mes_ano, base, valor_pis, valor_cofins) VALUES (203305, '05/2033', 500, 3.25, 15)")
+        Sql("INSERT INTO faturamento.nf (numnf, dataem, cfop, codclas, valortot, flgst, itensserv) VALUES " &
+            "(9933001, '2033-05-10', '5.258', 9101, 12000, 'P', '0302020033?10000,00;'), (9933002, '2033-05-11', '5.258', 8000, 300, 'P', '')")
+    End Sub
+
+    Private Function Botao(ByVal frm As Form, ByVal nome As String) As ToolStripButton
+        Return frm.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.OfType(Of ToolStripButton)).Single(Function(b) b.Name = nome)
+    End Function
+
+    ''' <summary>Opens frmEFDContribuicoes as frmPrincipal's GerarToolStripMenuItem1 handler does (that file is out of the build).</summary>
+    Private Function AbrirGeracao(ByVal main As frmPrincipal, ByVal arquivo As String) As frmEFDContribuicoes
+        Dim frm As New frmEFDContribuicoes
+        frm.Show(main)
+        Assert.Contains(frm, main.OwnedForms)
+        frm.txtMesAno.Text = "052033"
+        frm.txtArquivo.Text = arquivo
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub GerarEscreveOArquivoDoMesComOsTotaisDoMes()
+        Arranjar()
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_203305.txt")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = AbrirGeracao(main, arquivo)
+            Assert.Equal("0", Mid(frm.cbFinalidade.SelectedItem, 2, 1))
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo gerado com sucesso"))
+
+            Dim linhas = IO.File.ReadAllLines(arquivo, Text.Encoding.GetEncoding("ISO-8859-1"))
+            Assert.StartsWith("|0000|006|0||", linhas(0))
+            Assert.Contains("|01052033|31052033|", linhas(0))
+            Assert.Contains("|M200|171,50|33,00|0,00|138,50|3,25|0,00|135,25|0,00|0,00|0,00|0,00|135,25|", linhas)
+            Assert.Contains("|M205|08|6912|135,25|", linhas)
+            Assert.Contains("|M210|01|10000,00|10000,00|0,00|0,00|10000,00|1,6500|||165,00|0,00|0,00|0,00|0,00|165,00|", linhas)
+            Assert.Contains("|M210|02|1000,00|1000,00|0,00|0,00|1000,00|0,6500|||6,50|0,00|0,00|0,00|0,00|6,50|", linhas)
+            Assert.Contains("|M105|09|50|2000,00||2000,00|2000,00||||", linhas)
+            Assert.Contains("|M600|800,00|152,00|0,00|648,00|15,00|0,00|633,00|0,00|0,00|0,00|0,00|633,00|", linhas)
+            Assert.Contains(linhas, Function(l) l.StartsWith("|F600|01|31052033|500,00|18,25|"))
+            ' Each block's x990 counts its lines (block 0 from 0000 on), 9900 each record type, 9999 the whole file.
+            For Each bloco In {"0", "A", "C", "D", "F", "I", "M", "P", "1"}
+                Dim abertura = If(bloco = "0", 0, Array.FindIndex(linhas, Function(l) l.StartsWith("|" & bloco & "001|")))
+                Dim fecho = Array.FindIndex(linhas, Function(l) l.StartsWith("|" & bloco & "990|"))
+                Assert.Equal("|" & bloco & "990|" & (fecho - abertura + 1) & "|", linhas(fecho))
+            Next
+            Assert.Contains("|9900|M210|2|", linhas)
+            Assert.Equal("|9999|" & linhas.Length & "|", linhas.Last())
+            frm.Close()
+            main.Close()
+        Finally
+            IO.File.Delete(arquivo)
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArquivoRetificadorSemReciboNaoEGerado()
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_retif.txt")
+        IO.File.Delete(arquivo)
+        Dim main = AbrirJanelaPrincipal()
+        Dim frm = AbrirGeracao(main, arquivo)
+        Assert.False(frm.GroupBox3.Visible)
+        frm.cbFinalidade.SelectedIndex = 1
+        Assert.True(frm.GroupBox3.Visible)
+        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        Assert.Equal({"Fiscal.Net: O campo número do recibo a ser retificado é obrigatório, favor verificar."}, mensagens)
+        Assert.False(IO.File.Exists(arquivo))
+        frm.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MesSemAliquotasNaoGeraArquivo()
+        Apagar()
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_sem_aliquota.txt")
+        IO.File.Delete(arquivo)
+        Dim main = AbrirJanelaPrincipal()
+        Dim frm = AbrirGeracao(main, arquivo)
+        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        Assert.Single(mensagens)
+        Assert.Contains("alíquotas de PIS e COFINS", mensagens(0))
+        Assert.False(IO.File.Exists(arquivo))
+        frm.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioMostraAsSaidasIsentasEOResumoDoMes()
+        Arranjar()
+        Dim pasta = IO.Path.Combine(Global.fiscal.NET.My.MyProject.Application.Info.DirectoryPath, "rel")
+        Dim relatorio = IO.Path.Combine(pasta, "RelSpeedContribuicao.rpt")
+        Dim criado = Not IO.File.Exists(relatorio)
+        IO.Directory.CreateDirectory(pasta)
+        If criado Then IO.File.WriteAllText(relatorio, "")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            ' As frmPrincipal's RelatórioToolStripMenuItem1 handler does.
+            Dim frm As New FrmRelatorioContribuicoes
+            frm.Show(main)
+            frm.txtMesAno.Text = "052033"
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Empty(mensagens)
+            Dim visualizador = frm.OwnedForms.OfType(Of Apoio.UI.frmRelatorio).Single()
+            Dim rpt = visualizador.cryRpt
+            Assert.Equal("05/2033", rpt.ParameterValues("pData"))
+            Dim saidas = DirectCast(rpt.Subreports("RelSpeedContribuicaoSaida.rpt").DataSource, DataTable)
+            Assert.Equal("5.258", saidas.Rows(0)("cfop"))
+            Assert.Equal(165D, CDec(saidas.Rows(0)("vlr_pis")))
+            Dim isentas = DirectCast(rpt.Subreports("RelSpeedContribuicaoIsentos.rpt").DataSource, DataTable)
+            Assert.Equal({"9933002"}, isentas.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("fatura"))))
+            Dim resumo = DirectCast(rpt.Subreports("RelSpeedResumo.rpt").DataSource, DataTable)
+            Assert.Equal({"RETENCAO", "DEBITO", "DEBITO", "CREDITO"}, resumo.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("tipo"))))
+            Assert.Equal(152D, resumo.Rows.Cast(Of DataRow).Where(Function(r) CStr(r("tipo")) = "CREDITO").Sum(Function(r) CDec(r("valor_cofins"))))
+            visualizador.Close()
+            frm.Close()
+            main.Close()
+        Finally
+            If criado Then IO.File.Delete(relatorio)
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RetencaoSalvaUmaPorMesEExclui()
+        Apagar()
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            ' As frmPrincipal's RetençãoPISCOFINSToolStripMenuItem handler does.
+            Dim frm As New FrmCadastroRetencaoPisCofins
+            frm.Show(main)
+            frm.txtMesAno.Text = "052033"
+            frm.txtBase.Text = "500,00"
+            frm.txtPis.Text = "3,25"
+            frm.txtCofins.Text = "15,00"
+            Dim mensagens = ResponderMensagens(Sub() Botao(frm, "btSalvar").PerformClick())
+            Assert.Equal({"Sucesso ao salvar: Registro salvo com sucesso."}, mensagens)
+            Assert.Equal(3.25D, CDec(Sql("SELECT valor_pis FROM retencao_pis_cofins WHERE anomes = 203305 AND mes_ano = '05/2033' AND base = 500")))
+
+            frm.txtMesAno.Text = "052033"
+            frm.txtBase.Text = ""
+            mensagens = ResponderMensagens(Sub() Botao(frm, "btSalvar").PerformClick())
+            Assert.Equal({"Informação requerida: O Campo valor da base de calculo é obrigátorio." & vbCrLf}, mensagens)
+            frm.txtBase.Text = "1,00"
+            mensagens = ResponderMensagens(Sub() Botao(frm, "btSalvar").PerformClick())
+            Assert.Equal({"Informação requerida: Existe um registro cadastrado com essa competência."}, mensagens)
+
+            Dim linha = frm.dgvBloco1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "203305")
+            frm.dgvBloco1.CurrentCell = linha.Cells(1)
+            ResponderMensagens(Sub() Botao(frm, "btExcluir").PerformClick())
+            Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM retencao_pis_cofins WHERE anomes = 203305")))
+            frm.Close()
+            main.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+End Class
