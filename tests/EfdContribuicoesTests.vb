@@ -119,11 +119,6 @@ Public Class EfdContribuicoesTests
     <Fact>
     Public Sub RelatorioMostraAsSaidasIsentasEOResumoDoMes()
         Arranjar()
-        Dim pasta = IO.Path.Combine(Global.fiscal.NET.My.MyProject.Application.Info.DirectoryPath, "rel")
-        Dim relatorio = IO.Path.Combine(pasta, "RelSpeedContribuicao.rpt")
-        Dim criado = Not IO.File.Exists(relatorio)
-        IO.Directory.CreateDirectory(pasta)
-        If criado Then IO.File.WriteAllText(relatorio, "")
         Try
             Dim main = AbrirJanelaPrincipal()
             ' As frmPrincipal's RelatórioToolStripMenuItem1 handler does.
@@ -147,7 +142,6 @@ Public Class EfdContribuicoesTests
             frm.Close()
             main.Close()
         Finally
-            If criado Then IO.File.Delete(relatorio)
             Apagar()
         End Try
     End Sub
