@@ -9,7 +9,7 @@ Partial Public Class FrmNota
 
 #Region "Subs"
 
-    Private Sub FrmNotaFiscal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmNotaFiscal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         carregarTipoNota()
         carregarTipoNotaTransporte()
         CarregarEstados()

@@ -12,4 +12,9 @@ Partial Public Class frmPrincipal
         labelNomeEmpresa.Text = BuscarDadosEmpresa("razao_social")
         labelVersaoSistema.Text = My.Application.Info.Version.ToString
     End Sub
+
+    Private Sub NotaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NotaToolStripMenuItem1.Click
+        Dim frm As New FrmNota
+        frm.Show(Me)
+    End Sub
 End Class
