@@ -310,4 +310,9 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmcadastroR4080
         frm.Show(Me)
     End Sub
+
+    Private Sub NotaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NotaToolStripMenuItem1.Click
+        Dim frm As New FrmNota
+        frm.Show(Me)
+    End Sub
 End Class
