@@ -1187,7 +1187,7 @@ CREATE TABLE IF NOT EXISTS `regime_especial_dime` (
   `ano_mes` INT,
   `identificacao_regime_especial` VARCHAR(255),
   `identificacao_regime_especial2` VARCHAR(255),
-  `quantidade_funcionario` DECIMAL(15,4),
+  `quantidade_funcionario` INT,
   `valor` DECIMAL(15,2),
   `valor2` DECIMAL(15,2)
 );

@@ -762,10 +762,10 @@ Partial Public Class FrmGeracaoArquivoDime
                 If rst.RecordCount > 0 Then
                     Dim parcela1 As String = CType(IIf(IsDBNull(rst.Fields("parcela01").Value), "", rst.Fields("parcela01").Value), String)
                     Dim parcela2 As String = CType(IIf(IsDBNull(rst.Fields("parcela02").Value), "", rst.Fields("parcela02").Value), String)
-                    Dim parc1 As Double = CType(IIf(IsDBNull(rst.Fields("icms_st_parcela01").Value), 0, Math.Round(rst.Fields("icms_st_parcela01").Value, 2)), Double)
-                    Dim parc2 As Double = CType(IIf(IsDBNull(rst.Fields("icms_st_parcela02").Value), 0, Math.Round(rst.Fields("icms_st_parcela02").Value, 2)), Double)
-                    Dim parc3 As Double = CType(IIf(IsDBNull(rst.Fields("imposto_parcela01").Value), 0, Math.Round(rst.Fields("imposto_parcela01").Value, 2)), Double)
-                    Dim parc4 As Double = CType(IIf(IsDBNull(rst.Fields("imposto_parcela02").Value), 0, Math.Round(rst.Fields("imposto_parcela02").Value, 2)), Double)
+                    Dim parc1 As Double = CType(If(IsDBNull(rst.Fields("icms_st_parcela01").Value), 0, Math.Round(rst.Fields("icms_st_parcela01").Value, 2)), Double)
+                    Dim parc2 As Double = CType(If(IsDBNull(rst.Fields("icms_st_parcela02").Value), 0, Math.Round(rst.Fields("icms_st_parcela02").Value, 2)), Double)
+                    Dim parc3 As Double = CType(If(IsDBNull(rst.Fields("imposto_parcela01").Value), 0, Math.Round(rst.Fields("imposto_parcela01").Value, 2)), Double)
+                    Dim parc4 As Double = CType(If(IsDBNull(rst.Fields("imposto_parcela02").Value), 0, Math.Round(rst.Fields("imposto_parcela02").Value, 2)), Double)
                     '*********************************************************
                     linha = String.Empty
                     linha += "33"

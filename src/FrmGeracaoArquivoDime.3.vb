@@ -212,7 +212,7 @@ Partial Public Class FrmGeracaoArquivoDime
     End Function
 
 
-    Private Sub btPesquisar_Click(sender As Object, e As EventArgs)
+    Private Sub btPesquisar_Click(sender As Object, e As EventArgs) Handles btPesquisar.Click
         Call PesquisaSimples()
     End Sub
 
@@ -446,7 +446,7 @@ Partial Public Class FrmGeracaoArquivoDime
         End Try
     End Sub
 
-    Private Sub btLimpar_Click(sender As Object, e As EventArgs)
+    Private Sub btLimpar_Click(sender As Object, e As EventArgs) Handles btLimpar.Click
         Call LimparCampos()
     End Sub
 
@@ -548,12 +548,12 @@ Partial Public Class FrmGeracaoArquivoDime
         End Try
     End Sub
 
-    Private Sub txtQuantidadeTrab_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtQuantidadeTrab_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtQuantidadeTrab.KeyPress
         e.Handled = SoNumeros(e.KeyChar, txtQuantidadeTrab)
         If EnterToTab(Asc(e.KeyChar)) Then e.Handled = True
     End Sub
 
-    Private Sub txtIdentificacaoRegime_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtIdentificacaoRegime_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtIdentificacaoRegime.KeyPress
         e.Handled = SoNumeros(e.KeyChar, txtIdentificacaoRegime)
         If EnterToTab(Asc(e.KeyChar)) Then e.Handled = True
     End Sub

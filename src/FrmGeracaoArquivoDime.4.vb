@@ -95,22 +95,22 @@ Partial Public Class FrmGeracaoArquivoDime
         Return texto.Replace("(", "").Replace(")", "").Replace(".", "").Replace("-", "").Replace("/", "").Replace(":", "").Replace(",", "")
     End Function
 
-    Private Sub txtValor_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValor.KeyPress
         SomenteDouble(e.KeyChar, txtValor, False)
     End Sub
 
-    Private Sub txtIdentificacaoRegime2_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtIdentificacaoRegime2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtIdentificacaoRegime2.KeyPress
         ' Handled is set from SoNumeros's result to drop rejected keys. Enter is suppressed too,
         ' after EnterToTab handles it.
         e.Handled = SoNumeros(e.KeyChar, txtIdentificacaoRegime2)
         If EnterToTab(Asc(e.KeyChar)) Then e.Handled = True
     End Sub
 
-    Private Sub txtValor2_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtValor2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtValor2.KeyPress
         SomenteDouble(e.KeyChar, txtValor2, False)
     End Sub
 
-    Private Sub btnDiretorio_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnDiretorio_Click(sender As System.Object, e As System.EventArgs) Handles btnDiretorio.Click
         Try
             Dim SaveFileDialog1 As New SaveFileDialog
             '-----------------------------------------------
@@ -127,7 +127,7 @@ Partial Public Class FrmGeracaoArquivoDime
         End Try
     End Sub
 
-    Private Sub btGrupoInventario_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btGrupoInventario_Click(sender As System.Object, e As System.EventArgs) Handles btGrupoInventario.Click
         Try
             ' The inventory screen needs these four fields, so it is not opened until all are
             ' filled.
@@ -161,4 +161,31 @@ Partial Public Class FrmGeracaoArquivoDime
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
     End Sub
+
+    Private Sub btGerar_Click(sender As Object, e As EventArgs) Handles btGerar.Click
+        If Not VerificarParametros() Then Exit Sub
+        Call AtualizarIdentificacaoRegimeEspecial()
+        Call GerarArquivo(txtMesAno.Text)
+    End Sub
+
+    Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The INSERT ... SELECT statements of GerarArquivo give no column list, so the columns stand
+    ''' in the order of their values there.
+    ''' </summary>
+    Function CriarTabelaEntrada(ByVal varNomeTabela As String) As Boolean
+        Dim instrucao As String = "CREATE TABLE " & strBancoDados & "." & varNomeTabela & " ("
+        instrucao &= "CFOP int, ValorContabil decimal(15,2), BaseCalculo decimal(15,2), ImpostoCreditado decimal(15,2), "
+        instrucao &= "IsentasNaoTributadas decimal(15,2), Outras decimal(15,2), BaseCalculoImpostoRetido decimal(15,2), "
+        instrucao &= "ImpostoRetido decimal(15,2), DiferencaAliquota decimal(15,2), BaseCalculoICMS_ST decimal(15,2), "
+        instrucao &= "DataNF date, UF varchar(2), EnergiaEletrica decimal(15,2), OutrosProdutos decimal(15,2))"
+        Return Executar(instrucao, True, True, 0)
+    End Function
+
+    Function ExcluirTabela(ByVal varNomeTabela As String) As Boolean
+        Return Executar("DROP TABLE " & strBancoDados & "." & varNomeTabela, True, True, 0)
+    End Function
 End Class

@@ -4,7 +4,7 @@ Imports Modulos
 Partial Public Class frmCadastroDimeLivroInventario
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmCadastroDimeLivroInventario_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCadastroDimeLivroInventario_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call Me.VerificarRegistro()
             Call Me.CarregarCampos()
@@ -113,4 +113,68 @@ Partial Public Class frmCadastroDimeLivroInventario
         End Try
     End Function
 
+    ''' <summary>
+    ''' Each amount box with the column of livro_inventario_dime it is kept in, in CarregarCampos's
+    ''' order.
+    ''' </summary>
+    Private Function CamposGrupos() As Object(,)
+        Return New Object(,) { _
+            {"grupo80_estoque_inicial", txtGrupo80_EstoqueIni}, {"grupo80_estoque_final", txtGrupo80_EstoqueFin}, _
+            {"grupo80_receita_bruta", txtGrupo80_ReceitaBruta}, {"grupo81_disponibilidades", txtGrupo81_Disponibilidades}, _
+            {"grupo81_contas_receber_circulante", txtGrupo81_ContasReceber}, {"grupo81_estoque", txtGrupo81_Estoque}, _
+            {"grupo81_outros_estoques", txtGrupo81_OutrosEstoques}, {"grupo81_outras_contas_circulante", txtGrupo81_OutrasContas}, _
+            {"grupo81_contas_receber_realizavel", txtGrupo81_ContasReceberRealizavel}, _
+            {"grupo81_outras_contas_realizavel", txtGrupo81_OutrasContasRealizavel}, _
+            {"grupo81_investimentos", txtGrupo81_Investimentos}, {"grupo81_imobilizado", txtGrupo81_Imobilizado}, _
+            {"grupo81_diferido", txtGrupo81_Diferido}, {"grupo81_intangivel", txtGrupo81_Intangivel}, _
+            {"grupo82_fornecedores", txtGrupo82_Fornecedores}, {"grupo82_emprestimos", txtGrupo82_Emprestimos}, _
+            {"grupo82_outras_contas_circulante", txtGrupo82_OutrasContas}, {"grupo82_capital_social", txtGrupo82_CapitalSocial}, _
+            {"grupo82_outras_contas_patrimonio", txtGrupo82_OutrasContasPatrimonio}, _
+            {"grupo82_outras_contas_patromonio_neg", txtGrupo82_OutrasContasPatrimonioNegativo}, _
+            {"grupo83_receita_bruta", txtGrupo83_ReceitaBruta}, {"grupo83_deducoes", txtGrupo83_Deducoes}, _
+            {"grupo83_receita_liquida", txtGrupo83_ReceitaLiquida}, {"grupo83_custo_servicos", txtGrupo83_CustoVendas}, _
+            {"grupo83_lucro_bruto", txtGrupo83_LucroBruto}, {"grupo83_despesas_operacionais", txtGrupo83_DespesasOperacionais}, _
+            {"grupo83_lucro_operacional", txtGrupo83_LucroOperacional}, _
+            {"grupo83_receitas_nao_operacionais", txtGrupo83_ReceitasNaoOperacionais}, _
+            {"grupo83_despesas_nao_operacionais", txtGrupo83_DespesasNaoOperacionais}, _
+            {"grupo83_result_antes_ir", txtGrupo83_ResultadoAntesIR}, {"grupo83_provisao_para_ir", txtGrupo83_ProvisaoParaIR}, _
+            {"grupo83_result_apos_ir", txtGrupo83_ResultadoAposIR}, {"grupo83_lucro_exercicio", txtGrupo83_LucroExercicio}, _
+            {"grupo84_pro_labore", txtGrupo84_ProLabore}, {"grupo84_comissoes_salarios", txtGrupo84_ComissoesSalarios}, _
+            {"grupo84_encargos_sociais", txtGrupo84_EncargosSociais}, {"grupo84_tributos_federais", txtGrupo84_TributosFederais}, _
+            {"grupo84_tributos_estaduais", txtGrupo84_TributosEstaduais}, _
+            {"grupo84_tributos_municipais", txtGrupo84_TributosMunicipais}, {"grupo84_combustiveis", txtGrupo84_Combustiveis}, _
+            {"grupo84_agua_telefone", txtGrupo84_AguaTelefone}, {"grupo84_energia_eletrica", txtGrupo84_EnergiaEletrica}, _
+            {"grupo84_alugueis", txtGrupo84_Alugueis}, {"grupo84_seguros", txtGrupo84_Seguros}, _
+            {"grupo84_fretes_carretos", txtGrupo84_FretesCarretos}, _
+            {"grupo84_servicos_profissionais", txtGrupo84_ServicosProfissionais}, _
+            {"grupo84_despesas_financeiras", txtGrupo84_DespesasFinanceiras}, _
+            {"grupo84_outras_despesas", txtGrupo84_OutrasDespesas} _
+        }
+    End Function
+
+    Private Sub GravarRegistro()
+        Dim campos = CamposGrupos()
+        Dim valores As New List(Of Object) From {CInt(Microsoft.VisualBasic.Right(txtMesAno.Text, 4) & Microsoft.VisualBasic.Left(txtMesAno.Text, 2)).ToString()}
+        Dim sql As String = If(txtCodigoLivro.Text = "", "INSERT INTO ", "UPDATE ") & classPrincipal.mySqlDataBase & ".`livro_inventario_dime` SET `mesano_ref` = @p0"
+        For i = 0 To campos.GetUpperBound(0)
+            ' The boxes show "0,00" when empty and "1234.56" when loaded, so both separators read as the decimal point.
+            valores.Add(Val(Replace(CType(campos(i, 1), TextBox).Text, ",", ".")))
+            sql &= ", `" & campos(i, 0) & "` = @p" & valores.Count - 1
+        Next
+        If txtCodigoLivro.Text <> "" Then
+            valores.Add(CInt(txtCodigoLivro.Text))
+            sql &= " WHERE `id` = @p" & valores.Count - 1
+        End If
+        If classMySQL.Executar(sql, True, True, 0, valores.ToArray()) Then
+            Call VerificarRegistro()
+            MsgBox("Registro gravado com sucesso.", MsgBoxStyle.Information, "Fiscal.Net")
+        End If
+    End Sub
+
+    Private Sub btLimpar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btLimpar.Click
+        Dim campos = CamposGrupos()
+        For i = 0 To campos.GetUpperBound(0)
+            CType(campos(i, 1), TextBox).Text = "0,00"
+        Next
+    End Sub
 End Class
