@@ -61,7 +61,7 @@ Resumo_FAT:
             classMySQL.Executar("ROLLBACK;", True, True, 0)
             Exit Sub
         Else
-
+            classMySQL.Executar("COMMIT;", True, True, 0)
 
         End If
 

@@ -640,8 +640,8 @@ Partial Module modLocal
         End If
         SQL = "SELECT SUM(`base_fx2`) base2, SUM(`imposto_fx2`) imposto2 FROM `aux_resumo_aliquota` WHERE `ano_mes` =" & ano_mes
         If classMySQL.Consultar(SQL, rst, True, True) Then
-            dblBaseICMS_02 += CDbl(rst.Fields("base2").Value)
-            dblICMS_02 += CDbl(rst.Fields("imposto2").Value)
+            dblBaseICMS_02 += CDbl(IIf(IsDBNull(rst.Fields("base2").Value), 0, rst.Fields("base2").Value))
+            dblICMS_02 += CDbl(IIf(IsDBNull(rst.Fields("imposto2").Value), 0, rst.Fields("imposto2").Value))
             rst.Close()
         End If
         ' For the 12 and 17 rows, valor_contabil equals the taxable base.

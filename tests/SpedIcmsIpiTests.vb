@@ -1,0 +1,140 @@
+Imports fiscal.NET
+
+''' <summary>
+''' Arquivos › Geração - EFD ICMS IPI: the file (frmSPED_EFDContribuicoes) and the report (FrmRelatorioICMS),
+''' driven from the main window on the month 08/2032, which only these tests use.
+''' </summary>
+Public Class SpedIcmsIpiTests
+
+    Private Function AbrirJanelaPrincipal() As frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Sub Apagar()
+        Sql("DELETE FROM almox.entrada WHERE numero_nf IN (988201, 988202)")
+        Sql("DELETE FROM ciap WHERE numero_nf IN (988201, 988202)")
+        Sql("DELETE FROM contador WHERE nome = 'Contador SPED Teste 22'")
+        Sql("DELETE FROM fornecedor WHERE razao_social = 'Fornecedor SPED Teste 22'")
+        Sql("DELETE FROM empresa WHERE razao_social = 'Empresa SPED Teste 22'")
+        Sql("DELETE FROM resumo_aliquota WHERE ano_mes = 203208")
+    End Sub
+
+    ''' <summary>Two purchases of 08/2032 (one of energy) from a supplier of the tests' own, the accountant, and a company when there is none.</summary>
+    Private Function Arranjar() As Object
+        Apagar()
+        If CInt(Sql("SELECT COUNT(*) FROM empresa")) = 0 Then Sql("INSERT INTO empresa (razao_social, cnpj) VALUES ('Empresa SPED Teste 22', '99888777000166')")
+        Sql("INSERT INTO contador (nome, cpf, consreg, email) VALUES ('Contador SPED Teste 22', '123.456.789-01', 7722, 'contador22@teste')")
+        Dim fornecedor = Sql("INSERT INTO fornecedor (razao_social, cnpj, inscricao_estadual) VALUES ('Fornecedor SPED Teste 22', '11.222.333/0001-81', '255.000.111'); SELECT LAST_INSERT_ID()")
+        For Each n In {"988201,1102", "988202,1251"}
+            Dim p = n.Split(","c)
+            Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor, nome_fornecedor, chave_eletronica_nf) " &
+                "VALUES (@p0, @p1, 'Compras', '2032-08-10', '2032-08-05', '1', 1500.25, @p2, 'Fornecedor SPED Teste 22', 'CHAVE988')", p(0), p(1), fornecedor)
+        Next
+        Return fornecedor
+    End Function
+
+    Private Function Gerar(ByVal main As frmPrincipal, ByVal arquivo As String) As List(Of String)
+        ' As frmPrincipal's GerarToolStripMenuItem handler does (that file is out of the build).
+        Dim frm As New frmSPED_EFDContribuicoes
+        frm.Show(main)
+        Assert.Contains(frm, main.OwnedForms)
+        frm.txtMesAno.Text = "082032"
+        frm.txtArquivo.Text = arquivo
+        frm.cmbResponsavel.SelectedIndex = Modulos.classPrincipal.GetSelectedIndexComboBoxDDS(frm.cmbResponsavel, Sql("SELECT id FROM contador WHERE nome = 'Contador SPED Teste 22'"))
+        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        frm.Close()
+        Return mensagens
+    End Function
+
+    <Fact>
+    Public Sub GeraOArquivoDoMesComOsBlocosContados()
+        Dim fornecedor = Arranjar()
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "sped_teste_22.txt")
+        IO.File.Delete(arquivo)
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim mensagens = Gerar(main, arquivo)
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo gerado com sucesso"))
+            Dim linhas = IO.File.ReadAllLines(arquivo, System.Text.Encoding.GetEncoding("ISO-8859-1"))
+            Dim empresa = CStr(Sql("SELECT razao_social FROM empresa ORDER BY id LIMIT 1"))
+
+            Assert.StartsWith("|0000|", linhas(0))
+            Assert.Contains("|0|01082032|31082032|" & empresa & "|", linhas(0))
+            Assert.Contains(linhas, Function(l) l.StartsWith("|0100|Contador SPED Teste 22|12345678901|7722|"))
+            Assert.Contains(linhas, Function(l) l.StartsWith("|0150|" & fornecedor & "|Fornecedor SPED Teste 22|01058|11222333000181||255000111|"))
+            Assert.Contains(linhas, Function(l) l.StartsWith("|C100|0|1|" & fornecedor & "|55|00|1|988201|CHAVE988|05082032|10082032|1500,25|"))
+            Assert.Contains(linhas, Function(l) l.StartsWith("|C500|0|1|" & fornecedor & "|06|00|1|||988202|05082032|10082032|1500,25|"))
+            Assert.Equal("|C001|0|", linhas.Single(Function(l) l.StartsWith("|C001|")))
+            Assert.Equal("|D001|1|", linhas.Single(Function(l) l.StartsWith("|D001|")))
+
+            ' Each block closes with its own count of lines, block 9 lists each register, 9999 counts the file.
+            For Each bloco In {"0", "B", "C", "D", "E", "G", "H", "K", "1"}
+                Dim quantos = linhas.Count(Function(l) l.StartsWith("|" & bloco))
+                Assert.Equal("|" & bloco & "990|" & quantos & "|", linhas.Single(Function(l) l.StartsWith("|" & bloco & "990|")))
+            Next
+            Assert.Contains("|9900|C100|1|", linhas)
+            Assert.Contains("|9900|0150|1|", linhas)
+            Assert.Equal("|9990|" & linhas.Count(Function(l) l.StartsWith("|9")) & "|", linhas(linhas.Length - 2))
+            Assert.Equal("|9999|" & linhas.Length & "|", linhas.Last())
+            main.Close()
+        Finally
+            Apagar()
+            IO.File.Delete(arquivo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SemArquivoNemResponsavelAvisaENaoGera()
+        Dim main = AbrirJanelaPrincipal()
+        ' As frmPrincipal's GerarToolStripMenuItem handler does.
+        Dim frm As New frmSPED_EFDContribuicoes
+        frm.Show(main)
+        Assert.Equal(Format(Date.Now, "MMyyyy"), frm.txtMesAno.Text)
+        Assert.Equal("[0] Remessa do arquivo original", frm.cbFinalidade.SelectedItem)
+        frm.cmbResponsavel.SelectedIndex = -1
+        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        Assert.Equal(1, mensagens.Count)
+        Assert.Contains("- Arquivo", mensagens(0))
+        Assert.Contains("- Responsável", mensagens(0))
+        Assert.DoesNotContain("Competência", mensagens(0))
+        Assert.True(frm.Enabled)
+        frm.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioMostraOCreditoDoMesPorMesDeEntrada()
+        Apagar()
+        Sql("INSERT INTO ciap (ano_mes, ano_mes_parcela, numero_nf, valor, valor_total_icms, valor_parcela, valor_parcela_paga, valor_curto_prazo, valor_longo_prazo) VALUES " &
+            "(203207, 203208, 988201, 1000, 170, 3.54, 3.00, 42.50, 120.00), (203207, 203208, 988202, 500, 85, 1.77, 1.50, 21.25, 60.00), (203206, 203209, 988201, 9, 9, 9, 9, 9, 9)")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            ' As frmPrincipal's RelatórioToolStripMenuItem handler does.
+            Dim frm As New FrmRelatorioICMS
+            frm.Show(main)
+            frm.txtMesAno.Text = "082032"
+            frm.btImprimir.PerformClick()
+            Dim relatorio = frm.OwnedForms.OfType(Of Apoio.UI.frmRelatorio).Single()
+            Dim dados = DirectCast(relatorio.cryRpt.DataSource, DataTable)
+            Assert.Equal(1, dados.Rows.Count)
+            Assert.Equal("07/2032", dados.Rows(0)("mes_ano"))
+            Assert.Equal(2D, CDec(dados.Rows(0)("qtde_nf")))
+            Assert.Equal(255D, CDec(dados.Rows(0)("valor_inicial_credito")))
+            Assert.Equal(5.31D, CDec(dados.Rows(0)("valor_despesas_icms")))
+            Assert.Equal(243.75D, CDec(dados.Rows(0)("valor_total")))
+            Assert.Equal("08/2032", relatorio.cryRpt.ParameterValues("pData"))
+            relatorio.Close()
+
+            frm.txtMesAno.Text = "102032"
+            Dim mensagens = ResponderMensagens(Sub() frm.btImprimir.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Não existe informações"))
+            frm.Close()
+            main.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+End Class
