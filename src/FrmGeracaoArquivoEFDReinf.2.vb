@@ -268,6 +268,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim retorno As ReinfClientX.IspdReinfRetEnviarLoteEventos = eReinf.EnviarLoteEventos(arquivo_reinf_xml)
             id_lote = retorno.IdLote.ToString()
             txtMensagem = retorno.Mensagem.ToString()
+            ' No batch id means the batch was not sent: its answer is shown, not passed over.
+            If id_lote = String.Empty Then MsgBox(txtMensagem, MsgBoxStyle.Exclamation, "Fiscal.Net")
 
             ' The result is "id|message". Callers split on the first "|".
             Return id_lote + "|" + txtMensagem
@@ -279,6 +281,25 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
         End Try
 
+    End Function
+
+    ''' <summary>
+    ''' Asks the component for the return of the batch sent under protocolo. The callers look in the answer for
+    ''' PROCESSADO, EMPROCESSAMENTO, AUTORIZADO#recibo or REJEITADO. A batch without a protocol number was
+    ''' neither sent nor processed: the answer says so, is shown, and matches none of those words, so no status
+    ''' or receipt is recorded. Otherwise the service's return XML is answered as it came. modo is 0 right after
+    ''' a send and 1 on a later query; every caller passes False as the last argument.
+    ''' </summary>
+    Function tecnospeed_consultar_lote_eventos_reinf(ByVal protocolo As String, ByVal evento As String, ByVal modo As Integer, ByVal b As Boolean) As String
+        Try
+            Dim retorno As ReinfClientX.IspdReinfRetConsultarLoteEventos = eReinf.ConsultarLoteEventos(protocolo)
+            If retorno.NumeroProtocolo <> String.Empty Then Return retorno.XmlRetorno
+            Dim resposta As String = "Lote " & protocolo & " (" & evento & ") não processado: nada foi enviado ao serviço da EFD-Reinf."
+            MsgBox(resposta, MsgBoxStyle.Exclamation, "Fiscal.Net")
+            Return resposta
+        Catch ex As Exception
+            Return "500|ERRO_CONSULTA"
+        End Try
     End Function
 
 End Class

@@ -441,7 +441,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         vPkey = rsA.Fields("pkey").Value.ToString.Trim
                         vIdentificador = rsA.Fields("identificador").Value.ToString.Trim
                         vInfo_Complementar = rsA.Fields("info_complementar").Value.ToString.Trim
-                        If GerarR4080(CInt(vInfo_Complementar), 1, "", vPkey) Then
+                        If GerarR4080(CInt(vIdentificador), 1, "", vPkey) Then
                             vSQLx = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPkey & "' "
                             classMySQL.Executar(vSQLx, True, True, 0)
                             Call RetornoLoteAutomatico(vPkey, "4080")

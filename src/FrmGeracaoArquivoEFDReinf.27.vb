@@ -349,6 +349,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         End Try
     End Sub
 
+    Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
+        lClose()
+    End Sub
+
     Private Sub lClose()
         Try
             'Fechar Tela

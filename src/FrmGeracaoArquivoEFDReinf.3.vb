@@ -3,6 +3,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
 #Region "Métodos"
 
+    Private Sub FrmGeracaoArquivoEFDReinf_Load(sender As Object, e As EventArgs) Handles Me.Load
+        CarregarEventos()
+    End Sub
+
     Private Sub CarregarEventos()
         Try
 

@@ -265,4 +265,9 @@ Partial Public Class frmPrincipal
     Private Sub SairToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem1.Click
         Me.Close()
     End Sub
+
+    Private Sub menuGeracaoEFDReinfToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuGeracaoEFDReinfToolStripMenuItem.Click
+        Dim frm As New FrmGeracaoArquivoEFDReinf
+        frm.Show(Me)
+    End Sub
 End Class
