@@ -315,4 +315,9 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmNota
         frm.Show(Me)
     End Sub
+
+    Private Sub menuGeracaoEFDReinfToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles menuGeracaoEFDReinfToolStripMenuItem.Click
+        Dim frm As New FrmGeracaoArquivoEFDReinf
+        frm.Show(Me)
+    End Sub
 End Class
