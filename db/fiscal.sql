@@ -1801,3 +1801,25 @@ ALTER TABLE `notaprodutos`
   ADD COLUMN IF NOT EXISTS `aliq_difal` DECIMAL(15,4),
   ADD COLUMN IF NOT EXISTS `valor_difal` DECIMAL(15,2),
   ADD COLUMN IF NOT EXISTS `origem` INT;
+CREATE TABLE IF NOT EXISTS `cnae` (
+  `id` INT AUTO_INCREMENT,
+  `codigo` VARCHAR(20),
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
+CREATE TABLE IF NOT EXISTS `natureza_juridica` (
+  `id` INT AUTO_INCREMENT,
+  `codigo` VARCHAR(20),
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);
+CREATE TABLE IF NOT EXISTS `signatario` (
+  `id` INT,
+  `nome` VARCHAR(255),
+  `cpf` VARCHAR(20),
+  `crc` VARCHAR(100),
+  `cod_assinante` VARCHAR(100),
+  `qualificacao` VARCHAR(100),
+  PRIMARY KEY (`id`)
+);
+ALTER TABLE `ecf_registro0020` MODIFY `ind_aliq_csll` VARCHAR(100);

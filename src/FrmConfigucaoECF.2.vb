@@ -147,10 +147,10 @@ Partial Public Class FrmConfigucaoECF
             With rsRegistro0930
                 ' Looping on EOF rather than RecordCount makes an empty result add nothing.
                 While Not .EOF
-                    ' The array order must match the grid's column order: id, name, CPF, CRC,
-                    ' signer code, qualification. Values go in as read, so a null field reaches
+                    ' The array order must match the grid's column order: id, name, CPF, signer
+                    ' code, qualification, CRC. Values go in as read, so a null field reaches
                     ' its cell as DBNull rather than an empty string.
-                    dgvSignatario.Rows.Add(New Object() {.Fields("id_signatario").Value, .Fields("nome").Value, .Fields("cpf").Value, .Fields("crc").Value, .Fields("cod_assinante").Value, .Fields("qualificacao").Value})
+                    dgvSignatario.Rows.Add(New Object() {.Fields("id_signatario").Value, .Fields("nome").Value, .Fields("cpf").Value, .Fields("cod_assinante").Value, .Fields("qualificacao").Value, .Fields("crc").Value})
                     .MoveNext()
                 End While
 

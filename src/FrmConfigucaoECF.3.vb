@@ -36,7 +36,7 @@ Partial Public Class FrmConfigucaoECF
         strSQL = "delete from ecf_registro0030 where id=" & txtCodigoPrincipal.Text
         classMySQL.Executar(strSQL, True, True, 0)
 
-        strSQL = "delete from ecf_registro0930 where id=" & txtCodigoPrincipal.Text
+        strSQL = "delete from ecf_registro0930"
         classMySQL.Executar(strSQL, True, True, 0)
 
         classPrincipal.LimparForm(Me)
@@ -104,10 +104,10 @@ Partial Public Class FrmConfigucaoECF
         Dim strSQL As String
 
         If txtCodigoPrincipal.Text.Length > 0 Then
-            strSQL = "UPDATE `ecf_registro0010` SET "
+            strSQL = "UPDATE `ecf_registro0010` SET `id`=`id`,"
         Else
             strSQL = "INSERT INTO `ecf_registro0010` SET "
-            strSQL = strSQL & "`id`=1" & txtCodigo.Text & ","
+            strSQL = strSQL & "`id`=1,"
         End If
 
         If cmbOptanteRefis.Text.Length > 0 Then
@@ -231,7 +231,7 @@ Partial Public Class FrmConfigucaoECF
         Dim strSQL As String
 
         If txtCodigoPrincipal.Text.Length > 0 Then
-            strSQL = "UPDATE `ecf_registro0020` SET "
+            strSQL = "UPDATE `ecf_registro0020` SET `id`=`id`,"
         Else
             strSQL = "INSERT INTO `ecf_registro0020` SET "
             strSQL = strSQL & "`id`=1,"
@@ -388,7 +388,7 @@ Partial Public Class FrmConfigucaoECF
         Dim strSQL As String
 
         If txtCodigoPrincipal.Text.Length > 0 Then
-            strSQL = "UPDATE `ecf_registro0021` SET "
+            strSQL = "UPDATE `ecf_registro0021` SET `id`=`id`,"
         Else
             strSQL = "INSERT INTO `ecf_registro0021` SET "
             strSQL = strSQL & "`id`=1,"
@@ -480,7 +480,7 @@ Partial Public Class FrmConfigucaoECF
         Dim strSQL As String
 
         If txtCodigoPrincipal.Text.Length > 0 Then
-            strSQL = "UPDATE `ecf_registro0030` SET "
+            strSQL = "UPDATE `ecf_registro0030` SET `id`=`id`,"
         Else
             strSQL = "INSERT INTO `ecf_registro0030` SET "
             strSQL = strSQL & "`id`=1,"
@@ -564,9 +564,9 @@ Partial Public Class FrmConfigucaoECF
             strSQL = strSQL & "`id_signatario`=" & dgvRow.Cells(0).Value.ToString & ","
             strSQL = strSQL & "`nome`='" & dgvRow.Cells(1).Value.ToString & "',"
             strSQL = strSQL & "`cpf`='" & dgvRow.Cells(2).Value.ToString & "',"
-            strSQL = strSQL & "`crc`='" & dgvRow.Cells(3).Value.ToString & "',"
-            strSQL = strSQL & "`cod_assinante`='" & dgvRow.Cells(4).Value.ToString & "',"
-            strSQL = strSQL & "`qualificacao`='" & dgvRow.Cells(5).Value.ToString & "'"
+            strSQL = strSQL & "`crc`='" & dgvRow.Cells(5).Value.ToString & "',"
+            strSQL = strSQL & "`cod_assinante`='" & dgvRow.Cells(3).Value.ToString & "',"
+            strSQL = strSQL & "`qualificacao`='" & dgvRow.Cells(4).Value.ToString & "'"
 
             If classMySQL.Executar(strSQL, True, True, 0) = False Then
                 salvo = False

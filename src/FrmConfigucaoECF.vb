@@ -13,7 +13,7 @@ Partial Public Class FrmConfigucaoECF
     ''' <summary>
     ''' Loading reads the saved records into the controls every time the form opens.
     ''' </summary>
-    Private Sub FrmConfigucaoECF_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub FrmConfigucaoECF_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Call carregarInformacoes()
 
     End Sub

@@ -320,4 +320,14 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmGeracaoArquivoEFDReinf
         frm.Show(Me)
     End Sub
+
+    Private Sub MenuLivroECFToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MenuLivroECFToolStripMenuItem1.Click
+        Dim frm As New FrmConfigucaoECF
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuCadastroSignatarioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuCadastroSignatarioToolStripMenuItem.Click
+        Dim frm As New FrmCadastroSignatario
+        frm.Show(Me)
+    End Sub
 End Class
