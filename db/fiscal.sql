@@ -56,7 +56,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1000` (
   `desoneracao` VARCHAR(100),
   `diretorio_geracao` VARCHAR(255),
   `escrituracao` VARCHAR(100),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -77,7 +77,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1050` (
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
   `id_entidade_ligada` INT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -96,7 +96,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1070` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_processos_adm_judiciais` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -116,7 +116,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2010` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_retencao_recebimento` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -137,7 +137,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2060` (
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
   `id_cprb` INT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -155,7 +155,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2098` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -174,7 +174,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2099` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -194,7 +194,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4010` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_pagamento_beneficiario` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -215,7 +215,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4020` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_pagamento_beneficiario_juridico` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -236,7 +236,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4040` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_pagamento_beneficiario` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -256,7 +256,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4080` (
   `data_geracao` DATETIME,
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `id_retencao_recebimento` INT,
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
@@ -277,7 +277,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4099` (
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
   `id_empresa_telefone` INT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -297,7 +297,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_9000` (
   `descricao_geracao` VARCHAR(255),
   `diretorio_geracao` VARCHAR(255),
   `id_arquivo` INT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `identificacao_evento` VARCHAR(255),
   `inscricao` VARCHAR(100),
   `nome_arquivo` VARCHAR(255),
@@ -1176,7 +1176,7 @@ CREATE TABLE IF NOT EXISTS `processos_adm_judiciais` (
   `id_vara` INT,
   `ind_auditoria` INT,
   `ind_deposito` INT,
-  `ind_suspensao` INT,
+  `ind_suspensao` VARCHAR(2),
   `inicio_validade` VARCHAR(100),
   `numero_processo` VARCHAR(100),
   `tipo_processo` VARCHAR(100),
@@ -1531,7 +1531,7 @@ CREATE TABLE IF NOT EXISTS `versao_sped` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1000_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1539,7 +1539,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1000_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1050_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1547,7 +1547,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1050_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1070_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1555,7 +1555,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_1070_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2010_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1563,7 +1563,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2010_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2060_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1571,7 +1571,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2060_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2098_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1579,7 +1579,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2098_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2099_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1587,7 +1587,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_2099_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4010_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1595,7 +1595,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4010_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4020_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1603,7 +1603,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4020_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4040_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1611,7 +1611,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4040_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4080_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1619,7 +1619,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4080_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4099_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,
@@ -1627,7 +1627,7 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_4099_inconsistencias` (
 );
 CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_9000_inconsistencias` (
   `id` INT AUTO_INCREMENT,
-  `id_lote` INT,
+  `id_lote` VARCHAR(100),
   `data_evento` DATETIME,
   `ocorrencia_codigo` VARCHAR(50),
   `ocorrencia_descricao` TEXT,

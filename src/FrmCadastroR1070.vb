@@ -46,7 +46,7 @@ Public Class FrmCadastroR1070
                 txtFimValidade.Text = .Fields("fim_validade").Value & ""
                 cboAutoria.SelectedIndex = cboAutoria.FindString(.Fields("ind_auditoria").Value & " - ")
                 txtCodigoSuspensao.Text = .Fields("codigo_suspensao").Value & ""
-                If Not IsDBNull(.Fields("ind_suspensao").Value) Then cboIndSuspensao.SelectedIndex = cboIndSuspensao.FindString(Format(.Fields("ind_suspensao").Value, "00") & " - ")
+                If Not IsDBNull(.Fields("ind_suspensao").Value) Then cboIndSuspensao.SelectedIndex = cboIndSuspensao.FindString(.Fields("ind_suspensao").Value & " - ")
                 If Not IsDBNull(.Fields("data_descisao").Value) Then txtDataDecisao.Value = .Fields("data_descisao").Value
                 chkDeposito.Checked = (.Fields("ind_deposito").Value & "" = "1")
                 txtUfVara.Text = .Fields("uf_vara").Value & ""
@@ -86,7 +86,7 @@ Public Class FrmCadastroR1070
 
         Dim valores As Object() = {Strings.Left(cboTipoProcesso.Text, 1), txtNumeroProcesso.Text.Trim, txtInicioValidade.Text,
                                    If(txtFimValidade.MaskCompleted, txtFimValidade.Text, Nothing), Strings.Left(cboAutoria.Text, 1),
-                                   txtCodigoSuspensao.Text.Trim, CInt(Strings.Left(cboIndSuspensao.Text, 2)), txtDataDecisao.Value.Date,
+                                   txtCodigoSuspensao.Text.Trim, Strings.Left(cboIndSuspensao.Text, 2), txtDataDecisao.Value.Date,
                                    If(chkDeposito.Checked, 1, 0), txtUfVara.Text.Trim.ToUpper, txtCodigoMunicipio.Text.Trim, txtIdVara.Text.Trim,
                                    txtCodigoPrincipal.Text}
         Dim sql As String = "`processos_adm_judiciais` SET `tipo_processo`=@p0, `numero_processo`=@p1, `inicio_validade`=@p2, `fim_validade`=@p3, " &

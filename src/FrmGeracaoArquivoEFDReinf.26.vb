@@ -448,6 +448,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim xStatus As String = String.Empty
             Dim xReciboEntrega As String = String.Empty
             Dim xPKey As String = String.Empty
+            Dim xIdArquivo As String = String.Empty
+            Dim xTabela As String = String.Empty
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -456,6 +458,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 xPKey = Replace(Strings.Left(item.SubItems(1).Text.Trim, 6), "-", "")
                 xStatus = item.SubItems(3).Text
                 xId_Lote = item.SubItems(12).Text
+                xIdArquivo = item.SubItems(10).Text
+                xTabela = "arquivo_reinf_r_" & Strings.Right(item.SubItems(11).Text.Trim, 4)
 
             Next
 
@@ -466,12 +470,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             If xId_Lote = String.Empty Then
-                MsgBox("ID Lote não localizado.", MsgBoxStyle.Exclamation, "Processo cancelado")
-                Me.Cursor = Cursors.Default
-                Exit Sub
-            End If
-
-            If tecnospeed_configuracao_componente_reinf() Then
+                ' No batch id: the batch was never sent, so the component holds no sent XML; the XML generated for
+                ' the event is the one its record keeps.
+                Dim rsXml As New ADODB.Recordset
+                arquivo_xml_gerado = String.Empty
+                If classMySQL.Consultar("SELECT texto_xml FROM " & xTabela & " WHERE id = @p0", rsXml, True, True, {xIdArquivo}) AndAlso Not rsXml.EOF Then arquivo_xml_gerado = rsXml.Fields("texto_xml").Value & ""
+                xReciboEntrega = "NaoEnviado-" & xIdArquivo & "-" & xPKey
+            ElseIf tecnospeed_configuracao_componente_reinf() Then
 
                 arquivo_xml_gerado = eReinf.ConsultarLoteEventos(xId_Lote).XmlEnviado.ToString()
                 xReciboEntrega = Replace(eReinf.ConsultarLoteEventos(xId_Lote).NumeroProtocolo.ToString, ".", "") & "-" & xPKey
@@ -516,7 +521,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' Uri needs an absolute path, which StartupPath provides.
             Dim vWebTest As New Uri(vArquivoXMLGerar)
             vFrmVisualizadorXML.WebB1.Url = vWebTest
-            vFrmVisualizadorXML.Text = "Visualizador de Arquivo Enviado ao Reinf no formato XML"
+            vFrmVisualizadorXML.Text = If(xId_Lote = String.Empty, "Visualizador de Arquivo Gerado (não enviado) para o Reinf no formato XML", "Visualizador de Arquivo Enviado ao Reinf no formato XML")
             ' The viewer is shown without blocking, and the next export deletes the file it
             ' displays.
             vFrmVisualizadorXML.Show()
