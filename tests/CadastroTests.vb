@@ -282,8 +282,8 @@ Public Class CadastroTests
         Dim fiscalAntes = Sql("SELECT versao_sped_fiscal FROM versao_sped WHERE id=1")
         Dim contribAntes = Sql("SELECT versao_sped_contribuicao FROM versao_sped WHERE id=1")
         Try
-            ' The menu's handler in frmPrincipal.vb (out of the build) opens the form this way.
-            Dim frm As New FrmCadastroVersaoSped : ResponderMensagens(Sub() frm.Show(principal))
+            ResponderMensagens(Sub() principal.menuVersaoArquivoSpedToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of FrmCadastroVersaoSped)().Last()
             frm.txtSpedFiscal.Text = "917"
             frm.txtSpedContribuicao.Text = "906"
             Clicar(frm.btSalvar)
@@ -303,8 +303,8 @@ Public Class CadastroTests
     Public Sub AliquotaPISCOFINSDoMesEGravada()
         Dim principal = AbrirJanelaPrincipal()
         Try
-            ' The menu's handler in frmPrincipal.vb (out of the build) opens the form this way.
-            Dim frm As New FrmCadastroAliquota : ResponderMensagens(Sub() frm.Show(principal))
+            ResponderMensagens(Sub() principal.AliquotaPISECOFINSToolStripMenuItem1.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of FrmCadastroAliquota)().Last()
             Assert.Contains("Mês/Ano competência é obrigatório.", String.Join("|", Clicar(frm.btSalvar)))
             frm.txtMesAno.Text = "011999"
             frm.txtAliquotaPIS.Text = "1,65"
@@ -322,8 +322,8 @@ Public Class CadastroTests
     Public Sub FornecedorDeServicoDoLivroDeEntradaEGravado()
         Dim principal = AbrirJanelaPrincipal()
         Try
-            ' The menu's handler in frmPrincipal.vb (out of the build) opens the form this way.
-            Dim frm As New FrmCadastroFornecedorServicoLivroEntrada : ResponderMensagens(Sub() frm.Show(principal))
+            ResponderMensagens(Sub() principal.FornecedoresLivroSaídaRJToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of FrmCadastroFornecedorServicoLivroEntrada)().Last()
             frm.txtIdFornecedor.Text = "98766"
             frm.txtFornecedor.Text = "Serviço CadTeste"
             Assert.Contains("Sucesso ao salvar: Fornecedor configurado com sucesso.", Clicar(frm.btSalvar))
@@ -338,8 +338,8 @@ Public Class CadastroTests
     Public Sub ContaDeCompartilhamentoDePosteEGravada()
         Dim principal = AbrirJanelaPrincipal()
         Try
-            ' The menu's handler in frmPrincipal.vb (out of the build) opens the form this way.
-            Dim frm As New FrmConfiguracaoContaPoste : ResponderMensagens(Sub() frm.Show(principal))
+            ResponderMensagens(Sub() principal.ContaCompartilhamentoDePosteToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of FrmConfiguracaoContaPoste)().Last()
             frm.txtIdFornecedor.Text = "98767"
             frm.txtFornecedor.Text = "Poste CadTeste"
             frm.txtIdConta.Text = "98768"

@@ -44,8 +44,8 @@ Public Class ConfiguracaoTests
     Public Sub Bloco1010GuardaERelêAsRespostasDoMes()
         Dim main = AbrirJanelaPrincipal()
         Try
-            ' As frmPrincipal.Bloco1010ToolStripMenuItem_Click does (that file is out of the build).
-            Dim frm As New FrmConfigBloco1 : frm.Show(main)
+            ResponderMensagens(Sub() main.Bloco1010ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmConfigBloco1)(main)
             frm.txtMesAno.Text = "112099"
             frm.chkIndExp.Checked = True
             frm.chkIndGiaf3.Checked = True
@@ -76,7 +76,8 @@ Public Class ConfiguracaoTests
     Public Sub Bloco1010SemCompetenciaNaoGrava()
         Dim main = AbrirJanelaPrincipal()
         Try
-            Dim frm As New FrmConfigBloco1 : frm.Show(main)
+            ResponderMensagens(Sub() main.Bloco1010ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmConfigBloco1)(main)
             Dim antes = Sql("SELECT COUNT(*) FROM config_bloco_1010")
             Dim msgs = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
             Assert.Contains(msgs, Function(m) m.Contains("competência é obrigatório"))
@@ -92,8 +93,8 @@ Public Class ConfiguracaoTests
         Sql("INSERT INTO naturezaoperacao (id, descricao) VALUES (99017, 'Natureza do teste 17'), (99018, 'Outra natureza 18')")
         Dim main = AbrirJanelaPrincipal()
         Try
-            ' As frmPrincipal.NaturezaOperaçãoBloco0400ToolStripMenuItem_Click does (that file is out of the build).
-            Dim frm As New FrmAssociarNaturezaOperacao : frm.Show(main)
+            ResponderMensagens(Sub() main.NaturezaOperaçãoBloco0400ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmAssociarNaturezaOperacao)(main)
             frm.Localizar(99017)
             Assert.Equal("9917", frm.txtCFOP.Text)
             frm.LocalizarNaturezaOperacao(99017)
@@ -123,7 +124,8 @@ Public Class ConfiguracaoTests
         Sql("INSERT INTO cfop (id, cfop, descricao) VALUES (99019, 9919, 'CFOP do teste 19')")
         Dim main = AbrirJanelaPrincipal()
         Try
-            Dim frm As New FrmAssociarNaturezaOperacao : frm.Show(main)
+            ResponderMensagens(Sub() main.NaturezaOperaçãoBloco0400ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmAssociarNaturezaOperacao)(main)
             frm.Localizar(99019)
             frm.LocalizarNaturezaOperacao(99999999)
             Dim msgs = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
@@ -189,8 +191,8 @@ Public Class ConfiguracaoTests
     Public Sub RendaBruta0111GuardaOValorDoMes()
         Dim main = AbrirJanelaPrincipal()
         Try
-            ' As frmPrincipal.menuRendaBrutaBloco0111ToolStripMenuItem_Click does (that file is out of the build).
-            Dim frm As New FrmCadastroReceitaBruta : frm.Show(main)
+            ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmCadastroReceitaBruta)(main)
             frm.txtMesAno.Text = "112099"
             frm.txtValor.Text = "1.234,56"
             ResponderMensagens(Sub() frm.btSalvar.PerformClick())

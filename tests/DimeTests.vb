@@ -41,9 +41,8 @@ Public Class DimeTests
     End Function
 
     ''' <summary>The generation form with the company found by its search (Localizar is the search's callback) for 07/2091.</summary>
-    Private Function AbrirGeracao(ByVal principal As Form, ByVal empresa As Integer) As Global.fiscal.NET.FrmGeracaoArquivoDime
-        ' As frmPrincipal.vb's GerarToolStripMenuItem2_Click does (that file is out of the build).
-        Dim frm As New Global.fiscal.NET.FrmGeracaoArquivoDime : frm.Show(principal)
+    Private Function AbrirGeracao(ByVal principal As Global.fiscal.NET.frmPrincipal, ByVal empresa As Integer) As Global.fiscal.NET.FrmGeracaoArquivoDime
+        ResponderMensagens(Sub() principal.GerarToolStripMenuItem2.PerformClick())
         Dim dime = Aberto(Of Global.fiscal.NET.FrmGeracaoArquivoDime)(principal)
         dime.txtMesAno.Text = "072091"
         dime.Localizar(empresa)
@@ -85,8 +84,7 @@ Public Class DimeTests
     Public Sub GerarSemContribuinteAvisaOsCamposENaoGeraArquivo()
         IO.Directory.CreateDirectory("/tmp/dime") : IO.File.Delete(Arquivo)
         Dim principal = AbrirJanelaPrincipal()
-        ' As frmPrincipal.vb's GerarToolStripMenuItem2_Click does (that file is out of the build).
-        Dim frm As New Global.fiscal.NET.FrmGeracaoArquivoDime : frm.Show(principal)
+        ResponderMensagens(Sub() principal.GerarToolStripMenuItem2.PerformClick())
         Dim dime = Aberto(Of Global.fiscal.NET.FrmGeracaoArquivoDime)(principal)
         dime.txtArquivo.Text = Arquivo
         Dim mensagens = ResponderMensagens(Sub() dime.btGerar.PerformClick())
@@ -138,8 +136,7 @@ Public Class DimeTests
         Arrumar()
         Try
             Dim principal = AbrirJanelaPrincipal()
-            ' As frmPrincipal.vb's RelatórioToolStripMenuItem2_Click does (that file is out of the build).
-            Dim frm As New Global.fiscal.NET.FrmRelatorioDime : frm.Show(principal)
+            ResponderMensagens(Sub() principal.RelatórioToolStripMenuItem2.PerformClick())
             Dim rel = Aberto(Of Global.fiscal.NET.FrmRelatorioDime)(principal)
             Assert.Contains(ResponderMensagens(Sub() rel.btImprimir.PerformClick()), Function(m) m.Contains("Mês/Ano é obrigatório"))
             rel.txtMesAno.Text = "072091"
@@ -169,8 +166,7 @@ Public Class DimeTests
         Limpar()
         Try
             Dim principal = AbrirJanelaPrincipal()
-            ' As frmPrincipal.vb's CofiguraçãoRegistro46ToolStripMenuItem_Click does (that file is out of the build).
-            Dim frm As New Global.fiscal.NET.FrmCadastroDimeRegimeEspecial46 : frm.Show(principal)
+            ResponderMensagens(Sub() principal.CofiguraçãoRegistro46ToolStripMenuItem.PerformClick())
             Dim reg = Aberto(Of Global.fiscal.NET.FrmCadastroDimeRegimeEspecial46)(principal)
             Assert.Contains(ResponderMensagens(Sub() reg.btSalvar.PerformClick()), Function(m) m.Contains("Mês/Ano é obrigatório"))
             reg.txtMesAno.Text = "082091"

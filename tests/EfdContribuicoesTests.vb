@@ -38,11 +38,10 @@ Public Class EfdContribuicoesTests
         Return frm.Controls.OfType(Of ToolStrip).SelectMany(Function(t) t.Items.OfType(Of ToolStripButton)).Single(Function(b) b.Name = nome)
     End Function
 
-    ''' <summary>Opens frmEFDContribuicoes as frmPrincipal's GerarToolStripMenuItem1 handler does (that file is out of the build).</summary>
+    ''' <summary>Opens frmEFDContribuicoes through its menu item and fills in the month and the file.</summary>
     Private Function AbrirGeracao(ByVal main As frmPrincipal, ByVal arquivo As String) As frmEFDContribuicoes
-        Dim frm As New frmEFDContribuicoes
-        frm.Show(main)
-        Assert.Contains(frm, main.OwnedForms)
+        ResponderMensagens(Sub() main.GerarToolStripMenuItem1.PerformClick())
+        Dim frm = main.OwnedForms.OfType(Of frmEFDContribuicoes)().Single()
         frm.txtMesAno.Text = "052033"
         frm.txtArquivo.Text = arquivo
         Return frm
@@ -121,9 +120,8 @@ Public Class EfdContribuicoesTests
         Arranjar()
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's RelatórioToolStripMenuItem1 handler does.
-            Dim frm As New FrmRelatorioContribuicoes
-            frm.Show(main)
+            ResponderMensagens(Sub() main.RelatórioToolStripMenuItem1.PerformClick())
+            Dim frm = main.OwnedForms.OfType(Of FrmRelatorioContribuicoes)().Single()
             frm.txtMesAno.Text = "052033"
             Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
             Assert.Empty(mensagens)
@@ -151,9 +149,8 @@ Public Class EfdContribuicoesTests
         Apagar()
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's RetençãoPISCOFINSToolStripMenuItem handler does.
-            Dim frm As New FrmCadastroRetencaoPisCofins
-            frm.Show(main)
+            ResponderMensagens(Sub() main.RetençãoPISCOFINSToolStripMenuItem.PerformClick())
+            Dim frm = main.OwnedForms.OfType(Of FrmCadastroRetencaoPisCofins)().Single()
             frm.txtMesAno.Text = "052033"
             frm.txtBase.Text = "500,00"
             frm.txtPis.Text = "3,25"

@@ -155,9 +155,7 @@ Public Class EscritaFiscalCadastrosTests
             Assert.Equal(1, frm.dgvImpostos.Rows.Count)
             frm.Close()
 
-            ' Arquivos › Consultas › Bloco E: its handler in frmPrincipal.vb does this.
-            Dim blocoE As New Global.fiscal.NET.FrmInformacaoBlocoE
-            ResponderMensagens(Sub() blocoE.Show(main))
+            Dim blocoE = Abrir(Of Global.fiscal.NET.FrmInformacaoBlocoE)(main, main.BlocoEApuraçãoImpostoToolStripMenuItem)
             blocoE.txtMesAno.Text = "012091"
             ResponderMensagens(Sub() blocoE.btImportar.PerformClick())
             Dim linha = blocoE.dgvBlocoE116.Rows(0)

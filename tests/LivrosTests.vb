@@ -81,8 +81,8 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub LivroApuracaoICMSMostraEntradasPorCFOPEImprime()
-        ' As GerarLivoToolStripMenuItem_Click in frmPrincipal.vb (out of the build) opens it:
-        Dim frm As New Global.fiscal.NET.FrmLivroApuracaoICMS : frm.Show(principal)
+        ResponderMensagens(Sub() principal.GerarLivoToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmLivroApuracaoICMS)()
         Sql("INSERT INTO resumo_cfop (ano_mes, cfop, uf, valor_contabil, base_calculo, imposto, isentas, outras, tipo) VALUES (203107, '5258', 'SC', 300, 300, 46, 0, 0, 'ICMS')")
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
@@ -105,8 +105,8 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub LivroEntradaListaAsNotasDoMesEImprime()
-        ' As LivroDeEntradaToolStripMenuItem_Click in frmPrincipal.vb (out of the build) opens it:
-        Dim frm As New Global.fiscal.NET.FrmRegistroEntrada : frm.Show(principal)
+        ResponderMensagens(Sub() principal.LivroDeEntradaToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmRegistroEntrada)()
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvNotas.Rows.Count)
@@ -120,14 +120,15 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub TipoDeNotaPorEntradaLevaANotaDeServicoAoLivro()
-        ' As TipoDeNotasPorEntradaToolStripMenuItem_Click in frmPrincipal.vb (out of the build) opens it:
-        Dim frm As New Global.fiscal.NET.FrmCofingLivroEntradaTipo : frm.Show(principal)
+        ResponderMensagens(Sub() principal.TipoDeNotasPorEntradaToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmCofingLivroEntradaTipo)()
         frm.txtId.Text = "977" : frm.txtDescricao.Text = "Serviço de teste"
         Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("configurado com sucesso"))
         Assert.Equal("Serviço de teste", Sql("SELECT descricao FROM tipo_nota_livro_entrada WHERE id = 977"))
 
-        Dim livro As New Global.fiscal.NET.FrmRegistroEntrada : livro.Show(principal)
+        ResponderMensagens(Sub() principal.LivroDeEntradaToolStripMenuItem.PerformClick())
+        Dim livro = Aberto(Of Global.fiscal.NET.FrmRegistroEntrada)()
         livro.txtMesAno.Text = MES
         livro.btImportar.PerformClick()
         Assert.Equal(3, livro.dgvNotas.Rows.Count)
@@ -191,8 +192,8 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub LivroServicoSemLivroDoAnoAbreCriarLivro()
-        ' As RegistrosDeServiçoToolStripMenuItem_Click in frmPrincipal.vb (out of the build) opens it:
-        Dim frm As New Global.fiscal.NET.FrmRegistroServico : frm.Show(principal)
+        ResponderMensagens(Sub() principal.RegistrosDeServiçoToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmRegistroServico)()
         frm.txtMesAno.Text = MES
         Dim mensagens As List(Of String) = Nothing
         AoAbrir(Of Global.fiscal.NET.FrmCriarLivro)(Sub() mensagens = ResponderMensagens(Sub() frm.btImprimir.PerformClick()),
@@ -206,7 +207,8 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub CompetenciaComMesInvalidoNaoConsulta()
-        Dim frm As New Global.fiscal.NET.FrmRegistroEntrada : frm.Show(principal)
+        ResponderMensagens(Sub() principal.LivroDeEntradaToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmRegistroEntrada)()
         frm.txtMesAno.Text = "132031"
         Dim mensagens = ResponderMensagens(Sub() frm.btImportar.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("Mês/Ano não está com o dados corretos"))
@@ -216,7 +218,8 @@ Public Class LivrosTests
     <Fact>
     Public Sub TipoDeNotaRepetidoNaoEGravado()
         Sql("INSERT INTO tipo_nota_livro_entrada (id, descricao) VALUES (977, 'Primeiro')")
-        Dim frm As New Global.fiscal.NET.FrmCofingLivroEntradaTipo : frm.Show(principal)
+        ResponderMensagens(Sub() principal.TipoDeNotasPorEntradaToolStripMenuItem.PerformClick())
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmCofingLivroEntradaTipo)()
         frm.txtId.Text = "977" : frm.txtDescricao.Text = "Segundo"
         Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("Existe um tipo de nota cadastrado com esse código"))

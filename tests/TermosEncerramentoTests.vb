@@ -1,5 +1,5 @@
 ' The five closing terms (Escrita Fiscal › Livros): each is configured, saved, found again and printed from the main
-' window. Their handlers are in frmPrincipal.vb, which is out of the build: each test opens the form as that handler does.
+' window through their menu items.
 ' Every term row of these tests carries book number 98701; the accountant is a row of their own.
 Public Class TermosEncerramentoTests
     Implements IDisposable
@@ -21,42 +21,37 @@ Public Class TermosEncerramentoTests
 
     <Fact>
     Public Sub TermoDoLivroDeServico()
-        ' As frmPrincipal.vb's EncerramentoDoServiçoToolStripMenuItem_Click opens it:
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoServico : frm.Show(main)
+        ResponderMensagens(Sub() main.EncerramentoDoServiçoToolStripMenuItem.PerformClick())
         ConfigurarSalvarLocalizarImprimir("Servico")
     End Sub
 
     <Fact>
     Public Sub TermoDoLivroDeEntrada()
-        ' As frmPrincipal.vb's TermoDeEncerramentoDoLivroDeEntradaToolStripMenuItem_Click opens it:
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoEntrada : frm.Show(main)
+        ResponderMensagens(Sub() main.TermoDeEncerramentoDoLivroDeEntradaToolStripMenuItem.PerformClick())
         ConfigurarSalvarLocalizarImprimir("Entrada")
     End Sub
 
     <Fact>
     Public Sub TermoDoLivroDeSaida()
-        ' As frmPrincipal.vb's TermoDeEncerramentoDoLivroDeSaídasToolStripMenuItem_Click opens it:
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoSaida : frm.Show(main)
+        ResponderMensagens(Sub() main.TermoDeEncerramentoDoLivroDeSaídasToolStripMenuItem.PerformClick())
         ConfigurarSalvarLocalizarImprimir("Saida")
     End Sub
 
     <Fact>
     Public Sub TermoDoLivroDeApuracaoDoICMS()
-        ' As frmPrincipal.vb's TermoDeEncerramentoDoLivroDeApuraçãoDoICMSToolStripMenuItem_Click opens it:
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoApuracaoICMS1 : frm.Show(main)
+        ResponderMensagens(Sub() main.TermoDeEncerramentoDoLivroDeApuraçãoDoICMSToolStripMenuItem.PerformClick())
         ConfigurarSalvarLocalizarImprimir("ApuracaoICMS")
     End Sub
 
     <Fact>
     Public Sub TermoDoInventario()
-        ' As frmPrincipal.vb's TermoDeEncerramentoDoInventárioToolStripMenuItem_Click opens it:
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoInventario : frm.Show(main)
+        ResponderMensagens(Sub() main.TermoDeEncerramentoDoInventárioToolStripMenuItem.PerformClick())
         ConfigurarSalvarLocalizarImprimir("Inventario")
     End Sub
 
     <Fact>
     Public Sub FolhaFinalMenorQueAInicialNaoSalva()
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoSaida : frm.Show(main)
+        Dim frm = Abrir(Of Global.fiscal.NET.FrmConfigEncerramentoSaida)(main.TermoDeEncerramentoDoLivroDeSaídasToolStripMenuItem)
         Preencher(frm, 10, 5)
         Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("folha final"))
@@ -67,7 +62,7 @@ Public Class TermosEncerramentoTests
     Public Sub TermoDeUmLivroNaoAbreNoTermoDeOutro()
         Dim id = Sql("INSERT INTO termo_encerramento SET tipo_livro = 'Servico', livro = 98701, folha_inicial = 1, folha_final = 9, " &
                      "data_inicial = '2024-01-01', data_final = '2024-12-31'; SELECT LAST_INSERT_ID()")
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoEntrada : frm.Show(main)
+        Dim frm = Abrir(Of Global.fiscal.NET.FrmConfigEncerramentoEntrada)(main.TermoDeEncerramentoDoLivroDeEntradaToolStripMenuItem)
         frm.txtCodigo.Text = id.ToString()
         Teclar(frm.txtCodigo, Keys.Enter)
         Assert.Equal("", frm.txtLivro.Text)
@@ -78,7 +73,7 @@ Public Class TermosEncerramentoTests
     Public Sub TermoLocalizadoEAlteradoNaoGanhaOutraLinha()
         Dim id = Sql("INSERT INTO termo_encerramento SET tipo_livro = 'Inventario', livro = 98701, folha_inicial = 1, folha_final = 9, " &
                      "data_inicial = '2024-01-01', data_final = '2024-12-31', id_contador = @p0; SELECT LAST_INSERT_ID()", idContador)
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoInventario : frm.Show(main)
+        Dim frm = Abrir(Of Global.fiscal.NET.FrmConfigEncerramentoInventario)(main.TermoDeEncerramentoDoInventárioToolStripMenuItem)
         frm.txtCodigo.Text = id.ToString()
         Teclar(frm.txtCodigo, Keys.Enter)
         frm.txtFolhaFinal.Text = "80"
@@ -89,11 +84,17 @@ Public Class TermosEncerramentoTests
 
     <Fact>
     Public Sub ImprimirSemTermoSalvoAvisaENaoAbreORelatorio()
-        Dim frm As New Global.fiscal.NET.FrmConfigEncerramentoApuracaoICMS1 : frm.Show(main)
+        Dim frm = Abrir(Of Global.fiscal.NET.FrmConfigEncerramentoApuracaoICMS1)(main.TermoDeEncerramentoDoLivroDeApuraçãoDoICMSToolStripMenuItem)
         Dim mensagens = ResponderMensagens(Sub() frm.btImprimir.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("Salve ou localize um termo"))
         Assert.Empty(frm.OwnedForms)
     End Sub
+
+    ''' <summary>Clicks the menu item and returns the term form it opened.</summary>
+    Private Function Abrir(Of T As Form)(ByVal item As ToolStripMenuItem) As T
+        ResponderMensagens(Sub() item.PerformClick())
+        Return main.OwnedForms.OfType(Of T).Single()
+    End Function
 
     ''' <summary>Drives the term form the test opened: fills and saves a term, finds it again by its code and prints it.</summary>
     Private Sub ConfigurarSalvarLocalizarImprimir(ByVal tipoLivro As String)
