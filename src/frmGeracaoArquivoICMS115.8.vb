@@ -52,6 +52,11 @@ Partial Public Class frmGeracaoArquivoICMS115
                 MsgBox("Problemas ao salvar o log.", MsgBoxStyle.Exclamation, "Erro")
                 Exit Sub
             End If
+            ' Each logged file is offered for approval (frmAprovacaoArquivoICMS115).
+            Dim frmAprovacao As New frmAprovacaoArquivoICMS115
+            frmAprovacao.txtID.Text = vResult
+            frmAprovacao.txtNome.Text = vArquivo
+            frmAprovacao.Show(Me)
             Try
                 If Not (myRecordLog Is Nothing) Then
                     myRecordLog.Close()
@@ -479,7 +484,7 @@ Partial Public Class frmGeracaoArquivoICMS115
         End Try
     End Sub
 
-    Private Sub btFechar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btFechar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
 

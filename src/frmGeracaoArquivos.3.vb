@@ -230,7 +230,7 @@ Partial Public Class frmGeracaoArquivos
                             cnpj = DesFormatar(rst.Fields("cnpj").Value)
                         End If
 
-                        If Not IsDBNull(rst.Fields("cnae")) Then
+                        If Not IsDBNull(rst.Fields("cnae").Value) Then
                             cnae = DesFormatar(rst.Fields("cnae").Value)
                         End If
 

@@ -320,4 +320,14 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmGeracaoArquivoEFDReinf
         frm.Show(Me)
     End Sub
+
+    Private Sub GeraçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeraçãoToolStripMenuItem.Click
+        Dim frm As New frmGeracaoArquivos
+        frm.Show(Me)
+    End Sub
+
+    Private Sub GeraçãoICMS115ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeraçãoICMS115ToolStripMenuItem.Click
+        Dim frm As New frmGeracaoArquivoICMS115
+        frm.Show(Me)
+    End Sub
 End Class

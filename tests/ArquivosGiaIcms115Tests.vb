@@ -1,0 +1,155 @@
+' Menu Arquivos › Geração - GIA and Geração - 115 (both hidden): the GIA file and the ICMS 115 files (item, master,
+' registration, control) of a month of the test's own (05/2091), read back with their MD5, and the approval of a
+' generated 115 file; everything in a temporary directory.
+Public Class ArquivosGiaIcms115Tests
+
+    Private ReadOnly Diretorio As String = IO.Path.Combine(IO.Path.GetTempPath(), "ArquivosGiaIcms115Tests")
+
+    Private Function AbrirJanelaPrincipal() As Global.fiscal.NET.frmPrincipal
+        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() frm.Show())
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Shared Function Md5(ByVal texto As String) As String
+        Return CStr(Sql("SELECT UPPER(MD5(@p0))", texto))
+    End Function
+
+    Private Sub Limpar()
+        Sql("DELETE FROM faturamento.nf WHERE numnf = 987115")
+        Sql("DELETE FROM faturamento.consum WHERE consreg = 987115")
+        Sql("DELETE FROM faturamento.uc_faturamento WHERE zona = 987 AND conta = 115")
+        Sql("DELETE FROM consumomes WHERE num_nf = 987115")
+        Sql("DELETE FROM tabelaaux_icms115 WHERE numero = '000987115'")
+        Sql("DELETE FROM aux_convenio_itens_115 WHERE ano_mes = 209105 OR num_nf = 987115")
+        Sql("DELETE FROM config_bloco_c700 WHERE ano_mes = '209105'")
+        Sql("DELETE FROM config_bloco_c700_det WHERE ano_mes = '209105'")
+        Sql("DELETE FROM config_bloco_c700_dados_cadastrais WHERE ano_mes = '209105'")
+        Sql("DELETE FROM contador_arquivos WHERE numero IN (SELECT numero_arquivo FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209105')")
+        Sql("DELETE FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209105'")
+        Sql("DELETE FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'")
+        Sql("DELETE FROM configuracoes WHERE nome = 'empresa.convenio.115' AND descricao = 'ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM contador_telefone WHERE id_contador IN (SELECT id FROM contador WHERE nome = 'Contador ArquivosGiaIcms115Tests')")
+        Sql("DELETE FROM contador WHERE nome = 'Contador ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM fechamento_competencia WHERE mes = '05' AND ano = '2091'")
+        Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ArquivosGiaIcms115Tests'")
+        If IO.Directory.Exists(Diretorio) Then IO.Directory.Delete(Diretorio, True)
+    End Sub
+
+    ''' <summary>The company, the accountant, the setting that picks the 115 layout and one energy invoice of 05/2091 (RJ, 150,00).</summary>
+    Private Sub Arrumar()
+        Limpar()
+        Sql("INSERT INTO empresa (razao_social, cnpj, cnpj_formatado, inscricao_estadual, ramo, regime_tributario, descricao_logradouro, numero, cep, descricao_bairro, descricao_cidade, descricao_estado) " &
+            "VALUES ('Empresa ArquivosGiaIcms115Tests', '11222333000181', '11.222.333/0001-81', '123456789', 'ENERGIA ELETRICA', '1', 'AVENIDA RIO BRANCO', '100', '20040000', 'CENTRO', 'RIO DE JANEIRO', 'RJ')")
+        Dim contador = Sql("INSERT INTO contador (cpf, nome, email) VALUES ('98765432100', 'Contador ArquivosGiaIcms115Tests', 'contador@teste.com.br'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO contador_telefone (id_contador, telefone) VALUES (@p0, '2122223333')", contador)
+        Sql("INSERT INTO configuracoes (nome, valorPar, descricao) VALUES ('empresa.convenio.115', 'alneto', 'ArquivosGiaIcms115Tests')")
+        Sql("INSERT INTO faturamento.consum (consreg, nome, cpf_cnpj, uf) VALUES (987115, 'CONSUMIDOR TESTE 115', '12345678901', 'RJ')")
+        Sql("INSERT INTO faturamento.uc_faturamento (zona, livro, conta, cons_id, nome, insc, end, numero, bairro, cidade, cep, uf, fone) VALUES (987, 1, 115, 987115, 'CONSUMIDOR TESTE 115', '', 'RUA TESTE', 10, 'CENTRO', 'RIO DE JANEIRO', '20000000', 'RJ', '2133334444')")
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, uf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, dataleit, dataleitant, datast, codhash, cpf_cnpj, cfop, valortot, valorliq, flgmedfat, itensserv) " &
+            "VALUES (987115, 209105, 'RJ', 987, 1, 115, 987115, 1, 'B', '05/2091', '209105', 9100, 'M', '01B100', '220', 'N', '2091-05-10', '2091-05-08', '2091-04-08', '2091-05-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 150.00, 150.00, 0, '0302030001?150.00$;0302030002?18.00$;0302030009?27.00$;')")
+        Sql("INSERT INTO fechamento_competencia (mes, ano, fechado) VALUES ('05', '2091', 0)")
+        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, 302020001, 'VALOR CONSUMO', 150.00)")
+    End Sub
+
+    <Fact>
+    Public Sub GeraArquivosIcms115DoMesLeDeVoltaEAprova()
+        Arrumar()
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
+            frm.txtMesAno.Text = "052091"
+            frm.txtDiretorio.Text = Diretorio
+            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+
+            Dim arquivos = IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).ToList()
+            Assert.Equal(4, arquivos.Count)
+            For Each arquivo In arquivos
+                Assert.StartsWith("RJ11222333000181" & "06U  " & "9105N01", arquivo)
+                If arquivo.Contains("C.") Then
+                    ' The control record's key (kept in config_bloco_c700_controle_identificacao) is the MD5 of the record's MD5.
+                    Dim controle = IO.File.ReadAllText(IO.Path.Combine(Diretorio, arquivo)).TrimEnd(ChrW(13), ChrW(10))
+                    Assert.Equal(Md5(Md5(controle)), Sql("SELECT chave FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209105'"))
+                    Continue For
+                End If
+                ' Every other record ends in the MD5 of the text before it (upper-case hex).
+                For Each linha In IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivo), Text.Encoding.GetEncoding("ISO-8859-1"))
+                    Assert.True(Md5(linha.Substring(0, linha.Length - 32)) = linha.Substring(linha.Length - 32), arquivo & ": " & linha)
+                Next
+            Next
+            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1"))
+            Assert.Contains(item, Function(l) l.StartsWith("12345678901".PadLeft(14, "0"c)) AndAlso l.Contains("987115".PadLeft(9, "0"c)))
+
+            ' One log row per file, each offered for approval; approving the first marks it.
+            Assert.Equal(4L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
+            Dim aprovacao = frm.OwnedForms.OfType(Of Global.fiscal.NET.frmAprovacaoArquivoICMS115)().First()
+            Dim id = CInt(aprovacao.txtID.Text)
+            Assert.Equal(CStr(Sql("SELECT arquivo FROM arquivo_geracao_icms115 WHERE id = @p0", id)), aprovacao.txtNome.Text)
+            mensagens = ResponderMensagens(Sub() aprovacao.btSalvar.PerformClick())
+            Assert.Contains("Ok: Arquivo aprovado com sucesso.", mensagens)
+            Assert.Equal("S", Sql("SELECT aprovado FROM arquivo_geracao_icms115 WHERE id = @p0", id))
+            frm.btFechar.PerformClick()
+            Assert.Empty(principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)())
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Gerar115SemDiretorioAvisaENaoGera()
+        Arrumar()
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
+            frm.txtMesAno.Text = "052091"
+            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Equal({"Erro Geração: Obrigatório informar um diretório, não é possível prosseguir." & vbNewLine}, mensagens)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
+            frm.Close()
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GeraArquivoGiaDoMes()
+        Arrumar()
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
+            frm.Diretorio = Diretorio
+            frm.txtMesAno.Text = "052091"
+            frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Dim nome = frm.NomeArquivo
+            Assert.Contains("Ok: O arquivo GIA, com o nome " & nome & " foi salvo com sucesso.", mensagens)
+            Dim linhas = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, nome))
+            Assert.Matches("^0101\d{14}00000210" & "0001$", linhas(0))
+            Assert.StartsWith("05" & "123456789".PadLeft(12, "0"c) & "11222333000181", linhas(1))
+            Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(nome, ".bak"))))
+            frm.btFechar.PerformClick()
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GiaSemCprAvisaENaoGera()
+        Dim principal = AbrirJanelaPrincipal()
+        ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
+        Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
+        frm.Diretorio = Diretorio
+        frm.txtMesAno.Text = "052091"
+        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        Assert.Equal({"Informação requerida: CPR é obrigatório para geração."}, mensagens)
+        frm.Close()
+    End Sub
+
+End Class
