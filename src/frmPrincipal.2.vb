@@ -320,4 +320,14 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmGeracaoArquivoEFDReinf
         frm.Show(Me)
     End Sub
+
+    Private Sub NotaDeEntradaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaDeEntradaToolStripMenuItem.Click
+        Dim frm As New FrmConsultaIPINotasEntradas
+        frm.Show(Me)
+    End Sub
+
+    Private Sub MenuImportacaoNotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuImportacaoNotaToolStripMenuItem.Click
+        Dim frm As New FrmImportacaoNota
+        frm.Show(Me)
+    End Sub
 End Class

@@ -31,7 +31,7 @@ Module modConsultaIPI
         wait.Close()
     End Sub
 
-    ''' <summary>Replaces the grid's rows with the rows of sql (one cell per grid column, in order) and counts them in lblTotal.</summary>
+    ''' <summary>Replaces the grid's rows with the rows of sql (one cell per grid column, in order) and counts them in lblTotal, when given.</summary>
     Friend Sub PreencherGrade(ByVal grid As DataGridView, ByVal lblTotal As Label, ByVal sql As String, ByVal parametros As Object())
         Dim rs As New Recordset
         grid.Rows.Clear()
@@ -47,7 +47,7 @@ Module modConsultaIPI
             rs.Close()
         End If
         grid.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        lblTotal.Text = grid.Rows.Count
+        If lblTotal IsNot Nothing Then lblTotal.Text = grid.Rows.Count
     End Sub
 
     ''' <summary>

@@ -13,10 +13,14 @@ Public Class ConsultasTests
         Return frm
     End Function
 
-    ''' <summary>Shows frm owned by the main window, types the month and clicks Buscar.</summary>
-    Private Sub Buscar(ByVal main As frmPrincipal, ByVal frm As Form, ByVal mesAno As String)
-        frm.Show(main)
-        Assert.Contains(frm, main.OwnedForms)
+    ''' <summary>Clicks the menu item and returns the form it opened, owned by the main window.</summary>
+    Private Function Abrir(Of T As Form)(ByVal main As frmPrincipal, ByVal item As ToolStripMenuItem) As T
+        ResponderMensagens(Sub() item.PerformClick())
+        Return main.OwnedForms.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>Types the month and clicks Buscar.</summary>
+    Private Sub Buscar(ByVal frm As Form, ByVal mesAno As String)
         Dim txt = DirectCast(frm.Controls("txtMesAno"), MaskedTextBox)
         txt.Text = mesAno
         DirectCast(DirectCast(frm.Controls("tsMenuPrincipal"), ToolStrip).Items("btImportar"), ToolStripButton).PerformClick()
@@ -44,9 +48,8 @@ Public Class ConsultasTests
         InserirEntradas()
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's BlocoC100NotasEntradasToolStripMenuItem handler does (that file is out of the build).
-            Dim frm As New FrmConsultaIPINotasEntradas
-            Buscar(main, frm, "032031")
+            Dim frm = Abrir(Of FrmConsultaIPINotasEntradas)(main, main.BlocoC100NotasEntradasToolStripMenuItem)
+            Buscar(frm, "032031")
             Assert.Equal({"987001", "987004"}, Coluna(frm.dgvBlocoC100, 2))
             Assert.Equal("2", frm.lblTotal.Text)
             Assert.Equal("1.234,50", frm.dgvBlocoC100.Rows(0).Cells(1).Value)
@@ -70,9 +73,8 @@ Public Class ConsultasTests
         InserirEntradas()
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's BlocoC500CompraDeEnergiaToolStripMenuItem handler does.
-            Dim frm As New FrmConsultaIPICompraEnergia
-            Buscar(main, frm, "032031")
+            Dim frm = Abrir(Of FrmConsultaIPICompraEnergia)(main, main.BlocoC500CompraDeEnergiaToolStripMenuItem)
+            Buscar(frm, "032031")
             Assert.Equal({"987002"}, Coluna(frm.dgvBlocoC500, 2))
             Assert.Equal("1251", CStr(frm.dgvBlocoC500.Rows(0).Cells(8).Value))
             frm.Close()
@@ -87,9 +89,8 @@ Public Class ConsultasTests
         Sql("INSERT INTO nota (numero, serie, data_emissao, total_nota, destrazaosocial) VALUES (987101, '1', '2031-03-31', 10, 'Cliente Teste Consulta'), (987102, '1', '2031-04-01', 20, 'Cliente Teste Consulta')")
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's BlocoC100NotasSaídasToolStripMenuItem handler does.
-            Dim frm As New FrmConsultaIPINotasSaidas
-            Buscar(main, frm, "032031")
+            Dim frm = Abrir(Of FrmConsultaIPINotasSaidas)(main, main.BlocoC100NotasSaídasToolStripMenuItem)
+            Buscar(frm, "032031")
             Assert.Equal({"987101"}, Coluna(frm.dgvBlocoC100, 2))
             Assert.Equal("Cliente Teste Consulta", frm.dgvBlocoC100.Rows(0).Cells(6).Value)
             frm.Close()
@@ -105,9 +106,8 @@ Public Class ConsultasTests
         Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, ibge, valortot, flgst) VALUES (987201, 203103, 9870001, 100.10, 'N'), (987202, 203103, 9870001, 50, 'N'), (987203, 203103, 9870001, 70, 'C'), (987204, 203104, 9870001, 30, 'N')")
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's Bloco1400ValoresTotaisToolStripMenuItem handler does.
-            Dim frm As New FrmHistoricoBloco1400
-            Buscar(main, frm, "032031")
+            Dim frm = Abrir(Of FrmHistoricoBloco1400)(main, main.Bloco1400ValoresTotaisToolStripMenuItem)
+            Buscar(frm, "032031")
             Dim linha = frm.dgvBloco1400.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "9870001")
             Assert.Equal("Cidade Teste Consulta", linha.Cells(1).Value)
             Assert.Equal("2", CStr(linha.Cells(2).Value))
@@ -128,9 +128,8 @@ Public Class ConsultasTests
         Sql("INSERT INTO faturamento.temp_fatura_nf3e_a (numnf, livro, zona, conta, enviadonf3e) VALUES (987303, 1, 1, 3, 1)")
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's NF3eNãoGeradasToolStripMenuItem handler does.
-            Dim frm As New FrmFaturasNaoEnviadas
-            Buscar(main, frm, "032031")
+            Dim frm = Abrir(Of FrmFaturasNaoEnviadas)(main, main.NF3eNãoGeradasToolStripMenuItem)
+            Buscar(frm, "032031")
             Assert.Equal({"987302", "987304"}, Coluna(frm.dgvFaturas, 0).Where(Function(n) n.StartsWith("9873")))
             frm.Close()
             main.Close()
@@ -146,8 +145,7 @@ Public Class ConsultasTests
         Sql("DELETE FROM fechamento_competencia WHERE ano = 2031")
         Try
             Dim main = AbrirJanelaPrincipal()
-            main.FechamentoToolStripMenuItem.PerformClick()
-            Dim frm = main.OwnedForms.OfType(Of FrmFechamentoCompetencia).Single()
+            Dim frm = Abrir(Of FrmFechamentoCompetencia)(main, main.FechamentoToolStripMenuItem)
             frm.txtMesAno.Text = "032031"
             frm.btFecharMes.PerformClick()
             Assert.Equal(1, CInt(Sql("SELECT fechado FROM fechamento_competencia WHERE ano = 2031 AND mes = 3")))
@@ -156,8 +154,7 @@ Public Class ConsultasTests
             Assert.Equal("2031", CStr(frm.dgvFechamento.Rows(0).Cells(0).Value))
 
             ' A form that checks the month now refuses a change in it.
-            Dim r4080 As New FrmcadastroR4080
-            r4080.Show(main)
+            Dim r4080 = Abrir(Of FrmcadastroR4080)(main, main.menuR4080RetencaoNoRecebimentoToolStripMenuItem)
             r4080.txtCodigoPrincipal.Text = "1"
             r4080.txtMesAno.Text = "032031"
             Dim mensagens = ResponderMensagens(Sub() r4080.btExcluir.PerformClick())
@@ -177,8 +174,7 @@ Public Class ConsultasTests
     <Fact>
     Public Sub FechamentoSemCompetenciaAvisaENaoGrava()
         Dim main = AbrirJanelaPrincipal()
-        main.FechamentoToolStripMenuItem.PerformClick()
-        Dim frm = main.OwnedForms.OfType(Of FrmFechamentoCompetencia).Single()
+        Dim frm = Abrir(Of FrmFechamentoCompetencia)(main, main.FechamentoToolStripMenuItem)
         frm.txtMesAno.Text = "132031"
         Dim mensagens = ResponderMensagens(Sub() frm.btFecharMes.PerformClick())
         Assert.Contains(mensagens, Function(m) m.Contains("Informe a competência"))
@@ -190,9 +186,7 @@ Public Class ConsultasTests
     <Fact>
     Public Sub ConsultaComMesInvalidoNaoConsultaEDeixaOFormularioAtivo()
         Dim main = AbrirJanelaPrincipal()
-        ' As frmPrincipal's BlocoC500CompraDeEnergiaToolStripMenuItem handler does.
-        Dim frm As New FrmConsultaIPICompraEnergia
-        frm.Show(main)
+        Dim frm = Abrir(Of FrmConsultaIPICompraEnergia)(main, main.BlocoC500CompraDeEnergiaToolStripMenuItem)
         frm.txtMesAno.Text = "132031"
         Assert.Throws(Of ArgumentOutOfRangeException)(Sub() ParametrosCompetencia(frm.txtMesAno))
         Assert.True(frm.Enabled)
@@ -208,14 +202,12 @@ Public Class ConsultasTests
         Sql("INSERT INTO almox.entrada_servicos (numero_nf, cfop, data_lancamento, valor_nf, nome_fornecedor) VALUES ('987402', 1305, '2031-03-20', 45.9, 'Telefonia Teste'), ('987403', 1305, '2031-04-01', 1, 'Telefonia Teste')")
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's BlocoD100TransportesToolStripMenuItem handler does.
-            Dim transp As New FrmConsultaIPITransportes
-            Buscar(main, transp, "032031")
+            Dim transp = Abrir(Of FrmConsultaIPITransportes)(main, main.BlocoD100TransportesToolStripMenuItem)
+            Buscar(transp, "032031")
             Assert.Contains("987401", Coluna(transp.dgvBlocoD100, 2))
             transp.Close()
-            ' As frmPrincipal's BlocoD500FaturaDeTelefoneToolStripMenuItem handler does.
-            Dim fone As New FrmConsultaIPIFaturaTelefone
-            Buscar(main, fone, "032031")
+            Dim fone = Abrir(Of FrmConsultaIPIFaturaTelefone)(main, main.BlocoD500FaturaDeTelefoneToolStripMenuItem)
+            Buscar(fone, "032031")
             Assert.Equal({"987402"}, Coluna(fone.dgvBlocoD500, 2).Where(Function(n) n.StartsWith("9874")))
             fone.Close()
             main.Close()
@@ -223,6 +215,158 @@ Public Class ConsultasTests
             Sql("DELETE t FROM almox.entrada_det_transp t JOIN almox.entrada e ON e.id = t.id_entrada WHERE e.numero_nf = 987401")
             Sql("DELETE FROM almox.entrada WHERE numero_nf = 987401")
             Sql("DELETE FROM almox.entrada_servicos WHERE numero_nf IN ('987402', '987403')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NotasDeEntradaComprasAbreAConsultaDasEntradas()
+        InserirEntradas()
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmConsultaIPINotasEntradas)(main, main.NotaDeEntradaToolStripMenuItem)
+            Buscar(frm, "032031")
+            Assert.Equal({"987001", "987004"}, Coluna(frm.dgvBlocoC100, 2))
+            frm.Close()
+            main.Close()
+        Finally
+            ApagarEntradas()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FaturasListaAsFaturasDoMesComChaveNF3e()
+        Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ConsultasTests'")
+        Sql("DELETE FROM faturamento.nf WHERE numnf BETWEEN 987501 AND 987502")
+        Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf BETWEEN 987501 AND 987502")
+        Sql("INSERT INTO empresa (razao_social, descricao_estado) VALUES ('Empresa ConsultasTests', 'sc')")
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, grupo, uf, ibge, dataem, livro, zona, conta, valortot, flgst, codclas, itensserv) VALUES " &
+            "(987501, 203103, '203103', 'B', 'SC', 4205407, '2031-03-05', 1, 1, 9, 117, 'N', 9101, '0302030002?17,00;0302030001?100,00;0302030009?17,00;'), " &
+            "(987502, 203103, '203103', 'B', 'SC', 4205407, '2031-03-05', 1, 1, 8, 50, 'N', 9101, '0302030001?50,00;')")
+        Sql("INSERT INTO faturamento.temp_fatura_nf3e_b (numnf, livro, zona, conta, enviadonf3e, jsondadossefaz) VALUES (987501, 1, 1, 9, 1, '{""chNF3e"":""42310300000000000000660010009875011000000019""}')")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmConsultaIPIFaturas)(main, main.BlocoC500FaturasToolStripMenuItem)
+            Buscar(frm, "032031")
+            Dim linha = frm.dgvBlocoC500.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value).StartsWith("9875"))
+            Assert.Equal("987501", linha.Cells(0).Value)
+            Assert.Equal("117,00", linha.Cells(1).Value)
+            Assert.Equal("10 - Residencial Normal", linha.Cells(10).Value)
+            Assert.Equal("100,00", linha.Cells(12).Value)
+            Assert.Equal("17,00", linha.Cells(13).Value)
+            Assert.Equal("42310300000000000000660010009875011000000019", linha.Cells(31).Value)
+            frm.Close()
+            main.Close()
+        Finally
+            Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ConsultasTests'")
+            Sql("DELETE FROM faturamento.nf WHERE numnf BETWEEN 987501 AND 987502")
+            Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf BETWEEN 987501 AND 987502")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BlocoEMostraOPeriodoEOsImpostosLancadosDoMes()
+        Sql("DELETE FROM imposto_lancado WHERE anomes = 203103")
+        Sql("INSERT INTO imposto_lancado (anomes, data_vencto, id_receita, mes_ano_formatado, observacao, tipo_imposto, valor) VALUES " &
+            "(203103, '2031-04-10', 31, '032031', 'ICMS ConsultasTests', '2', 100.5), (203103, '2031-04-09', 7, '032031', 'ICMS ConsultasTests', '1', 20)")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmInformacaoBlocoE)(main, main.BlocoEApuraçãoImpostoToolStripMenuItem)
+            Buscar(frm, "032031")
+            Assert.Equal("01/03/2031", frm.dgvBlocoE100.Rows(0).Cells(1).Value)
+            Assert.Equal("31/03/2031", frm.dgvBlocoE100.Rows(0).Cells(2).Value)
+            Assert.Equal("120,50", frm.dgvBlocoE110.Rows(0).Cells(0).Value)
+            Assert.Equal({"003", "006"}, Coluna(frm.dgvBlocoE116, 0))
+            Assert.Equal("100,50", frm.dgvBlocoE116.Rows(1).Cells(1).Value)
+            Assert.Equal("0031", frm.dgvBlocoE116.Rows(1).Cells(3).Value)
+            frm.Close()
+            main.Close()
+        Finally
+            Sql("DELETE FROM imposto_lancado WHERE anomes = 203103")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditoDeImpostoGravaListaEExclui()
+        Sql("DELETE FROM impostos WHERE descricao = 'Imposto ConsultasTests'")
+        Dim idImposto = CInt(Sql("INSERT INTO impostos (descricao) VALUES ('Imposto ConsultasTests'); SELECT LAST_INSERT_ID()"))
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmCreditoImposto)(main, main.CréditoDeImpostoToolStripMenuItem)
+            Sql("DELETE FROM credito_imposto WHERE tipo_credito = 'Imposto ConsultasTests'")
+            frm.txtMesAno.Text = "032031"
+            frm.txtIdImposto.Text = CStr(idImposto)
+            frm.localizarImposto(idImposto)
+            frm.txtValor.Text = "12,34"
+            Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Registro salvo com sucesso"))
+            Assert.Equal(12.34, CDbl(Sql("SELECT valor FROM credito_imposto WHERE tipo_credito = 'Imposto ConsultasTests' AND ano_mes = 203103")))
+            Dim linha = frm.dgvBloco1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "Imposto ConsultasTests")
+            Assert.Equal("03/2031", linha.Cells(1).Value)
+            Assert.Equal("", frm.txtIdImposto.Text)
+
+            frm.dgvBloco1.CurrentCell = linha.Cells(1)
+            ResponderMensagens(Sub() frm.btExcluir.PerformClick())
+            Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM credito_imposto WHERE tipo_credito = 'Imposto ConsultasTests'")))
+            frm.Close()
+            main.Close()
+        Finally
+            Sql("DELETE FROM impostos WHERE descricao = 'Imposto ConsultasTests'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CreditoDeImpostoSemImpostoAvisaENaoGrava()
+        Dim main = AbrirJanelaPrincipal()
+        Dim frm = Abrir(Of FrmCreditoImposto)(main, main.CréditoDeImpostoToolStripMenuItem)
+        frm.txtMesAno.Text = "032031"
+        frm.txtValor.Text = "5,00"
+        Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+        Assert.Contains(mensagens, Function(m) m.Contains("Descrição do imposto é obrigátorio"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM credito_imposto WHERE ano_mes = 203103")))
+        frm.Close()
+        main.Close()
+    End Sub
+
+    Private Sub ApagarImportacao()
+        Sql("DELETE d FROM almox.entrada_det d JOIN almox.entrada e ON e.id = d.id_entrada WHERE e.numero_nf = 987601")
+        Sql("DELETE FROM almox.entrada WHERE numero_nf = 987601")
+        Sql("DELETE FROM almox.entrada_servicos WHERE numero_nf = '987602'")
+        Sql("DELETE FROM faturamento.nf WHERE numnf = 987603")
+        For Each tabela In {"resumo_isentas", "resumo_diferido", "resumo_aliquota", "resumo_cfop", "resumo_icms_st", "aux_resumo_aliquota"}
+            Sql("DELETE FROM " & tabela & " WHERE ano_mes = 203103")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ImportacaoListaAsNotasDoMesESalvaOFaturamento()
+        ApagarImportacao()
+        Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, valor_nf, nome_fornecedor) VALUES (987601, 1102, 'Compras', '2031-03-10', '2031-03-05', 200, 'Fornecedor Importacao')")
+        Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, descricao, quantidade, aliquota_icms, icms, valor_total) SELECT id, 5, 'Material Importacao', 2, 17, 34, 200 FROM almox.entrada WHERE numero_nf = 987601")
+        Sql("INSERT INTO almox.entrada_servicos (numero_nf, cfop, data_lancamento, valor_nf, nome_fornecedor) VALUES ('987602', 1305, '2031-03-20', 45.9, 'Servico Importacao')")
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, grupo, uf, ibge, dataem, livro, zona, conta, valortot, flgst, codclas, cfop, itensserv) VALUES " &
+            "(987603, 203103, '203103', 'B', 'SC', 4205407, '2031-03-05', 1, 1, 7, 117, 'N', 9101, '5258', '0302030002?17,00;0302030001?100,00;0302030009?17,00;')")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmImportacaoNota)(main, main.MenuImportacaoNotaToolStripMenuItem)
+            frm.txtMesAno.Text = "032031"
+            frm.btImportar.PerformClick()
+            Dim compra = frm.dgvNotaAlmox.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(3).Value) = "987601")
+            Assert.Equal("34,00", compra.Cells(12).Value)
+            Assert.Contains("987602", Coluna(frm.dgvNotaServico, 3))
+            Dim fatura = frm.lvBlocos.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(11).Text = "987603")
+            Assert.Equal("17,00", fatura.SubItems(7).Text)
+
+            frm.dgvNotaAlmox.CurrentCell = compra.Cells(3)
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvNotaAlmox, {EventArgs.Empty})
+            Assert.Equal("Material Importacao", frm.lvDetalhe.Items(0).SubItems(2).Text)
+
+            Dim mensagens = ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("salva com sucesso"))
+            Assert.True(CLng(Sql("SELECT COUNT(*) FROM resumo_cfop WHERE ano_mes = 203103")) > 0)
+            frm.Close()
+            main.Close()
+        Finally
+            ApagarImportacao()
         End Try
     End Sub
 End Class
