@@ -300,6 +300,7 @@ Public Class FrmCadastroR2010
 
             End Try
 
+            txtCodigoPrincipal.Text = iId
             MsgBox("Registro salvo com sucesso.", vbInformation + vbOKOnly, "Sucesso ao salvar")
 
         End If

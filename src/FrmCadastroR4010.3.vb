@@ -334,85 +334,8 @@ Partial Public Class FrmCadastroR4010
                 End If
             Next
 
-            ' MONTA REGISTRO PARA VERIFICAR SE JA EXISTE E EVENTOS NAO FOI TRANSMITIDO
-            Dim x As Integer = 0
-            Dim ContIDEvento As Integer = 0
-            Dim ContIDEmpresa As Integer = 0
-            Dim iStatus As String = "PendenteEnvio"
-            Dim strSQL As String = String.Empty
-            Dim rstGeral As New ADODB.Recordset
-
-            strSQL = "SELECT MAX(IFNULL(`id`,0)) id FROM `empresa` "
-            Consultar(strSQL, rstGeral, True, True)
-            If rstGeral.RecordCount > 0 Then
-                Try
-                    ContIDEmpresa = rstGeral("id").Value
-                Catch ex As Exception
-                    ContIDEmpresa = 0
-                End Try
-            End If
-            If rstGeral IsNot Nothing Then
-                rstGeral.Close()
-            End If
-
-            strSQL = "SELECT MAX(IFNULL(`id`,0)) id FROM `eventos_reinf` "
-            Consultar(strSQL, rstGeral, True, True)
-            If rstGeral.RecordCount > 0 Then
-                Try
-                    ContIDEvento = rstGeral("id").Value
-                Catch ex As Exception
-                    ContIDEvento = 0
-                End Try
-            End If
-            If rstGeral IsNot Nothing Then
-                rstGeral.Close()
-            End If
-
-            strSQL = "SELECT * FROM `eventos_reinf` "
-            strSQL &= "WHERE substring(evento,1,6) = 'R-4010' "
-            strSQL &= "AND identificador = '" & id & "' "
-            strSQL &= "AND info_complementar = '" & ano_mes & "' "
-            strSQL &= "AND status = '" & iStatus & "' "
-
-            Consultar(strSQL, rstGeral, True, True)
-            If rstGeral.RecordCount > 0 Then
-                Try
-                    x = rstGeral("id").Value
-                Catch ex As Exception
-                    x = 0
-                End Try
-            End If
-            If rstGeral IsNot Nothing Then
-                rstGeral.Close()
-            End If
-
-            ' ATUALIZA CASO EXITE SENAO GRAVA
-            Try
-
-                ContIDEvento += 1
-
-                If x > 0 Then
-                    sql = "UPDATE `eventos_reinf` SET "
-                    sql &= "status = '" & iStatus & "' "
-                    sql &= "WHERE id = '" & x & "' "
-                Else
-                    sql = "INSERT INTO `eventos_reinf` ("
-                    sql &= "`id`, `evento`, `status`, `data`, `id_empresa`, `identificador`, `pkey`, `info_complementar`) VALUES ("
-                    sql &= ContIDEvento & ", "
-                    sql &= "'R-4010 - Pagamentos/créditos a Beneficiário Pessoa Física. - " & Replace(txtNome.Text.Trim.ToUpper(), "'", "''") & "', "
-                    sql &= "'" & iStatus & "', "
-                    sql &= "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
-                    sql &= ContIDEmpresa & ", "
-                    sql &= "'" & id & "', "
-                    sql &= "'" & GetGUID() & "', "
-                    sql &= "'" & ano_mes & "') "
-                End If
-
-                Executar(sql, True, True, 0)
-
-            Catch ex As Exception
-
-            End Try
+            ' GRAVA O EVENTO PENDENTE CASO NAO EXISTA
+            RegistrarEventoReinf("R-4010 - Pagamentos/créditos a Beneficiário Pessoa Física. - " & txtNome.Text.Trim.ToUpper(), id, ano_mes)
 
             txtCodigoPrincipal.Text = id
 

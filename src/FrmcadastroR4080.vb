@@ -365,6 +365,7 @@ Public Class FrmcadastroR4080
                     End If
                 Catch ex As Exception
                 End Try
+                Me.txtCodigoPrincipal.Text = idInsert
             End If
             MsgBox("Registro salvo com sucesso.", MsgBoxStyle.Information, "Sucesso ao salvar")
             Return

@@ -320,4 +320,9 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmGeracaoArquivoEFDReinf
         frm.Show(Me)
     End Sub
+
+    Private Sub R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem.Click
+        Dim frm As New FrmCadastroR4020
+        frm.Show(Me)
+    End Sub
 End Class

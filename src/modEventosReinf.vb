@@ -18,4 +18,47 @@ Module modEventosReinf
         classMySQL.Executar(sql, True, True, 0, {descricao, identificador, Guid.NewGuid().ToString(), infoComplementar})
     End Sub
 
+    ''' <summary>
+    ''' Returns 2 when the month is closed, 1 when it is open and 3 after an exception. If Consultar
+    ''' returns False, no Return runs and the Integer result is 0.
+    ''' </summary>
+    Public Function VerificarFechCompetencia(ByVal strCompetencia As String) As Integer
+        Try
+            Dim rs As New ADODB.Recordset
+            Dim strCampoVerifReg As String
+
+            ' Taking the right 4 and left 2 characters works for both "03/2024" and "032024".
+            Dim strAno As String = Strings.Right(strCompetencia, 4)
+            Dim strMes As String = Strings.Left(strCompetencia, 2)
+
+            '''''''''''''''''''''''''''''''''''''''''''''''''''''
+            '''''''''''' Verificando Fechamento ''''''''''''''''''
+            strCampoVerifReg = "SELECT * "
+            strCampoVerifReg += "FROM `fechamento_competencia` "
+            strCampoVerifReg += "WHERE `fechado` = '1' "
+            ' The backslash is doubled because MySQL reads it as an escape character inside quoted
+            ' strings, and quotes are doubled so the value cannot end the literal.
+            strCampoVerifReg += "AND `ano` = '" & Replace(Replace(strAno, "\", "\\"), "'", "''") & "' "
+            strCampoVerifReg += "AND `mes` = '" & Replace(Replace(strMes, "\", "\\"), "'", "''") & "' "
+            ' A month counts as closed only when `fechado` is '1' and `fechamento` holds a value.
+            ' IFNULL makes a NULL read as empty.
+            strCampoVerifReg += "AND IFNULL(`fechamento`,'') <> '' "
+            '''''''''''''''''''''''''''''''''''''''''''''''''''''''''
+
+            If classMySQL.Consultar(strCampoVerifReg, rs, True, True) Then
+                If rs.RecordCount > 0 Then
+                    Return 2 ' Documento está fechado nessa competência
+                Else
+                    Return 1 ' Documento não está fechado nessa competência
+                End If
+            Else
+
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return 3 ' Deu erro
+        End Try
+    End Function
+
 End Module

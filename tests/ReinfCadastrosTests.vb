@@ -155,4 +155,169 @@ Public Class ReinfCadastrosTests
             principal.Close()
         End Try
     End Sub
+    ' The generation sends the month's pending R-4010/R-4020/R-4080 events that are not yet linked to a file, by info_complementar.
+    Private Const EventoPendenteDoMes As String = "SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)=@p0 AND IFNULL(status,'')<>'Enviado' " &
+        "AND IFNULL(pkey,'')<>'' AND id_evento_reinf IS NULL AND identificador=@p1 AND info_complementar=@p2"
+
+    <Fact>
+    Public Sub R4020SalvaDeixaEventoPendenteLocalizaAlteraEExclui()
+        Dim apagar = Sub()
+                         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-4020%REINFTESTE PJ%'")
+                         Sql("DELETE FROM pagamento_beneficiario_juridico WHERE nmbenef LIKE 'REINFTESTE PJ%'")
+                     End Sub
+        apagar()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR4020)(principal, principal.R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem)
+            Assert.Equal("0,00", frm.txtVlrBruto.Text)
+            frm.txtMesAno.Text = "032024"
+            frm.txtCnpj.Text = "11222333000181"
+            frm.txtNatRend.Text = "15001"
+            frm.txtDataFG.Value = New Date(2024, 3, 10)
+            frm.txtVlrBruto.Text = "1.500,00"
+            Assert.Contains("O campo nome é obrigatório.", Clicar(frm.btSalvar))
+            frm.txtNome.Text = "REINFTESTE PJ LTDA"
+            frm.txtCnpj.Text = "11222333000180"
+            Assert.Contains("Número CNPJ inválido!", Clicar(frm.btSalvar))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_juridico WHERE nmbenef LIKE 'REINFTESTE PJ%'"))
+            frm.txtCnpj.Text = "11222333000181"
+            frm.txtVlrBase.Text = "1.500,00"
+            frm.txtVlrImposto.Text = "22,50"
+            frm.cboTipoProcessoRet.SelectedIndex = 1
+            frm.txtNrProcRet.Text = "REINFTESTE-4020"
+            Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
+            Dim id = frm.txtCodigoPrincipal.Text
+            Assert.Equal("202403|11222333000181|15001|2024-03-10|1500.00|22.50|2|REINFTESTE-4020",
+                         Sql("SELECT CONCAT_WS('|',ano_mes,cnpjbenef,natrend,dtfg,vlrbruto,vlrimposto,tpprocret,nrprocret) FROM pagamento_beneficiario_juridico WHERE id=@p0", id))
+            Assert.Equal(1L, Sql(EventoPendenteDoMes, "R-4020", id, "202403"))
+            Clicar(frm.btNovo)
+            frm.Localizar(CDbl(id))
+            Assert.Equal("1.500,00", frm.txtVlrBruto.Text)
+            Assert.Equal("2 - Judicial", frm.cboTipoProcessoRet.Text)
+            frm.txtNome.Text = "REINFTESTE PJ ALTERADA"
+            Clicar(frm.btSalvar)
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_juridico WHERE nmbenef='REINFTESTE PJ ALTERADA' AND id=@p0", id))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-4020' AND identificador=@p0", id))
+            Clicar(frm.btExcluir)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_juridico WHERE id=@p0", id))
+        Finally
+            principal.Close()
+            apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R4020RecusaCompetenciaFechada()
+        Dim apagar = Sub()
+                         Sql("DELETE FROM fechamento_competencia WHERE ano=2091 AND mes=7")
+                         Sql("DELETE FROM pagamento_beneficiario_juridico WHERE nmbenef='REINFTESTE PJ FECHADA'")
+                     End Sub
+        apagar()
+        Sql("INSERT INTO fechamento_competencia (ano, mes, fechado, fechamento) VALUES (2091, 7, 1, 'REINFTESTE')")
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR4020)(principal, principal.R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem)
+            frm.txtMesAno.Text = "072091"
+            frm.txtCnpj.Text = "11222333000181"
+            frm.txtNome.Text = "REINFTESTE PJ FECHADA"
+            frm.txtNatRend.Text = "15001"
+            frm.txtVlrBruto.Text = "10,00"
+            Assert.Contains("Fechamento da competência já concluída", Clicar(frm.btSalvar))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_juridico WHERE nmbenef='REINFTESTE PJ FECHADA'"))
+        Finally
+            principal.Close()
+            apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R2010SalvaLocalizaAlteraDuplicaEExclui()
+        Dim apagar = Sub()
+                         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-2010%REINFTESTE PRESTADOR'")
+                         Sql("DELETE FROM cadastro_reinf_r_2010 WHERE nome='REINFTESTE PRESTADOR'")
+                         Sql("DELETE FROM almox.fornecedor WHERE nome='REINFTESTE PRESTADOR'")
+                     End Sub
+        apagar()
+        Sql("INSERT INTO almox.fornecedor (nome, cnpj, fornecedor) VALUES ('REINFTESTE PRESTADOR', '11222333000181', 1)")
+        Dim fornecedor = Sql("SELECT id FROM almox.fornecedor WHERE nome='REINFTESTE PRESTADOR'")
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroR2010)(principal, principal.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem)
+            frm.cboConstrucao.SelectedIndex = 0
+            frm.cboCprb.SelectedIndex = 0
+            frm.txtMesAno.Text = "032024"
+            frm.LocalizarFornecedor(CDbl(fornecedor))
+            frm.txtNumero.Text = "7701"
+            frm.txtSerie.Text = "1"
+            frm.txtValorNota.Text = "1.000,00"
+            frm.txtValorBase.Text = "1.000,00"
+            frm.txtValorRetencaoNotaFiscal.Text = "110,00"
+            Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
+            Dim id = frm.txtCodigoPrincipal.Text
+            Assert.Equal("202403|7701|1000.00|110.00", Sql("SELECT CONCAT_WS('|',ano_mes,numero_nf,valor_nf,valor_retencao_nota_fiscal) FROM cadastro_reinf_r_2010 WHERE id=@p0", id))
+            ' The generation sends the R-2010 events registered in the month it is given.
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-2010' AND status='PendenteEnvio' AND pkey<>'' AND identificador=@p0 AND info_complementar='202403' AND replace(substring(data,1,7),'-','')=DATE_FORMAT(NOW(),'%Y%m')", id))
+            ' Saving again changes the same record.
+            frm.txtObservacao.Text = "REINFTESTE"
+            Clicar(frm.btSalvar)
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM cadastro_reinf_r_2010 WHERE nome='REINFTESTE PRESTADOR'"))
+            Clicar(frm.btNovo)
+            frm.Localizar(CDbl(id))
+            Assert.Equal("1.000,00", frm.txtValorNota.Text)
+            Assert.Equal("REINFTESTE", frm.txtObservacao.Text)
+            ' Duplicate: the search's callback loads the record; the same note is refused, another is saved apart.
+            frm.btDuplicar.PerformClick()
+            frm.Localizar(CDbl(id))
+            Assert.Contains("Documento já existe", Clicar(frm.btSalvar))
+            frm.txtNumero.Text = "7702"
+            Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
+            Assert.Equal(2L, Sql("SELECT COUNT(*) FROM cadastro_reinf_r_2010 WHERE nome='REINFTESTE PRESTADOR'"))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM cadastro_reinf_r_2010 WHERE id=@p0 AND numero_nf=7701", id))
+            frm.Localizar(CDbl(id))
+            Clicar(frm.btExcluir)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM cadastro_reinf_r_2010 WHERE id=@p0", id))
+        Finally
+            For Each aberto In principal.OwnedForms : aberto.Close() : Next
+            principal.Close()
+            apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R4080SalvaDeixaEventoPendenteLocalizaAlteraEExclui()
+        Dim apagar = Sub()
+                         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-4080%REINFTESTE-4080'")
+                         Sql("DELETE FROM retencao_recebimento WHERE nrprocret='REINFTESTE-4080'")
+                         Sql("DELETE FROM natureza_rendimento_4080 WHERE codigo=99801")
+                     End Sub
+        apagar()
+        Sql("INSERT INTO natureza_rendimento_4080 (codigo, descricao, periodo, cod_receita) VALUES (99801, 'REINFTESTE', 'MENSAL', '0000')")
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmcadastroR4080)(principal, principal.menuR4080RetencaoNoRecebimentoToolStripMenuItem)
+            frm.txtMesAno.Text = "032024"
+            frm.txtCNPJ.Text = "11222333000181"
+            frm.LocalizarNaturezaRendimento(99801)
+            frm.txtValorBruto.Text = "2.000,00"
+            frm.txtValorBase.Text = "2.000,00"
+            frm.txtValorImposto.Text = "30,00"
+            frm.txtNumeroProcesso.Text = "REINFTESTE-4080"
+            Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
+            Dim id = frm.txtCodigoPrincipal.Text
+            Assert.Equal("202403|11222333000181|99801|2000.00|30.00", Sql("SELECT CONCAT_WS('|',ano_mes,cnpjfont,natrend,vlrbruto,vlrir) FROM retencao_recebimento WHERE id=@p0", id))
+            Assert.Equal(1L, Sql(EventoPendenteDoMes, "R-4080", id, "202403"))
+            Clicar(frm.btNovo)
+            frm.Localizar(CDbl(id))
+            Assert.Equal("2.000,00", frm.txtValorBruto.Text)
+            frm.txtValorImposto.Text = "31,00"
+            Clicar(frm.btSalvar)
+            Assert.Equal("31.00", Sql("SELECT vlrir FROM retencao_recebimento WHERE id=@p0", id).ToString.Replace(",", "."))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-4080' AND identificador=@p0", id))
+            Clicar(frm.btExcluir)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM retencao_recebimento WHERE id=@p0", id))
+        Finally
+            principal.Close()
+            apagar()
+        End Try
+    End Sub
 End Class
