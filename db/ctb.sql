@@ -16,3 +16,5 @@ CREATE TABLE IF NOT EXISTS `configuracao` (
   `parametro` VARCHAR(100),
   `valor` VARCHAR(255)
 );
+ALTER TABLE `plano_contas` ADD COLUMN IF NOT EXISTS `id_empresa` INT, ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(100),
+  ADD COLUMN IF NOT EXISTS `regulatoria` INT, ADD COLUMN IF NOT EXISTS `fiscal` INT, ADD COLUMN IF NOT EXISTS `societaria` INT;

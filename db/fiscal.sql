@@ -1823,3 +1823,4 @@ CREATE TABLE IF NOT EXISTS `signatario` (
   PRIMARY KEY (`id`)
 );
 ALTER TABLE `ecf_registro0020` MODIFY `ind_aliq_csll` VARCHAR(100);
+ALTER TABLE `diario` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(100);

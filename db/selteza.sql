@@ -12,3 +12,10 @@ CREATE TABLE IF NOT EXISTS `usuarios` (
   `nome` VARCHAR(255),
   PRIMARY KEY (`id`)
 );
+CREATE TABLE IF NOT EXISTS `menus` (
+  `id_sistema` INT,
+  `nome` VARCHAR(255),
+  `nome_pai` VARCHAR(255),
+  `texto` VARCHAR(255),
+  `ordem` INT
+);

@@ -350,4 +350,83 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmImportacaoNota
         frm.Show(Me)
     End Sub
+
+    Private Sub CentralRelatóriosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CentralRelatóriosToolStripMenuItem.Click
+        Dim frm As New FrmCentralRelatorios
+        frm.Show(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Writes update.dat beside the program: what an update of this system is checked by, i.e. its id in
+    ''' selteza.sistemas (this program's tables carry no prefix), the program's version and the last block of
+    ''' db_update.txt (the database version that atualizaBancoDeDados brings the database to).
+    ''' </summary>
+    Private Sub GerarUpdatedatToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GerarUpdatedatToolStripMenuItem.Click
+        Dim idSistema As Integer = getIdSistema("")
+        If idSistema = 0 Then
+            MsgBox("Sistema não cadastrado em selteza.sistemas.", MsgBoxStyle.Exclamation, "Fiscal")
+            Exit Sub
+        End If
+        Dim pasta As String = My.Application.Info.DirectoryPath
+        Dim versaoBancoDados As Integer = 0
+        If IO.File.Exists(pasta & "\db_update.txt") Then
+            For Each linha As String In IO.File.ReadAllLines(pasta & "\db_update.txt")
+                If Trim(linha).StartsWith("--- BEG #") Then versaoBancoDados = CInt(Mid(Trim(linha), 11, 4))
+            Next
+        End If
+        IO.File.WriteAllLines(pasta & "\update.dat", {"sistema=" & idSistema, "versao=" & My.Application.Info.Version.ToString, "versaoBancoDados=" & versaoBancoDados})
+        MsgBox("Arquivo gerado: " & pasta & "\update.dat", MsgBoxStyle.Information, "Fiscal")
+    End Sub
+
+    ''' <summary>
+    ''' Stores this window's menus as the default menu structure of this system (selteza.menus, by its id in
+    ''' selteza.sistemas): each item's name, its parent's name, its text and its place, replacing what was stored.
+    ''' </summary>
+    Private Sub AtualizarEstruturaPadrãoDosMenusToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AtualizarEstruturaPadrãoDosMenusToolStripMenuItem.Click
+        Dim idSistema As Integer = getIdSistema("")
+        If idSistema = 0 Then
+            MsgBox("Sistema não cadastrado em selteza.sistemas.", MsgBoxStyle.Exclamation, "Fiscal")
+            Exit Sub
+        End If
+        Dim total As Integer = 0
+        If classMySQL.Executar("DELETE FROM `selteza`.`menus` WHERE `id_sistema` = @p0", True, True, 0, {idSistema}) Then GravarMenus(MenuStrip1.Items, "", idSistema, total)
+        MsgBox("Estrutura padrão dos menus atualizada: " & total & " item(ns).", MsgBoxStyle.Information, "Fiscal")
+    End Sub
+
+    Private Sub GravarMenus(itens As ToolStripItemCollection, pai As String, idSistema As Integer, ByRef total As Integer)
+        For Each item As ToolStripMenuItem In itens.OfType(Of ToolStripMenuItem)()
+            If classMySQL.Executar("INSERT INTO `selteza`.`menus` (`id_sistema`, `nome`, `nome_pai`, `texto`, `ordem`) VALUES (@p0, @p1, @p2, @p3, @p4)",
+                                   True, True, 0, {idSistema, item.Name, pai, item.Text, itens.IndexOf(item)}) Then total += 1
+            GravarMenus(item.DropDownItems, item.Name, idSistema, total)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Brings a month's journal (diario/diario_det) into the accounting balances with modLocal's routines: the
+    ''' daily balances (saldo_diario), the month's balances (saldo) and the balances of the chart of accounts
+    ''' (saldo_bmp, from ctb.plano_contas), for the regulatory books (tipo R).
+    ''' </summary>
+    Private Sub ExportarContabilidadeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportarContabilidadeToolStripMenuItem.Click
+        Dim mesAno As String = InputBox("Informe o mês/ano (MM/AAAA) a exportar para a contabilidade:", "Exportar Contabilidade", Format(Today, "MM/yyyy"))
+        If mesAno = "" Then Exit Sub
+        If Not mesAno Like "##/####" OrElse Not IsDate("01/" & mesAno) Then
+            MsgBox("Mês/Ano não está com o dados corretos.", MsgBoxStyle.Exclamation, "Fiscal.NET")
+            Exit Sub
+        End If
+        Dim anoMes As Double = CDbl(Mid(mesAno, 4, 4) & Mid(mesAno, 1, 2))
+        Dim pgb As New ToolStripProgressBar
+        If Not ProcessarSaldoDiario(anoMes, pgb) Then
+            MsgBox("Problemas ao processar o saldo diário de " & mesAno & ".", MsgBoxStyle.Exclamation, "Fiscal")
+            Exit Sub
+        End If
+        ProcessarSaldoMensal(anoMes, pgb, "R")
+        ProcessarBMP(anoMes, pgb, "R")
+    End Sub
+
+    ' The check asks the maker's update server (AutoUpdateBatch) for a build newer than this one and tells its answer.
+    Private Sub VerificarAtualizaçõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerificarAtualizaçõesToolStripMenuItem.Click
+        Dim mensagem As String = ""
+        Dim haAtualizacao As Boolean = AutoUpdateBatch.Atualizador.VerificarAtualizacao(getIdSistema(""), My.Application.Info.Version.ToString, mensagem)
+        MsgBox(mensagem, IIf(haAtualizacao, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), "Verificar Atualizações")
+    End Sub
 End Class
