@@ -1823,3 +1823,8 @@ CREATE TABLE IF NOT EXISTS `signatario` (
   PRIMARY KEY (`id`)
 );
 ALTER TABLE `ecf_registro0020` MODIFY `ind_aliq_csll` VARCHAR(100);
+CREATE TABLE IF NOT EXISTS `ecf_bloco_c` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);

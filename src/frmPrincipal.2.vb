@@ -350,4 +350,9 @@ Partial Public Class frmPrincipal
         Dim frm As New FrmImportacaoNota
         frm.Show(Me)
     End Sub
+
+    Private Sub CadastroBlocoCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CadastroBlocoCToolStripMenuItem.Click
+        Dim frm As New FrmCadastroBlocoC
+        frm.Show(Me)
+    End Sub
 End Class

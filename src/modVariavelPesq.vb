@@ -169,6 +169,10 @@ Module modVariavelPesq
     Public sagnatarioPesqP7() As String = {"id", "nome"}
     Public sagnatarioPesqP8() As String = {"id", "nome"}
 
+    Public blocoCPesqP6(,) As String = {{"Código", "D"}, {"Descrição", "E"}}
+    Public blocoCPesqP7() As String = {"id", "descricao"}
+    Public blocoCPesqP8() As String = {"id", "descricao"}
+
     Public contaPesqP6(,) As String = {{"Código", "D"}, {"Conta", "E"}, {"Descrição", "E"}}
     Public contaPesqP7() As String = {"id", "conta", "descricao"}
     Public contaPesqP8() As String = {"id", "conta", "descricao"}

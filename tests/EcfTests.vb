@@ -1,4 +1,4 @@
-' Tests of the Geração - ECF Fiscal menu: the ECF book and the signatories register, driven from the main window.
+' Tests of the Geração - ECF Fiscal menu: the ECF book, the signatories and the Bloco C registers, driven from the main window.
 Imports fiscal.NET
 
 Public Class EcfTests
@@ -34,6 +34,7 @@ Public Class EcfTests
         Sql("DELETE FROM bsmunicipio WHERE nome LIKE 'EcfTeste%'")
         Sql("DELETE FROM estado WHERE descricao LIKE 'EcfTeste%'")
         Sql("DELETE FROM signatario WHERE nome LIKE 'EcfTeste%'")
+        Sql("DELETE FROM ecf_bloco_c WHERE id IN (99821, 99822)")
     End Sub
 
     <Fact>
@@ -149,6 +150,56 @@ Public Class EcfTests
             Clicar(frm.btExcluir)
             Assert.Equal(0L, Sql("SELECT COUNT(*) FROM signatario WHERE id=99811"))
             Assert.Equal(1L, Sql("SELECT COUNT(*) FROM signatario WHERE id=99812"))
+        Finally
+            principal.Close()
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BlocoCCadastradoPesquisadoAlteradoEExcluido()
+        Limpar()
+        Dim principal As frmPrincipal = Nothing
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroBlocoC)(Function(p) p.CadastroBlocoCToolStripMenuItem, principal)
+            frm.txtCodigo.Text = "99821"
+            Assert.Contains("Fiscal.Net: Descrição obrigatória.", Clicar(frm.btSalvar))
+            For Each codigo In {"99821", "99822"}
+                frm.btNovo.PerformClick()
+                frm.txtCodigo.Text = codigo
+                frm.txtDescricao.Text = "EcfTeste " & codigo
+                Assert.Contains("Salvo com sucesso: Registro do Bloco C salvo com sucesso.", Clicar(frm.btSalvar))
+            Next
+            frm.btNovo.PerformClick()
+            Escolher(frm, frm.btPesquisar, 99821)
+            Assert.Equal("EcfTeste 99821", frm.txtDescricao.Text)
+            frm.txtDescricao.Text = "EcfTeste alterado"
+            Clicar(frm.btSalvar)
+            Assert.Equal("EcfTeste alterado", Sql("SELECT descricao FROM ecf_bloco_c WHERE id=99821"))
+            Clicar(frm.btExcluir)
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM ecf_bloco_c WHERE id=99821"))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM ecf_bloco_c WHERE id=99822"))
+        Finally
+            principal.Close()
+            Limpar()
+        End Try
+    End Sub
+
+    ''' <summary>A new record with a code already saved is refused, not written over; Enter on the code box loads it.</summary>
+    <Fact>
+    Public Sub BlocoCCodigoRepetidoRecusado()
+        Limpar()
+        Sql("INSERT INTO ecf_bloco_c SET id=99822, descricao='EcfTeste original'")
+        Dim principal As frmPrincipal = Nothing
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroBlocoC)(Function(p) p.CadastroBlocoCToolStripMenuItem, principal)
+            frm.txtCodigo.Text = "99822"
+            frm.txtDescricao.Text = "EcfTeste outro"
+            Assert.Contains("Fiscal.Net: Registro do Bloco C já existe na base de dados.", Clicar(frm.btSalvar))
+            Assert.Equal("EcfTeste original", Sql("SELECT descricao FROM ecf_bloco_c WHERE id=99822"))
+            frm.GetType().GetMethod("txtCodigo_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm.txtCodigo, New KeyEventArgs(Keys.Enter)})
+            Assert.Equal("EcfTeste original", frm.txtDescricao.Text)
+            Assert.Equal("99822", frm.txtCodigoPrincipal.Text)
         Finally
             principal.Close()
             Limpar()
