@@ -1824,3 +1824,9 @@ CREATE TABLE IF NOT EXISTS `signatario` (
 );
 ALTER TABLE `ecf_registro0020` MODIFY `ind_aliq_csll` VARCHAR(100);
 ALTER TABLE `diario` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(100);
+
+CREATE TABLE IF NOT EXISTS `ecf_bloco_c` (
+  `id` INT,
+  `descricao` VARCHAR(255),
+  PRIMARY KEY (`id`)
+);

@@ -434,4 +434,9 @@ Partial Public Class frmPrincipal
         Dim haAtualizacao As Boolean = AutoUpdateBatch.Atualizador.VerificarAtualizacao(getIdSistema(""), My.Application.Info.Version.ToString, mensagem)
         MsgBox(mensagem, IIf(haAtualizacao, MsgBoxStyle.Information, MsgBoxStyle.Exclamation), "Verificar Atualizações")
     End Sub
+
+    Private Sub CadastroBlocoCToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CadastroBlocoCToolStripMenuItem.Click
+        Dim frm As New FrmCadastroBlocoC
+        frm.Show(Me)
+    End Sub
 End Class
