@@ -113,7 +113,7 @@ Public Class ReinfCadastrosTests
             frm.txtIdVara.Text = "12"
             Assert.Contains("Processo salvo com sucesso.", Clicar(frm.btSalvar))
             Dim id = frm.txtCodigoPrincipal.Text
-            Assert.Equal("2|1|2|2024-01-15|1|SC|12", Sql("SELECT CONCAT_WS('|',tipo_processo,ind_auditoria,ind_suspensao,data_descisao,ind_deposito,uf_vara,id_vara) FROM processos_adm_judiciais WHERE id=@p0", id))
+            Assert.Equal("2|1|02|2024-01-15|1|SC|12", Sql("SELECT CONCAT_WS('|',tipo_processo,ind_auditoria,ind_suspensao,data_descisao,ind_deposito,uf_vara,id_vara) FROM processos_adm_judiciais WHERE id=@p0", id))
             Assert.Equal(1L, Sql("SELECT COUNT(*) FROM eventos_reinf WHERE SUBSTRING(evento,1,6)='R-1070' AND status='PendenteEnvio' AND info_complementar=@p0", id))
             frm.Localizar(CDbl(id))
             Assert.Equal("02 - Depósito judicial do montante integral", frm.cboIndSuspensao.Text)
