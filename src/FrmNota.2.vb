@@ -289,6 +289,7 @@ Partial Public Class FrmNota
         frm.p1FormOrigem = Me 'Formulario onde será executado o método receptor
         frm.p2MetodoOrigem = "Localizar" 'Nome do método receptor a ser executado
         frm.p3Tabela = "nota" 'Tabela a ser consultada
+        frm.p4CriterioOpcional = "`tipo_nota`=" & Val(cmbTipoNota.Items(0)) 'A lista tem um só tipo, o da nota deste formulário
         frm.p5OrdemListagem = "`id`,`numero`,`serie`" 'Campos para ordenar a apresentação dos registros
         frm.p6Colunas = modVariavelPesq.notaPesqP6
         frm.p7ColunasLista = modVariavelPesq.notaPesqP7

@@ -7,6 +7,19 @@ Partial Public Class FrmNota
     ''' <summary>The lvItens row that btAlterar put back in the item fields; btSalvarItem rewrites it instead of adding one.</summary>
     Private itemEmEdicao As ListViewItem
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' For FrmNotaRetorno, a note of another type with this form's layout: its designer builds the same controls, which it hands
+    ''' to these fields, so this code and its Handles serve it as well.
+    ''' </summary>
+#Disable Warning BC40054 ' the derived form runs its own InitializeComponent
+    Protected Sub New(ByVal controlesDoDerivado As Boolean)
+    End Sub
+#Enable Warning BC40054
+
     Private Sub carregarTipoNotaTransporte()
         cmbTipoNotaFiscalTransporte.Items.Clear()
         cmbTipoNotaFiscalTransporte.Items.Add(Format(1, "00") & " - CIF - Por conta do Remetente (Fornecedor)")
@@ -341,7 +354,7 @@ Partial Public Class FrmNota
         End If
         Dim data = Function(d As DateTimePicker) d.Value.Date
         Dim campos As New Dictionary(Of String, Object) From {
-            {"numero", CLng(txtNumero.Text)}, {"serie", txtSerie.Text}, {"tipo_nota", Val(cmbTipoNota.Text)}, {"data_saida", data(txtDataNota)},
+            {"numero", CLng(txtNumero.Text)}, {"serie", txtSerie.Text}, {"tipo_nota", Val(cmbTipoNota.Items(0))}, {"data_saida", data(txtDataNota)},
             {"data_emissao", data(txtDataEmissao)}, {"status", Val(cmbStatus.Text)}, {"modelo", Val(cboModelo.Text)}, {"id_especie", Val(cboEspecieNF.Text)},
             {"chave_acesso", txtChaveAcesso.Text}, {"id_transacao", Val(txtIdTipoTransacao.Text)}, {"id_natureza", Val(txtIdNaturezaOperacao.Text)},
             {"descricao_natureza", txtNaturezaOperacao.Text}, {"total_nota", ValorDe(txtTotalNota)}, {"isentas", ValorDe(txtIsentasTotal)},
@@ -511,7 +524,7 @@ Partial Public Class FrmNota
         LimparForm(Me)
         limpaItens()
         limparValores()
-        SelecionarCodigo(cmbTipoNota, 1)
+        cmbTipoNota.SelectedIndex = 0
         txtSerie.Text = x(infNFe, "ide/serie")
         txtNumero.Text = x(infNFe, "ide/nNF")
         txtDataEmissao.Value = dataXml(x(infNFe, "ide/dhEmi") & x(infNFe, "ide/dEmi"))

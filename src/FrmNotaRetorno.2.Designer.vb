@@ -1,5 +1,6 @@
+#Disable Warning BC40004 ' FrmNota's controls, built again by this form's designer under the same names
 Partial Class FrmNotaRetorno
-    Inherits System.Windows.Forms.Form
+    Inherits FrmNota
 
     Friend WithEvents tsMenuPrincipal As System.Windows.Forms.ToolStrip
     Friend WithEvents btNovo As System.Windows.Forms.ToolStripButton

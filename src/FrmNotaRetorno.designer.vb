@@ -1,5 +1,5 @@
 Partial Class FrmNotaRetorno
-    Inherits System.Windows.Forms.Form
+    Inherits FrmNota
 
     'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
     'Pode ser modificado usando o Windows Form Designer.  

@@ -1,6 +1,7 @@
+#Disable Warning BC40004 ' FrmNota's controls, built again by this form's designer under the same names
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmNotaRetorno
-    Inherits System.Windows.Forms.Form
+    Inherits FrmNota
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer

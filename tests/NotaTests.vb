@@ -169,15 +169,7 @@ Public Class NotaTests
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "NotaTests-nfe.xml")
         IO.File.WriteAllText(arquivo, NFeDeExemplo)
         Dim frm = AbrirNota()
-        ' The file dialog is answered as a user does: the file's name typed in its focused name box, then Enter.
-        Dim timer As New Timer With {.Interval = 300}
-        AddHandler timer.Tick, Sub()
-                                   If Form.ActiveForm Is Nothing OrElse Form.ActiveForm Is frm Then Exit Sub
-                                   timer.Stop()
-                                   SendKeys.SendWait(arquivo & "{ENTER}")
-                               End Sub
-        timer.Start()
-        ResponderMensagens(Sub() frm.TSBImportarXML.PerformClick())
+        ResponderArquivo(arquivo, Sub() frm.TSBImportarXML.PerformClick())
         Assert.Equal("9090", frm.txtNumero.Text)
         Assert.Equal("NT9", frm.txtSerie.Text)
         Assert.Equal("Destinatário NotaTests", frm.txtDescricaoFornencedorDestino.Text) ' the registered supplier with the XML's CNPJ
@@ -213,6 +205,27 @@ Public Class NotaTests
         Assert.Contains(mensagens, Function(m) m.Contains("O campo CFOP é obrigátorio"))
         Assert.Equal(0, frm.lvItens.Items.Count)
     End Sub
+
+    ''' <summary>
+    ''' Answers the file dialog that acao opens as a user does: the file's name typed in its name box (the editable combo), then
+    ''' its accept button. Message boxes shown meanwhile are answered too.
+    ''' </summary>
+    Friend Shared Function ResponderArquivo(ByVal arquivo As String, ByVal acao As Action) As List(Of String)
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "DialogForm")
+                                   If dialogo Is Nothing Then Exit Sub
+                                   timer.Stop()
+                                   dialogo.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
+                                   DirectCast(dialogo.AcceptButton, Button).PerformClick()
+                               End Sub
+        timer.Start()
+        Try
+            Return ResponderMensagens(acao)
+        Finally
+            timer.Stop()
+        End Try
+    End Function
 
     Private Const NFeDeExemplo As String =
 "<?xml version=""1.0"" encoding=""UTF-8""?>
