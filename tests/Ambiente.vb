@@ -3,6 +3,18 @@
 Imports MySqlConnector
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: LiberarRecursosDepoisDoTeste>
+
+''' <summary>Runs the finalizers of the forms a test left behind while nothing else draws: mono's libgdiplus
+''' aborts when a font is freed on the finalizer thread while the UI thread uses fontconfig.</summary>
+Public Class LiberarRecursosDepoisDoTesteAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub After(ByVal metodo As Reflection.MethodInfo)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+End Class
 
 Public Module Ambiente
 
