@@ -1,4 +1,3 @@
-#Disable Warning BC40004 ' FrmNota's controls, built again by this form's designer under the same names
 Partial Class FrmNotaRetorno
     Inherits FrmNota
 
