@@ -10,7 +10,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
     ''' txtMesAno. An invoice outside that month, outside 'Compras', or with an excluded CFOP leaves
     ''' the grid empty.
     ''' </summary>
-    Private Sub buscarC170(id_nota As Integer)
+    Friend Sub buscarC170(id_nota As Integer)
         Dim rst As Recordset = New Recordset
         Dim strsql As String
         Dim nfsDevolucao As String = ModPrincipal.getConfig("empresa.fiscal.rio", "")

@@ -72,7 +72,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
     ''' C190: the items of one invoice summed by CST, CFOP and rate. When the "empresa.fiscal.rio" setting is "S"
     ''' (what buscarC170 calls nfsDevolucao) the ICMS is not credited: CST 090, no rate or tax, and C195 tells why.
     ''' </summary>
-    Private Sub buscarC190_C195(ByVal id_nota As Integer, ByVal total As Double, ByRef isdevolucao As Boolean)
+    Friend Sub buscarC190_C195(ByVal id_nota As Integer, ByVal total As Double, ByRef isdevolucao As Boolean)
         Dim rs As New ADODB.Recordset
         isdevolucao = (ModPrincipal.getConfig("empresa.fiscal.rio", "") = "S")
         dgvBlocoC190.Rows.Clear()

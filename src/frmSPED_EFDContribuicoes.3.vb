@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The month's EFD ICMS/IPI file: block 0 from the company, the accountant chosen, the participants,
-''' units and items the other blocks name; blocks C, D, E, H and 1 from the rows the consult forms of
-''' those blocks show for the month (each is made, given the month and its Buscar clicked, not shown);
+''' units, items and naturezas the other blocks name; blocks C, D, E, H and 1 from the rows the consult forms
+''' of those blocks show for the month (each is made, given the month and its Buscar clicked, not shown);
 ''' blocks B, G and K without data; block 9 counts every register.
 ''' </summary>
 Partial Public Class frmSPED_EFDContribuicoes
@@ -53,6 +53,19 @@ Partial Public Class frmSPED_EFDContribuicoes
         Buscar(d100.txtMesAno, d100.btImportar, mesAno) : Buscar(d500.txtMesAno, d500.btImportar, mesAno)
         Buscar(blocoE.txtMesAno, blocoE.btImportar, mesAno) : Buscar(blocoH.txtMesAno, blocoH.btImportar, mesAno)
         Buscar(b1400.txtMesAno, b1400.btImportar, mesAno)
+        Dim faturas As New FrmConsultaIPIFaturas, c190 As New FrmDadosICMS_IP_BlocoC190
+        Buscar(faturas.txtMesAno, faturas.btImportar, mesAno)
+        ' The items (C170) and summaries (C190) of each C100 note, as the C190 form shows them when the note is clicked.
+        c190.txtMesAno.Text = mesAno
+        Dim detalhes As New Dictionary(Of DataGridViewRow, List(Of Object())()), itens170 As New List(Of Object())
+        For Each r As DataGridViewRow In c100.dgvBlocoC100.Rows
+            Dim devolucao As Boolean
+            c190.buscarC170(r.Cells(0).Value)
+            c190.buscarC190_C195(r.Cells(0).Value, CDbl(r.Cells(1).Value), devolucao)
+            detalhes(r) = {Valores(c190.dgvBlocoC170), Valores(c190.dgvBlocoC190)}
+            itens170.AddRange(detalhes(r)(0))
+        Next
+        Dim naturezas As New Dictionary(Of String, Object)
 
         linhas.Clear()
         contagem.Clear()
@@ -75,7 +88,7 @@ Partial Public Class frmSPED_EFDContribuicoes
                            Registro(13, "0100", rs.Fields("nome").Value, SoNumeros(rs.Fields("cpf").Value), rs.Fields("consreg").Value, "", "", "", "", "", "", "", "", rs.Fields("email").Value)
                            rs.Close()
                        End If
-                       Dim participantes = Codigos(6, c100.dgvBlocoC100, c500.dgvBlocoC500, d100.dgvBlocoD100, d500.dgvBlocoD500)
+                       Dim participantes = Codigos(6, Valores(c100.dgvBlocoC100), Valores(c500.dgvBlocoC500), Valores(d100.dgvBlocoD100), Valores(d500.dgvBlocoD500))
                        If participantes.Count > 0 AndAlso classMySQL.Consultar("SELECT `f`.*, (SELECT `c`.`ibge` FROM `" & classPrincipal.strBD_Cep_Selteza & "`.`cidade` `c` WHERE `c`.`descricao` = `f`.`descricao_cidade` LIMIT 1) ibge " &
                                "FROM `fornecedor` `f` WHERE `f`.`id` IN (" & Marcadores(participantes.Count) & ") ORDER BY `f`.`id`", rs, True, True, participantes.ToArray) Then
                            While Not rs.EOF
@@ -85,7 +98,7 @@ Partial Public Class frmSPED_EFDContribuicoes
                            End While
                            rs.Close()
                        End If
-                       Dim unidades = Codigos(1, blocoH.dgvBlocoH010)
+                       Dim unidades = Codigos(1, Valores(blocoH.dgvBlocoH010)).Union(Codigos(3, itens170)).ToList
                        If unidades.Count > 0 AndAlso classMySQL.Consultar("SELECT `unidade`, MAX(`descricao`) descricao FROM `unidade` WHERE `unidade` IN (" & Marcadores(unidades.Count) & ") GROUP BY `unidade`", rs, True, True, unidades.ToArray) Then
                            While Not rs.EOF
                                Registro(2, "0190", rs.Fields("unidade").Value, rs.Fields("descricao").Value)
@@ -93,10 +106,21 @@ Partial Public Class frmSPED_EFDContribuicoes
                            End While
                            rs.Close()
                        End If
-                       Dim itens = Codigos(0, blocoH.dgvBlocoH010)
-                       If itens.Count > 0 AndAlso classMySQL.Consultar("SELECT * FROM `material` WHERE `id` IN (" & Marcadores(itens.Count) & ") ORDER BY `id`", rs, True, True, itens.ToArray) Then
+                       Dim itens = Codigos(0, Valores(blocoH.dgvBlocoH010), itens170)
+                       If itens.Count > 0 AndAlso classMySQL.Consultar("SELECT * FROM `" & classPrincipal.strBD_Almox & "`.`material` WHERE `id` IN (" & Marcadores(itens.Count) & ") ORDER BY `id`", rs, True, True, itens.ToArray) Then
                            While Not rs.EOF
                                Registro(12, "0200", rs.Fields("id").Value, rs.Fields("descricao").Value, "", "", rs.Fields("unidade").Value)
+                               rs.MoveNext()
+                           End While
+                           rs.Close()
+                       End If
+                       ' The naturezas of the items' CFOPs (natureza_operacao_cfop), each once; C170 names them.
+                       Dim cfops = Codigos(7, itens170)
+                       If cfops.Count > 0 AndAlso classMySQL.Consultar("SELECT `a`.`cfop`, `n`.`id`, `n`.`descricao` FROM `natureza_operacao_cfop` `a` INNER JOIN `naturezaOperacao` `n` ON `n`.`id` = `a`.`id_natureza_operacao` " &
+                               "WHERE `a`.`cfop` IN (" & Marcadores(cfops.Count) & ") ORDER BY `n`.`id`", rs, True, True, cfops.ToArray) Then
+                           While Not rs.EOF
+                               If Not naturezas.ContainsValue(rs.Fields("id").Value) Then Registro(2, "0400", rs.Fields("id").Value, rs.Fields("descricao").Value)
+                               naturezas(CStr(rs.Fields("cfop").Value)) = rs.Fields("id").Value
                                rs.MoveNext()
                            End While
                            rs.Close()
@@ -107,9 +131,24 @@ Partial Public Class frmSPED_EFDContribuicoes
         Bloco("C", Sub()
                        For Each r As DataGridViewRow In c100.dgvBlocoC100.Rows
                            Registro(28, "C100", "0", "1", r.Cells(6).Value, "55", "00", r.Cells(3).Value, r.Cells(2).Value, r.Cells(9).Value, r.Cells(4).Value, r.Cells(5).Value, r.Cells(1).Value)
+                           Dim item As Integer = 0
+                           For Each v In detalhes(r)(0)
+                               item += 1
+                               Registro(37, "C170", item, v(0), v(1), v(2), v(3), v(4), v(5), "0", v(6), v(7), If(naturezas.ContainsKey(CStr(v(7))), naturezas(CStr(v(7))), v(8)), v(9), v(10), v(11), v(12), v(13), v(14), "",
+                                        v(15), v(16), v(17), v(18), v(19), "", "", "", "", "", "", "", "", "", "", "", "", v(20))
+                           Next
+                           For Each v In detalhes(r)(1)
+                               Registro(11, "C190", v(0), v(1), v(4), v(2), v(3), v(5), v(6), v(7), v(8), v(9), v(10))
+                           Next
                        Next
                        For Each r As DataGridViewRow In c500.dgvBlocoC500.Rows
                            Registro(27, "C500", "0", "1", r.Cells(6).Value, "06", "00", r.Cells(3).Value, "", "", r.Cells(2).Value, r.Cells(4).Value, r.Cells(5).Value, r.Cells(1).Value)
+                       Next
+                       ' The company's own invoices (NF3e, model 66): ICMS of both bands, ST, PIS, COFINS and the key as FrmConsultaIPIFaturas shows them.
+                       For Each r As DataGridViewRow In faturas.dgvBlocoC500.Rows
+                           Registro(27, "C500", "1", "0", "", "66", If(CStr(r.Cells(9).Value) = "C", "02", "00"), "", "", "", r.Cells(0).Value, r.Cells(8).Value, r.Cells(8).Value, r.Cells(1).Value,
+                                    "", "", "", "", "", CDec(r.Cells(12).Value) + CDec(r.Cells(15).Value), CDec(r.Cells(13).Value) + CDec(r.Cells(16).Value), r.Cells(23).Value, r.Cells(24).Value, "",
+                                    r.Cells(20).Value, r.Cells(21).Value, "", "", r.Cells(31).Value)
                        Next
                    End Sub)
         Bloco("D", Sub()
@@ -148,7 +187,7 @@ Partial Public Class frmSPED_EFDContribuicoes
                            Registro(3, "1400", blocoHSigla, r.Cells(0).Value, r.Cells(3).Value)
                        Next
                    End Sub)
-        For Each frm As Form In {c100, c500, d100, d500, blocoE, blocoH, b1400}
+        For Each frm As Form In {c100, c500, d100, d500, blocoE, blocoH, b1400, faturas, c190}
             frm.Dispose()
         Next
 
@@ -212,15 +251,20 @@ Partial Public Class frmSPED_EFDContribuicoes
         Return System.Text.RegularExpressions.Regex.Replace(valor & "", "\D", "")
     End Function
 
-    ''' <summary>The distinct non-empty values of one column over the grids.</summary>
-    Private Function Codigos(ByVal coluna As Integer, ByVal ParamArray grades() As DataGridView) As List(Of Object)
+    ''' <summary>The distinct non-empty values of one column over the rows.</summary>
+    Private Function Codigos(ByVal coluna As Integer, ByVal ParamArray grades() As List(Of Object())) As List(Of Object)
         Dim lista As New List(Of Object)
         For Each grade In grades
-            For Each r As DataGridViewRow In grade.Rows
-                If CStr(r.Cells(coluna).Value & "") <> "" AndAlso Not lista.Contains(CStr(r.Cells(coluna).Value)) Then lista.Add(CStr(r.Cells(coluna).Value))
+            For Each r In grade
+                If CStr(r(coluna) & "") <> "" AndAlso Not lista.Contains(CStr(r(coluna))) Then lista.Add(CStr(r(coluna)))
             Next
         Next
         Return lista
+    End Function
+
+    ''' <summary>The cell values of a grid's rows (the C190 form's grids are refilled for each note).</summary>
+    Private Function Valores(ByVal grade As DataGridView) As List(Of Object())
+        Return grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray).ToList
     End Function
 
     Private Function Marcadores(ByVal quantos As Integer) As String

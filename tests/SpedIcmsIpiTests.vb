@@ -2,7 +2,7 @@ Imports fiscal.NET
 
 ''' <summary>
 ''' Arquivos › Geração - EFD ICMS IPI: the file (frmSPED_EFDContribuicoes) and the report (FrmRelatorioICMS),
-''' driven from the main window on the month 08/2032, which only these tests use.
+''' driven from the main window on the months 08/2032 and 09/2032, which only these tests use.
 ''' </summary>
 Public Class SpedIcmsIpiTests
 
@@ -14,12 +14,21 @@ Public Class SpedIcmsIpiTests
     End Function
 
     Private Sub Apagar()
-        Sql("DELETE FROM almox.entrada WHERE numero_nf IN (988201, 988202)")
+        Sql("DELETE FROM almox.entrada_det WHERE descricao = 'Item SPED Teste 22'")
+        Sql("DELETE FROM almox.material WHERE descricao = 'Item SPED Teste 22'")
+        Sql("DELETE FROM unidade WHERE unidade = 'UN22'")
+        Sql("DELETE FROM natureza_operacao_cfop WHERE id_natureza_operacao IN (SELECT id FROM naturezaOperacao WHERE descricao = 'Natureza SPED Teste 22')")
+        Sql("DELETE FROM naturezaOperacao WHERE descricao = 'Natureza SPED Teste 22'")
+        Sql("DELETE FROM faturamento.nf WHERE numnf = 988204")
+        Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf = 988204")
+        Sql("DELETE FROM almox.entrada WHERE numero_nf IN (988201, 988202, 988203)")
         Sql("DELETE FROM ciap WHERE numero_nf IN (988201, 988202)")
         Sql("DELETE FROM contador WHERE nome = 'Contador SPED Teste 22'")
         Sql("DELETE FROM fornecedor WHERE razao_social = 'Fornecedor SPED Teste 22'")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa SPED Teste 22'")
-        Sql("DELETE FROM resumo_aliquota WHERE ano_mes = 203208")
+        For Each resumo In {"resumo_isentas", "resumo_diferido", "resumo_aliquota", "resumo_cfop", "resumo_icms_st", "aux_resumo_aliquota"}
+            Sql("DELETE FROM " & resumo & " WHERE ano_mes IN (203208, 203209)")
+        Next
     End Sub
 
     ''' <summary>Two purchases of 08/2032 (one of energy) from a supplier of the tests' own, the accountant, and a company when there is none.</summary>
@@ -36,12 +45,14 @@ Public Class SpedIcmsIpiTests
         Return fornecedor
     End Function
 
-    Private Function Gerar(ByVal main As frmPrincipal, ByVal arquivo As String) As List(Of String)
-        ' As frmPrincipal's GerarToolStripMenuItem handler does (that file is out of the build).
-        Dim frm As New frmSPED_EFDContribuicoes
-        frm.Show(main)
-        Assert.Contains(frm, main.OwnedForms)
-        frm.txtMesAno.Text = "082032"
+    Private Function AbrirGeracao(ByVal main As frmPrincipal) As frmSPED_EFDContribuicoes
+        main.GerarToolStripMenuItem.PerformClick()
+        Return main.OwnedForms.OfType(Of frmSPED_EFDContribuicoes).Last()
+    End Function
+
+    Private Function Gerar(ByVal main As frmPrincipal, ByVal arquivo As String, Optional ByVal mesAno As String = "082032") As List(Of String)
+        Dim frm = AbrirGeracao(main)
+        frm.txtMesAno.Text = mesAno
         frm.txtArquivo.Text = arquivo
         frm.cmbResponsavel.SelectedIndex = Modulos.classPrincipal.GetSelectedIndexComboBoxDDS(frm.cmbResponsavel, Sql("SELECT id FROM contador WHERE nome = 'Contador SPED Teste 22'"))
         Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
@@ -86,12 +97,53 @@ Public Class SpedIcmsIpiTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' 09/2032: a purchase of two items of one material (CFOP 1922, linked to a natureza), and an NF3e invoice of the
+    ''' company's own: C170 per item and C190 summed, 0190/0200/0400 for what they name, and C500 of the own invoice.
+    ''' </summary>
+    <Fact>
+    Public Sub GeraItensResumosNaturezasEFaturasPropriasDoMes()
+        Dim fornecedor = Arranjar()
+        Dim material = Sql("INSERT INTO almox.material (descricao, unidade) VALUES ('Item SPED Teste 22', 'UN22'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO unidade (unidade, descricao) VALUES ('UN22', 'Unidade Teste 22')")
+        Dim natureza = Sql("INSERT INTO naturezaOperacao (descricao) VALUES ('Natureza SPED Teste 22'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO natureza_operacao_cfop (cfop, id_natureza_operacao) VALUES (1922, @p0)", natureza)
+        Dim entrada = Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor, nome_fornecedor, chave_eletronica_nf) " &
+                          "VALUES (988203, 1922, 'Compras', '2032-09-10', '2032-09-05', '1', 155, @p0, 'Fornecedor SPED Teste 22', 'CHAVE988'); SELECT LAST_INSERT_ID()", fornecedor)
+        Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, descricao, quantidade, unidade, valor_total, valor_total_semimposto, cst_icms, aliquota_icms, icms, ipi_base_calc_icms, ipi) " &
+            "VALUES (@p0, @p1, 'Item SPED Teste 22', 2, 'UN22', 100, 100, '000', 18, 18, 100, 5), (@p0, @p1, 'Item SPED Teste 22', 1, 'UN22', 50, 50, '000', 18, 9, 50, 0)", entrada, material)
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, flgst, grupo, uf, ibge, cfop, fase, livro, zona, conta, dataem, valortot, codclas, ta, itensserv) " &
+            "VALUES (988204, 203209, '203209', 'N', 'B', 'RJ', 3304557, '5258', '1', 22, 22, 988204, '2032-09-15', 1180, 9101, 'B1', '0302030002?18,00;0302030001?1000,00;0302030009?180,00;')")
+        Sql("INSERT INTO faturamento.temp_fatura_nf3e_b (numnf, livro, zona, conta, enviadonf3e, jsondadossefaz) VALUES (988204, 22, 22, 988204, 1, '{""chNF3e"":""33320999888777000166660010009882041000000022""}')")
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "sped_teste_22b.txt")
+        IO.File.Delete(arquivo)
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Assert.Contains(Gerar(main, arquivo, "092032"), Function(m) m.Contains("Arquivo gerado com sucesso"))
+            Dim linhas = IO.File.ReadAllLines(arquivo, System.Text.Encoding.GetEncoding("ISO-8859-1"))
+
+            Assert.Contains("|0190|UN22|Unidade Teste 22|", linhas)
+            Assert.Contains(linhas, Function(l) l.StartsWith("|0200|" & material & "|Item SPED Teste 22|||UN22|"))
+            Assert.Contains("|0400|" & natureza & "|Natureza SPED Teste 22|", linhas)
+            Dim c100 = Array.FindIndex(linhas, Function(l) l.StartsWith("|C100|0|1|" & fornecedor & "|55|00|1|988203|"))
+            Dim c170 = {linhas(c100 + 1), linhas(c100 + 2)}
+            Assert.All(c170, Sub(l) Assert.StartsWith("|C170|", l))
+            Assert.Matches("^\|C170\|[12]\|" & material & "\|Item SPED Teste 22\|2,0000\|UN22\|100,00\|0,00\|0\|000\|1922\|" & natureza &
+                           "\|100,00\|18,00\|18,00\|0,00\|0,00\|0,00\|\|\|\|100,00\|0,00\|5,00\|(\|){14}$", c170.Single(Function(l) l.Contains("|2,0000|")))
+            Assert.Equal("|C190|000|1922|18,00|150,00|150,00|27,00|0,00|0,00|0,00|5,00||", linhas(c100 + 3))
+            Assert.Contains("|C500|1|0||66|00||||988204|15092032|15092032|1180,00||||||1000,00|180,00|0,00|0,00||0,00|0,00|||33320999888777000166660010009882041000000022|", linhas)
+            Assert.Contains("|9900|C170|2|", linhas)
+            main.Close()
+        Finally
+            Apagar()
+            IO.File.Delete(arquivo)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SemArquivoNemResponsavelAvisaENaoGera()
         Dim main = AbrirJanelaPrincipal()
-        ' As frmPrincipal's GerarToolStripMenuItem handler does.
-        Dim frm As New frmSPED_EFDContribuicoes
-        frm.Show(main)
+        Dim frm = AbrirGeracao(main)
         Assert.Equal(Format(Date.Now, "MMyyyy"), frm.txtMesAno.Text)
         Assert.Equal("[0] Remessa do arquivo original", frm.cbFinalidade.SelectedItem)
         frm.cmbResponsavel.SelectedIndex = -1
@@ -112,9 +164,8 @@ Public Class SpedIcmsIpiTests
             "(203207, 203208, 988201, 1000, 170, 3.54, 3.00, 42.50, 120.00), (203207, 203208, 988202, 500, 85, 1.77, 1.50, 21.25, 60.00), (203206, 203209, 988201, 9, 9, 9, 9, 9, 9)")
         Try
             Dim main = AbrirJanelaPrincipal()
-            ' As frmPrincipal's RelatórioToolStripMenuItem handler does.
-            Dim frm As New FrmRelatorioICMS
-            frm.Show(main)
+            main.RelatórioToolStripMenuItem.PerformClick()
+            Dim frm = main.OwnedForms.OfType(Of FrmRelatorioICMS).Last()
             frm.txtMesAno.Text = "082032"
             frm.btImprimir.PerformClick()
             Dim relatorio = frm.OwnedForms.OfType(Of Apoio.UI.frmRelatorio).Single()
