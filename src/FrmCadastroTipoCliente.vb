@@ -156,7 +156,7 @@ Public Class FrmCadastroTipoCliente
                 ' MaxLength 4 limits typing only, not assigned text, so a consreg of any length
                 ' lands here.
                 txtIdCliente.Text = tCliente.Fields("consreg").Value
-                txtCliente.Text = Replace(tCliente.Fields("nome").Value, "'", "''")
+                txtCliente.Text = tCliente.Fields("nome").Value
             End If
             tCliente.Close()
         End If
