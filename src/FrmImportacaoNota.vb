@@ -7,6 +7,34 @@ Imports ADODB
 ''' </summary>
 Public Class FrmImportacaoNota
 
+    ''' <summary>Puts the first open competência (fechamento_competencia) into the month box, as the book forms do.</summary>
+    Private Sub FrmImportacaoNota_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim rs As New Recordset
+        If classMySQL.Consultar("SELECT `mes`, `ano` FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0 ORDER BY `ano`, `mes`", rs, True, True) AndAlso rs.RecordCount > 0 Then
+            txtMesAno.Text = Format(rs.Fields("mes").Value, "00") & rs.Fields("ano").Value
+            btImportar.Enabled = True
+        Else
+            MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Generates the month's energy notes for the energy consults: one `nota_energia` per billing note of the
+    ''' month that is not cancelled, and on it one `nota_energia_item` per item set up in `config_nota_energia`.
+    ''' </summary>
+    Private Sub btGerarItensConsumo_Click(sender As Object, e As EventArgs) Handles btGerarItensConsumo.Click
+        If Not CompetenciaValida(txtMesAno) Then Exit Sub
+        Dim anoMes As Object() = {Mid(txtMesAno.Text, 3, 4) & Mid(txtMesAno.Text, 1, 2)}
+        If classMySQL.Executar("DELETE `i`, `n` FROM `nota_energia` `n` LEFT JOIN `nota_energia_item` `i` ON `i`.`codigo_nota` = `n`.`codigo` WHERE `n`.`anomes` = @p0", True, True, 0, anoMes) AndAlso
+            classMySQL.Executar("INSERT INTO `nota_energia` (`codigo`, `anomes`, `valor_contabil`, `associado`) SELECT `numnf`, `anomes_fat`, `valortot`, 0 " &
+                "FROM `" & classPrincipal.strBD_Faturamento & "`.`nf` WHERE `anomes_fat` = @p0 AND IFNULL(`flgst`, '') <> 'C'", True, True, 0, anoMes) AndAlso
+            classMySQL.Executar("INSERT INTO `nota_energia_item` (`codigo_nota`, `codigo_sequencia`, `quantidade`, `codigo_item`, `descricao_item`, `id_unidade`, `cst_icms`, `cst_pis`, `cst_cofins`, `cst_ipi`, `conta_contabil`, `natureza_receita`, `sintegra`) " &
+                "SELECT `n`.`codigo`, ROW_NUMBER() OVER (PARTITION BY `n`.`codigo` ORDER BY `c`.`codigo_item`), 1, `c`.`codigo_item`, `c`.`descricao_item`, `c`.`id_unidade`, `c`.`cst_icms`, `c`.`cst_pis`, `c`.`cst_cofins`, `c`.`cst_ipi`, `c`.`conta_contabil`, `c`.`natureza_receita`, `c`.`sintegra` " &
+                "FROM `nota_energia` `n` JOIN `config_nota_energia` `c` WHERE `n`.`anomes` = @p0", True, True, 0, anoMes) Then
+            MsgBox("Itens de consumo gerados com sucesso.", MsgBoxStyle.Information, "Fiscal.NET")
+        End If
+    End Sub
+
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Close()
     End Sub
@@ -34,6 +62,7 @@ Public Class FrmImportacaoNota
             "FORMAT(" & fat & "BUSCAVALORITEM(`itensserv`, '0302020029'), 2, 'de_DE'), FORMAT(" & fat & "BUSCAVALORITEM(`itensserv`, '0302020030'), 2, 'de_DE'), `cfop`, `numnf` " &
             "FROM " & fat & "`nf` WHERE `anomes_fat` = @p2 AND IFNULL(`flgst`, '') <> 'C' ORDER BY `numnf`", parametros)
         lblTotalBlocos.Text = "Total de Notas: " & lvBlocos.Items.Count
+        btSalvar.Enabled = True
     End Sub
 
     Private Sub btSalvar_Click(sender As Object, e As EventArgs) Handles btSalvar.Click

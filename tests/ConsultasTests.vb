@@ -369,4 +369,31 @@ Public Class ConsultasTests
             ApagarImportacao()
         End Try
     End Sub
+
+    Private Sub ApagarItensConsumo()
+        Sql("DELETE i, n FROM nota_energia n LEFT JOIN nota_energia_item i ON i.codigo_nota = n.codigo WHERE n.anomes = 203105")
+        Sql("DELETE FROM faturamento.nf WHERE numnf IN (987801, 987802)")
+        Sql("DELETE FROM config_nota_energia WHERE codigo_item = 'ITENS20A'")
+    End Sub
+
+    <Fact>
+    Public Sub ImportacaoGeraOsItensDeConsumoDasNotasDeEnergiaDoMes()
+        ApagarItensConsumo()
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, valortot, flgst) VALUES (987801, 203105, 80.5, 'N'), (987802, 203105, 60, 'C')")
+        Sql("INSERT INTO config_nota_energia (codigo_item, descricao_item, id_unidade, cst_icms, cst_pis, cst_cofins, cst_ipi, conta_contabil, natureza_receita, sintegra) VALUES ('ITENS20A', 'Consumo Itens20', 1, '00', '01', '01', '53', '3.1.1', '101', '9')")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmImportacaoNota)(main, main.MenuImportacaoNotaToolStripMenuItem)
+            frm.txtMesAno.Text = "052031"
+            For vez = 1 To 2
+                Assert.Contains(ResponderMensagens(Sub() frm.btGerarItensConsumo.PerformClick()), Function(m) m.Contains("gerados com sucesso"))
+            Next
+            Assert.Equal("987801|80.50|Consumo Itens20|1.0000|3.1.1", CStr(Sql("SELECT GROUP_CONCAT(CONCAT_WS('|', n.codigo, n.valor_contabil, i.descricao_item, i.quantidade, i.conta_contabil)) " &
+                "FROM nota_energia n JOIN nota_energia_item i ON i.codigo_nota = n.codigo WHERE n.anomes = 203105 AND i.codigo_item = 'ITENS20A'")))
+            frm.Close()
+            main.Close()
+        Finally
+            ApagarItensConsumo()
+        End Try
+    End Sub
 End Class
