@@ -2,6 +2,35 @@ Imports Modulos
 
 Public Class FrmConfigBlocoC700
 
+    Private detalhe As Boolean
+
+    ''' <summary>
+    ''' With detalhe the same listing shows the C700/C790 detail rows the ICMS 115 generation keeps
+    ''' (config_bloco_c700_det) instead of the header rows; the header's detail panel is left out.
+    ''' </summary>
+    Public Sub New(Optional ByVal detalhe As Boolean = False)
+        ' Chamada necessária para o Windows Form Designer.
+        InitializeComponent()
+
+        Me.detalhe = detalhe
+        If detalhe Then
+            Me.Text = "C700/C790 - Detalhe da Consolidação NF de Energia Elétrica"
+            ToolStripButton1.Visible = False
+            gbDetalhe.Visible = False
+            Me.ClientSize = New Size(Me.ClientSize.Width, gbDetalhe.Top)
+            RemoveHandler dgvBlocoC700.DoubleClick, AddressOf dgvBlocoC700_DoubleClick
+            dgvBlocoC700.Columns.Clear()
+            For Each titulo As String In {"ano_mes", "Mês/Ano", "UF", "CFOP", "Alíquota ICMS", "Valor Operação", "Base ICMS", "Valor ICMS",
+                                          "Base ICMS ST", "Valor ICMS ST", "Redução BC ST", "Cód. Obs.", "Arquivo Item", "Chave"}
+                dgvBlocoC700.Columns.Add(titulo, titulo)
+            Next
+            dgvBlocoC700.Columns(0).Visible = False
+            For i = 4 To 10
+                dgvBlocoC700.Columns(i).DefaultCellStyle.Format = "N2"
+            Next
+        End If
+    End Sub
+
 #Region "limpar controles"
 
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
@@ -77,10 +106,10 @@ Public Class FrmConfigBlocoC700
 
         dgvBlocoC700.Rows.Clear()
 
-        strSQL = "SELECT * FROM config_bloco_c700"
+        strSQL = "SELECT * FROM config_bloco_c700" & IIf(detalhe, "_det", "")
         ' ano_mes holds YYYYMM, so numeric ordering is also chronological.
         If tipo = "MES_ANO" Then strSQL = strSQL & " where ano_mes = " & ano_mes
-        strSQL = strSQL & " order by ano_mes"
+        strSQL = strSQL & " order by ano_mes" & IIf(detalhe, ", uf, cfop", "")
 
         If classMySQL.Consultar(strSQL, recEmpresa, True, True) Then
             With recEmpresa
@@ -89,16 +118,22 @@ Public Class FrmConfigBlocoC700
                     ' 1–4 give the year.
                     strMesAno = Mid(.Fields("ano_mes").Value, 5, 2) & "/" & Mid(.Fields("ano_mes").Value, 1, 4)
 
-                    strDataInicial = ""
-                    strDataFinal = ""
+                    If detalhe Then
+                        dgvBlocoC700.Rows.Add(.Fields("ano_mes").Value, strMesAno, .Fields("uf").Value, .Fields("cfop").Value, .Fields("aliquota_icms").Value,
+                                              .Fields("valor_operacao").Value, .Fields("valor_base_icms").Value, .Fields("valor_icms").Value, .Fields("valor_base_icms_st").Value,
+                                              .Fields("valor_icms_st").Value, .Fields("valor_reducao_st").Value, .Fields("id_obervacao").Value, .Fields("nome_arquivo_item").Value, .Fields("chave").Value)
+                    Else
+                        strDataInicial = ""
+                        strDataFinal = ""
 
-                    ' Null dates stay as empty strings rather than being formatted.
-                    If Not IsDBNull(.Fields("data_inicial").Value) Then strDataInicial = Format(.Fields("data_inicial").Value, "dd/MM/yyyy")
-                    If Not IsDBNull(.Fields("data_final").Value) Then strDataFinal = Format(.Fields("data_final").Value, "dd/MM/yyyy")
+                        ' Null dates stay as empty strings rather than being formatted.
+                        If Not IsDBNull(.Fields("data_inicial").Value) Then strDataInicial = Format(.Fields("data_inicial").Value, "dd/MM/yyyy")
+                        If Not IsDBNull(.Fields("data_final").Value) Then strDataFinal = Format(.Fields("data_final").Value, "dd/MM/yyyy")
 
-                    dgvBlocoC700.Rows.Add(.Fields("ano_mes").Value, strMesAno, .Fields("serie").Value, _
-                                          .Fields("modelo").Value, .Fields("n_ordem_inicial").Value, .Fields("n_ordem_final").Value, _
-                                          strDataInicial, strDataFinal, .Fields("nome_arquivo_mestre").Value, .Fields("chave").Value)
+                        dgvBlocoC700.Rows.Add(.Fields("ano_mes").Value, strMesAno, .Fields("serie").Value, _
+                                              .Fields("modelo").Value, .Fields("n_ordem_inicial").Value, .Fields("n_ordem_final").Value, _
+                                              strDataInicial, strDataFinal, .Fields("nome_arquivo_mestre").Value, .Fields("chave").Value)
+                    End If
 
                     intQtdeRegistros = intQtdeRegistros + 1
 

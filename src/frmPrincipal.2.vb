@@ -58,9 +58,9 @@ Partial Public Class frmPrincipal
         frm.Show(Me)
     End Sub
 
-    ' The C700 detail (C790, config_bloco_c700_det) is shown, with its header, by the Bloco C information form.
+    ' The C700 detail (C790, config_bloco_c700_det) is listed the way FrmConfigBlocoC700 lists the header.
     Private Sub BlocoC700DetalheToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BlocoC700DetalheToolStripMenuItem.Click
-        Dim frm As New FrmDadosICMS_IP_BlocoC190
+        Dim frm As New FrmConfigBlocoC700(True)
         frm.Show(Me)
     End Sub
 

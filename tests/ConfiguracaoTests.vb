@@ -21,7 +21,6 @@ Public Class ConfiguracaoTests
 
     <Theory>
     <InlineData("BlocoC700ToolStripMenuItem", "FrmConfigBlocoC700")>
-    <InlineData("BlocoC700DetalheToolStripMenuItem", "FrmDadosICMS_IP_BlocoC190")>
     <InlineData("BlocoMToolStripMenuItem", "FrmCadastroDadosFinanceiro")>
     <InlineData("FornToolStripMenuItem", "FrmCadastroTipoFornecedor")>
     <InlineData("menuInformacaoBlocoHToolStripMenuItem", "FrmInformacaoBlocoH")>
@@ -205,6 +204,101 @@ Public Class ConfiguracaoTests
             Assert.Contains(msgs, Function(m) m.Contains("Existe um registro cadastrado com essa competência"))
         Finally
             Sql("DELETE FROM renda_bruta WHERE ano_mes = 209911")
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BlocoC700DetalheListaOMesOuTodos()
+        Sql("DELETE FROM config_bloco_c700_det WHERE nome_arquivo_item = 'ITEM_TESTE_17'")
+        Sql("INSERT INTO config_bloco_c700_det (ano_mes, uf, cfop, valor_operacao, valor_icms, nome_arquivo_item, chave) VALUES " &
+            "(209911, 'RJ', 5258, 700.5, 12, 'ITEM_TESTE_17', 'CHAVE17'), (209911, 'RJ', 5253, 1234.5, NULL, 'ITEM_TESTE_17', 'CHAVE17'), " &
+            "(209912, 'RJ', 5258, 10, NULL, 'ITEM_TESTE_17', 'CHAVE18')")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.BlocoC700DetalheToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmConfigBlocoC700)(main)
+            frm.txtMesAno.Text = "112099"
+            ResponderMensagens(Sub() frm.btBuscar.PerformClick())
+            Assert.Equal(2, frm.dgvBlocoC700.Rows.Count)
+            Assert.Equal("2", frm.lblTotal.Text)
+            Dim linha = frm.dgvBlocoC700.Rows(0)
+            Assert.Equal({"11/2099", "RJ", "5253", "1.234,50", "", "ITEM_TESTE_17", "CHAVE17"},
+                         {1, 2, 3, 5, 7, 12, 13}.Select(Function(i) CStr(linha.Cells(i).FormattedValue)).ToArray())
+
+            frm.rbTodos.Checked = True
+            ResponderMensagens(Sub() frm.btBuscar.PerformClick())
+            Assert.Contains(frm.dgvBlocoC700.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(13).Value) = "CHAVE18")
+        Finally
+            Sql("DELETE FROM config_bloco_c700_det WHERE nome_arquivo_item = 'ITEM_TESTE_17'")
+            main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>With the ICMS not credited (empresa.fiscal.rio = "S") the clicked invoice gets its C195 note and a C197 row per taxed item.</summary>
+    <Fact>
+    Public Sub InformacoesBlocoCSemCreditoMostraC195EC197()
+        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+        Sql("DELETE FROM almox.entrada_det WHERE id_entrada = 990021")
+        Sql("DELETE FROM almox.entrada WHERE id = 990021")
+        Sql("INSERT INTO almox.entrada (id, cfop, data_entrada, data_nf, id_fornecedor, nome_fornecedor, natureza, numero_nf, serie_nf, valor_nf) " &
+            "VALUES (990021, 1102, '2099-10-15', '2099-10-10', 17, 'Fornecedor 17', 'Compras', 1721, '1', 450)")
+        Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, cst_icms, aliquota_icms, valor_total, valor_total_semimposto, icms, ipi) " &
+            "VALUES (990021, 7, '000', 12, 250, 250, 30, 0), (990021, 8, '040', 0, 200, 200, 0, 0)")
+        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.InformaçõesBlocoCToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmDadosICMS_IP_BlocoC190)(main)
+            frm.txtMesAno.Text = "102099"
+            ResponderMensagens(Sub() frm.btImportar.PerformClick())
+            frm.dgvBlocoC100.CurrentCell = frm.dgvBlocoC100(0, 0)
+            ResponderMensagens(Sub() Clicar(frm.dgvBlocoC100))
+            Assert.All(frm.dgvBlocoC190.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal("090", r.Cells(0).Value))
+            Assert.Equal(1, frm.dgvBlocoC195.Rows.Count)
+            Assert.Equal("000001", frm.dgvBlocoC195(0, 0).Value)
+            Assert.EndsWith(Format(450, "Standard"), CStr(frm.dgvBlocoC195(1, 0).Value))
+            Assert.Equal(1, frm.dgvBlocoC197.Rows.Count)
+            Assert.Equal({"7", Format(250, "Standard"), Format(30, "Standard")}, {2, 3, 5}.Select(Function(i) CStr(frm.dgvBlocoC197(i, 0).Value)).ToArray())
+        Finally
+            If antes Is Nothing Then
+                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+            Else
+                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
+            End If
+            Sql("DELETE FROM almox.entrada_det WHERE id_entrada = 990021")
+            Sql("DELETE FROM almox.entrada WHERE id = 990021")
+            main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>C500 of a month: the RJ billing invoices (account from their class) and the service entries, nothing of other months or states.</summary>
+    <Fact>
+    Public Sub InformacoesBlocoCListaOsDocumentosC500DoMes()
+        Dim limpar = Sub()
+                         Sql("DELETE FROM faturamento.nf WHERE numnf IN (991701, 991702, 991703)")
+                         Sql("DELETE FROM faturamento.classe WHERE codigo = 99017")
+                         Sql("DELETE FROM almox.entrada_servicos WHERE id IN (990017, 990018)")
+                     End Sub
+        limpar()
+        Sql("INSERT INTO faturamento.classe (codigo, conta_associado) VALUES (99017, '1.1.2.03.004.5')")
+        Sql("INSERT INTO faturamento.nf (numnf, dataem, uf, valortot, codclas, cons_id, ibge) VALUES " &
+            "(991701, '2099-09-05', 'RJ', 88.4, 99017, 1701, 3304557), (991702, '2099-09-06', 'SP', 1, 99017, 1702, 1), (991703, '2099-10-01', 'RJ', 1, 99017, 1703, 1)")
+        Sql("INSERT INTO almox.entrada_servicos (id, numero_nf, serie_nf, data_nf, data_lancamento, valor_nf, chave_eletronica_nf, id_fornecedor, base_icms, valor_icms, valor_icms_substituicao, valor_icms_dif) VALUES " &
+            "(990017, 1717, 'U', '2099-09-01', '2099-09-02', 60, '', 17, 60, 7.2, 0, 0), (990018, 1718, 'U', '2099-09-01', '2099-09-03', 70, 'CHAVE66', 17, 70, 8.4, 0, 0)")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.InformaçõesBlocoCToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmDadosICMS_IP_BlocoC190)(main)
+            frm.txtMesAno.Text = "092099"
+            ResponderMensagens(Sub() frm.btImportar.PerformClick())
+            Dim linhas = frm.dgvBlocoC500.Rows.Cast(Of DataGridViewRow).Where(Function(r) {991701, 991702, 991703, 1717, 1718}.Contains(CInt(r.Cells(5).Value))).ToList()
+            Assert.Equal({"991701", "1717", "1718"}, linhas.Select(Function(r) CStr(r.Cells(5).Value)).ToArray())
+            Assert.Equal({"1", "06", Format(88.4, "Standard"), "112030045"}, {0, 3, 9, 16}.Select(Function(i) CStr(linhas(0).Cells(i).Value)).ToArray())
+            Assert.Equal({"06", "66"}, linhas.Skip(1).Select(Function(r) CStr(r.Cells(3).Value)).ToArray())
+            Assert.Equal(Format(8.4, "Standard"), linhas(2).Cells(20).Value)
+        Finally
+            limpar()
             main.Close()
         End Try
     End Sub
