@@ -255,10 +255,10 @@ Public Class FrmInformacaoBlocoF
                     vIND_DEC_F600 = IIf(IsDBNull(rs("vIND_DEC_F600").Value), "", rs("vIND_DEC_F600").Value)
                     vVL_RET_PIS_F600 = vVL_RET_PIS_F600 + IIf(IsDBNull(rs("vVL_RET_PIS_F600").Value), 0, rs("vVL_RET_PIS_F600").Value)
                     vVL_RET_COFINS_F600 = vVL_RET_COFINS_F600 + IIf(IsDBNull(rs("vVL_RET_COFINS_F600").Value), 0, rs("vVL_RET_COFINS_F600").Value)
-                    vVL_RET_F600 = vVL_RET_F600 + (vVL_RET_PIS_F600 + vVL_RET_COFINS_F600)
+                    vVL_RET_F600 = vVL_RET_PIS_F600 + vVL_RET_COFINS_F600
                     vVL_BC_RET_F600 = vVL_BC_RET_F600 + IIf(IsDBNull(rs("vVL_BC_RET_F600").Value), 0, rs("vVL_BC_RET_F600").Value)
 
-                    vTotal = vTotal + (vVL_RET_F600 + vVL_BC_RET_F600)
+                    vTotal = vVL_RET_F600 + vVL_BC_RET_F600
                     rs.MoveNext()
                 End While
             End If

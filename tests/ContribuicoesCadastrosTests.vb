@@ -116,7 +116,7 @@ Public Class ContribuicoesCadastrosTests
         Sql("DELETE FROM financeiro.receber WHERE idlancamento=918501")
         Sql("DELETE FROM financeiro.recebervalor WHERE idlancamento=918501")
         Sql("DELETE FROM almox.fornecedor WHERE id=9185")
-        Sql("DELETE FROM faturamento.nf WHERE numnf=918401")
+        Sql("DELETE FROM faturamento.nf WHERE numnf IN (918401, 918402)")
         Sql("DELETE FROM faturamento.consum WHERE consreg=9184")
         Sql("DELETE FROM tipo_cliente WHERE id=9184")
     End Sub
@@ -130,6 +130,7 @@ Public Class ContribuicoesCadastrosTests
         Sql("INSERT INTO financeiro.recebervalor SET idlancamento=918501, idchave='17'")
         Sql("INSERT INTO faturamento.consum SET consreg=9184, nome='Cliente F600 918', cpf_cnpj='91800000000184'")
         Sql("INSERT INTO faturamento.nf SET numnf=918401, cons_id=9184, flgst='P', datapag='1901-11-15', itensserv='9090000001?12,50;9090000002?57,60;0302020080?1000,00;'")
+        Sql("INSERT INTO faturamento.nf SET numnf=918402, cons_id=9184, flgst='P', datapag='1901-11-20', itensserv='9090000001?2,50;9090000002?10,00;0302020080?200,00;'")
         Sql("INSERT INTO tipo_cliente SET id=9184, descricao='Cliente F600 918'")
         Dim main = AbrirJanelaPrincipal()
         Try
@@ -144,7 +145,7 @@ Public Class ContribuicoesCadastrosTests
             frm.dgvBlocoF600Empresa.CurrentCell = empresa.Cells(0)
             ResponderMensagens(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvBlocoF600Empresa, {EventArgs.Empty}))
             Dim f600 = frm.dgvBlocoF600detalhe.Rows(0)
-            Assert.Equal({"91800000000184", "12,50", "57,60"}, {f600.Cells(6).Value, f600.Cells(7).Value, f600.Cells(8).Value})
+            Assert.Equal({"82,60", "91800000000184", "15,00", "67,60"}, {f600.Cells(3).Value, f600.Cells(6).Value, f600.Cells(7).Value, f600.Cells(8).Value})
             frm.Close()
         Finally
             LimparBlocoF()
