@@ -93,12 +93,12 @@ Public Class ContribuicoesCadastrosTests
 
     <Fact>
     Public Sub ContaContabil0500ExigeContaESalvaACopiaDoPlano()
-        Sql("DELETE FROM tipo_conta WHERE id=918004")
         Sql("DELETE FROM ctb.plano_contas WHERE id=918004")
         Sql("INSERT INTO ctb.plano_contas SET id=918004, conta='9.1.8.004', descricao='Conta 0500 do teste 918'")
         Dim main = AbrirJanelaPrincipal()
         Try
             Dim frm = Abrir(Of Global.fiscal.NET.FrmTipoContaContabil)(main, main.menuContaContabilBloco0500ToolStripMenuItem)
+            Sql("DELETE FROM tipo_conta WHERE id=918004") ' the form creates its table when it opens
             Assert.Contains(Clicar(frm.btSalvar), Function(m) m.Contains("O Campo código é obrigátorio"))
             frm.localizarConta(918004)
             Clicar(frm.btSalvar)

@@ -36,6 +36,7 @@ Public Class PrincipalTests
     <Fact>
     Public Sub SemEmpresaCadastradaOProgramaAvisa()
         Sql("DELETE FROM empresa")
+        Global.fiscal.NET.My.MyProject.Forms.frmPrincipal = Nothing ' a window left open by another test would not load again
         Dim frm As Global.fiscal.NET.frmPrincipal = Nothing
         Dim mensagens = ResponderMensagens(Sub()
                                                frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal

@@ -5,7 +5,7 @@ Public Class TermosEncerramentoTests
     Implements IDisposable
 
     Private Const Contador As String = "Contador dos Termos 98701"
-    Private ReadOnly idContador As Object = Sql("INSERT INTO contador (nome, cpf) VALUES (@p0, '98701987010'); SELECT LAST_INSERT_ID()", Contador)
+    Private ReadOnly idContador As Object = Sql("DELETE FROM contador WHERE nome = @p0; INSERT INTO contador (nome, cpf) VALUES (@p0, '98701987010'); SELECT LAST_INSERT_ID()", Contador)
     Private ReadOnly main As Global.fiscal.NET.frmPrincipal = AbrirJanelaPrincipal()
 
     Private Shared Function AbrirJanelaPrincipal() As Global.fiscal.NET.frmPrincipal
