@@ -308,14 +308,14 @@ Public Class FrmRegistroSaida
                                       rsCombo.Fields("classe_faturada").Value,
                                       Format(rsCombo.Fields("valortot").Value, "Standard"),
                                       rsCombo.Fields("aliq_icms_fx01").Value,
-                                      Format(rsCombo.Fields("base_icms_fx01").Value, "Standard"),
+                                      Format(Replace(rsCombo.Fields("base_icms_fx01").Value, ".", ","), "Standard"),
                                       Format(rsCombo.Fields("vlr_icms_fx01").Value, "Standard"),
                                       rsCombo.Fields("aliq_icms_fx02").Value,
-                                      Format(rsCombo.Fields("base_icms_fx02").Value, "Standard"),
+                                      Format(Replace(rsCombo.Fields("base_icms_fx02").Value, ".", ","), "Standard"),
                                       Format(rsCombo.Fields("vlr_icms_fx02").Value, "Standard"),
                                       rsCombo.Fields("aliq_pis").Value,
                                       rsCombo.Fields("aliq_cofins").Value,
-                                      Format(rsCombo.Fields("base_pis_cofins").Value, "Standard"),
+                                      Format(Replace(rsCombo.Fields("base_pis_cofins").Value, ".", ","), "Standard"),
                                       Format(rsCombo.Fields("vlr_pis").Value, "Standard"),
                                       Format(rsCombo.Fields("vlr_cofins").Value, "Standard"),
                                       rsCombo.Fields("aliq_icms_sub").Value,
@@ -325,8 +325,8 @@ Public Class FrmRegistroSaida
                                       Format(rsCombo.Fields("receita_financeira").Value, "Standard"),
                                       Format(rsCombo.Fields("servicos_taxados").Value, "Standard"),
                                       Format(rsCombo.Fields("eusd").Value, "Standard"),
-                                      Format(rsCombo.Fields("encargos").Value, "Standard"),
-                                      Format(rsCombo.Fields("convenio").Value, "Standard"),
+                                      Format(Replace(rsCombo.Fields("encargos").Value, ".", ","), "Standard"),
+                                      Format(Replace(rsCombo.Fields("convenio").Value, ".", ","), "Standard"),
                                       strSituacao)
 
                     ' Contabilizando para o Crystal

@@ -167,6 +167,7 @@ Public Class LivrosTests
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvNotas.Rows.Count)
+        Assert.Equal({"100,00", "200,00"}, frm.dgvNotas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(12).Value).OrderBy(Function(v) v.Length))
         Assert.Equal("46,00", frm.lblTotalICMS.Text)
 
         Dim dados As DataTable = Nothing, pagina As Object = Nothing
