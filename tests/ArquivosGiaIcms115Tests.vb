@@ -2,15 +2,21 @@
 ' registration, control) of a month of the test's own (05/2091), read back with their MD5, and the approval of a
 ' generated 115 file; everything in a temporary directory.
 Public Class ArquivosGiaIcms115Tests
+    Implements IDisposable
 
     Private ReadOnly Diretorio As String = IO.Path.Combine(IO.Path.GetTempPath(), "ArquivosGiaIcms115Tests")
+    Private janela As Global.fiscal.NET.frmPrincipal
 
     Private Function AbrirJanelaPrincipal() As Global.fiscal.NET.frmPrincipal
-        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
-        ResponderMensagens(Sub() frm.Show())
+        janela = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() janela.Show())
         Application.DoEvents()
-        Return frm
+        Return janela
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        janela?.Close()
+    End Sub
 
     Private Shared Function Md5(ByVal texto As String) As String
         Return CStr(Sql("SELECT UPPER(MD5(@p0))", texto))

@@ -3,15 +3,21 @@
 Imports System.Reflection
 
 Public Class DimeTests
+    Implements IDisposable
 
     Private Const Arquivo As String = "/tmp/dime/DimeTests_209107.txt"
+    Private janela As Global.fiscal.NET.frmPrincipal
 
     Private Function AbrirJanelaPrincipal() As Global.fiscal.NET.frmPrincipal
-        Dim frm = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
-        ResponderMensagens(Sub() frm.Show())
+        janela = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        ResponderMensagens(Sub() janela.Show())
         Application.DoEvents()
-        Return frm
+        Return janela
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        janela?.Close()
+    End Sub
 
     Private Function Aberto(Of T As Form)(ByVal dono As Form) As T
         Return dono.OwnedForms.OfType(Of T)().Last()
