@@ -1,4 +1,4 @@
-' Test helpers: the database the tests run against (the private MariaDB of .ci/run) and
+' Test helpers: the database the tests run against (the private MariaDB of .ci/run, at fiscal.ini's port) and
 ' the answer to the program's message boxes, which would otherwise block a test.
 Imports MySqlConnector
 
@@ -20,7 +20,9 @@ Public Module Ambiente
 
     ''' <summary>Runs SQL straight on the test server, outside the program (to arrange or check data).</summary>
     Public Function Sql(ByVal texto As String, ParamArray valores As Object()) As Object
-        Using cn As New MySqlConnection("Server=127.0.0.1;Port=3307;User ID=root;Database=fiscal;AllowUserVariables=true")
+        Dim porta = IO.File.ReadAllLines(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fiscal.ini")).
+            First(Function(l) l.StartsWith("porta=")).Substring(6)
+        Using cn As New MySqlConnection("Server=127.0.0.1;Port=" & porta & ";User ID=root;Database=fiscal;AllowUserVariables=true")
             cn.Open()
             Using cmd As New MySqlCommand(texto, cn)
                 For i = 0 To valores.Length - 1
