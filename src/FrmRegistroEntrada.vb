@@ -37,8 +37,8 @@ Public Class FrmRegistroEntrada
                                   Format(rsNotas.Fields("valor_icms").Value, "Standard"),
                                   Format(rsNotas.Fields("valor_isentas").Value, "Standard"),
                                   Format(rsNotas.Fields("valor_outras").Value, "Standard"))
-                dblValorContabil += Val(rsNotas.Fields("valor_contabil").Value & "")
-                dblICMS += Val(rsNotas.Fields("valor_icms").Value & "")
+                dblValorContabil += rsNotas.Fields("valor_contabil").Value
+                dblICMS += rsNotas.Fields("valor_icms").Value
                 rsNotas.MoveNext()
             End While
             rsNotas.Close()

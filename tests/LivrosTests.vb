@@ -15,7 +15,7 @@ Public Class LivrosTests
         ' The stock system's purchase notes of the month: two CFOPs in one note, one from another state.
         Sql("INSERT INTO almox.entrada (data_entrada, numero_nf, serie_nf, nome_fornecedor) VALUES ('2031-07-10', 9101, '1', 'LIVROS TESTE')")
         Dim id = Sql("SELECT MAX(id) FROM almox.entrada WHERE nome_fornecedor = 'LIVROS TESTE'")
-        Sql("INSERT INTO almox.entrada_det (id_entrada, cfop, valor_total, icms, valor_isentas, valor_outras) VALUES (@p0, 1556, 100, 12, 0, 0), (@p0, 2556, 50, 0, 50, 0)", id)
+        Sql("INSERT INTO almox.entrada_det (id_entrada, cfop, valor_total, icms, valor_isentas, valor_outras) VALUES (@p0, 1556, 2345.67, 164.20, 0, 0), (@p0, 2556, 80, 0, 80, 0)", id)
         ' A service note of type 977, taken into the entry book only when that type is configured.
         Sql("INSERT INTO almox.entrada_servicos (data_lancamento, numero_nf, serie_nf, nome_fornecedor, cfop, valor_nf, valor_icms, valor_isentas, valor_outras, id_tipo_nota) VALUES ('2031-07-12', 9102, '1', 'LIVROS TESTE', 1933, 30, 0, 0, 30, 977)")
         ' Two billing notes of the month: ICMS base 100 at 12% and 200 at 17%.
@@ -88,7 +88,7 @@ Public Class LivrosTests
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvEntradas.Rows.Count)
         Assert.Equal("Fora do Estado", frm.dgvEntradas.Rows(1).Cells(1).Value)
-        Assert.Equal(150D, CDec(Sql("SELECT SUM(valor_contabil) FROM aux_entrada_cfop")))
+        Assert.Equal(2425.67D, CDec(Sql("SELECT SUM(valor_contabil) FROM aux_entrada_cfop")))
         Assert.Equal(1, frm.dgvSaidas.Rows.Count)
 
         Dim entradas As DataTable = Nothing, imposto As DataTable = Nothing
@@ -110,8 +110,8 @@ Public Class LivrosTests
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvNotas.Rows.Count)
-        Assert.Equal("150,00", frm.lblValorContabil.Text)
-        Assert.Equal("12,00", frm.lblTotalICMS.Text)
+        Assert.Equal("2.425,67", frm.lblValorContabil.Text)
+        Assert.Equal("164,20", frm.lblTotalICMS.Text)
 
         frm.btImprimir.PerformClick()
         Assert.Equal(2, CType(Relatorio().DataSource, DataTable).Rows.Count)
