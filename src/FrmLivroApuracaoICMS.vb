@@ -45,7 +45,7 @@ Public Class FrmLivroApuracaoICMS
         End If
 
         dgvSaidas.Rows.Clear()
-        Dim strSQL As String = "SELECT `cfop`, `uf`, `valor_contabil`, `base_calculo`, `imposto`, `isentas`, `outras` " & vbNewLine
+        Dim strSQL As String = "SELECT `cfop`, `uf`, `valor_contabil`, `base_calculo`, `imposto`, IFNULL(`isentas`, 0) AS `isentas`, IFNULL(`outras`, 0) AS `outras` " & vbNewLine
         strSQL &= "FROM `resumo_cfop` WHERE `ano_mes` = @p0 AND `tipo` = 'ICMS' ORDER BY `cfop`"
         If classMySQL.Consultar(strSQL, rs, True, True, {Mid(txtMesAno.Text, 3, 4) & Mid(txtMesAno.Text, 1, 2)}) Then
             While rs.EOF = False

@@ -74,6 +74,15 @@ Public Class LivrosTests
         End Try
     End Sub
 
+    ''' <summary>Livros › Registros de Saída › Importar Faturamento of the month, which writes its resumo_cfop rows.</summary>
+    Private Function ImportarFaturamento() As List(Of String)
+        principal.ImportarIsentasEDiferidosToolStripMenuItem.PerformClick()
+        Dim frm = Aberto(Of Global.fiscal.NET.FrmGerarResumoLivroSaida)()
+        frm.txtMesAno.Text = MES
+        ImportarFaturamento = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+        frm.Close()
+    End Function
+
     ''' <summary>The rows the report stand-in was given, by the report shown last.</summary>
     Private Function Relatorio() As ReportDocument
         Return Application.OpenForms.OfType(Of Apoio.UI.frmRelatorio).Last().cryRpt
@@ -83,13 +92,13 @@ Public Class LivrosTests
     Public Sub LivroApuracaoICMSMostraEntradasPorCFOPEImprime()
         ResponderMensagens(Sub() principal.GerarLivoToolStripMenuItem.PerformClick())
         Dim frm = Aberto(Of Global.fiscal.NET.FrmLivroApuracaoICMS)()
-        Sql("INSERT INTO resumo_cfop (ano_mes, cfop, uf, valor_contabil, base_calculo, imposto, isentas, outras, tipo) VALUES (203107, '5258', 'SC', 300, 300, 46, 0, 0, 'ICMS')")
+        ImportarFaturamento()
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvEntradas.Rows.Count)
         Assert.Equal("Fora do Estado", frm.dgvEntradas.Rows(1).Cells(1).Value)
         Assert.Equal(2425.67D, CDec(Sql("SELECT SUM(valor_contabil) FROM aux_entrada_cfop")))
-        Assert.Equal(1, frm.dgvSaidas.Rows.Count)
+        Assert.Equal({"5.949", "5258"}, frm.dgvSaidas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
 
         Dim entradas As DataTable = Nothing, imposto As DataTable = Nothing
         AoAbrir(Of Global.fiscal.NET.FrmConfigApuracao)(Sub() frm.btImprimir.PerformClick(),
@@ -140,11 +149,7 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub ImportarFaturamentoGeraOsResumosDoMes()
-        principal.ImportarIsentasEDiferidosToolStripMenuItem.PerformClick()
-        Dim frm = Aberto(Of Global.fiscal.NET.FrmGerarResumoLivroSaida)()
-        frm.txtMesAno.Text = MES
-        Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
-        Assert.Contains(mensagens, Function(m) m.Contains("Importação finalizada com sucesso"))
+        Assert.Contains(ImportarFaturamento(), Function(m) m.Contains("Importação finalizada com sucesso"))
         Assert.Equal(300D, CDec(Sql("SELECT SUM(valor_contabil) FROM resumo_cfop WHERE ano_mes = 203107 AND tipo = 'ICMS'")))
     End Sub
 
@@ -161,7 +166,7 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub LivroSaidaListaAsFaturasEImprimeOsResumos()
-        Sql("INSERT INTO resumo_cfop (ano_mes, cfop, uf, valor_contabil, base_calculo, imposto, isentas, outras, tipo) VALUES (203107, '5258', 'SC', 300, 300, 46, 0, 0, 'ICMS')")
+        ImportarFaturamento()
         principal.LivroPorFaturaToolStripMenuItem.PerformClick()
         Dim frm = Aberto(Of Global.fiscal.NET.FrmRegistroSaida)()
         frm.txtMesAno.Text = MES
@@ -178,7 +183,7 @@ Public Class LivrosTests
                 dados = Relatorio().DataSource
                 pagina = Relatorio().ParameterValues("pPagina")
             End Sub)
-        Assert.Equal(300D, CDec(dados.Rows(0)("valor_contabil")))
+        Assert.Equal(300D, CDec(dados.Compute("SUM(valor_contabil)", "cfop = '5258'")))
         Assert.Equal(9, pagina)
     End Sub
 
