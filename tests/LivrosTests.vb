@@ -18,10 +18,10 @@ Public Class LivrosTests
         Sql("INSERT INTO almox.entrada_det (id_entrada, cfop, valor_total, icms, valor_isentas, valor_outras) VALUES (@p0, 1556, 2345.67, 164.20, 0, 0), (@p0, 2556, 80, 0, 80, 0)", id)
         ' A service note of type 977, taken into the entry book only when that type is configured.
         Sql("INSERT INTO almox.entrada_servicos (data_lancamento, numero_nf, serie_nf, nome_fornecedor, cfop, valor_nf, valor_icms, valor_isentas, valor_outras, id_tipo_nota) VALUES ('2031-07-12', 9102, '1', 'LIVROS TESTE', 1933, 30, 0, 0, 30, 977)")
-        ' Two billing notes of the month: ICMS base 100 at 12% and 200 at 17%.
+        ' Two billing notes of the month: ICMS base 100 at 12% and 200 at 17%, PIS and COFINS with cents.
         Sql("INSERT INTO faturamento.nf (numnf, cpf_cnpj, anomes_fat, mesano_ref, cfop, codclas, uf, ibge, flgst, ta, valortot, itensserv) VALUES " &
-            "(9910001, '12345678901', 203107, '203107', '5258', 9199, 'SC', 9999991, 'P', 'B1', 100, '0302030001?100;0302030002?12;0302030009?12;'), " &
-            "(9910002, '12345678000190', 203107, '203107', '5258', 9199, 'SC', 9999991, 'P', 'B1', 200, '0302030001?200;0302030002?17;0302030009?34;')")
+            "(9910001, '12345678901', 203107, '203107', '5258', 9199, 'SC', 9999991, 'P', 'B1', 100, '0302030001?100;0302030002?12;0302030009?12;0302020029?0.65;0302020030?3.00;'), " &
+            "(9910002, '12345678000190', 203107, '203107', '5258', 9199, 'SC', 9999991, 'P', 'B1', 200, '0302030001?200;0302030002?17;0302030009?34;0302020029?1.30;0302020030?6.00;')")
         Sql("INSERT INTO faturamento.classe (codigo, descricao) VALUES (9199, 'CLASSE LIVROS TESTE')")
         Sql("INSERT INTO bsmunicipio (codibge, nome) VALUES (9999991, 'MUNICIPIO LIVROS TESTE')")
         Sql("INSERT INTO empresa (razao_social, inscricao_estadual) VALUES ('LIVROS TESTE', '999888777')")
@@ -174,6 +174,8 @@ Public Class LivrosTests
         Assert.Equal(2, frm.dgvNotas.Rows.Count)
         Assert.Equal({"100,00", "200,00"}, frm.dgvNotas.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(12).Value).OrderBy(Function(v) v.Length))
         Assert.Equal("46,00", frm.lblTotalICMS.Text)
+        Dim primeira = frm.dgvNotas.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = 9910001)
+        Assert.Equal({"0,65", "3,00"}, {primeira.Cells(20).Value, primeira.Cells(21).Value})
 
         Dim dados As DataTable = Nothing, pagina As Object = Nothing
         AoAbrir(Of Global.fiscal.NET.FrmConfigSaida)(Sub() frm.btImprimir.PerformClick(),
