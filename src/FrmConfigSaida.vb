@@ -46,6 +46,14 @@ Public Class FrmConfigSaida
         Dim strIE As String = ""
         Dim mesAno As String = Mid(str_MesAno, 3, 4) & Mid(str_MesAno, 1, 2)
 
+        If Val(txtLivro.Text) = 0 Then
+            MsgBox("Número do livro obrigatório.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Return
+        ElseIf Val(txtInicialFolha.Text) = 0 Then
+            MsgBox("Número da página obrigatório.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Return
+        End If
+
         If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & Path) Then
             MsgBox("Relatório não encontrado.", MsgBoxStyle.Critical, "Fiscal")
             Return

@@ -177,14 +177,17 @@ Public Class LivrosTests
         Dim primeira = frm.dgvNotas.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = 9910001)
         Assert.Equal({"0,65", "3,00"}, {primeira.Cells(20).Value, primeira.Cells(21).Value})
 
-        Dim dados As DataTable = Nothing, pagina As Object = Nothing
+        Dim dados As DataTable = Nothing, pagina As Object = Nothing, mensagens As List(Of String) = Nothing
         AoAbrir(Of Global.fiscal.NET.FrmConfigSaida)(Sub() frm.btImprimir.PerformClick(),
             Sub(cfg)
-                cfg.txtLivro.Text = "2" : cfg.txtInicialFolha.Text = "10"
+                cfg.txtLivro.Text = "2" : cfg.txtInicialFolha.Text = ""
+                mensagens = ResponderMensagens(Sub() cfg.btImprimir.PerformClick())
+                cfg.txtInicialFolha.Text = "10"
                 cfg.btImprimir.PerformClick()
                 dados = Relatorio().DataSource
                 pagina = Relatorio().ParameterValues("pPagina")
             End Sub)
+        Assert.Contains(mensagens, Function(m) m.Contains("Número da página obrigatório"))
         Assert.Equal(300D, CDec(dados.Compute("SUM(valor_contabil)", "cfop = '5258'")))
         Assert.Equal(9, pagina)
     End Sub
