@@ -508,7 +508,7 @@ CREATE TABLE IF NOT EXISTS `configuracoes_reinf` (
 );
 CREATE TABLE IF NOT EXISTS `consumomes` (
   `descricao_consumo` VARCHAR(255),
-  `num` INT,
+  `num` VARCHAR(10),
   `num_nf` INT,
   `valor` DECIMAL(15,2)
 );
@@ -1368,23 +1368,23 @@ CREATE TABLE IF NOT EXISTS `saldo_diario` (
 CREATE TABLE IF NOT EXISTS `tabelaaux_icms115` (
   `ano_mes` INT,
   `aut_digital` VARCHAR(100),
-  `bc_icms` DECIMAL(15,2),
+  `bc_icms` VARCHAR(15),
   `classe_consumo` VARCHAR(100),
   `cnpj` VARCHAR(20),
   `cnpj_emitente` VARCHAR(20),
-  `data_emissao` DATE,
-  `data_leitura_anterior` DATE,
-  `data_leitura_atual` DATE,
+  `data_emissao` VARCHAR(8),
+  `data_leitura_anterior` VARCHAR(8),
+  `data_leitura_atual` VARCHAR(8),
   `fase` INT,
   `grupo_tensao` VARCHAR(100),
-  `icms_destacado` DECIMAL(15,2),
+  `icms_destacado` VARCHAR(15),
   `ident_consumidor` VARCHAR(100),
   `ie` VARCHAR(100),
   `informacao_adicional` VARCHAR(100),
   `modelo` VARCHAR(100),
   `numero` INT,
-  `oper_isentas` DECIMAL(15,2),
-  `outros_valores` DECIMAL(15,2),
+  `oper_isentas` VARCHAR(15),
+  `outros_valores` VARCHAR(15),
   `razao_social` VARCHAR(255),
   `referencia_item` VARCHAR(100),
   `serie` VARCHAR(100),
@@ -1393,7 +1393,7 @@ CREATE TABLE IF NOT EXISTS `tabelaaux_icms115` (
   `terminal_tel` VARCHAR(100),
   `tipo_cnpj_cpf` VARCHAR(20),
   `uf` VARCHAR(2),
-  `valor_total` DECIMAL(15,2)
+  `valor_total` VARCHAR(15)
 );
 CREATE TABLE IF NOT EXISTS `tipo_cliente` (
   `id` INT AUTO_INCREMENT,

@@ -54,9 +54,9 @@ Public Class ArquivosGiaIcms115Tests
         Sql("INSERT INTO faturamento.consum (consreg, nome, cpf_cnpj, uf) VALUES (987115, 'CONSUMIDOR TESTE 115', '12345678901', 'RJ')")
         Sql("INSERT INTO faturamento.uc_faturamento (zona, livro, conta, cons_id, nome, insc, end, numero, bairro, cidade, cep, uf, fone) VALUES (987, 1, 115, 987115, 'CONSUMIDOR TESTE 115', '', 'RUA TESTE', 10, 'CENTRO', 'RIO DE JANEIRO', '20000000', 'RJ', '2133334444')")
         Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, uf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, dataleit, dataleitant, datast, codhash, cpf_cnpj, cfop, valortot, valorliq, flgmedfat, itensserv) " &
-            "VALUES (987115, 209105, 'RJ', 987, 1, 115, 987115, 1, 'B', '05/2091', '209105', 9100, 'M', '01B100', '220', 'N', '2091-05-10', '2091-05-08', '2091-04-08', '2091-05-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 150.00, 150.00, 0, '0302030001?150.00$;0302030002?18.00$;0302030009?27.00$;')")
+            "VALUES (987115, 209105, 'RJ', 987, 1, 115, 987115, 1, 'B', '05/2091', '209105', 9100, 'M', '01B100', '220', 'N', '2091-05-10', '2091-05-08', '2091-04-08', '2091-05-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 1234.56, 1234.56, 0, '0302020001?1234.56$;0302030001?1234.56$;0302030002?18.00$;0302030009?27.00$;')")
         Sql("INSERT INTO fechamento_competencia (mes, ano, fechado) VALUES ('05', '2091', 0)")
-        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, 302020001, 'VALOR CONSUMO', 150.00)")
+        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, '0302020001', 'VALOR CONSUMO', 1234.56)")
     End Sub
 
     <Fact>
@@ -87,8 +87,15 @@ Public Class ArquivosGiaIcms115Tests
                     Assert.True(Md5(linha.Substring(0, linha.Length - 32)) = linha.Substring(linha.Length - 32), arquivo & ": " & linha)
                 Next
             Next
-            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1"))
-            Assert.Contains(item, Function(l) l.StartsWith("12345678901".PadLeft(14, "0"c)) AndAlso l.Contains("987115".PadLeft(9, "0"c)))
+            ' The item: consumer, issue date, number, code, class 0601 in KWH, value, ICMS base and ICMS (cents).
+            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Assert.Equal({"00012345678901", "20910510", "000987115", "0302020001", "0601", "KWH   ", "00000123456", "00000123456", "00000022222"},
+                         {(1, 14), (21, 8), (34, 9), (50, 10), (100, 4), (104, 6), (134, 11), (167, 11), (178, 11)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
+            ' The master, 425 characters: issue date, number, total, ICMS base, ICMS and the two reading dates.
+            Dim mestre = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("M."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Assert.Equal(425, mestre.Length)
+            Assert.Equal({"20910510", "000987115", "000000123456", "000000123456", "000000022222", "20910408", "20910508"},
+                         {(82, 8), (95, 9), (136, 12), (148, 12), (160, 12), (285, 8), (293, 8)}.Select(Function(c) Mid(mestre, c.Item1, c.Item2)))
 
             ' One log row per file, each offered for approval; approving the first marks it.
             Assert.Equal(4L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
