@@ -1635,7 +1635,8 @@ CREATE TABLE IF NOT EXISTS `arquivo_reinf_r_9000_inconsistencias` (
 );
 
 -- The settings behind ModPrincipal.getConfig(nome) and classPrincipal.SetConfig(nome, tipo, valor, descricao,
--- grupo, ordem, opcoes, ajuda). Seeded: the two database names the code reads from here.
+-- grupo, ordem, opcoes, ajuda). Seeded: the two database names the code reads from here, and the folder of this
+-- machine where the GIA file is written (frmGeracaoArquivos.Diretorio; the code's own default is C:\GIA\).
 CREATE TABLE IF NOT EXISTS `configuracoes` (
   `id` INT AUTO_INCREMENT,
   `nome` VARCHAR(100) NOT NULL,
@@ -1651,7 +1652,8 @@ CREATE TABLE IF NOT EXISTS `configuracoes` (
 );
 INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VALUES
   ('bd.integracao.almox', 'String', 'almox', 'Banco de dados do almoxarifado'),
-  ('integracao.bd.ContabSELTEZA', 'String', 'ctb', 'Banco de dados da contabilidade');
+  ('integracao.bd.ContabSELTEZA', 'String', 'ctb', 'Banco de dados da contabilidade'),
+  ('gia.diretorio', 'String', '/tmp/GIA/', 'Pasta dos arquivos GIA');
 
 -- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;

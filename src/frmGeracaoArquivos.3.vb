@@ -614,17 +614,17 @@ Partial Public Class frmGeracaoArquivos
                         End If
 
                         ' For CFOPs starting with 6, contábil and base add the non-contributor
-                        ' sums to the contributor sums, using the numeric columns. All other CFOPs
-                        ' use the text sums as they are. Both paths then go through FormatNumber.
+                        ' sums to the contributor sums. All CFOPs take the numeric columns, which
+                        ' then go through FormatNumber.
                         If Mid(cfop10, 1, 1) = "2" Then
-                            valorContabil10 = q10Contabil
-                            baseCalculo10 = q10BaseCalculo
+                            valorContabil10 = valor_base1
+                            baseCalculo10 = valor_base2
                         ElseIf Mid(cfop10, 1, 1) = "6" Then
                             valorContabil10 = valor_base1 + valor_base3
                             baseCalculo10 = valor_base2 + valor_base4
                         Else
-                            valorContabil10 = q10Contabil
-                            baseCalculo10 = q10BaseCalculo
+                            valorContabil10 = valor_base1
+                            baseCalculo10 = valor_base2
                         End If
 
                         ' FormatNumber fixes two decimals, and both separators are then stripped,

@@ -21,8 +21,9 @@ Partial Public Class frmGeracaoArquivos
 #Region "VARIAVEIS"
     ''' <summary>
     ''' Both folders end in a backslash so a file name can be appended directly to form a path.
+    ''' The GIA folder is the setting gia.diretorio (table configuracoes), C:\GIA\ when it is not set.
     ''' </summary>
-    Public Diretorio As String = "C:\GIA\"
+    Public Diretorio As String = ModPrincipal.getConfig("gia.diretorio", "C:\GIA\")
     Public DiretorioIcms115 As String = "C:\ICMS115\"
     Public NomeArquivo As String = String.Empty
     Public NomeArquivoBackup As String = String.Empty

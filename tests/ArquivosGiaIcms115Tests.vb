@@ -40,10 +40,13 @@ Public Class ArquivosGiaIcms115Tests
         Sql("DELETE FROM contador WHERE nome = 'Contador ArquivosGiaIcms115Tests'")
         Sql("DELETE FROM fechamento_competencia WHERE mes = '05' AND ano = '2091'")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE numero_nf = 987115)")
+        Sql("DELETE FROM entrada WHERE numero_nf = 987115")
+        Sql("DELETE FROM cfop WHERE descricao = 'ArquivosGiaIcms115Tests'")
         If IO.Directory.Exists(Diretorio) Then IO.Directory.Delete(Diretorio, True)
     End Sub
 
-    ''' <summary>The company, the accountant, the setting that picks the 115 layout and one energy invoice of 05/2091 (RJ, 150,00).</summary>
+    ''' <summary>The company, the accountant, the setting that picks the 115 layout and one energy invoice of 05/2091 (RJ, 1.234,56 of consumption at 18%).</summary>
     Private Sub Arrumar()
         Limpar()
         Sql("INSERT INTO empresa (razao_social, cnpj, cnpj_formatado, inscricao_estadual, ramo, regime_tributario, descricao_logradouro, numero, cep, descricao_bairro, descricao_cidade, descricao_estado) " &
@@ -133,11 +136,18 @@ Public Class ArquivosGiaIcms115Tests
     <Fact>
     Public Sub GeraArquivoGiaDoMes()
         Arrumar()
+        ' Two purchases of 05/2091 (CFOP 1949: 1.000,00 + 234,56, base 450,30, tax 150,00; CFOP 2949: 2.345,67); the file goes to the folder set in gia.diretorio.
+        Sql("INSERT INTO cfop (cfop, descricao) VALUES (1949, 'ArquivosGiaIcms115Tests'), (2949, 'ArquivosGiaIcms115Tests')")
+        Dim entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (1949, '2091-05-07', 987115, 'RJ'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo, totaltributos) VALUES (@p0, 1, 1000.00, 450.30, 150.00), (@p0, 1, 234.56, 0, 0)", entrada)
+        entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (2949, '2091-05-20', 987115, 'SP'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo) VALUES (@p0, 1, 2345.67, 2345.67)", entrada)
+        Dim pasta = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'gia.diretorio'")
+        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('gia.diretorio', @p0) ON DUPLICATE KEY UPDATE valorPar = @p0", Diretorio)
         Try
             Dim principal = AbrirJanelaPrincipal()
             ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
             Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
-            frm.Diretorio = Diretorio
             frm.txtMesAno.Text = "052091"
             frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
             Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
@@ -146,9 +156,13 @@ Public Class ArquivosGiaIcms115Tests
             Dim linhas = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, nome))
             Assert.Matches("^0101\d{14}00000210" & "0001$", linhas(0))
             Assert.StartsWith("05" & "123456789".PadLeft(12, "0"c) & "11222333000181", linhas(1))
+            ' Record 10, one per CFOP: book value, base and tax in cents.
+            Assert.StartsWith("10" & "194900" & "123456".PadLeft(15, "0"c) & "45030".PadLeft(15, "0"c) & "15000".PadLeft(15, "0"c), linhas(2))
+            Assert.StartsWith("10" & "294900" & "234567".PadLeft(15, "0"c) & "234567".PadLeft(15, "0"c), linhas(3))
             Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(nome, ".bak"))))
             frm.btFechar.PerformClick()
         Finally
+            If pasta Is Nothing Then Sql("DELETE FROM configuracoes WHERE nome = 'gia.diretorio'") Else Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'gia.diretorio'", pasta)
             Limpar()
         End Try
     End Sub
@@ -158,7 +172,6 @@ Public Class ArquivosGiaIcms115Tests
         Dim principal = AbrirJanelaPrincipal()
         ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
         Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
-        frm.Diretorio = Diretorio
         frm.txtMesAno.Text = "052091"
         Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
         Assert.Equal({"Informação requerida: CPR é obrigatório para geração."}, mensagens)
