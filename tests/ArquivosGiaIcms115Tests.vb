@@ -40,10 +40,13 @@ Public Class ArquivosGiaIcms115Tests
         Sql("DELETE FROM contador WHERE nome = 'Contador ArquivosGiaIcms115Tests'")
         Sql("DELETE FROM fechamento_competencia WHERE mes = '05' AND ano = '2091'")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM entrada_det WHERE id_entrada IN (SELECT id FROM entrada WHERE numero_nf = 987115)")
+        Sql("DELETE FROM entrada WHERE numero_nf = 987115")
+        Sql("DELETE FROM cfop WHERE descricao = 'ArquivosGiaIcms115Tests'")
         If IO.Directory.Exists(Diretorio) Then IO.Directory.Delete(Diretorio, True)
     End Sub
 
-    ''' <summary>The company, the accountant, the setting that picks the 115 layout and one energy invoice of 05/2091 (RJ, 150,00).</summary>
+    ''' <summary>The company, the accountant, the setting that picks the 115 layout and one energy invoice of 05/2091 (RJ, 1.234,56 of consumption at 18%).</summary>
     Private Sub Arrumar()
         Limpar()
         Sql("INSERT INTO empresa (razao_social, cnpj, cnpj_formatado, inscricao_estadual, ramo, regime_tributario, descricao_logradouro, numero, cep, descricao_bairro, descricao_cidade, descricao_estado) " &
@@ -54,9 +57,9 @@ Public Class ArquivosGiaIcms115Tests
         Sql("INSERT INTO faturamento.consum (consreg, nome, cpf_cnpj, uf) VALUES (987115, 'CONSUMIDOR TESTE 115', '12345678901', 'RJ')")
         Sql("INSERT INTO faturamento.uc_faturamento (zona, livro, conta, cons_id, nome, insc, end, numero, bairro, cidade, cep, uf, fone) VALUES (987, 1, 115, 987115, 'CONSUMIDOR TESTE 115', '', 'RUA TESTE', 10, 'CENTRO', 'RIO DE JANEIRO', '20000000', 'RJ', '2133334444')")
         Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, uf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, dataleit, dataleitant, datast, codhash, cpf_cnpj, cfop, valortot, valorliq, flgmedfat, itensserv) " &
-            "VALUES (987115, 209105, 'RJ', 987, 1, 115, 987115, 1, 'B', '05/2091', '209105', 9100, 'M', '01B100', '220', 'N', '2091-05-10', '2091-05-08', '2091-04-08', '2091-05-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 150.00, 150.00, 0, '0302030001?150.00$;0302030002?18.00$;0302030009?27.00$;')")
+            "VALUES (987115, 209105, 'RJ', 987, 1, 115, 987115, 1, 'B', '05/2091', '209105', 9100, 'M', '01B100', '220', 'N', '2091-05-10', '2091-05-08', '2091-04-08', '2091-05-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 1234.56, 1234.56, 0, '0302020001?1234.56$;0302030001?1234.56$;0302030002?18.00$;0302030009?27.00$;')")
         Sql("INSERT INTO fechamento_competencia (mes, ano, fechado) VALUES ('05', '2091', 0)")
-        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, 302020001, 'VALOR CONSUMO', 150.00)")
+        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, '0302020001', 'VALOR CONSUMO', 1234.56)")
     End Sub
 
     <Fact>
@@ -87,8 +90,15 @@ Public Class ArquivosGiaIcms115Tests
                     Assert.True(Md5(linha.Substring(0, linha.Length - 32)) = linha.Substring(linha.Length - 32), arquivo & ": " & linha)
                 Next
             Next
-            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1"))
-            Assert.Contains(item, Function(l) l.StartsWith("12345678901".PadLeft(14, "0"c)) AndAlso l.Contains("987115".PadLeft(9, "0"c)))
+            ' The item: consumer, issue date, number, code, class 0601 in KWH, value, ICMS base and ICMS (cents).
+            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Assert.Equal({"00012345678901", "20910510", "000987115", "0302020001", "0601", "KWH   ", "00000123456", "00000123456", "00000022222"},
+                         {(1, 14), (21, 8), (34, 9), (50, 10), (100, 4), (104, 6), (134, 11), (167, 11), (178, 11)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
+            ' The master, 425 characters: issue date, number, total, ICMS base, ICMS and the two reading dates.
+            Dim mestre = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("M."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Assert.Equal(425, mestre.Length)
+            Assert.Equal({"20910510", "000987115", "000000123456", "000000123456", "000000022222", "20910408", "20910508"},
+                         {(82, 8), (95, 9), (136, 12), (148, 12), (160, 12), (285, 8), (293, 8)}.Select(Function(c) Mid(mestre, c.Item1, c.Item2)))
 
             ' One log row per file, each offered for approval; approving the first marks it.
             Assert.Equal(4L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
@@ -126,11 +136,18 @@ Public Class ArquivosGiaIcms115Tests
     <Fact>
     Public Sub GeraArquivoGiaDoMes()
         Arrumar()
+        ' Two purchases of 05/2091 (CFOP 1949: 1.000,00 + 234,56, base 450,30, tax 150,00; CFOP 2949: 2.345,67); the file goes to the folder set in gia.diretorio.
+        Sql("INSERT INTO cfop (cfop, descricao) VALUES (1949, 'ArquivosGiaIcms115Tests'), (2949, 'ArquivosGiaIcms115Tests')")
+        Dim entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (1949, '2091-05-07', 987115, 'RJ'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo, totaltributos) VALUES (@p0, 1, 1000.00, 450.30, 150.00), (@p0, 1, 234.56, 0, 0)", entrada)
+        entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (2949, '2091-05-20', 987115, 'SP'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo) VALUES (@p0, 1, 2345.67, 2345.67)", entrada)
+        Dim pasta = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'gia.diretorio'")
+        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('gia.diretorio', @p0) ON DUPLICATE KEY UPDATE valorPar = @p0", Diretorio)
         Try
             Dim principal = AbrirJanelaPrincipal()
             ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
             Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
-            frm.Diretorio = Diretorio
             frm.txtMesAno.Text = "052091"
             frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
             Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
@@ -139,9 +156,13 @@ Public Class ArquivosGiaIcms115Tests
             Dim linhas = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, nome))
             Assert.Matches("^0101\d{14}00000210" & "0001$", linhas(0))
             Assert.StartsWith("05" & "123456789".PadLeft(12, "0"c) & "11222333000181", linhas(1))
+            ' Record 10, one per CFOP: book value, base and tax in cents.
+            Assert.StartsWith("10" & "194900" & "123456".PadLeft(15, "0"c) & "45030".PadLeft(15, "0"c) & "15000".PadLeft(15, "0"c), linhas(2))
+            Assert.StartsWith("10" & "294900" & "234567".PadLeft(15, "0"c) & "234567".PadLeft(15, "0"c), linhas(3))
             Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(nome, ".bak"))))
             frm.btFechar.PerformClick()
         Finally
+            If pasta Is Nothing Then Sql("DELETE FROM configuracoes WHERE nome = 'gia.diretorio'") Else Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'gia.diretorio'", pasta)
             Limpar()
         End Try
     End Sub
@@ -151,7 +172,6 @@ Public Class ArquivosGiaIcms115Tests
         Dim principal = AbrirJanelaPrincipal()
         ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
         Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
-        frm.Diretorio = Diretorio
         frm.txtMesAno.Text = "052091"
         Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
         Assert.Equal({"Informação requerida: CPR é obrigatório para geração."}, mensagens)
