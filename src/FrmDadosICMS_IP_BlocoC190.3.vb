@@ -41,7 +41,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         End If
         buscarC590(id_tipo, numero_nota)
     End Sub
-    Private Sub buscarC590(ByVal id_tipo As Integer, ByVal numero_nota As Integer)
+    Friend Sub buscarC590(ByVal id_tipo As Integer, ByVal numero_nota As Integer)
         Dim _select As String
         Dim rcs As New ADODB.Recordset
 

@@ -78,7 +78,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         dgvBlocoC190.Rows.Clear()
         dgvBlocoC195.Rows.Clear()
         If Modulos.classMySQL.Consultar("SELECT `ed`.`cst_icms`, `e`.`cfop`, `ed`.`aliquota_icms`, SUM(`ed`.`valor_total`) `valor`, SUM(`ed`.`valor_total_semimposto`) `base`, " &
-                                        "SUM(`ed`.`icms`) `icms`, SUM(`ed`.`ipi`) `ipi` FROM `" & Modulos.classPrincipal.strBD_Almox & "`.`entrada` `e` " &
+                                        "SUM(`ed`.`icms`) `icms`, IFNULL(SUM(`ed`.`ipi`), 0) `ipi` FROM `" & Modulos.classPrincipal.strBD_Almox & "`.`entrada` `e` " &
                                         "INNER JOIN `" & Modulos.classPrincipal.strBD_Almox & "`.`entrada_det` `ed` ON `e`.`id` = `ed`.`id_entrada` WHERE `e`.`id` = @p0 " &
                                         "GROUP BY `ed`.`cst_icms`, `e`.`cfop`, `ed`.`aliquota_icms`", rs, True, True, {id_nota}) Then
             Do While Not rs.EOF
@@ -96,7 +96,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
     End Sub
 
     ''' <summary>C197: when the ICMS is not credited, each item's ICMS as it stands on the invoice.</summary>
-    Private Sub buscarC197(ByVal id_nota As Integer, ByVal isdevolucao As Boolean)
+    Friend Sub buscarC197(ByVal id_nota As Integer, ByVal isdevolucao As Boolean)
         Dim rs As New ADODB.Recordset
         dgvBlocoC197.Rows.Clear()
         If isdevolucao AndAlso Modulos.classMySQL.Consultar("SELECT * FROM `" & Modulos.classPrincipal.strBD_Almox & "`.`entrada_det` WHERE `id_entrada` = @p0 AND `icms` > 0", rs, True, True, {id_nota}) Then

@@ -55,15 +55,20 @@ Partial Public Class frmSPED_EFDContribuicoes
         Buscar(b1400.txtMesAno, b1400.btImportar, mesAno)
         Dim faturas As New FrmConsultaIPIFaturas, c190 As New FrmDadosICMS_IP_BlocoC190
         Buscar(faturas.txtMesAno, faturas.btImportar, mesAno)
-        ' The items (C170) and summaries (C190) of each C100 note, as the C190 form shows them when the note is clicked.
+        ' The items (C170), summaries (C190), observations (C195) and adjustments (C197) of each C100 note, as the C190 form
+        ' shows them when the note is clicked; 0460 describes each observation code the C195 name.
         c190.txtMesAno.Text = mesAno
-        Dim detalhes As New Dictionary(Of DataGridViewRow, List(Of Object())()), itens170 As New List(Of Object())
+        Dim detalhes As New Dictionary(Of DataGridViewRow, List(Of Object())()), itens170 As New List(Of Object()), observacoes As New Dictionary(Of String, Object)
         For Each r As DataGridViewRow In c100.dgvBlocoC100.Rows
             Dim devolucao As Boolean
             c190.buscarC170(r.Cells(0).Value)
             c190.buscarC190_C195(r.Cells(0).Value, CDbl(r.Cells(1).Value), devolucao)
-            detalhes(r) = {Valores(c190.dgvBlocoC170), Valores(c190.dgvBlocoC190)}
+            c190.buscarC197(r.Cells(0).Value, devolucao)
+            detalhes(r) = {Valores(c190.dgvBlocoC170), Valores(c190.dgvBlocoC190), Valores(c190.dgvBlocoC195), Valores(c190.dgvBlocoC197)}
             itens170.AddRange(detalhes(r)(0))
+            For Each v In detalhes(r)(2)
+                If Not observacoes.ContainsKey(CStr(v(0))) Then observacoes(CStr(v(0))) = Split(CStr(v(1)), " - nota de ")(0)
+            Next
         Next
         Dim naturezas As New Dictionary(Of String, Object)
 
@@ -89,11 +94,12 @@ Partial Public Class frmSPED_EFDContribuicoes
                            rs.Close()
                        End If
                        Dim participantes = Codigos(6, Valores(c100.dgvBlocoC100), Valores(c500.dgvBlocoC500), Valores(d100.dgvBlocoD100), Valores(d500.dgvBlocoD500))
-                       If participantes.Count > 0 AndAlso classMySQL.Consultar("SELECT `f`.*, (SELECT `c`.`ibge` FROM `" & classPrincipal.strBD_Cep_Selteza & "`.`cidade` `c` WHERE `c`.`descricao` = `f`.`descricao_cidade` LIMIT 1) ibge " &
-                               "FROM `fornecedor` `f` WHERE `f`.`id` IN (" & Marcadores(participantes.Count) & ") ORDER BY `f`.`id`", rs, True, True, participantes.ToArray) Then
+                       ' The notes' id_fornecedor is a supplier of almox (id_municipio is its IBGE code).
+                       If participantes.Count > 0 AndAlso classMySQL.Consultar("SELECT * FROM `" & classPrincipal.strBD_Almox & "`.`fornecedor` WHERE `id` IN (" & Marcadores(participantes.Count) & ") ORDER BY `id`",
+                                                                                rs, True, True, participantes.ToArray) Then
                            While Not rs.EOF
-                               Registro(12, "0150", rs.Fields("id").Value, rs.Fields("razao_social").Value, "01058", SoNumeros(rs.Fields("cnpj").Value), "", SoNumeros(rs.Fields("inscricao_estadual").Value),
-                                        rs.Fields("ibge").Value, "", rs.Fields("descricao_logradouro").Value, rs.Fields("numero").Value, rs.Fields("complemento").Value, rs.Fields("descricao_bairro").Value)
+                               Registro(12, "0150", rs.Fields("id").Value, rs.Fields("nome").Value, "01058", SoNumeros(rs.Fields("cnpj").Value), "", SoNumeros(rs.Fields("inscricao_estadual").Value),
+                                        rs.Fields("id_municipio").Value, "", rs.Fields("endereco").Value)
                                rs.MoveNext()
                            End While
                            rs.Close()
@@ -125,12 +131,18 @@ Partial Public Class frmSPED_EFDContribuicoes
                            End While
                            rs.Close()
                        End If
+                       For Each obs In observacoes
+                           Registro(2, "0460", obs.Key, obs.Value)
+                       Next
                    End Sub, 0)
         Bloco("B", Sub()
                    End Sub)
         Bloco("C", Sub()
                        For Each r As DataGridViewRow In c100.dgvBlocoC100.Rows
-                           Registro(28, "C100", "0", "1", r.Cells(6).Value, "55", "00", r.Cells(3).Value, r.Cells(2).Value, r.Cells(9).Value, r.Cells(4).Value, r.Cells(5).Value, r.Cells(1).Value)
+                           ' The note's totals: the goods of its items (C170), base, ICMS, ST and IPI of its summaries (C190).
+                           Dim soma = Function(grade As Integer, coluna As Integer) detalhes(r)(grade).Sum(Function(v) CDec(v(coluna)))
+                           Registro(28, "C100", "0", "1", r.Cells(6).Value, "55", "00", r.Cells(3).Value, r.Cells(2).Value, r.Cells(9).Value, r.Cells(4).Value, r.Cells(5).Value, r.Cells(1).Value,
+                                    "", "", "", soma(0, 4), "", "", "", "", soma(1, 3), soma(1, 5), soma(1, 6), soma(1, 7), soma(1, 9))
                            Dim item As Integer = 0
                            For Each v In detalhes(r)(0)
                                item += 1
@@ -140,15 +152,23 @@ Partial Public Class frmSPED_EFDContribuicoes
                            For Each v In detalhes(r)(1)
                                Registro(11, "C190", v(0), v(1), v(4), v(2), v(3), v(5), v(6), v(7), v(8), v(9), v(10))
                            Next
+                           For Each v In detalhes(r)(2)
+                               Registro(2, "C195", v(0), v(1))
+                           Next
+                           For Each v In detalhes(r)(3)
+                               Registro(7, "C197", v(0), v(1), v(2), v(3), v(4), v(5), v(6))
+                           Next
                        Next
                        For Each r As DataGridViewRow In c500.dgvBlocoC500.Rows
                            Registro(27, "C500", "0", "1", r.Cells(6).Value, "06", "00", r.Cells(3).Value, "", "", r.Cells(2).Value, r.Cells(4).Value, r.Cells(5).Value, r.Cells(1).Value)
+                           C590(c190, 2, r.Cells(2).Value)
                        Next
                        ' The company's own invoices (NF3e, model 66): ICMS of both bands, ST, PIS, COFINS and the key as FrmConsultaIPIFaturas shows them.
                        For Each r As DataGridViewRow In faturas.dgvBlocoC500.Rows
                            Registro(27, "C500", "1", "0", "", "66", If(CStr(r.Cells(9).Value) = "C", "02", "00"), "", "", "", r.Cells(0).Value, r.Cells(8).Value, r.Cells(8).Value, r.Cells(1).Value,
                                     "", "", "", "", "", CDec(r.Cells(12).Value) + CDec(r.Cells(15).Value), CDec(r.Cells(13).Value) + CDec(r.Cells(16).Value), r.Cells(23).Value, r.Cells(24).Value, "",
                                     r.Cells(20).Value, r.Cells(21).Value, "", "", r.Cells(31).Value)
+                           C590(c190, 1, r.Cells(0).Value)
                        Next
                    End Sub)
         Bloco("D", Sub()
@@ -205,6 +225,14 @@ Partial Public Class frmSPED_EFDContribuicoes
         NOME_ARQUIVO = txtArquivo.Text
         IO.File.WriteAllText(NOME_ARQUIVO, String.Join(vbCrLf, linhas) & vbCrLf, System.Text.Encoding.GetEncoding("ISO-8859-1"))
         MsgBox("Arquivo gerado com sucesso: " & NOME_ARQUIVO, MsgBoxStyle.Information, "Fiscal.Net")
+    End Sub
+
+    ''' <summary>The C590 of one C500 (tipo 1 an own invoice, 2 an entry), as the C190 form shows them when the document is clicked; none when it finds no document.</summary>
+    Private Sub C590(ByVal c190 As FrmDadosICMS_IP_BlocoC190, ByVal tipo As Integer, ByVal numero As Object)
+        c190.buscarC590(tipo, numero)
+        For Each v In Valores(c190.dgvBlocoC590)
+            If CStr(v(0) & "") <> "" Then Registro(10, "C590", v(0), v(1), v(4), v(2), v(3), v(5), v(6), v(7), v(8), v(9))
+        Next
     End Sub
 
     ''' <summary>A consult form, not shown, given the month; its Buscar fills its grids.</summary>

@@ -2,7 +2,7 @@ Imports fiscal.NET
 
 ''' <summary>
 ''' Arquivos › Geração - EFD ICMS IPI: the file (frmSPED_EFDContribuicoes) and the report (FrmRelatorioICMS),
-''' driven from the main window on the months 08/2032 and 09/2032, which only these tests use.
+''' driven from the main window on the months 03/2032, 08/2032 and 09/2032, which only these tests use.
 ''' </summary>
 Public Class SpedIcmsIpiTests
 
@@ -21,22 +21,25 @@ Public Class SpedIcmsIpiTests
         Sql("DELETE FROM naturezaOperacao WHERE descricao = 'Natureza SPED Teste 22'")
         Sql("DELETE FROM faturamento.nf WHERE numnf = 988204")
         Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf = 988204")
-        Sql("DELETE FROM almox.entrada WHERE numero_nf IN (988201, 988202, 988203)")
+        Sql("DELETE FROM almox.entrada_det WHERE id_entrada IN (SELECT id FROM almox.entrada WHERE numero_nf IN (984101, 984102))")
+        Sql("DELETE FROM almox.entrada WHERE numero_nf IN (988201, 988202, 988203, 984101, 984102, 984103)")
+        Sql("DELETE FROM almox.entrada_servicos WHERE numero_nf = 984103")
+        Sql("DELETE FROM almox.fornecedor WHERE nome LIKE 'Fornecedor SPED Teste 22%'")
         Sql("DELETE FROM ciap WHERE numero_nf IN (988201, 988202)")
         Sql("DELETE FROM contador WHERE nome = 'Contador SPED Teste 22'")
-        Sql("DELETE FROM fornecedor WHERE razao_social = 'Fornecedor SPED Teste 22'")
+        Sql("DELETE FROM fornecedor WHERE razao_social LIKE '%Fornecedor SPED Teste 22'")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa SPED Teste 22'")
         For Each resumo In {"resumo_isentas", "resumo_diferido", "resumo_aliquota", "resumo_cfop", "resumo_icms_st", "aux_resumo_aliquota"}
-            Sql("DELETE FROM " & resumo & " WHERE ano_mes IN (203208, 203209)")
+            Sql("DELETE FROM " & resumo & " WHERE ano_mes IN (203203, 203208, 203209)")
         Next
     End Sub
 
-    ''' <summary>Two purchases of 08/2032 (one of energy) from a supplier of the tests' own, the accountant, and a company when there is none.</summary>
+    ''' <summary>Two purchases of 08/2032 (one of energy) from a supplier of almox of the tests' own, the accountant, and a company when there is none.</summary>
     Private Function Arranjar() As Object
         Apagar()
         If CInt(Sql("SELECT COUNT(*) FROM empresa")) = 0 Then Sql("INSERT INTO empresa (razao_social, cnpj) VALUES ('Empresa SPED Teste 22', '99888777000166')")
         Sql("INSERT INTO contador (nome, cpf, consreg, email) VALUES ('Contador SPED Teste 22', '123.456.789-01', 7722, 'contador22@teste')")
-        Dim fornecedor = Sql("INSERT INTO fornecedor (razao_social, cnpj, inscricao_estadual) VALUES ('Fornecedor SPED Teste 22', '11.222.333/0001-81', '255.000.111'); SELECT LAST_INSERT_ID()")
+        Dim fornecedor = Sql("INSERT INTO almox.fornecedor (nome, cnpj, inscricao_estadual, id_municipio, endereco, uf) VALUES ('Fornecedor SPED Teste 22', '11.222.333/0001-81', '255.000.111', 4205407, 'Rua Teste 22', 'SC'); SELECT LAST_INSERT_ID()")
         For Each n In {"988201,1102", "988202,1251"}
             Dim p = n.Split(","c)
             Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor, nome_fornecedor, chave_eletronica_nf) " &
@@ -75,7 +78,7 @@ Public Class SpedIcmsIpiTests
             Assert.StartsWith("|0000|", linhas(0))
             Assert.Contains("|0|01082032|31082032|" & empresa & "|", linhas(0))
             Assert.Contains(linhas, Function(l) l.StartsWith("|0100|Contador SPED Teste 22|12345678901|7722|"))
-            Assert.Contains(linhas, Function(l) l.StartsWith("|0150|" & fornecedor & "|Fornecedor SPED Teste 22|01058|11222333000181||255000111|"))
+            Assert.Contains("|0150|" & fornecedor & "|Fornecedor SPED Teste 22|01058|11222333000181||255000111|4205407||Rua Teste 22||||", linhas)
             Assert.Contains(linhas, Function(l) l.StartsWith("|C100|0|1|" & fornecedor & "|55|00|1|988201|CHAVE988|05082032|10082032|1500,25|"))
             Assert.Contains(linhas, Function(l) l.StartsWith("|C500|0|1|" & fornecedor & "|06|00|1|||988202|05082032|10082032|1500,25|"))
             Assert.Equal("|C001|0|", linhas.Single(Function(l) l.StartsWith("|C001|")))
@@ -125,16 +128,68 @@ Public Class SpedIcmsIpiTests
             Assert.Contains("|0190|UN22|Unidade Teste 22|", linhas)
             Assert.Contains(linhas, Function(l) l.StartsWith("|0200|" & material & "|Item SPED Teste 22|||UN22|"))
             Assert.Contains("|0400|" & natureza & "|Natureza SPED Teste 22|", linhas)
-            Dim c100 = Array.FindIndex(linhas, Function(l) l.StartsWith("|C100|0|1|" & fornecedor & "|55|00|1|988203|"))
+            Dim c100 = Array.FindIndex(linhas, Function(l) l = "|C100|0|1|" & fornecedor & "|55|00|1|988203|CHAVE988|05092032|10092032|155,00||||150,00|||||150,00|27,00|0,00|0,00|5,00|||||")
             Dim c170 = {linhas(c100 + 1), linhas(c100 + 2)}
             Assert.All(c170, Sub(l) Assert.StartsWith("|C170|", l))
             Assert.Matches("^\|C170\|[12]\|" & material & "\|Item SPED Teste 22\|2,0000\|UN22\|100,00\|0,00\|0\|000\|1922\|" & natureza &
                            "\|100,00\|18,00\|18,00\|0,00\|0,00\|0,00\|\|\|\|100,00\|0,00\|5,00\|(\|){14}$", c170.Single(Function(l) l.Contains("|2,0000|")))
             Assert.Equal("|C190|000|1922|18,00|150,00|150,00|27,00|0,00|0,00|0,00|5,00||", linhas(c100 + 3))
-            Assert.Contains("|C500|1|0||66|00||||988204|15092032|15092032|1180,00||||||1000,00|180,00|0,00|0,00||0,00|0,00|||33320999888777000166660010009882041000000022|", linhas)
+            Dim c500 = Array.IndexOf(linhas, "|C500|1|0||66|00||||988204|15092032|15092032|1180,00||||||1000,00|180,00|0,00|0,00||0,00|0,00|||33320999888777000166660010009882041000000022|")
+            Assert.Equal("|C590|090|5258|0,00|1180,00|0,00|0,00|0,00|0,00|0,00||", linhas(c500 + 1))
             Assert.Contains("|9900|C170|2|", linhas)
             main.Close()
         Finally
+            Apagar()
+            IO.File.Delete(arquivo)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 03/2032 with the ICMS not credited (empresa.fiscal.rio = S): a purchase from PR (two items, ICMS 72,00 + 60,00), an exempt one and
+    ''' an energy bill (also a service entry of almox) from two suppliers only in almox, one of whose ids is another supplier of the fiscal
+    ''' database: C195 and C197 under their C100, 0460 for the observation, C590 under the energy C500, 0150 from almox.
+    ''' </summary>
+    <Fact>
+    Public Sub GeraObservacoesAjustesEDetalheDaEnergiaSemCredito()
+        Arranjar()
+        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+        Dim pr = Sql("INSERT INTO almox.fornecedor (nome, cnpj, inscricao_estadual, id_municipio, uf) VALUES ('Fornecedor SPED Teste 22 PR', '76.543.210/0001-04', '90.123.456-7', 4106902, 'PR'); SELECT LAST_INSERT_ID()")
+        Dim sc = Sql("INSERT INTO almox.fornecedor (nome, cnpj, id_municipio, uf) VALUES ('Fornecedor SPED Teste 22 SC', '12.345.678/0001-95', 4205407, 'SC'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO fornecedor (id, razao_social) VALUES (@p0, 'Outro Fornecedor SPED Teste 22')", sc)
+        Dim material = Sql("INSERT INTO almox.material (descricao, unidade) VALUES ('Item SPED Teste 22', 'UN22'); SELECT LAST_INSERT_ID()")
+        Dim compra = Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor) VALUES (984101, 2102, 'Compras', '2032-03-12', '2032-03-09', '1', 1100, @p0); SELECT LAST_INSERT_ID()", pr)
+        Dim isenta = Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor) VALUES (984102, 1556, 'Compras', '2032-03-13', '2032-03-13', '1', 250, @p0); SELECT LAST_INSERT_ID()", sc)
+        Sql("INSERT INTO almox.entrada (numero_nf, cfop, natureza, data_entrada, data_nf, serie_nf, valor_nf, id_fornecedor) VALUES (984103, 1253, 'Compras', '2032-03-20', '2032-03-18', '1', 800, @p0)", sc)
+        Sql("INSERT INTO almox.entrada_servicos (numero_nf, serie_nf, cfop, data_nf, data_lancamento, valor_nf, id_fornecedor, base_icms, valor_icms) VALUES (984103, '1', 1253, '2032-03-18', '2032-03-20', 800, @p0, 800, 136)", sc)
+        Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, quantidade, unidade, valor_total, valor_total_semimposto, cst_icms, aliquota_icms, icms, ipi) VALUES " &
+            "(@p0, @p2, 3, 'UN22', 600, 600, '000', 12, 72, 0), (@p0, @p2, 1, 'UN22', 500, 500, '000', 12, 60, 0), (@p1, @p2, 5, 'UN22', 250, 250, '040', 0, 0, NULL)", compra, isenta, material)
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "sped_teste_22c.txt")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Assert.Contains(Gerar(main, arquivo, "032032"), Function(m) m.Contains("Arquivo gerado com sucesso"))
+            Dim linhas = IO.File.ReadAllLines(arquivo, System.Text.Encoding.GetEncoding("ISO-8859-1"))
+
+            Assert.Contains("|0150|" & pr & "|Fornecedor SPED Teste 22 PR|01058|76543210000104||901234567|4106902||||||", linhas)
+            Assert.Contains("|0150|" & sc & "|Fornecedor SPED Teste 22 SC|01058|12345678000195|||4205407||||||", linhas)
+            Assert.Contains("|0460|000001|ICMS destacado não creditado|", linhas)
+            Dim c100 = Array.FindIndex(linhas, Function(l) l.StartsWith("|C100|0|1|" & pr & "|55|00|1|984101||09032032|12032032|1100,00||||1100,00|||||0,00|0,00|0,00|0,00|0,00|"))
+            Assert.Equal({"|C190|090|2102|0,00|1100,00|0,00|0,00|0,00|0,00|0,00|0,00|000001|", "|C195|000001|ICMS destacado não creditado - nota de 1100,00|",
+                          "|C197||ICMS não creditado|" & material & "|600,00|12,00|72,00|0,00|", "|C197||ICMS não creditado|" & material & "|500,00|12,00|60,00|0,00|"},
+                         linhas.Skip(c100 + 3).Take(4).ToArray())
+            Dim c500 = Array.FindIndex(linhas, Function(l) l.StartsWith("|C500|0|1|" & sc & "|06|00|1|||984103|18032032|20032032|800,00|"))
+            Assert.Equal("|C590|040|1253|0,00|800,00|0,00|0,00|0,00|0,00|0,00||", linhas(c500 + 1))
+            For Each contado In {"|9900|0460|1|", "|9900|C195|2|", "|9900|C197|2|", "|9900|C590|1|", "|9900|0150|2|"}
+                Assert.Contains(contado, linhas)
+            Next
+            Assert.Equal("|C990|" & linhas.Count(Function(l) l.StartsWith("|C")) & "|", linhas.Single(Function(l) l.StartsWith("|C990|")))
+            main.Close()
+        Finally
+            If antes Is Nothing Then
+                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+            Else
+                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
+            End If
             Apagar()
             IO.File.Delete(arquivo)
         End Try
