@@ -815,7 +815,7 @@ CREATE TABLE IF NOT EXISTS `fechamento_competencia` (
   `ano` INT,
   `fechado` INT,
   `fechamento` VARCHAR(100),
-  `mes` INT
+  `mes` VARCHAR(2)
 );
 CREATE TABLE IF NOT EXISTS `forma_tributacao` (
   `id` INT AUTO_INCREMENT,

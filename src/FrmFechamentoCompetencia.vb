@@ -32,11 +32,11 @@ Public Class FrmFechamentoCompetencia
             Exit Sub
         End If
         Dim linhas As Object = 0
-        If classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = @p2, `fechamento` = @p3 WHERE `ano` = @p0 AND `mes` = @p1", True, True, linhas, {inicio.Year, inicio.Month, fechado, fechamento}) AndAlso linhas = 0 Then
-            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano`, `mes`, `fechado`, `fechamento`) VALUES (@p0, @p1, @p2, @p3)", True, True, 0, {inicio.Year, inicio.Month, fechado, fechamento})
+        If classMySQL.Executar("UPDATE `fechamento_competencia` SET `fechado` = @p2, `fechamento` = @p3 WHERE `ano` = @p0 AND `mes` = @p1", True, True, linhas, {inicio.Year, Format(inicio, "MM"), fechado, fechamento}) AndAlso linhas = 0 Then
+            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano`, `mes`, `fechado`, `fechamento`) VALUES (@p0, @p1, @p2, @p3)", True, True, 0, {inicio.Year, Format(inicio, "MM"), fechado, fechamento})
         End If
         If fechado = 1 Then
-            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano`, `mes`, `fechado`) SELECT @p0, @p1, 0 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM `fechamento_competencia` WHERE `ano` = @p0 AND `mes` = @p1)", True, True, 0, {inicio.AddMonths(1).Year, inicio.AddMonths(1).Month})
+            classMySQL.Executar("INSERT INTO `fechamento_competencia` (`ano`, `mes`, `fechado`) SELECT @p0, @p1, 0 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM `fechamento_competencia` WHERE `ano` = @p0 AND `mes` = @p1)", True, True, 0, {inicio.AddMonths(1).Year, Format(inicio.AddMonths(1), "MM")})
         End If
         listar()
     End Sub

@@ -11,7 +11,7 @@ Public Class FrmImportacaoNota
     Private Sub FrmImportacaoNota_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim rs As New Recordset
         If classMySQL.Consultar("SELECT `mes`, `ano` FROM `fechamento_competencia` WHERE IFNULL(`fechado`, 0) = 0 ORDER BY `ano`, `mes`", rs, True, True) AndAlso rs.RecordCount > 0 Then
-            txtMesAno.Text = Format(rs.Fields("mes").Value, "00") & rs.Fields("ano").Value
+            txtMesAno.Text = rs.Fields("mes").Value & rs.Fields("ano").Value
             btImportar.Enabled = True
         Else
             MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")

@@ -213,7 +213,7 @@ Public Class ReinfCadastrosTests
                          Sql("DELETE FROM pagamento_beneficiario_juridico WHERE nmbenef='REINFTESTE PJ FECHADA'")
                      End Sub
         apagar()
-        Sql("INSERT INTO fechamento_competencia (ano, mes, fechado, fechamento) VALUES (2091, 7, 1, 'REINFTESTE')")
+        Sql("INSERT INTO fechamento_competencia (ano, mes, fechado, fechamento) VALUES (2091, '07', 1, 'REINFTESTE')")
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroR4020)(principal, principal.R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem)
