@@ -118,4 +118,62 @@ Public Class CompetenciaTests
             limpar()
         End Try
     End Sub
+
+    ''' <summary>The ICMS 115 files and the GIA of the month opened by Fechamento (03/2095: one RJ energy invoice of 1.234,56).</summary>
+    <Fact>
+    Public Sub Icms115EGiaGeramOMesAbertoPeloFechamento()
+        Dim diretorio = IO.Path.Combine(IO.Path.GetTempPath(), "CompetenciaTests")
+        Dim limpar = Sub()
+                         Sql("DELETE FROM fechamento_competencia WHERE ano = 2095")
+                         Sql("DELETE FROM faturamento.nf WHERE numnf = 987395")
+                         Sql("DELETE FROM faturamento.consum WHERE consreg = 987395")
+                         Sql("DELETE FROM faturamento.uc_faturamento WHERE zona = 987 AND conta = 395")
+                         Sql("DELETE FROM consumomes WHERE num_nf = 987395")
+                         Sql("DELETE FROM tabelaaux_icms115 WHERE numero = '000987395'")
+                         Sql("DELETE FROM aux_convenio_itens_115 WHERE ano_mes = 209503 OR num_nf = 987395")
+                         Sql("DELETE FROM config_bloco_c700 WHERE ano_mes = '209503'")
+                         Sql("DELETE FROM config_bloco_c700_det WHERE ano_mes = '209503'")
+                         Sql("DELETE FROM config_bloco_c700_dados_cadastrais WHERE ano_mes = '209503'")
+                         Sql("DELETE FROM contador_arquivos WHERE numero IN (SELECT numero_arquivo FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209503')")
+                         Sql("DELETE FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209503'")
+                         Sql("DELETE FROM arquivo_geracao_icms115 WHERE competencia = '03/2095'")
+                         Sql("DELETE FROM configuracoes WHERE nome = 'empresa.convenio.115' AND descricao = 'CompetenciaTests'")
+                         Sql("DELETE FROM contador_telefone WHERE id_contador IN (SELECT id FROM contador WHERE nome = 'Contador CompetenciaTests')")
+                         Sql("DELETE FROM contador WHERE nome = 'Contador CompetenciaTests'")
+                         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa CompetenciaTests'")
+                         If IO.Directory.Exists(diretorio) Then IO.Directory.Delete(diretorio, True)
+                     End Sub
+        limpar()
+        Sql("INSERT INTO empresa (razao_social, cnpj, cnpj_formatado, inscricao_estadual, ramo, regime_tributario, descricao_logradouro, numero, cep, descricao_bairro, descricao_cidade, descricao_estado) " &
+            "VALUES ('Empresa CompetenciaTests', '11222333000181', '11.222.333/0001-81', '123456789', 'ENERGIA ELETRICA', '1', 'AVENIDA RIO BRANCO', '100', '20040000', 'CENTRO', 'RIO DE JANEIRO', 'RJ')")
+        Dim contador = Sql("INSERT INTO contador (cpf, nome, email) VALUES ('98765432100', 'Contador CompetenciaTests', 'contador@teste.com.br'); SELECT LAST_INSERT_ID()")
+        Sql("INSERT INTO contador_telefone (id_contador, telefone) VALUES (@p0, '2122223333')", contador)
+        Sql("INSERT INTO configuracoes (nome, valorPar, descricao) VALUES ('empresa.convenio.115', 'alneto', 'CompetenciaTests')")
+        Sql("INSERT INTO faturamento.consum (consreg, nome, cpf_cnpj, uf) VALUES (987395, 'CONSUMIDOR COMPETENCIA', '12345678901', 'RJ')")
+        Sql("INSERT INTO faturamento.uc_faturamento (zona, livro, conta, cons_id, nome, insc, end, numero, bairro, cidade, cep, uf, fone) VALUES (987, 1, 395, 987395, 'CONSUMIDOR COMPETENCIA', '', 'RUA TESTE', 10, 'CENTRO', 'RIO DE JANEIRO', '20000000', 'RJ', '2133334444')")
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, uf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, dataleit, dataleitant, datast, codhash, cpf_cnpj, cfop, valortot, valorliq, flgmedfat, itensserv) " &
+            "VALUES (987395, 209503, 'RJ', 987, 1, 395, 987395, 1, 'B', '03/2095', '209503', 9100, 'M', '01B100', '220', 'N', '2095-03-10', '2095-03-08', '2095-02-08', '2095-03-10', 'ABCDEF0123456789ABCDEF0123456789', '12345678901', '5258', 1234.56, 1234.56, 0, '0302030001?1234.56$;0302030002?148.15$;0302030009?222.22$;')")
+        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987395, 302020001, 'VALOR CONSUMO', 1234.56)")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            FecharMes(main, "022095")
+            Dim icms115 = Abrir(Of frmGeracaoArquivoICMS115)(main, main.GeraçãoICMS115ToolStripMenuItem)
+            Assert.Equal("032095", icms115.txtMesAno.Text)
+            icms115.txtDiretorio.Text = diretorio
+            icms115.cmbResponsavel.SelectedIndex = icms115.cmbResponsavel.FindString("Contador CompetenciaTests")
+            Assert.Contains(ResponderMensagens(Sub() icms115.btGerar.PerformClick()), Function(m) m.Contains("Arquivo(s) gerado(s)"))
+            Assert.Equal(4L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '03/2095'"))
+            icms115.Close()
+
+            Dim gia = Abrir(Of frmGeracaoArquivos)(main, main.GeraçãoToolStripMenuItem)
+            Assert.Equal("032095", gia.txtMesAno.Text)
+            gia.Diretorio = diretorio
+            gia.cmbCPR.SelectedIndex = gia.cmbCPR.FindString("1200")
+            Assert.Contains(ResponderMensagens(Sub() gia.btGerar.PerformClick()), Function(m) m.StartsWith("Ok: O arquivo GIA"))
+            gia.Close()
+        Finally
+            main.Close()
+            limpar()
+        End Try
+    End Sub
 End Class
