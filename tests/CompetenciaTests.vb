@@ -1,8 +1,9 @@
 Imports fiscal.NET
 
 ''' <summary>
-''' The open month that Fechamento leaves (a month 01-09, stored as two-digit text) is the month the
-''' Bloco E, C, F and H forms, the Importação and the ICMS 115 and GIA generation fill in and show, opened from the main window.
+''' The open month that Fechamento leaves (a month 01-09, stored as two-digit text) is the month that the
+''' Bloco E, C, F and H forms, the Importação and the ICMS 115 and GIA generation, opened from the main
+''' window, fill in and show.
 ''' </summary>
 Public Class CompetenciaTests
 
