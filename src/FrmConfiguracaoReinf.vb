@@ -39,6 +39,8 @@ Public Class FrmConfiguracaoReinf
         End If
         If classMySQL.Executar(sql, True, True, 0, valores) Then
             If txtCodigoPrincipal.Text.Length = 0 Then txtCodigoPrincipal.Text = getLastInsertID("configuracoes_reinf")
+            ' The R-1000 event of the month, pending for the generation (listed by info_complementar yyyyMM).
+            RegistrarEventoReinf("R-1000 - Informações do contribuinte. - " & txtCnpjCpf.Text.Trim, txtCodigoPrincipal.Text, Format(Date.Today, "yyyyMM"))
             MsgBox("Configuração salva com sucesso.", vbInformation + vbOKOnly, "Salvo com sucesso")
         End If
     End Sub

@@ -341,7 +341,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 End If
                 classMySQL.Executar("COMMIT;", True, True, 0)
-                vCodigoResultado = 1
+                If vCodigoResultado <> "500" Then vCodigoResultado = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;", True, True, 0)

@@ -493,7 +493,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 classMySQL.Executar("COMMIT;")
 
-                resposta = 1
+                If resposta <> "500" Then resposta = 1
 
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")

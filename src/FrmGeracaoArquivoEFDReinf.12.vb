@@ -451,7 +451,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         Return False
                     Else
                         classMySQL.Executar("COMMIT;", True, True, 0)
-                        mStatusGeracao = 1
+                        If mCodigoRetorno <> "500" Then mStatusGeracao = 1
                     End If
                 Else
                     MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")

@@ -1068,7 +1068,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
 
                 Modulos.classMySQL.Executar("COMMIT;", True, True, 0)
-                codigoGeracao = 1
+                If codigoGeracao <> "500" Then codigoGeracao = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Modulos.classMySQL.Executar("ROLLBACK;", True, True, 0)

@@ -1267,10 +1267,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 End If
                 classMySQL.Executar("COMMIT;", True, True, 0)
-                ' Setting the status to 1 after the commit means the check below passes
-                ' whenever this point is reached. This includes runs whose send was recorded
-                ' as 500.
-                vVlrStatus = 1
+                ' A batch that was not sent (500) keeps its code, so the check below fails.
+                If vVlrStatus <> "500" Then vVlrStatus = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;", True, True, 0)

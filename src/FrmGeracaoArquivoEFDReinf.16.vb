@@ -640,10 +640,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
 
                 classMySQL.Executar("COMMIT;", True, True, 0)
-                ' Status is reset to 1 once the record is committed, so the check below shows
-                ' success on this path. The send outcome survives only in codigo_geracao and
-                ' descricao_geracao.
-                vstatus = 1
+                ' A batch that was not sent (500) keeps its code, so the check below fails.
+                If vstatus <> "500" Then vstatus = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;", True, True, 0)

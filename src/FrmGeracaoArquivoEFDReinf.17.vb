@@ -642,9 +642,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 Else
                     classMySQL.Executar("COMMIT;", True, True, 0)
-                    ' Because the status is set back to 1 after the commit, the success message
-                    ' reports that the row was saved, whatever code the send returned.
-                    vStatusImportacao = 1
+                    ' A batch that was not sent (500) keeps its code, so the check below fails and
+                    ' the event stays pending.
+                    If vStatusImportacao <> "500" Then vStatusImportacao = 1
                 End If
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")

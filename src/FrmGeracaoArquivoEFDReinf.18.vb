@@ -427,7 +427,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 End If
                 classMySQL.Executar("COMMIT;", True, True, 0)
-                vProcStatus = 1
+                If vProcStatus <> "500" Then vProcStatus = 1
 
             Else
 

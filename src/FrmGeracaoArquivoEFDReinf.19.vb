@@ -398,7 +398,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 Else
                     classMySQL.Executar("COMMIT;", True, True, 0)
-                    retornoEnvio = 1
+                    If retornoEnvio <> "500" Then retornoEnvio = 1
                 End If
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")

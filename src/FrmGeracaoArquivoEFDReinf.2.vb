@@ -268,16 +268,20 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim retorno As ReinfClientX.IspdReinfRetEnviarLoteEventos = eReinf.EnviarLoteEventos(arquivo_reinf_xml)
             id_lote = retorno.IdLote.ToString()
             txtMensagem = retorno.Mensagem.ToString()
-            ' No batch id means the batch was not sent: its answer is shown, not passed over.
-            If id_lote = String.Empty Then MsgBox(txtMensagem, MsgBoxStyle.Exclamation, "Fiscal.Net")
+            ' No batch id means the batch was not sent: its answer is shown, and the callers get "500", the
+            ' failure they handle, so the event stays pending.
+            If id_lote = String.Empty Then
+                MsgBox(txtMensagem, MsgBoxStyle.Exclamation, "Fiscal.Net")
+                Return "500"
+            End If
 
             ' The result is "id|message". Callers split on the first "|".
             Return id_lote + "|" + txtMensagem
 
         Catch ex As Exception
 
-            ' Any exception yields this fixed pair instead of a batch id.
-            Return "500|ERRO_ENVIO"
+            ' Any exception is the failure the callers handle ("500"), not a batch id.
+            Return "500"
 
         End Try
 

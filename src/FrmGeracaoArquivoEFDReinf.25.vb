@@ -84,7 +84,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' text, and the empty Catch at the end of the method ends the whole run with
                     ' no message.
                     vID_EVENTOS_CODNYC = item.SubItems(10).Text.ToString.Trim 'recupera o numero para retificação
-                    vCompetencia = item.SubItems(14).Text.ToString.Trim 'recupera a competência
+                    vCompetencia = item.SubItems(13).Text.ToString.Trim 'recupera a competência
 
                     ' Comparison ignores case, so "Autorizado" and "AUTORIZADO" both pass.
                     If VStatus.ToUpper <> "AUTORIZADO" Then
@@ -114,20 +114,19 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         vSQL = "SELECT data_lancamento As Competencia FROM " & strBD_Almox & ".`entrada_servicos` Where id = '" & TextoSQL(vid_EventoDeclaracao) & "' "
 
                     ElseIf vTipoArquivoReinf = "4010" Then
-                        ' R-4010 looks up by the column 8 id, while R-4020, R-4040 and R-4080 look
-                        ' up by the column 13 declaration id. R-4040 shares pagamento_beneficiario
-                        ' with R-4010.
+                        ' R-4010, R-4020, R-4040 and R-4080 look up by the column 8 id (the
+                        ' record's identificador). R-4040 shares pagamento_beneficiario with R-4010.
                         vSQL = "SELECT ano_mes As Competencia FROM " & vEventoTabela & " Where id = '" & TextoSQL(vID) & "' "
 
                     Else
-                        vSQL = "SELECT ano_mes As Competencia FROM " & vEventoTabela & " Where id = '" & TextoSQL(vid_EventoDeclaracao) & "' "
+                        vSQL = "SELECT ano_mes As Competencia FROM " & vEventoTabela & " Where id = '" & TextoSQL(vID) & "' "
 
                     End If
                     classMySQL.Consultar(vSQL, vRstAux, True, True)
                     If vRstAux.RecordCount > 0 Then
                         Try
-                            ' A row that is found overwrites the competence taken from column 14.
-                            ' When no row is found, the column 14 value stays.
+                            ' A row that is found overwrites the competence taken from column 13
+                            ' (info_complementar, yyyyMM). When no row is found, that value stays.
                             vCompetencia = vRstAux.Fields("Competencia").Value
                         Catch ex As Exception
                             vCompetencia = "0"
@@ -135,7 +134,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     End If
                     If Not vRstAux Is Nothing Then vRstAux.Close()
                     ' Only the "0" set by the Catch above stops the run here. An empty competence
-                    ' from column 14 passes this check.
+                    ' from column 13 passes this check.
                     If vCompetencia = "0" Then
                         MsgBox("Competência não localizada. Não é possível prosseguir!", MsgBoxStyle.Critical, "Fiscal.Net")
                         Exit Sub

@@ -113,8 +113,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vIdentificador_Recibo = item.SubItems(16).Text.ToString.Trim
                     vStatus_Reinf = item.SubItems(3).Text.ToString.Trim
                     vOrigem_Pkey = item.SubItems(8).Text.ToString.Trim
-                    vIdentificador = item.SubItems(13).Text.ToString.Trim
-                    vInformacao_Complementar = item.SubItems(10).Text.ToString.Trim
+                    vIdentificador = item.SubItems(8).Text.ToString.Trim
+                    vInformacao_Complementar = item.SubItems(13).Text.ToString.Trim
 
                     ' Each Exit Sub in this loop ends the whole method. Rows already handled
                     ' earlier in the loop stay inserted, and the list reload at the end is
@@ -163,7 +163,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     mySQL = "insert into eventos_reinf ("
                     ' Values are matched to columns by position. pkey gets the new GUID.
-                    ' identificador gets the origin pkey from column 8. evento_arquivo_reinf gets
+                    ' identificador gets the record id from column 8. evento_arquivo_reinf gets
                     ' the type. info_complementar gets column 13. Keep both lists in the same
                     ' order.
                     mySQL = mySQL & "id, evento, status, data, id_empresa, pkey, identificador, evento_arquivo_reinf, info_complementar, evento_exclusao) Values ("
@@ -178,7 +178,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     mySQL = mySQL & "'" & vProcessoGuid & "', "
                     mySQL = mySQL & "'" & EscaparTextoSQL(vOrigem_Pkey) & "', "
                     mySQL = mySQL & "'" & vTipoEvento & "', "
-                    mySQL = mySQL & "'" & EscaparTextoSQL(vIdentificador) & "', "
+                    mySQL = mySQL & "'" & EscaparTextoSQL(vInformacao_Complementar) & "', "
                     mySQL = mySQL & "NULL) "
 
                     Call classMySQL.Executar(mySQL)
@@ -463,7 +463,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Next
 
-            If xStatus = "Aguardando envio" Then
+            ' A pending event whose batch was not sent still has the XML generated for it (its file row).
+            If xStatus = "Aguardando envio" AndAlso xIdArquivo = String.Empty Then
                 MsgBox("Evento ainda não foi enviado.", MsgBoxStyle.Exclamation, "Processo cancelado")
                 Me.Cursor = Cursors.Default
                 Exit Sub

@@ -558,9 +558,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 '
                 Call classMySQL.Executar("COMMIT;", True, True, 0)
-                ' Integer 1 becomes the string "1", so the check below passes on every committed
-                ' path. The service status stays only in the codigo_geracao column.
-                cStatus = 1
+                ' A batch that was not sent (500) keeps its code, so the check below fails and the
+                ' event stays pending.
+                If cStatus <> "500" Then cStatus = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Call classMySQL.Executar("ROLLBACK;", True, True, 0)

@@ -512,10 +512,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 'Comita o registro
                 classMySQL.Executar("COMMIT;", True, True, 0)
-                ' Every path that reaches this point ends with var_status set to 1, so the success
-                ' message below is always shown. The real send outcome is kept only in
-                ' codigo_geracao and descricao_geracao.
-                var_status = 1
+                ' A batch that was not sent (500) keeps its code, so the check below fails and the
+                ' event stays pending.
+                If var_status <> "500" Then var_status = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;", True, True, 0)

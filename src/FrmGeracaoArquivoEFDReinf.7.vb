@@ -34,7 +34,6 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim msgDsc As String = String.Empty
             Dim vResposta As String = String.Empty
             Dim arquivo_retorno As String = String.Empty
-            Dim arquivo_xml_gerado As String = String.Empty
             Dim mskId As String = String.Empty
             Dim guidProduto As String = String.Empty
             Dim msgInformacao As String = String.Empty
@@ -565,13 +564,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     recibo_gerado = "500"
                     msgDsc = "Erro no serviço"
-                    arquivo_xml_gerado = ""
                     mskId = ""
                 Else
                     ' Any reply other than "500" is recorded with code 201.
                     recibo_gerado = "201"
                     msgDsc = Trim(Mid(vResposta, InStr(vResposta, "|") + 1, Len(vResposta)))
-                    arquivo_xml_gerado = ""
                     mskId = Trim(Mid(vResposta, 1, InStr(vResposta, "|") - 1))
                 End If
 
@@ -686,10 +683,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     End If
 
                     Executar("COMMIT;", True, True, 0)
-                    ' Resetting to 1 after the commit means the success branch below runs whenever
-                    ' the row was saved. That includes a send that answered 500; the stored
-                    ' codigo_geracao keeps the value it had at insert time.
-                    recibo_gerado = 1
+                    ' A batch that was not sent (500) keeps its code, so the error branch below runs
+                    ' and the event stays pending.
+                    If recibo_gerado <> "500" Then recibo_gerado = 1
 
                 Else
                     MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
@@ -730,7 +726,6 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' the default Boolean, False.
                 recibo_gerado = "500"
                 msgDsc = "Erro no serviço"
-                arquivo_xml_gerado = ""
                 mskId = ""
             End Try
 

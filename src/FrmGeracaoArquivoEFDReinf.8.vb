@@ -589,9 +589,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                 classMySQL.Executar("COMMIT;")
 
-                ' Marks success for the check below, independent of the 201/500 send status
-                ' already stored.
-                nCount = 1
+                ' A batch that was not sent (500) keeps its code, so the check below fails.
+                If nCount <> "500" Then nCount = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;")

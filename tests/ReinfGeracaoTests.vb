@@ -2,7 +2,7 @@ Imports fiscal.NET
 
 ''' <summary>
 ''' Geração - EFD-Reinf › Geração - EFD Reinf, driven from the main window, on records of these tests only
-''' (ids 987401…987499, pkeys REINFGER-…); the R-4080 events are of the current month, as the form lists them.
+''' (ids 987401…987499, pkeys, processes and names REINFGER-…); the events generated are of the current month, as the form lists them.
 ''' </summary>
 Public Class ReinfGeracaoTests
 
@@ -12,52 +12,84 @@ Public Class ReinfGeracaoTests
     ''' <summary>The main window of the test: closed (with the forms it owns) by Apagar.</summary>
     Private main As frmPrincipal
 
-    Private Function AbrirGeracao() As FrmGeracaoArquivoEFDReinf
+    Private Sub AbrirPrincipal()
+        If main IsNot Nothing Then Exit Sub
         main = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
         Dim janela = main
         ResponderMensagens(Sub() janela.Show())
         Application.DoEvents()
-        ResponderMensagens(Sub() janela.menuGeracaoEFDReinfToolStripMenuItem.PerformClick())
+    End Sub
+
+    Private Function AbrirGeracao() As FrmGeracaoArquivoEFDReinf
+        AbrirPrincipal()
+        ResponderMensagens(Sub() main.menuGeracaoEFDReinfToolStripMenuItem.PerformClick())
         Return main.OwnedForms.OfType(Of FrmGeracaoArquivoEFDReinf).Single()
     End Function
 
     Private Sub Apagar()
-        For Each tabela In {"1000", "4080", "9000"}
+        For Each tabela In {"1000", "1070", "4080", "9000"}
             Sql("DELETE a FROM arquivo_reinf_r_" & tabela & " a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = @p0 " &
-                "WHERE e.pkey LIKE 'REINFGER-%' OR e.evento LIKE '%REINFGER%'", tabela)
+                "WHERE e.pkey LIKE 'REINFGER-%' OR e.evento LIKE '%REINFGER%' OR e.evento LIKE 'R-1000%98765432000198'", tabela)
         Next
         Sql("DELETE FROM arquivo_reinf_r_4080 WHERE id_retencao_recebimento BETWEEN 987401 AND 987499 OR id_lote = '987499' OR usuario = 'reinfger'")
         Sql("DELETE FROM arquivo_reinf_r_1000 WHERE usuario = 'reinfger'")
-        Sql("DELETE FROM eventos_reinf WHERE pkey LIKE 'REINFGER-%' OR id BETWEEN 987401 AND 987499 OR evento LIKE '%REINFGER%'")
-        Sql("DELETE FROM retencao_recebimento WHERE id BETWEEN 987401 AND 987499")
+        Sql("DELETE FROM eventos_reinf WHERE pkey LIKE 'REINFGER-%' OR id BETWEEN 987401 AND 987499 OR evento LIKE '%REINFGER%' OR evento LIKE 'R-1000%98765432000198'")
+        Sql("DELETE FROM retencao_recebimento WHERE id BETWEEN 987401 AND 987499 OR nrprocret LIKE 'REINFGER%'")
+        Sql("DELETE FROM natureza_rendimento_4080 WHERE codigo = 99802")
+        Sql("DELETE FROM processos_adm_judiciais WHERE numero_processo LIKE 'REINFGER%'")
         Sql("DELETE FROM configuracoes_reinf WHERE certificado = 'CERTIFICADO REINFGER'")
         Sql("DELETE FROM empresa WHERE razao_social = 'REINFGER TESTE LTDA'")
         If main IsNot Nothing Then main.Close()
+        main = Nothing
+    End Sub
+
+    ''' <summary>The company and the Reinf settings, as the configuration writes them.</summary>
+    Private Sub Arranjar()
+        Apagar()
+        Sql("INSERT INTO empresa (id, razao_social, cnpj, cnpj_formatado, natureza_juridica) VALUES (1, 'REINFGER TESTE LTDA', '98765432000198', '98.765.432/0001-98', '2062')")
+        Sql("INSERT INTO configuracoes_reinf (ambiente, cnpj_cpf, certificado, prefixo) VALUES ('2 - Produção restrita', 'CNPJ 98765432000198', 'CERTIFICADO REINFGER', '2')")
     End Sub
 
     ''' <summary>The company, the Reinf settings and one R-4080 record (id) pending in eventos_reinf under pkey.</summary>
     Private Sub Arranjar(ByVal id As Integer, ByVal pkey As String)
-        Apagar()
-        Sql("INSERT INTO empresa (id, razao_social, cnpj, cnpj_formatado, natureza_juridica) VALUES (1, 'REINFGER TESTE LTDA', '98765432000198', '98.765.432/0001-98', '2062')")
-        Sql("INSERT INTO configuracoes_reinf (ambiente, cnpj_cpf, certificado, prefixo) VALUES ('2 - Produção restrita', '98.765.432/0001-98', 'CERTIFICADO REINFGER', '2')")
+        Arranjar()
         Sql("INSERT INTO retencao_recebimento (id, ano_mes, cnpjfont, natrend, dtfg, vlrbruto, vlrbaseir, vlrir) VALUES (@p0, @p1, '11222333000181', 20001, CURDATE(), 1000, 1000, 15)", id, anoMes)
         Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
             "VALUES (@p0, 'R-4080 - Retenção no Recebimento. - Processo: REINFGER', 'PendenteEnvio', NOW(), @p0, @p1, @p2)", id, pkey, anoMes)
     End Sub
 
-    Private Function Gerar(ByVal frm As FrmGeracaoArquivoEFDReinf) As List(Of String)
-        frm.lvEventos.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "R-4080").Selected = True
+    ''' <summary>Saves an R-4080 record of the period (MMyyyy) in its register, from the main window; returns the id of the event it leaves pending.</summary>
+    Private Function RegistrarR4080(ByVal periodo As String, ByVal processo As String) As Integer
+        AbrirPrincipal()
+        Sql("INSERT INTO natureza_rendimento_4080 (codigo, descricao, periodo, cod_receita) SELECT 99802, 'REINFGER', 'MENSAL', '0000' FROM DUAL " &
+            "WHERE NOT EXISTS (SELECT 1 FROM natureza_rendimento_4080 WHERE codigo = 99802)")
+        main.menuR4080RetencaoNoRecebimentoToolStripMenuItem.PerformClick()
+        Dim frm = main.OwnedForms.OfType(Of FrmcadastroR4080).Last()
+        frm.txtMesAno.Text = periodo
+        frm.txtCNPJ.Text = "11222333000181"
+        frm.LocalizarNaturezaRendimento(99802)
+        frm.txtValorBruto.Text = "1.234,56"
+        frm.txtValorBase.Text = "1.234,56"
+        frm.txtValorImposto.Text = "18,52"
+        frm.txtNumeroProcesso.Text = processo
+        Assert.Contains("Registro salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() frm.btSalvar.PerformClick())))
+        Dim registro = frm.txtCodigoPrincipal.Text
+        frm.Close()
+        Return CInt(Sql("SELECT id FROM eventos_reinf WHERE SUBSTRING(evento,1,6) = 'R-4080' AND identificador = @p0", registro))
+    End Function
+
+    Private Function Gerar(ByVal frm As FrmGeracaoArquivoEFDReinf, Optional ByVal evento As String = "R-4080") As List(Of String)
+        frm.lvEventos.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = evento).Selected = True
         frm.txtMesAno.Text = mesAno
         Return ResponderMensagens(Sub() frm.btGerar.PerformClick())
     End Function
 
     ''' <summary>Makes the event id an R-4080 authorized earlier: its file record with the delivery and return receipts.</summary>
     Private Sub Autorizar(ByVal id As Integer)
-        Sql("UPDATE eventos_reinf SET info_complementar = @p0 WHERE id = @p0", id)
         Sql("INSERT INTO arquivo_reinf_r_4080 (id_retencao_recebimento, data_geracao, usuario, protocolo_envio, protocolo_retorno) " &
-            "VALUES (@p0, NOW(), 'reinfger', '1.1.REINFGER', @p1)", id, "1.2.REINFGER-" & id)
+            "SELECT identificador, NOW(), 'reinfger', '1.1.REINFGER', @p1 FROM eventos_reinf WHERE id = @p0", id, "1.2.REINFGER-" & id)
         Sql("UPDATE eventos_reinf SET status = 'Autorizado', evento_arquivo_reinf = '4080', " &
-            "id_evento_reinf = (SELECT MAX(id) FROM arquivo_reinf_r_4080 WHERE id_retencao_recebimento = @p0) WHERE id = @p0", id)
+            "id_evento_reinf = (SELECT MAX(id) FROM arquivo_reinf_r_4080 WHERE usuario = 'reinfger') WHERE id = @p0", id)
     End Sub
 
     ''' <summary>Lists the events of the month and selects the one of id.</summary>
@@ -92,24 +124,56 @@ Public Class ReinfGeracaoTests
         End Try
     End Sub
 
+    ''' <summary>The file row the event of id is linked to: codigo_geracao and texto_xml.</summary>
+    Private Function ArquivoGerado(ByVal id As Integer, ByVal tabela As String) As String()
+        Dim linha = CStr(Sql("SELECT CONCAT_WS('|', a.codigo_geracao, a.texto_xml) FROM arquivo_reinf_r_" & tabela & " a JOIN eventos_reinf e " &
+                             "ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = @p1 WHERE e.id = @p0", id, tabela))
+        Return linha.Split({"|"c}, 2)
+    End Function
+
     <Fact>
-    Public Sub GerarMontaOXmlDoEventoERegistraARespostaDeNaoEnviado()
-        Arranjar(987402, "REINFGER-2")
+    Public Sub GerarR1000R1070ER4080MontaOXmlEDeixaPendenteQuandoOLoteNaoEEnviado()
+        Arranjar()
         Try
+            Sql("UPDATE empresa SET data_inscricao = '2020-01-01', class_tributaria = '01', nomePessoaContato = 'CONTATO REINFGER', " &
+                "cpfPessoaContato = '12345678909', dddFoneContato = '48', FoneContato = '33334444' WHERE razao_social = 'REINFGER TESTE LTDA'")
+            AbrirPrincipal()
+            ' R-1000: saving the configuration leaves it pending.
+            main.ConfiguraçãoToolStripMenuItem1.PerformClick()
+            Dim configuracao = main.OwnedForms.OfType(Of FrmConfiguracaoReinf).Last()
+            Assert.Contains("Configuração salva com sucesso.", String.Join("|", ResponderMensagens(Sub() configuracao.btSalvar.PerformClick())))
+            configuracao.Close()
+            Dim r1000 = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'R-1000%98765432000198' AND status = 'PendenteEnvio' AND info_complementar = @p0", anoMes))
+            ' R-1070: a process of the register.
+            main.R1070TabelaDeProcessosAdministrativosJudiciaisToolStripMenuItem.PerformClick()
+            Dim processo = main.OwnedForms.OfType(Of FrmCadastroR1070).Last()
+            processo.cboTipoProcesso.SelectedIndex = 1
+            processo.txtNumeroProcesso.Text = "REINFGER-1070"
+            processo.txtInicioValidade.Text = "01052026"
+            processo.cboAutoria.SelectedIndex = 0
+            processo.cboIndSuspensao.SelectedIndex = 1
+            processo.txtDataDecisao.Value = New Date(2026, 5, 15)
+            processo.txtUfVara.Text = "SC"
+            processo.txtCodigoMunicipio.Text = "4209300"
+            processo.txtIdVara.Text = "12"
+            Assert.Contains("Processo salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() processo.btSalvar.PerformClick())))
+            processo.Close()
+            Dim r1070 = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'R-1070%REINFGER-1070'"))
+            Dim r4080 = RegistrarR4080(mesAno, "REINFGER-4080")
+
             Dim frm = AbrirGeracao()
-            Dim mensagens = Gerar(frm)
-            Assert.Contains(mensagens, Function(m) m.Contains("Lote não enviado: não há conexão com o serviço da EFD-Reinf"))
-            Dim idArquivo = Sql("SELECT id_evento_reinf FROM eventos_reinf WHERE id = 987402")
-            Assert.False(IsDBNull(idArquivo))
-            Assert.Equal("987402", CStr(Sql("SELECT id_retencao_recebimento FROM arquivo_reinf_r_4080 WHERE id = @p0", idArquivo)))
-            Dim xml = CStr(Sql("SELECT texto_xml FROM arquivo_reinf_r_4080 WHERE id = @p0", idArquivo))
-            Assert.Contains("<cnpjFont>11222333000181</cnpjFont>", xml)
-            Assert.Contains("<natRend>20001</natRend>", xml)
-            Assert.StartsWith("Lote não enviado", CStr(Sql("SELECT descricao_geracao FROM arquivo_reinf_r_4080 WHERE id = @p0", idArquivo)))
-            Dim arquivo = CStr(Sql("SELECT diretorio_geracao FROM arquivo_reinf_r_4080 WHERE id = @p0", idArquivo))
-            Assert.True(IO.File.Exists(arquivo.Replace("\", "/")), arquivo)
-            Assert.Equal("", CStr(Sql("SELECT id_lote FROM arquivo_reinf_r_4080 WHERE id = @p0", idArquivo)))
-            Assert.DoesNotContain(mensagens, Function(m) m.Contains("não processado"))
+            Dim mensagens = Gerar(frm, "R-1000").Concat(Gerar(frm, "R-1070")).Concat(Gerar(frm, "R-4080")).ToList()
+            Assert.Equal(3, mensagens.Where(Function(m) m.Contains("Lote não enviado: não há conexão com o serviço da EFD-Reinf")).Count())
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("gerado com sucesso") OrElse m.Contains("Arquivos gerados"))
+            For Each evento In {Tuple.Create(r1000, "1000", "<nrInsc>"), Tuple.Create(r1070, "1070", "REINFGER-1070"), Tuple.Create(r4080, "4080", "<cnpjFont>11222333000181</cnpjFont>")}
+                Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", evento.Item1)))
+                Dim gerado = ArquivoGerado(evento.Item1, evento.Item2)
+                Assert.Equal("500", gerado(0))
+                Assert.Contains(evento.Item3, gerado(1))
+            Next
+            frm.txtMesAno.Text = mesAno
+            ResponderMensagens(Sub() frm.btPesquisa.PerformClick())
+            Assert.Equal("Aguardando envio", Linha(frm, r4080).SubItems(3).Text)
             frm.Close()
         Finally
             Apagar()
@@ -118,16 +182,17 @@ Public Class ReinfGeracaoTests
 
     <Fact>
     Public Sub VisualizarXmlMostraOXmlGeradoDoEventoNaoEnviado()
-        Arranjar(987405, "REINFGER-5")
+        Arranjar()
         Try
+            Dim id = RegistrarR4080(mesAno, "REINFGER-5")
             Dim frm = AbrirGeracao()
             Gerar(frm)
-            Selecionar(frm, 987405)
+            Selecionar(frm, id)
             Dim mensagens = ResponderMensagens(Sub() frm.mnGerarArquivoXML.PerformClick())
             Assert.Empty(mensagens)
             Dim visualizador = Application.OpenForms.OfType(Of FrmVisualizadorXML).Single()
             Assert.Contains("não enviado", visualizador.Text)
-            Dim xml = CStr(Sql("SELECT a.texto_xml FROM arquivo_reinf_r_4080 a JOIN eventos_reinf e ON e.id_evento_reinf = a.id WHERE e.id = 987405"))
+            Dim xml = ArquivoGerado(id, "4080")(1)
             Assert.Contains("<cnpjFont>11222333000181</cnpjFont>", xml)
             Dim arquivo = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "XMLTemp")).Single()
             Assert.StartsWith("NaoEnviado-", IO.Path.GetFileName(arquivo))
@@ -140,18 +205,22 @@ Public Class ReinfGeracaoTests
     End Sub
 
     <Fact>
-    Public Sub ExclusaoR9000DeEventoAutorizadoGeraOEventoEMostraQueNaoFoiEnviado()
-        Arranjar(987406, "REINFGER-6")
+    Public Sub ExclusaoR9000DeEventoAutorizadoLevaOPeriodoDoRegistroEFicaPendente()
+        Arranjar()
         Try
-            Autorizar(987406)
+            Dim id = RegistrarR4080("03" & Date.Today.Year, "REINFGER-6")
+            Autorizar(id)
             Dim frm = AbrirGeracao()
-            Selecionar(frm, 987406)
+            Selecionar(frm, id)
             Dim mensagens = ResponderMensagens(Sub() frm.mnEnviarExclusao.PerformClick())
             Assert.Contains(mensagens, Function(m) m.Contains("Deseja realmente enviar o evento de exclusão"))
             Assert.Contains(mensagens, Function(m) m.Contains("Lote não enviado: não há conexão com o serviço da EFD-Reinf"))
-            Dim xml = CStr(Sql("SELECT a.texto_xml FROM arquivo_reinf_r_9000 a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = '9000' WHERE e.evento LIKE 'R-9000 - Exclusão de Eventos - 4080 - 1.2.REINFGER-987406%'"))
-            Assert.Contains("1.2.REINFGER-987406", xml)
-            Assert.Equal("Autorizado", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = 987406")))
+            Dim exclusao = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'R-9000 - Exclusão de Eventos - 4080 - 1.2.REINFGER-" & id & "%'"))
+            Dim xml = ArquivoGerado(exclusao, "9000")(1)
+            Assert.Contains("1.2.REINFGER-" & id, xml)
+            Assert.Contains("<perApur>" & Date.Today.Year & "-03</perApur>", xml)
+            Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", exclusao)))
+            Assert.Equal("Autorizado", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", id)))
             frm.Close()
         Finally
             Apagar()
@@ -159,18 +228,22 @@ Public Class ReinfGeracaoTests
     End Sub
 
     <Fact>
-    Public Sub RetificacaoDeEventoAutorizadoGeraOEventoComORecibo()
-        Arranjar(987407, "REINFGER-7")
+    Public Sub RetificacaoDeEventoAutorizadoGeraOEventoDoProprioRegistroComORecibo()
+        Arranjar()
         Try
-            Autorizar(987407)
+            Dim id = RegistrarR4080("05" & Date.Today.Year, "REINFGER-7")
+            Autorizar(id)
             Dim frm = AbrirGeracao()
-            Selecionar(frm, 987407)
+            Selecionar(frm, id)
             Dim mensagens = ResponderMensagens(Sub() frm.mnRetificacao.PerformClick())
             Assert.Contains(mensagens, Function(m) m.Contains("Deseja realmente enviar o evento de retificação"))
             Assert.Contains(mensagens, Function(m) m.Contains("Lote não enviado: não há conexão com o serviço da EFD-Reinf"))
-            Dim xml = CStr(Sql("SELECT a.texto_xml FROM arquivo_reinf_r_4080 a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = '4080' WHERE e.evento LIKE 'S-4080 - Retificação de Eventos - 1.2.REINFGER-987407%'"))
-            Assert.Contains("1.2.REINFGER-987407", xml)
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("Registro não localizado"))
+            Dim retificacao = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'S-4080 - Retificação de Eventos - 1.2.REINFGER-" & id & "%'"))
+            Dim xml = ArquivoGerado(retificacao, "4080")(1)
+            Assert.Contains("1.2.REINFGER-" & id, xml)
             Assert.Contains("<cnpjFont>11222333000181</cnpjFont>", xml)
+            Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", retificacao)))
             frm.Close()
         Finally
             Apagar()
