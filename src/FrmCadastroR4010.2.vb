@@ -249,8 +249,9 @@ Partial Public Class FrmCadastroR4010
 
 
     Private Sub btNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNovo.Click
-        ' Same order as on load: clear first, then put the zero amounts back.
+        ' Same order as on load: clear first (LimparForm leaves the dependents' grid), then put the zero amounts back.
         LimparForm(Me)
+        dgvDependente.Rows.Clear()
         iniciarCamposValores()
     End Sub
 

@@ -53,6 +53,7 @@ Public Class ReinfCadastrosTests
             Assert.Equal("CERTIFICADO REINFTESTE|1", Sql("SELECT CONCAT(certificado,'|',prefixo) FROM configuracoes_reinf"))
         Finally
             principal.Close()
+            Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-1000%11222333000181'")
             Sql("DELETE FROM configuracoes_reinf")
             Sql("INSERT INTO configuracoes_reinf SELECT * FROM configuracoes_reinf_reinfteste")
             Sql("DROP TABLE configuracoes_reinf_reinfteste")
@@ -124,7 +125,16 @@ Public Class ReinfCadastrosTests
     End Sub
 
     <Fact>
-    Public Sub R4010CarregaAoAbrirERemoveODependenteEscolhido()
+    Public Sub R4010CarregaAoAbrirERemoveODependenteEscolhidoENovoNaoOsLevaAoProximo()
+        Dim apagar = Sub()
+                         Sql("DELETE d FROM pagamento_beneficiario_dependente d JOIN pagamento_beneficiario p ON p.id = d.id_pagamento_beneficiario WHERE p.nome_benef LIKE 'REINFTESTE PF%'")
+                         Sql("DELETE FROM pagamento_beneficiario WHERE nome_benef LIKE 'REINFTESTE PF%'")
+                         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-4010%REINFTESTE PF%'")
+                         Sql("DELETE FROM natureza_rendimento_4010 WHERE descricao = 'REINFTESTE'")
+                     End Sub
+        apagar()
+        Sql("INSERT INTO natureza_rendimento_4010 (codigo, descricao, periodo, cod_receita, tributacaoexterior, tributo) VALUES (12001, 'REINFTESTE', 'MENSAL', '0561', 'N', 'IR')")
+        Dim natureza = CDbl(Sql("SELECT id FROM natureza_rendimento_4010 WHERE descricao = 'REINFTESTE'"))
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroR4010)(principal, principal.R4010ToolStripMenuItem)
@@ -138,8 +148,26 @@ Public Class ReinfCadastrosTests
             frm.btDelFilho.PerformClick()
             Assert.Equal(1, frm.dgvDependente.Rows.Count)
             Assert.Equal("FILHO B", frm.dgvDependente.Rows(0).Cells(0).Value)
+            ' A payment with its dependent; Novo; the next payee is saved without it.
+            Dim ids As New List(Of String)
+            For Each beneficiario In {"11144477735|REINFTESTE PF UM", "52998224725|REINFTESTE PF DOIS"}
+                frm.txtCPF.Text = beneficiario.Split("|"c)(0)
+                frm.txtNome.Text = beneficiario.Split("|"c)(1)
+                frm.txtMesAno.Text = "042026"
+                frm.LocalizarNaturezaRendimento(natureza)
+                frm.txtValor.Text = "1.234,56"
+                frm.txtRendimentotributaval.Text = "1.234,56"
+                frm.txtRetidoIR.Text = "18,52"
+                Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
+                ids.Add(frm.txtCodigoPrincipal.Text)
+                Clicar(frm.btNovo)
+                Assert.Equal(0, frm.dgvDependente.Rows.Count)
+            Next
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario=@p0 AND cpf_dep='52998224725'", ids(0)))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario=@p0", ids(1)))
         Finally
             principal.Close()
+            apagar()
         End Try
     End Sub
 
@@ -209,11 +237,11 @@ Public Class ReinfCadastrosTests
     <Fact>
     Public Sub R4020RecusaCompetenciaFechada()
         Dim apagar = Sub()
-                         Sql("DELETE FROM fechamento_competencia WHERE ano=2091 AND mes=7")
+                         Sql("DELETE FROM fechamento_competencia WHERE ano=2091 AND mes='07'")
                          Sql("DELETE FROM pagamento_beneficiario_juridico WHERE nmbenef='REINFTESTE PJ FECHADA'")
                      End Sub
         apagar()
-        Sql("INSERT INTO fechamento_competencia (ano, mes, fechado, fechamento) VALUES (2091, 7, 1, 'REINFTESTE')")
+        Sql("INSERT INTO fechamento_competencia (ano, mes, fechado, fechamento) VALUES (2091, '07', 1, 'REINFTESTE')")
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroR4020)(principal, principal.R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem)
