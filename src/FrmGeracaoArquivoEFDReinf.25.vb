@@ -358,9 +358,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vRecibo = item.SubItems(16).Text.ToString.Trim
 
                     VStatus = item.SubItems(3).Text.ToString.Trim
-                    ' The id here is read from column 10, while ArquivoExclusao reads it from
-                    ' column 8.
-                    vID = item.SubItems(10).Text.ToString.Trim 'id da nota a ser gerado r
+                    ' Column 8 is the record's identificador (the R-1050/R-1070 record id), as in
+                    ' ArquivoExclusao.
+                    vID = item.SubItems(8).Text.ToString.Trim 'id da nota a ser gerado r
 
                     '' bloqueia o envio do evento de exclusão para eventos do tipo 2010,4010,4020,4040,4080,2098,2099 e 4099
                     If vTipoArquivoReinf = "2010" Or vTipoArquivoReinf = "4010" Or vTipoArquivoReinf = "4020" Or vTipoArquivoReinf = "4040" Or vTipoArquivoReinf = "4080" Then
