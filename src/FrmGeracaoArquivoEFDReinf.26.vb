@@ -203,7 +203,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     If vTipoEvento = "1050" Then
 
-                        If GerarR1050(TIPOEVENTORETIFICACAO, vData, vProcessoGuid, vIdentificador_Recibo) Then
+                        If GerarR1050(TIPOEVENTORETIFICACAO, vIdentificador, vProcessoGuid, vIdentificador_Recibo) Then
 
                             mySQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vProcessoGuid & "' "
                             classMySQL.Executar(mySQL)
@@ -225,7 +225,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     If vTipoEvento = "2010" Then
 
-                        If GerarR2010(vIdentificador, TIPOEVENTORETIFICACAO, vIdentificador_Recibo, vProcessoGuid, "") Then
+                        If GerarR2010(vIdentificador, TIPOEVENTORETIFICACAO, vIdentificador_Recibo, vProcessoGuid, vInformacao_Complementar) Then
 
                             mySQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vProcessoGuid & "' "
                             classMySQL.Executar(mySQL)
