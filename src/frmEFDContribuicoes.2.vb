@@ -1,4 +1,4 @@
-Partial Public Class frmEFDContribuicoes
+﻿Partial Public Class frmEFDContribuicoes
     Inherits System.Windows.Forms.Form
 
     Private Sub btGerar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btGerar.Click
@@ -7,7 +7,14 @@ Partial Public Class frmEFDContribuicoes
 
         Dim Diretorio As String = ""
 
-        If txtArquivo.Text = String.Empty Then
+        ' The mask drops the slash, so Text is MMYYYY, as FrmRelatorioContribuicoes.VerificarCampos reads it.
+        If txtMesAno.Text = String.Empty Then
+            MsgBox("Mês/Ano competência é obrigatório, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        ElseIf Not IsDate("01/" & Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4)) Then
+            MsgBox("Mês/Ano competência está inválida, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        ElseIf txtArquivo.Text = String.Empty Then
             MsgBox("Arquivo é obrigatório, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
             Exit Sub
         Else

@@ -1,4 +1,4 @@
-Imports fiscal.NET
+﻿Imports fiscal.NET
 
 ''' <summary>
 ''' Arquivos › Geração - EFD Contribuições (the file, its reports, the PIS/COFINS retention), driven from the main
@@ -85,11 +85,17 @@ Public Class EfdContribuicoesTests
     End Sub
 
     <Fact>
-    Public Sub ArquivoRetificadorSemReciboNaoEGerado()
+    Public Sub MesInvalidoOuRetificadorSemReciboNaoGeraArquivo()
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_retif.txt")
         IO.File.Delete(arquivo)
         Dim main = AbrirJanelaPrincipal()
         Dim frm = AbrirGeracao(main, arquivo)
+        frm.txtMesAno.Text = "132025"
+        Assert.Equal({"Fiscal.Net: Mês/Ano competência está inválida, favor verificar."}, ResponderMensagens(Sub() frm.btGerar.PerformClick()))
+        Assert.True(frm.Enabled)
+        frm.txtMesAno.Text = ""
+        Assert.Equal({"Fiscal.Net: Mês/Ano competência é obrigatório, favor verificar."}, ResponderMensagens(Sub() frm.btGerar.PerformClick()))
+        frm.txtMesAno.Text = "052033"
         Assert.False(frm.GroupBox3.Visible)
         frm.cbFinalidade.SelectedIndex = 1
         Assert.True(frm.GroupBox3.Visible)
