@@ -92,19 +92,23 @@
         FrmRelatorioContribuicoes.montarResumos(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value,
                                                 rs.Fields("aliquota_pis_diferenciada").Value, rs.Fields("aliquota_cofins_diferenciada").Value)
         rs.Close()
-        classMySQL.Consultar("SELECT * FROM `empresa` ORDER BY `id` DESC LIMIT 1", rsEmpresa, True, True)
+        ' The company's city gives its IBGE code (COD_MUN) through the CEP database's cidade.
+        classMySQL.Consultar("SELECT `e`.*, (SELECT `c`.`ibge` FROM `" & classPrincipal.strBD_Cep_Selteza & "`.`cidade` `c` WHERE `c`.`descricao` = `e`.`descricao_cidade` LIMIT 1) `ibge` " &
+                             "FROM `empresa` `e` ORDER BY `e`.`id` DESC LIMIT 1", rsEmpresa, True, True)
         Dim cnpj As String = If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("cnpj").Value & ""))
         Dim nome As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("razao_social").Value & "")
+        Dim uf As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("sigla").Value & "")
+        Dim codMun As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("ibge").Value & "")
 
         linhasEFD.Clear()
         ' Bloco 0: the company, its accountant (Responsável) and its regime.
-        Registro("0000", "006", finalidade, "", If(finalidade = "1", txtRecibo.Text, ""), Format(inicio, "ddMMyyyy"), Format(fim, "ddMMyyyy"), nome, cnpj, "", "", "", If(empresaFiscal = "S", "01", "00"), "9")
+        Registro("0000", "006", finalidade, "", If(finalidade = "1", txtRecibo.Text, ""), Format(inicio, "ddMMyyyy"), Format(fim, "ddMMyyyy"), nome, cnpj, uf, codMun, "", If(empresaFiscal = "S", "01", "00"), "9")
         Registro("0001", "0")
         If classMySQL.Consultar("SELECT * FROM `contador` WHERE `id` = @p0", rs, True, True, {classPrincipal.GetValorComboBoxDDS(cmbResponsavel)}) AndAlso Not rs.EOF Then
-            Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
+            Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), rs.Fields("consreg").Value & "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
         End If
         Registro("0110", "1", "1", "1", "")
-        Registro("0140", "", nome, cnpj, "", If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), "", "", "")
+        Registro("0140", "", nome, cnpj, uf, If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), codMun, "", "")
         FecharBloco("0", 1)
         For Each bloco In {"A", "C", "D"}
             Dim linha = linhasEFD.Count + 1

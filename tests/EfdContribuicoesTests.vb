@@ -20,9 +20,12 @@ Public Class EfdContribuicoesTests
         Next
         Sql("DELETE FROM retencao_pis_cofins WHERE anomes = 203305")
         Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
+        Sql("DELETE FROM empresa WHERE razao_social = 'Empresa EfdContribuicoesTests'")
+        Sql("DELETE FROM contador WHERE nome = 'Contador EfdContribuicoesTests'")
+        Sql("DELETE FROM cep.cidade WHERE descricao = 'CIDADE EFD CONTRIBUICOES'")
     End Sub
 
-    ''' <summary>Rates 1,65/7,6 (0,65/4 for financial income), one taxed invoice of base 10.000,00, one with no base,
+    ''' <summary>The company (RJ, its city's IBGE code), its accountant (CRC), rates 1,65/7,6 (0,65/4 for financial income), one taxed invoice of base 10.000,00, one with no base,
     ''' financial income 1.000,00, fixed assets 2.000,00 and a retention of 3,25/15,00.</summary>
     Private Sub Arranjar()
         Apagar()
@@ -30,6 +33,9 @@ Public Class EfdContribuicoesTests
         Sql("INSERT INTO dados_financeiro_bloco_m (ano_mes, aplicacao_financeira, baixa_renda, cde) VALUES (203305, 1000, 0, 0)")
         Sql("INSERT INTO config_m105 (ano_mes, nat_base_credito, valor_base) VALUES (203305, 9, 2000)")
         Sql("INSERT INTO retencao_pis_cofins (anomes, mes_ano, base, valor_pis, valor_cofins) VALUES (203305, '05/2033', 500, 3.25, 15)")
+        Sql("INSERT INTO empresa (razao_social, cnpj, sigla, inscricao_estadual, descricao_cidade) VALUES ('Empresa EfdContribuicoesTests', '11.222.333/0001-81', 'RJ', '12.345.678', 'CIDADE EFD CONTRIBUICOES')")
+        Sql("INSERT INTO cep.cidade (descricao, ibge) VALUES ('CIDADE EFD CONTRIBUICOES', 3304557)")
+        Sql("INSERT INTO contador (nome, cpf, consreg, email) VALUES ('Contador EfdContribuicoesTests', '987.654.321-00', 123456, 'contador@teste.com.br')")
         Sql("INSERT INTO faturamento.nf (numnf, dataem, cfop, codclas, valortot, flgst, itensserv) VALUES " &
             "(9933001, '2033-05-10', '5.258', 9101, 12000, 'P', '0302020033?10000,00;'), (9933002, '2033-05-11', '5.258', 8000, 300, 'P', '')")
     End Sub
@@ -44,6 +50,7 @@ Public Class EfdContribuicoesTests
         Dim frm = main.OwnedForms.OfType(Of frmEFDContribuicoes)().Single()
         frm.txtMesAno.Text = "052033"
         frm.txtArquivo.Text = arquivo
+        frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindStringExact("Contador EfdContribuicoesTests")
         Return frm
     End Function
 
@@ -59,8 +66,9 @@ Public Class EfdContribuicoesTests
             Assert.Contains(mensagens, Function(m) m.Contains("Arquivo gerado com sucesso"))
 
             Dim linhas = IO.File.ReadAllLines(arquivo, Text.Encoding.GetEncoding("ISO-8859-1"))
-            Assert.StartsWith("|0000|006|0||", linhas(0))
-            Assert.Contains("|01052033|31052033|", linhas(0))
+            Assert.Equal("|0000|006|0|||01052033|31052033|Empresa EfdContribuicoesTests|11222333000181|RJ|3304557||00|9|", linhas(0))
+            Assert.Contains("|0100|Contador EfdContribuicoesTests|98765432100|123456|||||||||contador@teste.com.br||", linhas)
+            Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
             Assert.Contains("|M200|171,50|33,00|0,00|138,50|3,25|0,00|135,25|0,00|0,00|0,00|0,00|135,25|", linhas)
             Assert.Contains("|M205|08|6912|135,25|", linhas)
             Assert.Contains("|M210|01|10000,00|10000,00|0,00|0,00|10000,00|1,6500|||165,00|0,00|0,00|0,00|0,00|165,00|", linhas)
