@@ -130,7 +130,9 @@ Public Class EfdContribuicoesTests
     End Sub
 
     <Fact>
-    Public Sub RelatorioMostraAsSaidasIsentasEOResumoDoMes()
+    Public Sub RelatorioEORelatorioDaCooperativaMostramAsSaidasIsentasEOResumoDoMes()
+        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+        Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
         Arranjar()
         Try
             Dim main = AbrirJanelaPrincipal()
@@ -151,9 +153,22 @@ Public Class EfdContribuicoesTests
             Assert.Equal({"RETENCAO", "DEBITO", "DEBITO", "CREDITO"}, resumo.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("tipo"))))
             Assert.Equal(152D, resumo.Rows.Cast(Of DataRow).Where(Function(r) CStr(r("tipo")) = "CREDITO").Sum(Function(r) CDec(r("valor_cofins"))))
             visualizador.Close()
+
+            ' A cooperative (empresa.fiscal.rio = "S") gets its own report, with the same month.
+            Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+            Assert.Empty(ResponderMensagens(Sub() frm.btGerar.PerformClick()))
+            visualizador = frm.OwnedForms.OfType(Of Apoio.UI.frmRelatorio).Last()
+            Assert.EndsWith("RelSpeedContribuicaoCooperativa.rpt", visualizador.cryRpt.FileName)
+            Assert.Equal({"9933002"}, DirectCast(visualizador.cryRpt.Subreports("RelSpeedContribuicaoIsentos.rpt").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("fatura"))))
+            visualizador.Close()
             frm.Close()
             main.Close()
         Finally
+            If antes Is Nothing Then
+                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+            Else
+                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
+            End If
             Apagar()
         End Try
     End Sub
