@@ -108,6 +108,10 @@
             Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), rs.Fields("consreg").Value & "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
         End If
         Registro("0110", "1", "1", "1", "")
+        ' The month's gross revenue (FrmCadastroReceitaBruta), as revenue taxed in the internal market and as the total.
+        If classMySQL.Consultar("SELECT SUM(`valor`) `valor` FROM `renda_bruta` WHERE `ano_mes` = @p0 HAVING COUNT(*) > 0", rs, True, True, {anoMes}) AndAlso Not rs.EOF Then
+            Registro("0111", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
+        End If
         Registro("0140", "", nome, cnpj, uf, If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), codMun, "", "")
         FecharBloco("0", 1)
         For Each bloco In {"A", "C", "D"}

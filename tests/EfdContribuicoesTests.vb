@@ -19,6 +19,7 @@ Public Class EfdContribuicoesTests
             Sql("DELETE FROM " & tabela & " WHERE ano_mes = 203305")
         Next
         Sql("DELETE FROM retencao_pis_cofins WHERE anomes = 203305")
+        Sql("DELETE FROM renda_bruta WHERE ano_mes = 203305")
         Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa EfdContribuicoesTests'")
         Sql("DELETE FROM contador WHERE nome = 'Contador EfdContribuicoesTests'")
@@ -38,6 +39,16 @@ Public Class EfdContribuicoesTests
         Sql("INSERT INTO contador (nome, cpf, consreg, email) VALUES ('Contador EfdContribuicoesTests', '987.654.321-00', 123456, 'contador@teste.com.br')")
         Sql("INSERT INTO faturamento.nf (numnf, dataem, cfop, codclas, valortot, flgst, itensserv) VALUES " &
             "(9933001, '2033-05-10', '5.258', 9101, 12000, 'P', '0302020033?10000,00;'), (9933002, '2033-05-11', '5.258', 8000, 300, 'P', '')")
+    End Sub
+
+    ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89.</summary>
+    Private Sub Configurar(ByVal main As frmPrincipal)
+        ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
+        Dim renda = main.OwnedForms.OfType(Of FrmCadastroReceitaBruta)().Single()
+        renda.txtMesAno.Text = "052033"
+        renda.txtValor.Text = "1.234.567,89"
+        ResponderMensagens(Sub() Botao(renda, "btSalvar").PerformClick())
+        renda.Close()
     End Sub
 
     Private Function Botao(ByVal frm As Form, ByVal nome As String) As ToolStripButton
@@ -60,6 +71,7 @@ Public Class EfdContribuicoesTests
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_203305.txt")
         Try
             Dim main = AbrirJanelaPrincipal()
+            Configurar(main)
             Dim frm = AbrirGeracao(main, arquivo)
             Assert.Equal("0", Mid(frm.cbFinalidade.SelectedItem, 2, 1))
             Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
@@ -68,6 +80,7 @@ Public Class EfdContribuicoesTests
             Dim linhas = IO.File.ReadAllLines(arquivo, Text.Encoding.GetEncoding("ISO-8859-1"))
             Assert.Equal("|0000|006|0|||01052033|31052033|Empresa EfdContribuicoesTests|11222333000181|RJ|3304557||00|9|", linhas(0))
             Assert.Contains("|0100|Contador EfdContribuicoesTests|98765432100|123456|||||||||contador@teste.com.br||", linhas)
+            Assert.Contains("|0111|1234567,89|0,00|0,00|0,00|1234567,89|", linhas)
             Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
             Assert.Contains("|M200|171,50|33,00|0,00|138,50|3,25|0,00|135,25|0,00|0,00|0,00|0,00|135,25|", linhas)
             Assert.Contains("|M205|08|6912|135,25|", linhas)
