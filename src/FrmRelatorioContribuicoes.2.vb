@@ -1,4 +1,4 @@
-Imports ADODB
+﻿Imports ADODB
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports Modulos
@@ -358,7 +358,7 @@ Partial Public Class FrmRelatorioContribuicoes
         ' Item values are summed per entry and CFOP. An invoice whose items carry several
         ' CFOPs yields one row per CFOP.
         strSQL &= "SUM(`b`.`valor_base_pis_cofins`) valor_base_pis_cofins, SUM(`b`.`valor_pis`) valor_pis, SUM(`b`.`valor_cofins`) valor_cofins, " & vbCrLf
-        strSQL &= "`b`.`cfop`, IF(`a`.`id_centrocusto` IS NULL, 'DRML', 'DRM') sistema " & vbCrLf
+        strSQL &= "`b`.`cfop`, IF(`a`.`id_centrocusto` IS NULL, 'DRML', 'DRM') sistema, `a`.`id_fornecedor` " & vbCrLf
         strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada` `a` " & vbCrLf
         strSQL &= "INNER JOIN `" & classPrincipal.strBD_Almox & "`.`entrada_det` `b` ON (`b`.`id_entrada` = `a`.`id`)" & vbCrLf
         strSQL &= "WHERE `a`.`data_entrada`  BETWEEN '" & dataInicial & "' AND '" & dataFinal & "' " & vbCrLf
@@ -369,7 +369,7 @@ Partial Public Class FrmRelatorioContribuicoes
         ' combined result come from the first SELECT.
         strSQL &= "UNION ALL " & vbCrLf
         strSQL &= "SELECT 'entrada' grupo, `s`.`id`, `s`.`data_lancamento` data_entrada, `s`.`numero_nf`, `s`.`serie_nf`, `s`.`data_nf`, " & vbCrLf
-        strSQL &= "`s`.`valor_nf`, `s`.`base_pis_cofins` valor_base_pis_cofins, `s`.`valor_pis`, `s`.`valor_cofins`, `s`.`cfop`, 'DRS' sistema " & vbCrLf
+        strSQL &= "`s`.`valor_nf`, `s`.`base_pis_cofins` valor_base_pis_cofins, `s`.`valor_pis`, `s`.`valor_cofins`, `s`.`cfop`, 'DRS' sistema, `s`.`id_fornecedor` " & vbCrLf
         strSQL &= "FROM `" & classPrincipal.strBD_Almox & "`.`entrada_servicos` `s` " & vbCrLf
         strSQL &= "WHERE `s`.`data_lancamento`  BETWEEN '" & dataInicial & "' AND '" & dataFinal & "' " & vbCrLf
         strSQL &= "AND `s`.`base_pis_cofins` > 0 " & vbCrLf

@@ -91,7 +91,11 @@
         FrmRelatorioContribuicoes.resumoSaidas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value)
         FrmRelatorioContribuicoes.montarResumos(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value,
                                                 rs.Fields("aliquota_pis_diferenciada").Value, rs.Fields("aliquota_cofins_diferenciada").Value)
+        Dim aliquotaPis As Double = rs.Fields("aliquota_pis").Value, aliquotaCofins As Double = rs.Fields("aliquota_cofins").Value
         rs.Close()
+        ' The month's purchases (FrmRelatorioContribuicoes.sqlEntradas) from the energy suppliers of Fornecedor (Bloco 0150 e C500).
+        Dim sqlEnergia As String = "SELECT `e`.*, `t`.`conta` FROM (" & FrmRelatorioContribuicoes.sqlEntradas(Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")) & ") `e` " &
+                                   "INNER JOIN `tipo_fornecedor_contribuicoes` `t` ON `t`.`id` = `e`.`id_fornecedor` AND `t`.`tipo_fornecedor` = 1"
         ' The company's city gives its IBGE code (COD_MUN) through the CEP database's cidade.
         classMySQL.Consultar("SELECT `e`.*, (SELECT `c`.`ibge` FROM `" & classPrincipal.strBD_Cep_Selteza & "`.`cidade` `c` WHERE `c`.`descricao` = `e`.`descricao_cidade` LIMIT 1) `ibge` " &
                              "FROM `empresa` `e` ORDER BY `e`.`id` DESC LIMIT 1", rsEmpresa, True, True)
@@ -114,9 +118,23 @@
         End If
         Registro("0140", "", nome, cnpj, uf, If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), codMun, "", "")
         FecharBloco("0", 1)
+        ' Bloco C: the energy bills (C500, model 06) of the establishment (C010), with their PIS (C501) and COFINS (C505)
+        ' credit on energy (base nature 04) at the month's rates.
         For Each bloco In {"A", "C", "D"}
             Dim linha = linhasEFD.Count + 1
-            Registro(bloco & "001", "1")
+            If bloco = "C" AndAlso classMySQL.Consultar(sqlEnergia, rs, True, True) AndAlso Not rs.EOF Then
+                Registro("C001", "0")
+                Registro("C010", cnpj, "2")
+                Do Until rs.EOF
+                    Registro("C500", rs.Fields("id_fornecedor").Value, "06", "00", rs.Fields("serie_nf").Value & "", "", rs.Fields("numero_nf").Value, Format(rs.Fields("data_nf").Value, "ddMMyyyy"),
+                             Format(rs.Fields("data_entrada").Value, "ddMMyyyy"), Valor(rs.Fields("valor_nf").Value), "", "", Valor(rs.Fields("valor_pis").Value), Valor(rs.Fields("valor_cofins").Value), "")
+                    Registro("C501", "50", Valor(rs.Fields("valor_nf").Value), "04", Valor(rs.Fields("valor_base_pis_cofins").Value), Valor(aliquotaPis, 4), Valor(rs.Fields("valor_pis").Value), rs.Fields("conta").Value & "")
+                    Registro("C505", "50", Valor(rs.Fields("valor_nf").Value), "04", Valor(rs.Fields("valor_base_pis_cofins").Value), Valor(aliquotaCofins, 4), Valor(rs.Fields("valor_cofins").Value), rs.Fields("conta").Value & "")
+                    rs.MoveNext()
+                Loop
+            Else
+                Registro(bloco & "001", "1")
+            End If
             FecharBloco(bloco, linha)
         Next
 

@@ -20,6 +20,10 @@ Public Class EfdContribuicoesTests
         Next
         Sql("DELETE FROM retencao_pis_cofins WHERE anomes = 203305")
         Sql("DELETE FROM renda_bruta WHERE ano_mes = 203305")
+        Sql("DELETE FROM tipo_fornecedor_contribuicoes WHERE id = 993301")
+        Sql("DELETE FROM almox.fornecedor WHERE id IN (993301, 993302)")
+        Sql("DELETE FROM almox.entrada_servicos WHERE id_fornecedor IN (993301, 993302)")
+        Sql("DELETE FROM ctb.plano_contas WHERE id = 993311")
         Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa EfdContribuicoesTests'")
         Sql("DELETE FROM contador WHERE nome = 'Contador EfdContribuicoesTests'")
@@ -41,8 +45,20 @@ Public Class EfdContribuicoesTests
             "(9933001, '2033-05-10', '5.258', 9101, 12000, 'P', '0302020033?10000,00;'), (9933002, '2033-05-11', '5.258', 8000, 300, 'P', '')")
     End Sub
 
-    ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89.</summary>
+    ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
+    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not).</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
+        Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
+        Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
+        Sql("INSERT INTO almox.entrada_servicos (id_fornecedor, numero_nf, serie_nf, data_nf, data_lancamento, valor_nf, base_pis_cofins, valor_pis, valor_cofins, cfop) VALUES " &
+            "(993301, 45678, 'U', '2033-05-02', '2033-05-06', 2345.67, 2345.67, 38.70, 178.27, 1252), (993302, 777, '1', '2033-05-03', '2033-05-07', 1000, 1000, 16.50, 76, 1933)")
+        ResponderMensagens(Sub() main.FornecedorBlocoToolStripMenuItem.PerformClick())
+        Dim fornecedor = main.OwnedForms.OfType(Of FrmCadastroTipoFornecedorContribuicoes)().Single()
+        fornecedor.localizarFornecedor(993301)
+        fornecedor.localizarConta(993311)
+        fornecedor.cboTipoFornecedor.SelectedIndex = 0
+        ResponderMensagens(Sub() Botao(fornecedor, "btSalvar").PerformClick())
+        fornecedor.Close()
         ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
         Dim renda = main.OwnedForms.OfType(Of FrmCadastroReceitaBruta)().Single()
         renda.txtMesAno.Text = "052033"
@@ -82,12 +98,15 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|0100|Contador EfdContribuicoesTests|98765432100|123456|||||||||contador@teste.com.br||", linhas)
             Assert.Contains("|0111|1234567,89|0,00|0,00|0,00|1234567,89|", linhas)
             Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
-            Assert.Contains("|M200|171,50|33,00|0,00|138,50|3,25|0,00|135,25|0,00|0,00|0,00|0,00|135,25|", linhas)
-            Assert.Contains("|M205|08|6912|135,25|", linhas)
+            Assert.Contains("|C010|11222333000181|2|", linhas)
+            Assert.Equal({"|C500|993301|06|00|U||45678|02052033|06052033|2345,67|||38,70|178,27||", "|C501|50|2345,67|04|2345,67|1,6500|38,70|3.1.02.005|",
+                          "|C505|50|2345,67|04|2345,67|7,6000|178,27|3.1.02.005|"}, linhas.Where(Function(l) l.StartsWith("|C5")))
+            Assert.Contains("|M200|171,50|88,20|0,00|83,30|3,25|0,00|80,05|0,00|0,00|0,00|0,00|80,05|", linhas)
+            Assert.Contains("|M205|08|6912|80,05|", linhas)
             Assert.Contains("|M210|01|10000,00|10000,00|0,00|0,00|10000,00|1,6500|||165,00|0,00|0,00|0,00|0,00|165,00|", linhas)
             Assert.Contains("|M210|02|1000,00|1000,00|0,00|0,00|1000,00|0,6500|||6,50|0,00|0,00|0,00|0,00|6,50|", linhas)
             Assert.Contains("|M105|09|50|2000,00||2000,00|2000,00||||", linhas)
-            Assert.Contains("|M600|800,00|152,00|0,00|648,00|15,00|0,00|633,00|0,00|0,00|0,00|0,00|633,00|", linhas)
+            Assert.Contains("|M600|800,00|406,27|0,00|393,73|15,00|0,00|378,73|0,00|0,00|0,00|0,00|378,73|", linhas)
             Assert.Contains(linhas, Function(l) l.StartsWith("|F600|01|31052033|500,00|18,25|"))
             ' Each block's x990 counts its lines (block 0 from 0000 on), 9900 each record type, 9999 the whole file.
             For Each bloco In {"0", "A", "C", "D", "F", "I", "M", "P", "1"}
