@@ -117,6 +117,14 @@
             Registro("0111", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
         End If
         Registro("0140", "", nome, cnpj, uf, If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), codMun, "", "")
+        ' The participants the file names: the energy suppliers of C500.
+        If classMySQL.Consultar("SELECT * FROM `" & classPrincipal.strBD_Almox & "`.`fornecedor` WHERE `id` IN (SELECT `id_fornecedor` FROM (" & sqlEnergia & ") `c`) ORDER BY `id`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0150", rs.Fields("id").Value, rs.Fields("nome").Value & "", "01058", DesFormatar(rs.Fields("cnpj").Value & ""), "", DesFormatar(rs.Fields("inscricao_estadual").Value & ""),
+                         rs.Fields("id_municipio").Value & "", "", rs.Fields("endereco").Value & "", "", "", "")
+                rs.MoveNext()
+            Loop
+        End If
         FecharBloco("0", 1)
         ' Bloco C: the energy bills (C500, model 06) of the establishment (C010), with their PIS (C501) and COFINS (C505)
         ' credit on energy (base nature 04) at the month's rates.

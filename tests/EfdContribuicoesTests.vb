@@ -48,7 +48,7 @@ Public Class EfdContribuicoesTests
     ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
     ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not).</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
-        Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
+        Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '86.123.456', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
         Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
         Sql("INSERT INTO almox.entrada_servicos (id_fornecedor, numero_nf, serie_nf, data_nf, data_lancamento, valor_nf, base_pis_cofins, valor_pis, valor_cofins, cfop) VALUES " &
             "(993301, 45678, 'U', '2033-05-02', '2033-05-06', 2345.67, 2345.67, 38.70, 178.27, 1252), (993302, 777, '1', '2033-05-03', '2033-05-07', 1000, 1000, 16.50, 76, 1933)")
@@ -98,6 +98,7 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|0100|Contador EfdContribuicoesTests|98765432100|123456|||||||||contador@teste.com.br||", linhas)
             Assert.Contains("|0111|1234567,89|0,00|0,00|0,00|1234567,89|", linhas)
             Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
+            Assert.Equal({"|0150|993301|ENERGIA EFD LTDA|01058|44555666000177||86123456|3304557||RUA DA USINA||||"}, linhas.Where(Function(l) l.StartsWith("|0150|")))
             Assert.Contains("|C010|11222333000181|2|", linhas)
             Assert.Equal({"|C500|993301|06|00|U||45678|02052033|06052033|2345,67|||38,70|178,27||", "|C501|50|2345,67|04|2345,67|1,6500|38,70|3.1.02.005|",
                           "|C505|50|2345,67|04|2345,67|7,6000|178,27|3.1.02.005|"}, linhas.Where(Function(l) l.StartsWith("|C5")))
