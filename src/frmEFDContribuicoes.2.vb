@@ -125,6 +125,13 @@
                 rs.MoveNext()
             Loop
         End If
+        ' The naturezas de operação given to the CFOPs (FrmAssociarNaturezaOperacao), each once.
+        If classMySQL.Consultar("SELECT DISTINCT `n`.`id`, `n`.`descricao` FROM `natureza_operacao_cfop` `a` INNER JOIN `naturezaOperacao` `n` ON `n`.`id` = `a`.`id_natureza_operacao` ORDER BY `n`.`id`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0400", rs.Fields("id").Value, rs.Fields("descricao").Value & "")
+                rs.MoveNext()
+            Loop
+        End If
         FecharBloco("0", 1)
         ' Bloco C: the energy bills (C500, model 06) of the establishment (C010), with their PIS (C501) and COFINS (C505)
         ' credit on energy (base nature 04) at the month's rates.

@@ -24,6 +24,9 @@ Public Class EfdContribuicoesTests
         Sql("DELETE FROM almox.fornecedor WHERE id IN (993301, 993302)")
         Sql("DELETE FROM almox.entrada_servicos WHERE id_fornecedor IN (993301, 993302)")
         Sql("DELETE FROM ctb.plano_contas WHERE id = 993311")
+        Sql("DELETE FROM natureza_operacao_cfop WHERE cfop = 9933")
+        Sql("DELETE FROM cfop WHERE id = 993321")
+        Sql("DELETE FROM naturezaoperacao WHERE id = 993321")
         Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
         Sql("DELETE FROM empresa WHERE razao_social = 'Empresa EfdContribuicoesTests'")
         Sql("DELETE FROM contador WHERE nome = 'Contador EfdContribuicoesTests'")
@@ -46,7 +49,7 @@ Public Class EfdContribuicoesTests
     End Sub
 
     ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
-    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not).</summary>
+    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP.</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
         Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '86.123.456', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
         Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
@@ -59,6 +62,14 @@ Public Class EfdContribuicoesTests
         fornecedor.cboTipoFornecedor.SelectedIndex = 0
         ResponderMensagens(Sub() Botao(fornecedor, "btSalvar").PerformClick())
         fornecedor.Close()
+        Sql("INSERT INTO cfop (id, cfop, descricao) VALUES (993321, 9933, 'CFOP EFD')")
+        Sql("INSERT INTO naturezaoperacao (id, descricao) VALUES (993321, 'Venda de energia EFD')")
+        ResponderMensagens(Sub() main.NaturezaOperaçãoBloco0400ToolStripMenuItem.PerformClick())
+        Dim natureza = main.OwnedForms.OfType(Of FrmAssociarNaturezaOperacao)().Single()
+        natureza.Localizar(993321)
+        natureza.LocalizarNaturezaOperacao(993321)
+        ResponderMensagens(Sub() natureza.btSalvar.PerformClick())
+        natureza.Close()
         ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
         Dim renda = main.OwnedForms.OfType(Of FrmCadastroReceitaBruta)().Single()
         renda.txtMesAno.Text = "052033"
@@ -99,6 +110,7 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|0111|1234567,89|0,00|0,00|0,00|1234567,89|", linhas)
             Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
             Assert.Equal({"|0150|993301|ENERGIA EFD LTDA|01058|44555666000177||86123456|3304557||RUA DA USINA||||"}, linhas.Where(Function(l) l.StartsWith("|0150|")))
+            Assert.Contains("|0400|993321|Venda de energia EFD|", linhas)
             Assert.Contains("|C010|11222333000181|2|", linhas)
             Assert.Equal({"|C500|993301|06|00|U||45678|02052033|06052033|2345,67|||38,70|178,27||", "|C501|50|2345,67|04|2345,67|1,6500|38,70|3.1.02.005|",
                           "|C505|50|2345,67|04|2345,67|7,6000|178,27|3.1.02.005|"}, linhas.Where(Function(l) l.StartsWith("|C5")))
