@@ -132,6 +132,14 @@
                 rs.MoveNext()
             Loop
         End If
+        ' The accounts of Conta Contábil (Bloco 0500), whose form makes tipo_conta when first opened: analytic accounts
+        ' ("A", nature 09) whose level is the number of parts of the code.
+        If classPrincipal.VerificaSeExisteTabela("tipo_conta", "") AndAlso classMySQL.Consultar("SELECT * FROM `tipo_conta` ORDER BY `conta`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0500", Format(inicio, "ddMMyyyy"), "09", "A", Split(rs.Fields("conta").Value & "", ".").Length, rs.Fields("conta").Value & "", rs.Fields("descricao").Value & "", "", "")
+                rs.MoveNext()
+            Loop
+        End If
         FecharBloco("0", 1)
         ' Bloco C: the energy bills (C500, model 06) of the establishment (C010), with their PIS (C501) and COFINS (C505)
         ' credit on energy (base nature 04) at the month's rates.

@@ -25,6 +25,7 @@ Public Class EfdContribuicoesTests
         Sql("DELETE FROM almox.entrada_servicos WHERE id_fornecedor IN (993301, 993302)")
         Sql("DELETE FROM ctb.plano_contas WHERE id = 993311")
         Sql("DELETE FROM natureza_operacao_cfop WHERE cfop = 9933")
+        If CLng(Sql("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = 'tipo_conta'")) > 0 Then Sql("DELETE FROM tipo_conta WHERE id = 993311")
         Sql("DELETE FROM cfop WHERE id = 993321")
         Sql("DELETE FROM naturezaoperacao WHERE id = 993321")
         Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933001, 9933002)")
@@ -49,7 +50,7 @@ Public Class EfdContribuicoesTests
     End Sub
 
     ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
-    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP.</summary>
+    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP, the energy account in block 0500.</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
         Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '86.123.456', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
         Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
@@ -70,6 +71,11 @@ Public Class EfdContribuicoesTests
         natureza.LocalizarNaturezaOperacao(993321)
         ResponderMensagens(Sub() natureza.btSalvar.PerformClick())
         natureza.Close()
+        ResponderMensagens(Sub() main.menuContaContabilBloco0500ToolStripMenuItem.PerformClick())
+        Dim conta = main.OwnedForms.OfType(Of FrmTipoContaContabil)().Single()
+        conta.localizarConta(993311)
+        ResponderMensagens(Sub() Botao(conta, "btSalvar").PerformClick())
+        conta.Close()
         ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
         Dim renda = main.OwnedForms.OfType(Of FrmCadastroReceitaBruta)().Single()
         renda.txtMesAno.Text = "052033"
@@ -111,6 +117,7 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|0140||Empresa EfdContribuicoesTests|11222333000181|RJ|12345678|3304557|||", linhas)
             Assert.Equal({"|0150|993301|ENERGIA EFD LTDA|01058|44555666000177||86123456|3304557||RUA DA USINA||||"}, linhas.Where(Function(l) l.StartsWith("|0150|")))
             Assert.Contains("|0400|993321|Venda de energia EFD|", linhas)
+            Assert.Contains("|0500|01052033|09|A|4|3.1.02.005|ENERGIA ELETRICA|||", linhas)
             Assert.Contains("|C010|11222333000181|2|", linhas)
             Assert.Equal({"|C500|993301|06|00|U||45678|02052033|06052033|2345,67|||38,70|178,27||", "|C501|50|2345,67|04|2345,67|1,6500|38,70|3.1.02.005|",
                           "|C505|50|2345,67|04|2345,67|7,6000|178,27|3.1.02.005|"}, linhas.Where(Function(l) l.StartsWith("|C5")))
