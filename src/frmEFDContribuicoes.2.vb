@@ -161,7 +161,7 @@
             FecharBloco(bloco, linha)
         Next
 
-        ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the month's retention (F600).
+        ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the retentions of the public clients (F600).
         Dim inicioF = linhasEFD.Count + 1
         Dim linhasF As New List(Of String)
         Registro("F001", "0")
@@ -175,10 +175,17 @@
                 rs.MoveNext()
             Loop
         End If
-        If classMySQL.Consultar("SELECT * FROM `retencao_pis_cofins` WHERE `anomes` = @p0", rs, True, True, {anoMes}) Then
+        ' The retention of each public client (Cliente - Serviço Público, Bloco F600) on its invoices paid in the month, summed
+        ' as the F600 tab of FrmInformacaoBlocoF sums it (its base is the invoices' base plus the retention), with its CNPJ.
+        Dim fat As String = "`" & classPrincipal.strBD_Faturamento & "`."
+        If classMySQL.Consultar("SELECT `c`.`cpf_cnpj`, MAX(`nf`.`datapag`) `data`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '0302020080')) `base`, " &
+                                "SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000001')) `pis`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000002')) `cofins` " &
+                                "FROM " & fat & "`nf` `nf` INNER JOIN " & fat & "`consum` `c` ON `c`.`consreg` = `nf`.`cons_id` INNER JOIN `tipo_cliente` `t` ON `t`.`id` = `c`.`consreg` " &
+                                "WHERE `nf`.`datapag` BETWEEN @p0 AND @p1 AND `nf`.`flgst` = 'P' GROUP BY `c`.`consreg`, `c`.`cpf_cnpj` ORDER BY `c`.`consreg`", rs, True, True,
+                                {Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")}) Then
             Do Until rs.EOF
-                Registro("F600", "01", Format(fim, "ddMMyyyy"), Valor(rs.Fields("base").Value), Valor(rs.Fields("valor_pis").Value + rs.Fields("valor_cofins").Value),
-                         "", "0", cnpj, Valor(rs.Fields("valor_pis").Value), Valor(rs.Fields("valor_cofins").Value), "0")
+                Registro("F600", "01", Format(rs.Fields("data").Value, "ddMMyyyy"), Valor(rs.Fields("base").Value + rs.Fields("pis").Value + rs.Fields("cofins").Value),
+                         Valor(rs.Fields("pis").Value + rs.Fields("cofins").Value), "6147", "1", DesFormatar(rs.Fields("cpf_cnpj").Value & ""), Valor(rs.Fields("pis").Value), Valor(rs.Fields("cofins").Value), "0")
                 rs.MoveNext()
             Loop
         End If

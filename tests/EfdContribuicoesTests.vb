@@ -25,6 +25,9 @@ Public Class EfdContribuicoesTests
         Sql("DELETE FROM almox.entrada_servicos WHERE id_fornecedor IN (993301, 993302)")
         Sql("DELETE FROM ctb.plano_contas WHERE id = 993311")
         Sql("DELETE FROM natureza_operacao_cfop WHERE cfop = 9933")
+        Sql("DELETE FROM tipo_cliente WHERE id = 993331")
+        Sql("DELETE FROM faturamento.consum WHERE consreg = 993331")
+        Sql("DELETE FROM faturamento.nf WHERE numnf IN (9933003, 9933004)")
         If CLng(Sql("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = 'tipo_conta'")) > 0 Then Sql("DELETE FROM tipo_conta WHERE id = 993311")
         Sql("DELETE FROM cfop WHERE id = 993321")
         Sql("DELETE FROM naturezaoperacao WHERE id = 993321")
@@ -50,7 +53,8 @@ Public Class EfdContribuicoesTests
     End Sub
 
     ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
-    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP, the energy account in block 0500.</summary>
+    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP, the energy account in block 0500, the
+    ''' public client 993331 with two invoices of April paid in May (retention 14,52/67,04).</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
         Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '86.123.456', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
         Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
@@ -76,6 +80,14 @@ Public Class EfdContribuicoesTests
         conta.localizarConta(993311)
         ResponderMensagens(Sub() Botao(conta, "btSalvar").PerformClick())
         conta.Close()
+        Sql("INSERT INTO faturamento.consum (consreg, nome, cpf_cnpj) VALUES (993331, 'PREFEITURA EFD', '29.468.055/0001-02')")
+        Sql("INSERT INTO faturamento.nf (numnf, dataem, datapag, cons_id, flgst, itensserv) VALUES " &
+            "(9933003, '2033-04-10', '2033-05-12', 993331, 'P', '0302020080?1000,00;9090000001?6,50;9090000002?30,00;'), (9933004, '2033-04-28', '2033-05-20', 993331, 'P', '0302020080?1234,56;9090000001?8,02;9090000002?37,04;')")
+        ResponderMensagens(Sub() main.ClienteBlocoF600ToolStripMenuItem.PerformClick())
+        Dim cliente = main.OwnedForms.OfType(Of FrmCadastroTipoCliente)().Single()
+        cliente.localizarCliente(993331)
+        ResponderMensagens(Sub() cliente.btSalvar.PerformClick())
+        cliente.Close()
         ResponderMensagens(Sub() main.menuRendaBrutaBloco0111ToolStripMenuItem.PerformClick())
         Dim renda = main.OwnedForms.OfType(Of FrmCadastroReceitaBruta)().Single()
         renda.txtMesAno.Text = "052033"
@@ -127,7 +139,7 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|M210|02|1000,00|1000,00|0,00|0,00|1000,00|0,6500|||6,50|0,00|0,00|0,00|0,00|6,50|", linhas)
             Assert.Contains("|M105|09|50|2000,00||2000,00|2000,00||||", linhas)
             Assert.Contains("|M600|800,00|406,27|0,00|393,73|15,00|0,00|378,73|0,00|0,00|0,00|0,00|378,73|", linhas)
-            Assert.Contains(linhas, Function(l) l.StartsWith("|F600|01|31052033|500,00|18,25|"))
+            Assert.Equal({"|F600|01|20052033|2316,12|81,56|6147|1|29468055000102|14,52|67,04|0|"}, linhas.Where(Function(l) l.StartsWith("|F600|")))
             ' Each block's x990 counts its lines (block 0 from 0000 on), 9900 each record type, 9999 the whole file.
             For Each bloco In {"0", "A", "C", "D", "F", "I", "M", "P", "1"}
                 Dim abertura = If(bloco = "0", 0, Array.FindIndex(linhas, Function(l) l.StartsWith("|" & bloco & "001|")))
