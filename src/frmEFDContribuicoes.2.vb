@@ -89,6 +89,7 @@
             Exit Sub
         End If
         FrmRelatorioContribuicoes.resumoSaidas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value)
+        FrmRelatorioContribuicoes.salvarIsentas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"))
         FrmRelatorioContribuicoes.montarResumos(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value,
                                                 rs.Fields("aliquota_pis_diferenciada").Value, rs.Fields("aliquota_cofins_diferenciada").Value)
         Dim aliquotaPis As Double = rs.Fields("aliquota_pis").Value, aliquotaCofins As Double = rs.Fields("aliquota_cofins").Value
@@ -194,11 +195,11 @@
         Registro("I001", "1")
         FecharBloco("I", inicioI)
 
-        ' Bloco M: credits (M100/M500 with their bases M105/M505), what is due (M200/M600, M205/M605) and the
-        ' contributions by code (M210/M610), from resumo_sped_contribuicao.
+        ' Bloco M: credits (M100/M500 with their bases M105/M505), what is due (M200/M600, M205/M605), the
+        ' contributions by code (M210/M610), from resumo_sped_contribuicao, and the revenue without contribution (M400/M800).
         Dim inicioM = linhasEFD.Count + 1
         Registro("M001", "0")
-        For Each tributo In {"pis|M100|M105|M200|M205|M210|6912", "cofins|M500|M505|M600|M605|M610|5856"}
+        For Each tributo In {"pis|M100|M105|M200|M205|M210|6912|M400|M410", "cofins|M500|M505|M600|M605|M610|5856|M800|M810"}
             Dim t = tributo.Split("|"c)
             Dim credito, debito, retencao As Double
             classMySQL.Consultar("SELECT `tipo`, SUM(`valor_" & t(0) & "`) `valor` FROM `resumo_sped_contribuicao` WHERE `ano_mes` = @p0 GROUP BY `tipo`", rs, True, True, {anoMes})
@@ -239,6 +240,12 @@
                          Valor(rs.Fields("aliquota").Value, 4), "", "", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
                 rs.MoveNext()
             Loop
+            ' The month's invoices with no base (salvarIsentas), as exempt revenue (CST 07, nature 999) in M400/M410 and M800/M810.
+            classMySQL.Consultar("SELECT SUM(`valor`) `valor` FROM `resumo_sped_contribuicao_isentas` WHERE `ano_mes` = @p0 HAVING SUM(`valor`) <> 0", rs, True, True, {anoMes})
+            If Not rs.EOF Then
+                Registro(t(7), "07", Valor(rs.Fields("valor").Value), "", "")
+                Registro(t(8), "999", Valor(rs.Fields("valor").Value), "", "")
+            End If
         Next
         FecharBloco("M", inicioM)
         For Each bloco In {"P", "1"}

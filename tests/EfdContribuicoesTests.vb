@@ -138,6 +138,7 @@ Public Class EfdContribuicoesTests
             Assert.Contains("|M210|01|10000,00|10000,00|0,00|0,00|10000,00|1,6500|||165,00|0,00|0,00|0,00|0,00|165,00|", linhas)
             Assert.Contains("|M210|02|1000,00|1000,00|0,00|0,00|1000,00|0,6500|||6,50|0,00|0,00|0,00|0,00|6,50|", linhas)
             Assert.Contains("|M105|09|50|2000,00||2000,00|2000,00||||", linhas)
+            Assert.Equal({"|M400|07|300,00|||", "|M410|999|300,00|||", "|M800|07|300,00|||", "|M810|999|300,00|||"}, linhas.Where(Function(l) l Like "|M[48][01]0|*"))
             Assert.Contains("|M600|800,00|406,27|0,00|393,73|15,00|0,00|378,73|0,00|0,00|0,00|0,00|378,73|", linhas)
             Assert.Equal({"|F600|01|20052033|2316,12|81,56|6147|1|29468055000102|14,52|67,04|0|"}, linhas.Where(Function(l) l.StartsWith("|F600|")))
             ' Each block's x990 counts its lines (block 0 from 0000 on), 9900 each record type, 9999 the whole file.
