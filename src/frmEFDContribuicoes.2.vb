@@ -72,9 +72,9 @@
     End Function
 
     ''' <summary>Writes the month's EFD Contribuições file (txtArquivo) in the public layout, from the month's summary
-    ''' (FrmRelatorioContribuicoes.resumoSaidas/montarResumos at the rates of aliquota_pis_cofins), the Bloco F100
-    ''' operations and the retention of the month. empresaFiscal "S" marks a cooperative; finalidade "1" is a
-    ''' correcting file.</summary>
+    ''' (FrmRelatorioContribuicoes.resumoSaidas/salvarIsentas/montarResumos at the rates of aliquota_pis_cofins), the
+    ''' Bloco F100 operations, the public clients' retentions and the registers of Configuração › EFD Contribuições.
+    ''' empresaFiscal "S" marks a cooperative; finalidade "1" is a correcting file.</summary>
     Private Sub EFDContribuicoes_Gerar(ByVal mesAno As String, ByVal empresaFiscal As String, ByVal siglaPIS As String, ByVal finalidade As String)
         Dim mes As String = Mid(mesAno, 1, 2)
         Dim ano As String = Mid(mesAno, 3, 4)
@@ -134,7 +134,7 @@
             Loop
         End If
         ' The accounts of Conta Contábil (Bloco 0500), whose form makes tipo_conta when first opened: analytic accounts
-        ' ("A", nature 09) whose level is the number of parts of the code.
+        ' ("A", nature 09) dated the month's first day, whose level is the number of parts of the code.
         If classPrincipal.VerificaSeExisteTabela("tipo_conta", "") AndAlso classMySQL.Consultar("SELECT * FROM `tipo_conta` ORDER BY `conta`", rs, True, True) Then
             Do Until rs.EOF
                 Registro("0500", Format(inicio, "ddMMyyyy"), "09", "A", Split(rs.Fields("conta").Value & "", ".").Length, rs.Fields("conta").Value & "", rs.Fields("descricao").Value & "", "", "")
