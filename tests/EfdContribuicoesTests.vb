@@ -52,9 +52,9 @@ Public Class EfdContribuicoesTests
             "(9933001, '2033-05-10', '5.258', 9101, 12000, 'P', '0302020033?10000,00;'), (9933002, '2033-05-11', '5.258', 8000, 300, 'P', '')")
     End Sub
 
-    ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the month's gross revenue 1.234.567,89
-    ''' and the energy supplier 993301 (its bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP, the energy account in block 0500, the
-    ''' public client 993331 with two invoices of April paid in May (retention 14,52/67,04).</summary>
+    ''' <summary>Fills the registers of Configuração › EFD Contribuições through their forms: the energy supplier 993301 (its
+    ''' bill of 2.345,67 is in C500; the bill of 993302 is not), the natureza of a CFOP, the energy account in block 0500, the
+    ''' public client 993331 with two invoices of April paid in May (retention 14,52/67,04), the gross revenue 1.234.567,89.</summary>
     Private Sub Configurar(ByVal main As frmPrincipal)
         Sql("INSERT INTO almox.fornecedor (id, nome, cnpj, inscricao_estadual, id_municipio, endereco) VALUES (993301, 'ENERGIA EFD LTDA', '44.555.666/0001-77', '86.123.456', 3304557, 'RUA DA USINA'), (993302, 'PAPELARIA EFD', '', '', 0, '')")
         Sql("INSERT INTO ctb.plano_contas (id, conta, descricao) VALUES (993311, '3.1.02.005', 'ENERGIA ELETRICA')")
