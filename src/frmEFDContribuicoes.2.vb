@@ -1,4 +1,4 @@
-Partial Public Class frmEFDContribuicoes
+﻿Partial Public Class frmEFDContribuicoes
     Inherits System.Windows.Forms.Form
 
     Private Sub btGerar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btGerar.Click
@@ -7,7 +7,14 @@ Partial Public Class frmEFDContribuicoes
 
         Dim Diretorio As String = ""
 
-        If txtArquivo.Text = String.Empty Then
+        ' The mask drops the slash, so Text is MMYYYY, as FrmRelatorioContribuicoes.VerificarCampos reads it.
+        If txtMesAno.Text = String.Empty Then
+            MsgBox("Mês/Ano competência é obrigatório, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        ElseIf Not IsDate("01/" & Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4)) Then
+            MsgBox("Mês/Ano competência está inválida, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        ElseIf txtArquivo.Text = String.Empty Then
             MsgBox("Arquivo é obrigatório, favor verificar.", MsgBoxStyle.Critical, "Fiscal.Net")
             Exit Sub
         Else
@@ -65,9 +72,9 @@ Partial Public Class frmEFDContribuicoes
     End Function
 
     ''' <summary>Writes the month's EFD Contribuições file (txtArquivo) in the public layout, from the month's summary
-    ''' (FrmRelatorioContribuicoes.resumoSaidas/montarResumos at the rates of aliquota_pis_cofins), the Bloco F100
-    ''' operations and the retention of the month. empresaFiscal "S" marks a cooperative; finalidade "1" is a
-    ''' correcting file.</summary>
+    ''' (FrmRelatorioContribuicoes.resumoSaidas/salvarIsentas/montarResumos at the rates of aliquota_pis_cofins), the
+    ''' Bloco F100 operations, the public clients' retentions and the registers of Configuração › EFD Contribuições.
+    ''' empresaFiscal "S" marks a cooperative; finalidade "1" is a correcting file.</summary>
     Private Sub EFDContribuicoes_Gerar(ByVal mesAno As String, ByVal empresaFiscal As String, ByVal siglaPIS As String, ByVal finalidade As String)
         Dim mes As String = Mid(mesAno, 1, 2)
         Dim ano As String = Mid(mesAno, 3, 4)
@@ -82,30 +89,80 @@ Partial Public Class frmEFDContribuicoes
             Exit Sub
         End If
         FrmRelatorioContribuicoes.resumoSaidas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value)
+        FrmRelatorioContribuicoes.salvarIsentas(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"))
         FrmRelatorioContribuicoes.montarResumos(anoMes, Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd"), rs.Fields("aliquota_pis").Value, rs.Fields("aliquota_cofins").Value,
                                                 rs.Fields("aliquota_pis_diferenciada").Value, rs.Fields("aliquota_cofins_diferenciada").Value)
+        Dim aliquotaPis As Double = rs.Fields("aliquota_pis").Value, aliquotaCofins As Double = rs.Fields("aliquota_cofins").Value
         rs.Close()
-        classMySQL.Consultar("SELECT * FROM `empresa` ORDER BY `id` DESC LIMIT 1", rsEmpresa, True, True)
+        ' The month's purchases (FrmRelatorioContribuicoes.sqlEntradas) from the energy suppliers of Fornecedor (Bloco 0150 e C500).
+        Dim sqlEnergia As String = "SELECT `e`.*, `t`.`conta` FROM (" & FrmRelatorioContribuicoes.sqlEntradas(Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")) & ") `e` " &
+                                   "INNER JOIN `tipo_fornecedor_contribuicoes` `t` ON `t`.`id` = `e`.`id_fornecedor` AND `t`.`tipo_fornecedor` = 1"
+        ' The company's city gives its IBGE code (COD_MUN) through the CEP database's cidade.
+        classMySQL.Consultar("SELECT `e`.*, (SELECT `c`.`ibge` FROM `" & classPrincipal.strBD_Cep_Selteza & "`.`cidade` `c` WHERE `c`.`descricao` = `e`.`descricao_cidade` LIMIT 1) `ibge` " &
+                             "FROM `empresa` `e` ORDER BY `e`.`id` DESC LIMIT 1", rsEmpresa, True, True)
         Dim cnpj As String = If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("cnpj").Value & ""))
         Dim nome As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("razao_social").Value & "")
+        Dim uf As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("sigla").Value & "")
+        Dim codMun As String = If(rsEmpresa.EOF, "", rsEmpresa.Fields("ibge").Value & "")
 
         linhasEFD.Clear()
         ' Bloco 0: the company, its accountant (Responsável) and its regime.
-        Registro("0000", "006", finalidade, "", If(finalidade = "1", txtRecibo.Text, ""), Format(inicio, "ddMMyyyy"), Format(fim, "ddMMyyyy"), nome, cnpj, "", "", "", If(empresaFiscal = "S", "01", "00"), "9")
+        Registro("0000", "006", finalidade, "", If(finalidade = "1", txtRecibo.Text, ""), Format(inicio, "ddMMyyyy"), Format(fim, "ddMMyyyy"), nome, cnpj, uf, codMun, "", If(empresaFiscal = "S", "01", "00"), "9")
         Registro("0001", "0")
         If classMySQL.Consultar("SELECT * FROM `contador` WHERE `id` = @p0", rs, True, True, {classPrincipal.GetValorComboBoxDDS(cmbResponsavel)}) AndAlso Not rs.EOF Then
-            Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
+            Registro("0100", rs.Fields("nome").Value & "", DesFormatar(rs.Fields("cpf").Value & ""), rs.Fields("consreg").Value & "", "", "", "", "", "", "", "", "", rs.Fields("email").Value & "", "")
         End If
         Registro("0110", "1", "1", "1", "")
-        Registro("0140", "", nome, cnpj, "", If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), "", "", "")
+        ' The month's gross revenue (FrmCadastroReceitaBruta), as revenue taxed in the internal market and as the total.
+        If classMySQL.Consultar("SELECT SUM(`valor`) `valor` FROM `renda_bruta` WHERE `ano_mes` = @p0 HAVING COUNT(*) > 0", rs, True, True, {anoMes}) AndAlso Not rs.EOF Then
+            Registro("0111", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
+        End If
+        Registro("0140", "", nome, cnpj, uf, If(rsEmpresa.EOF, "", DesFormatar(rsEmpresa.Fields("inscricao_estadual").Value & "")), codMun, "", "")
+        ' The participants the file names: the energy suppliers of C500.
+        If classMySQL.Consultar("SELECT * FROM `" & classPrincipal.strBD_Almox & "`.`fornecedor` WHERE `id` IN (SELECT `id_fornecedor` FROM (" & sqlEnergia & ") `c`) ORDER BY `id`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0150", rs.Fields("id").Value, rs.Fields("nome").Value & "", "01058", DesFormatar(rs.Fields("cnpj").Value & ""), "", DesFormatar(rs.Fields("inscricao_estadual").Value & ""),
+                         rs.Fields("id_municipio").Value & "", "", rs.Fields("endereco").Value & "", "", "", "")
+                rs.MoveNext()
+            Loop
+        End If
+        ' The naturezas de operação given to the CFOPs (FrmAssociarNaturezaOperacao), each once.
+        If classMySQL.Consultar("SELECT DISTINCT `n`.`id`, `n`.`descricao` FROM `natureza_operacao_cfop` `a` INNER JOIN `naturezaOperacao` `n` ON `n`.`id` = `a`.`id_natureza_operacao` ORDER BY `n`.`id`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0400", rs.Fields("id").Value, rs.Fields("descricao").Value & "")
+                rs.MoveNext()
+            Loop
+        End If
+        ' The accounts of Conta Contábil (Bloco 0500), whose form makes tipo_conta when first opened: analytic accounts
+        ' ("A", nature 09) dated the month's first day, whose level is the number of parts of the code.
+        If classPrincipal.VerificaSeExisteTabela("tipo_conta", "") AndAlso classMySQL.Consultar("SELECT * FROM `tipo_conta` ORDER BY `conta`", rs, True, True) Then
+            Do Until rs.EOF
+                Registro("0500", Format(inicio, "ddMMyyyy"), "09", "A", Split(rs.Fields("conta").Value & "", ".").Length, rs.Fields("conta").Value & "", rs.Fields("descricao").Value & "", "", "")
+                rs.MoveNext()
+            Loop
+        End If
         FecharBloco("0", 1)
+        ' Bloco C: the energy bills (C500, model 06) of the establishment (C010), with their PIS (C501) and COFINS (C505)
+        ' credit on energy (base nature 04) at the month's rates.
         For Each bloco In {"A", "C", "D"}
             Dim linha = linhasEFD.Count + 1
-            Registro(bloco & "001", "1")
+            If bloco = "C" AndAlso classMySQL.Consultar(sqlEnergia, rs, True, True) AndAlso Not rs.EOF Then
+                Registro("C001", "0")
+                Registro("C010", cnpj, "2")
+                Do Until rs.EOF
+                    Registro("C500", rs.Fields("id_fornecedor").Value, "06", "00", rs.Fields("serie_nf").Value & "", "", rs.Fields("numero_nf").Value, Format(rs.Fields("data_nf").Value, "ddMMyyyy"),
+                             Format(rs.Fields("data_entrada").Value, "ddMMyyyy"), Valor(rs.Fields("valor_nf").Value), "", "", Valor(rs.Fields("valor_pis").Value), Valor(rs.Fields("valor_cofins").Value), "")
+                    Registro("C501", "50", Valor(rs.Fields("valor_nf").Value), "04", Valor(rs.Fields("valor_base_pis_cofins").Value), Valor(aliquotaPis, 4), Valor(rs.Fields("valor_pis").Value), rs.Fields("conta").Value & "")
+                    Registro("C505", "50", Valor(rs.Fields("valor_nf").Value), "04", Valor(rs.Fields("valor_base_pis_cofins").Value), Valor(aliquotaCofins, 4), Valor(rs.Fields("valor_cofins").Value), rs.Fields("conta").Value & "")
+                    rs.MoveNext()
+                Loop
+            Else
+                Registro(bloco & "001", "1")
+            End If
             FecharBloco(bloco, linha)
         Next
 
-        ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the month's retention (F600).
+        ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the retentions of the public clients (F600).
         Dim inicioF = linhasEFD.Count + 1
         Dim linhasF As New List(Of String)
         Registro("F001", "0")
@@ -119,10 +176,17 @@ Partial Public Class frmEFDContribuicoes
                 rs.MoveNext()
             Loop
         End If
-        If classMySQL.Consultar("SELECT * FROM `retencao_pis_cofins` WHERE `anomes` = @p0", rs, True, True, {anoMes}) Then
+        ' The retention of each public client (Cliente - Serviço Público, Bloco F600) on its invoices paid in the month, summed
+        ' as the F600 tab of FrmInformacaoBlocoF sums it (its base is the invoices' base plus the retention), with its CNPJ.
+        Dim fat As String = "`" & classPrincipal.strBD_Faturamento & "`."
+        If classMySQL.Consultar("SELECT `c`.`cpf_cnpj`, MAX(`nf`.`datapag`) `data`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '0302020080')) `base`, " &
+                                "SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000001')) `pis`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000002')) `cofins` " &
+                                "FROM " & fat & "`nf` `nf` INNER JOIN " & fat & "`consum` `c` ON `c`.`consreg` = `nf`.`cons_id` INNER JOIN `tipo_cliente` `t` ON `t`.`id` = `c`.`consreg` " &
+                                "WHERE `nf`.`datapag` BETWEEN @p0 AND @p1 AND `nf`.`flgst` = 'P' GROUP BY `c`.`consreg`, `c`.`cpf_cnpj` ORDER BY `c`.`consreg`", rs, True, True,
+                                {Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")}) Then
             Do Until rs.EOF
-                Registro("F600", "01", Format(fim, "ddMMyyyy"), Valor(rs.Fields("base").Value), Valor(rs.Fields("valor_pis").Value + rs.Fields("valor_cofins").Value),
-                         "", "0", cnpj, Valor(rs.Fields("valor_pis").Value), Valor(rs.Fields("valor_cofins").Value), "0")
+                Registro("F600", "01", Format(rs.Fields("data").Value, "ddMMyyyy"), Valor(rs.Fields("base").Value + rs.Fields("pis").Value + rs.Fields("cofins").Value),
+                         Valor(rs.Fields("pis").Value + rs.Fields("cofins").Value), "6147", "1", DesFormatar(rs.Fields("cpf_cnpj").Value & ""), Valor(rs.Fields("pis").Value), Valor(rs.Fields("cofins").Value), "0")
                 rs.MoveNext()
             Loop
         End If
@@ -131,11 +195,11 @@ Partial Public Class frmEFDContribuicoes
         Registro("I001", "1")
         FecharBloco("I", inicioI)
 
-        ' Bloco M: credits (M100/M500 with their bases M105/M505), what is due (M200/M600, M205/M605) and the
-        ' contributions by code (M210/M610), from resumo_sped_contribuicao.
+        ' Bloco M: credits (M100/M500 with their bases M105/M505), what is due (M200/M600, M205/M605), the
+        ' contributions by code (M210/M610), from resumo_sped_contribuicao, and the revenue without contribution (M400/M800).
         Dim inicioM = linhasEFD.Count + 1
         Registro("M001", "0")
-        For Each tributo In {"pis|M100|M105|M200|M205|M210|6912", "cofins|M500|M505|M600|M605|M610|5856"}
+        For Each tributo In {"pis|M100|M105|M200|M205|M210|6912|M400|M410", "cofins|M500|M505|M600|M605|M610|5856|M800|M810"}
             Dim t = tributo.Split("|"c)
             Dim credito, debito, retencao As Double
             classMySQL.Consultar("SELECT `tipo`, SUM(`valor_" & t(0) & "`) `valor` FROM `resumo_sped_contribuicao` WHERE `ano_mes` = @p0 GROUP BY `tipo`", rs, True, True, {anoMes})
@@ -176,6 +240,12 @@ Partial Public Class frmEFDContribuicoes
                          Valor(rs.Fields("aliquota").Value, 4), "", "", Valor(rs.Fields("valor").Value), "0,00", "0,00", "0,00", "0,00", Valor(rs.Fields("valor").Value))
                 rs.MoveNext()
             Loop
+            ' The month's invoices with no base (salvarIsentas), as exempt revenue (CST 07, nature 999) in M400/M410 and M800/M810.
+            classMySQL.Consultar("SELECT SUM(`valor`) `valor` FROM `resumo_sped_contribuicao_isentas` WHERE `ano_mes` = @p0 HAVING SUM(`valor`) <> 0", rs, True, True, {anoMes})
+            If Not rs.EOF Then
+                Registro(t(7), "07", Valor(rs.Fields("valor").Value), "", "")
+                Registro(t(8), "999", Valor(rs.Fields("valor").Value), "", "")
+            End If
         Next
         FecharBloco("M", inicioM)
         For Each bloco In {"P", "1"}
