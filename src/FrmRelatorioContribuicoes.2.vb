@@ -1,4 +1,4 @@
-﻿Imports ADODB
+Imports ADODB
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports Modulos

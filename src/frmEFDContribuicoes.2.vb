@@ -1,4 +1,4 @@
-﻿Partial Public Class frmEFDContribuicoes
+Partial Public Class frmEFDContribuicoes
     Inherits System.Windows.Forms.Form
 
     Private Sub btGerar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btGerar.Click

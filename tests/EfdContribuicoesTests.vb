@@ -1,4 +1,4 @@
-﻿Imports fiscal.NET
+Imports fiscal.NET
 
 ''' <summary>
 ''' Arquivos › Geração - EFD Contribuições (the file, its reports, the PIS/COFINS retention), driven from the main
