@@ -193,7 +193,7 @@ Partial Public Class frmGeracaoArquivos
             ' The last day of the month is the first of the next month minus one day, so month
             ' lengths and leap years come from the calendar.
             dtEntrada = entidade.AddMonths(1).AddDays(-1)
-            q07DataFim = Mid(q05, 3, 4) & Mid(q05, 1, 2)
+            q07DataFim = q05
 
             '*************************************************************************************
             '---- Arquivo Sessão 1

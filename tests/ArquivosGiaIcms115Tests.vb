@@ -156,6 +156,7 @@ Public Class ArquivosGiaIcms115Tests
             Dim linhas = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, nome))
             Assert.Matches("^0101\d{14}00000210" & "0001$", linhas(0))
             Assert.StartsWith("05" & "123456789".PadLeft(12, "0"c) & "11222333000181", linhas(1))
+            Assert.Equal("209105", linhas(1).Substring(37, 6))
             ' Record 10, one per CFOP: book value, base and tax in cents.
             Assert.StartsWith("10" & "194900" & "123456".PadLeft(15, "0"c) & "45030".PadLeft(15, "0"c) & "15000".PadLeft(15, "0"c), linhas(2))
             Assert.StartsWith("10" & "294900" & "234567".PadLeft(15, "0"c) & "234567".PadLeft(15, "0"c), linhas(3))
