@@ -8,8 +8,8 @@ Module modConsultaIPI
 
     ''' <summary>
     ''' The box drops the slash, so Text is MMYYYY. Gives the month's first and last day (yyyy-MM-dd)
-    ''' and YYYYMM, the @p0, @p1 and @p2 of the consults' SQL. A month outside 1 to 12 throws here,
-    ''' before any query runs.
+    ''' and YYYYMM, the @p0, @p1 and @p2 of the consults' SQL. A month outside 1 to 12 throws here:
+    ''' PreencherConsulta checks the box first.
     ''' </summary>
     Friend Function ParametrosCompetencia(ByVal txtMesAno As MaskedTextBox) As Object()
         Dim ano As String = Mid(txtMesAno.Text, 3, 4)
@@ -19,9 +19,19 @@ Module modConsultaIPI
 
     ''' <summary>
     ''' Runs sql for the month in txtMesAno while the wait window is up, replaces the grid's rows with
-    ''' its rows (one cell per grid column, in order) and counts them in lblTotal.
+    ''' its rows (one cell per grid column, in order) and counts them in lblTotal. An empty or wrong
+    ''' month is refused with a message, as FrmConsultaNotaServico does.
     ''' </summary>
     Friend Sub PreencherConsulta(ByVal frm As Form, ByVal txtMesAno As MaskedTextBox, ByVal grid As DataGridView, ByVal lblTotal As Label, ByVal sql As String)
+        If txtMesAno.Text.Length <= 0 Then
+            MsgBox("Selecione o mês/ano da Competência para consultar as notas.", MsgBoxStyle.Critical, "Fiscal.Net")
+            Exit Sub
+        End If
+        If Not IsDate("01/" & Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4)) Then
+            MsgBox("Mês/Ano não está com o dados corretos.", MsgBoxStyle.Exclamation, "Fiscal.NET")
+            txtMesAno.Focus()
+            Exit Sub
+        End If
         Dim parametros As Object() = ParametrosCompetencia(txtMesAno)
         Dim wait As New Apoio.UI.frmAguarde
         wait.Show(frm)

@@ -187,8 +187,8 @@ Public Class ConsultasTests
     Public Sub ConsultaComMesInvalidoNaoConsultaEDeixaOFormularioAtivo()
         Dim main = AbrirJanelaPrincipal()
         Dim frm = Abrir(Of FrmConsultaIPICompraEnergia)(main, main.BlocoC500CompraDeEnergiaToolStripMenuItem)
-        frm.txtMesAno.Text = "132031"
-        Assert.Throws(Of ArgumentOutOfRangeException)(Sub() ParametrosCompetencia(frm.txtMesAno))
+        Assert.Contains(ResponderMensagens(Sub() Buscar(frm, "132031")), Function(m) m.Contains("Mês/Ano não está com o dados corretos."))
+        Assert.Contains(ResponderMensagens(Sub() Buscar(frm, "")), Function(m) m.Contains("Selecione o mês/ano da Competência"))
         Assert.True(frm.Enabled)
         Assert.Equal(0, frm.dgvBlocoC500.Rows.Count)
         frm.Close()
