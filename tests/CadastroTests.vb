@@ -254,6 +254,19 @@ Public Class CadastroTests
             frm.txtRazaoSocial.Text = "Fornecedor CadTeste"
             Assert.Contains("Sucesso ao salvar: Fornecedor salvo com sucesso.", Clicar(frm.btSalvar))
             Assert.Equal(1L, Sql("SELECT COUNT(*) FROM fornecedor WHERE id=98765 AND razao_social='Fornecedor CadTeste'"))
+            ' Saved without Sigla, it opens by its code and is found by its name.
+            frm.btNovo.PerformClick()
+            frm.txtCodigo.Text = "98765"
+            Dim enter = Sub() frm.txtCodigo.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtCodigo, {New KeyEventArgs(Keys.Enter)})
+            Assert.Empty(ResponderMensagens(enter))
+            Assert.Equal("Fornecedor CadTeste", frm.txtRazaoSocial.Text)
+            frm.btPesquisar.PerformClick()
+            Dim pesquisa = frm.OwnedForms.OfType(Of Apoio.UI.frmPesquisaSimples).Single()
+            pesquisa.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of ComboBox).Single().SelectedIndex = 1  ' Razão Social
+            pesquisa.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of TextBox).Single().Text = "Fornecedor CadTeste"
+            Dim lista = pesquisa.Controls.OfType(Of ListView).Single()
+            Assert.Equal({"Fornecedor CadTeste"}, lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+            pesquisa.Close()
         Finally
             principal.Close()
             Sql("DELETE FROM fornecedor WHERE id=98765")
