@@ -205,6 +205,23 @@ Public Class CadastroTests
     End Sub
 
     <Fact>
+    Public Sub CFOPComCodigoExistenteMostraOErroDoBanco()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Dim frm = AbrirPeloMenu(Of FrmCadastroCFOP)(principal, principal.CFOPToolStripMenuItem)
+            frm.txtCodigo.Text = "988" : frm.txtCFOP.Text = "9988" : frm.txtDescricao.Text = "CFOP CadTeste"
+            Clicar(frm.btSalvar)
+            frm.btNovo.PerformClick()
+            frm.txtCodigo.Text = "988" : frm.txtCFOP.Text = "9989" : frm.txtDescricao.Text = "CFOP CadTeste 2"
+            Assert.Contains(Clicar(frm.btSalvar), Function(m) m.StartsWith("MySQL: Erro ao acessar o banco de dados") AndAlso m.Contains("Duplicate"))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM cfop WHERE cfop=9989"))
+        Finally
+            principal.Close()
+            Sql("DELETE FROM cfop WHERE id=988")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EspecieNFESalvaEExcluida()
         CadastroSimples(Of FrmCadastroEspecieNF)(Function(p) p.EspécieNFToolStripMenuItem, "especienf", 987,
             Sub(f)

@@ -87,7 +87,7 @@ Namespace Modulos
 
         Private Sub Erro(ByVal ex As Exception, ByVal sql As String, ByVal mostrar As Boolean, ByVal registrar As Boolean)
             If registrar Then Console.Error.WriteLine("classMySQL: " & ex.Message & Environment.NewLine & sql)
-            If mostrar AndAlso Environment.UserInteractive Then
+            If mostrar Then
                 MsgBox("Erro ao acessar o banco de dados:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "MySQL")
             End If
         End Sub
