@@ -488,14 +488,20 @@ Partial Public Class FrmConfigucaoECF
 
         If txtCodigoNaturezaJuridica.Text.Length > 0 Then
             strSQL = strSQL & "`natureza_juridia`=" & txtCodigoNaturezaJuridica.Text & ","
+        Else
+            strSQL = strSQL & "`natureza_juridia`=NULL,"
         End If
 
         If txtCodigoCnae.Text.Length > 0 Then
             strSQL = strSQL & "`cnae_fiscal`=" & txtCodigoCnae.Text & ","
+        Else
+            strSQL = strSQL & "`cnae_fiscal`=NULL,"
         End If
 
         If txtIbge.Text.Length > 0 Then
             strSQL = strSQL & "`ibge`=" & txtIbge.Text & ","
+        Else
+            strSQL = strSQL & "`ibge`=NULL,"
         End If
 
         If txtLogradouro.Text.Length > 0 Then
@@ -528,6 +534,8 @@ Partial Public Class FrmConfigucaoECF
 
         If txtSigla.Text.Length > 0 Then
             strSQL = strSQL & "`estado`='" & txtSigla.Text.Replace("'", "''") & "',"
+        Else
+            strSQL = strSQL & "`estado`=NULL,"
         End If
 
         If txtEmail.Text.Length > 0 Then

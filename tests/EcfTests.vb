@@ -80,6 +80,12 @@ Public Class EcfTests
             Assert.Equal("EcfTeste cidade", frm.txtMunicipio.Text)
             Assert.Equal("SC1234", frm.dgvSignatario.Rows(0).Cells("crc").Value)
 
+            ' Cleared with their buttons, CNAE, natureza jurídica and IBGE are saved cleared.
+            frm.gbImopstos.SelectedTab = frm.reg0030
+            frm.btnLimparCnae.PerformClick() : frm.btLimparNaturezaJuridica.PerformClick() : frm.btLimpaIbge.PerformClick()
+            Assert.Contains("Salvo com sucesso: Registro salvo com sucesso.", Clicar(frm.btSalvar))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM ecf_registro0030 WHERE cnae_fiscal IS NULL AND natureza_juridia IS NULL AND ibge IS NULL AND estado IS NULL"))
+
             Assert.Contains("Confirmação: Registro excluído com sucesso.", Clicar(frm.btExcluir))
             For Each tabela In {"0000", "0010", "0020", "0030", "0930"}
                 Assert.Equal(0L, Sql("SELECT COUNT(*) FROM ecf_registro" & tabela))
