@@ -44,6 +44,43 @@ Public Class FrmConsultaSaldos
 
     End Sub
 
+    ''' <summary>
+    ''' Prints the Crédito and Débito lists of the tax chosen in lvImpostos, as they are shown, through
+    ''' RelConsultaSaldos.rpt, with the month and the tax as parameters.
+    ''' </summary>
+    Private Sub btImprimir_Click(sender As Object, e As EventArgs) Handles btImprimir.Click
+        Dim sReport As String = "\rel\RelConsultaSaldos.rpt"
+
+        If lvCredito.Items.Count = 0 AndAlso lvDebito.Items.Count = 0 Then
+            MsgBox("Não existe informações para geração do relatório.", MsgBoxStyle.Critical, "Fiscal")
+        ElseIf Not System.IO.File.Exists(My.Application.Info.DirectoryPath & sReport) Then
+            MsgBox("Relatório não encontrado.", MsgBoxStyle.Critical, "Fiscal")
+        Else
+            Dim xRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            xRpt.Load(My.Application.Info.DirectoryPath & sReport)
+            xRpt.Subreports("relatorioCabecalhoPadrao.rpt").SetDataSource(classPrincipal.GetCabecalhoRelatorio("Título", "Sub-Título", ""))
+            xRpt.Subreports("RelConsultaSaldosCredito.rpt").SetDataSource(TabelaDaLista(lvCredito))
+            xRpt.Subreports("RelConsultaSaldosDebito.rpt").SetDataSource(TabelaDaLista(lvDebito))
+            xRpt.SetParameterValue("pData", Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4))
+            xRpt.SetParameterValue("pImposto", If(lvImpostos.SelectedItems.Count > 0, lvImpostos.SelectedItems(0).Text, ""))
+
+            Dim frm As New Apoio.UI.frmRelatorio
+            frm.cryRpt = xRpt
+            frm.Show(Me)
+        End If
+    End Sub
+
+    ''' <summary>The Descrição and Valor of each row of a list, as the report's data.</summary>
+    Private Function TabelaDaLista(ByVal lista As ListView) As DataTable
+        Dim tabela As New DataTable
+        tabela.Columns.Add("descricao")
+        tabela.Columns.Add("valor")
+        For Each item As ListViewItem In lista.Items
+            tabela.Rows.Add(item.Text, item.SubItems(1).Text)
+        Next
+        Return tabela
+    End Function
+
     Private Sub calcularImpostos()
         Dim ano As String
         Dim mes As String
