@@ -157,8 +157,9 @@ Partial Public Class frmCadastroDimeLivroInventario
         Dim valores As New List(Of Object) From {CInt(Microsoft.VisualBasic.Right(txtMesAno.Text, 4) & Microsoft.VisualBasic.Left(txtMesAno.Text, 2)).ToString()}
         Dim sql As String = If(txtCodigoLivro.Text = "", "INSERT INTO ", "UPDATE ") & classPrincipal.mySqlDataBase & ".`livro_inventario_dime` SET `mesano_ref` = @p0"
         For i = 0 To campos.GetUpperBound(0)
-            ' The boxes show "0,00" when empty and "1234.56" when loaded, so both separators read as the decimal point.
-            valores.Add(Val(Replace(CType(campos(i, 1), TextBox).Text, ",", ".")))
+            ' The boxes show "0,00" when empty and a typed "1.234,56", read as the pt-BR amount; "1234.56" when loaded, read with the point.
+            Dim texto As String = CType(campos(i, 1), TextBox).Text
+            valores.Add(If(texto.Contains(","), CDec(texto), Val(texto)))
             sql &= ", `" & campos(i, 0) & "` = @p" & valores.Count - 1
         Next
         If txtCodigoLivro.Text <> "" Then

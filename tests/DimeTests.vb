@@ -109,7 +109,7 @@ Public Class DimeTests
             Dim principal = AbrirJanelaPrincipal()
             Dim dime = AbrirGeracao(principal, empresa)
             NoDialogo(Of Global.fiscal.NET.frmCadastroDimeLivroInventario)(dime, Sub(inv)
-                                                                                     inv.txtGrupo80_EstoqueIni.Text = "1234,56"
+                                                                                     inv.txtGrupo80_EstoqueIni.Text = "1.234,56"
                                                                                      inv.txtGrupo84_ProLabore.Text = "300,00"
                                                                                      inv.btSalvar.PerformClick()
                                                                                  End Sub)
