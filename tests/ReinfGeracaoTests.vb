@@ -27,13 +27,16 @@ Public Class ReinfGeracaoTests
     End Function
 
     Private Sub Apagar()
-        For Each tabela In {"1000", "1070", "4080", "9000"}
+        For Each tabela In {"1000", "1050", "1070", "2010", "4080", "9000"}
             Sql("DELETE a FROM arquivo_reinf_r_" & tabela & " a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = @p0 " &
-                "WHERE e.pkey LIKE 'REINFGER-%' OR e.evento LIKE '%REINFGER%' OR e.evento LIKE 'R-1000%98765432000198'", tabela)
+                "WHERE e.pkey LIKE 'REINFGER-%' OR e.evento LIKE '%REINFGER%' OR e.evento LIKE 'R-1000%98765432000198' OR e.evento LIKE 'R-1050%11444777000161'", tabela)
         Next
         Sql("DELETE FROM arquivo_reinf_r_4080 WHERE id_retencao_recebimento BETWEEN 987401 AND 987499 OR id_lote = '987499' OR usuario = 'reinfger'")
         Sql("DELETE FROM arquivo_reinf_r_1000 WHERE usuario = 'reinfger'")
-        Sql("DELETE FROM eventos_reinf WHERE pkey LIKE 'REINFGER-%' OR id BETWEEN 987401 AND 987499 OR evento LIKE '%REINFGER%' OR evento LIKE 'R-1000%98765432000198'")
+        Sql("DELETE FROM eventos_reinf WHERE pkey LIKE 'REINFGER-%' OR id BETWEEN 987401 AND 987499 OR evento LIKE '%REINFGER%' OR evento LIKE 'R-1000%98765432000198' OR evento LIKE 'R-1050%11444777000161'")
+        Sql("DELETE FROM entidade_ligada WHERE cnpj = '11444777000161'")
+        Sql("DELETE FROM cadastro_reinf_r_2010 WHERE nome = 'REINFGER PRESTADOR'")
+        Sql("DELETE FROM almox.fornecedor WHERE nome = 'REINFGER PRESTADOR'")
         Sql("DELETE FROM retencao_recebimento WHERE id BETWEEN 987401 AND 987499 OR nrprocret LIKE 'REINFGER%'")
         Sql("DELETE FROM natureza_rendimento_4080 WHERE codigo = 99802")
         Sql("DELETE FROM processos_adm_judiciais WHERE numero_processo LIKE 'REINFGER%'")
@@ -84,12 +87,11 @@ Public Class ReinfGeracaoTests
         Return ResponderMensagens(Sub() frm.btGerar.PerformClick())
     End Function
 
-    ''' <summary>Makes the event id an R-4080 authorized earlier: its file record with the delivery and return receipts.</summary>
-    Private Sub Autorizar(ByVal id As Integer)
-        Sql("INSERT INTO arquivo_reinf_r_4080 (id_retencao_recebimento, data_geracao, usuario, protocolo_envio, protocolo_retorno) " &
-            "SELECT identificador, NOW(), 'reinfger', '1.1.REINFGER', @p1 FROM eventos_reinf WHERE id = @p0", id, "1.2.REINFGER-" & id)
-        Sql("UPDATE eventos_reinf SET status = 'Autorizado', evento_arquivo_reinf = '4080', " &
-            "id_evento_reinf = (SELECT MAX(id) FROM arquivo_reinf_r_4080 WHERE usuario = 'reinfger') WHERE id = @p0", id)
+    ''' <summary>Makes the event id an event of the table (R-4080 unless told) authorized earlier: its file record with the delivery and return receipts.</summary>
+    Private Sub Autorizar(ByVal id As Integer, Optional ByVal tabela As String = "4080")
+        Sql("INSERT INTO arquivo_reinf_r_" & tabela & " (data_geracao, usuario, protocolo_envio, protocolo_retorno) VALUES (NOW(), 'reinfger', '1.1.REINFGER', @p0)", "1.2.REINFGER-" & id)
+        Sql("UPDATE eventos_reinf SET status = 'Autorizado', evento_arquivo_reinf = @p1, " &
+            "id_evento_reinf = (SELECT MAX(id) FROM arquivo_reinf_r_" & tabela & " WHERE usuario = 'reinfger') WHERE id = @p0", id, tabela)
     End Sub
 
     ''' <summary>Lists the events of the month and selects the one of id.</summary>
@@ -244,6 +246,56 @@ Public Class ReinfGeracaoTests
             Assert.Contains("1.2.REINFGER-" & id, xml)
             Assert.Contains("<cnpjFont>11222333000181</cnpjFont>", xml)
             Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", retificacao)))
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RetificacaoDeR1050ER2010AutorizadosGeraOEventoDaPropriaEntidadeEDoProprioPeriodo()
+        Arranjar()
+        Try
+            AbrirPrincipal()
+            main.menuR1050TabelaDeEntidadesLigadasToolStripMenuItem.PerformClick()
+            Dim entidade = main.OwnedForms.OfType(Of FrmCadastroR1050).Last()
+            entidade.cboTipo.SelectedIndex = 3
+            entidade.txtCnpj.Text = "11444777000161"
+            entidade.txtInicioValidade.Text = "01022024"
+            entidade.txtFimValidade.Text = "31122026"
+            Assert.Contains("Entidade ligada salva com sucesso.", String.Join("|", ResponderMensagens(Sub() entidade.btSalvar.PerformClick())))
+            entidade.Close()
+            Sql("INSERT INTO almox.fornecedor (nome, cnpj, fornecedor) VALUES ('REINFGER PRESTADOR', '11222333000181', 1)")
+            main.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem.PerformClick()
+            Dim nota = main.OwnedForms.OfType(Of FrmCadastroR2010).Last()
+            nota.cboConstrucao.SelectedIndex = 0
+            nota.cboCprb.SelectedIndex = 0
+            nota.txtMesAno.Text = "02" & Date.Today.Year
+            nota.LocalizarFornecedor(CDbl(Sql("SELECT id FROM almox.fornecedor WHERE nome = 'REINFGER PRESTADOR'")))
+            nota.txtNumero.Text = "7801"
+            nota.txtSerie.Text = "1"
+            nota.txtValorNota.Text = "1.234,56"
+            nota.txtValorBruto.Text = "1.234,56"
+            nota.txtValorBase.Text = "1.234,56"
+            nota.txtValorRetencaoPrincipal.Text = "135,80"
+            Assert.Contains("Registro salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() nota.btSalvar.PerformClick())))
+            nota.Close()
+            Dim frm = AbrirGeracao()
+            For Each evento In {Tuple.Create("R-1050%11444777000161", "1050", {"<cnpjLig>11444777000161</cnpjLig>", "<iniValid>2024-02</iniValid>"}),
+                                Tuple.Create("R-2010%REINFGER PRESTADOR", "2010", {"<perApur>" & Date.Today.Year & "-02</perApur>", "<vlrTotalBruto>1234,56</vlrTotalBruto>", "<vlrTotalRetPrinc>135,80</vlrTotalRetPrinc>"})}
+                Dim id = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE @p0", evento.Item1))
+                Autorizar(id, evento.Item2)
+                Selecionar(frm, id)
+                Dim mensagens = ResponderMensagens(Sub() frm.mnRetificacao.PerformClick())
+                Assert.Contains(mensagens, Function(m) m.Contains("Lote não enviado: não há conexão com o serviço da EFD-Reinf"))
+                Assert.DoesNotContain(mensagens, Function(m) m.Contains("Registro não localizado"))
+                Dim retificacao = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'S-" & evento.Item2 & " - Retificação de Eventos - 1.2.REINFGER-" & id & "%'"))
+                Dim xml = ArquivoGerado(retificacao, evento.Item2)(1)
+                For Each esperado In evento.Item3
+                    Assert.Contains(esperado, xml)
+                Next
+                Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", retificacao)))
+            Next
             frm.Close()
         Finally
             Apagar()
