@@ -251,8 +251,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     identificador = recordBaixado.Fields("identificador").Value.ToString.Trim
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
-                    ' R-2010 is generated from identificador, not info_complementar.
-                    If GerarR2010(identificador, 1, cpfResp, chavePKey, "") = True Then
+                    ' R-2010 is generated from identificador, for the period (yyyyMM) in info_complementar.
+                    If GerarR2010(identificador, 1, cpfResp, chavePKey, info_complementar) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If

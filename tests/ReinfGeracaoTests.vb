@@ -126,6 +126,48 @@ Public Class ReinfGeracaoTests
         End Try
     End Sub
 
+    ''' <summary>Saves an R-2010 note of 02 of this year (1.234,56, retention 135,80) of a supplier of almox in its register, from the main window.</summary>
+    Private Sub RegistrarR2010()
+        Sql("INSERT INTO almox.fornecedor (nome, cnpj, fornecedor) VALUES ('REINFGER PRESTADOR', '11222333000181', 1)")
+        main.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem.PerformClick()
+        Dim nota = main.OwnedForms.OfType(Of FrmCadastroR2010).Last()
+        nota.cboConstrucao.SelectedIndex = 0
+        nota.cboCprb.SelectedIndex = 0
+        nota.txtMesAno.Text = "02" & Date.Today.Year
+        nota.LocalizarFornecedor(CDbl(Sql("SELECT id FROM almox.fornecedor WHERE nome = 'REINFGER PRESTADOR'")))
+        nota.txtNumero.Text = "7801"
+        nota.txtSerie.Text = "1"
+        nota.txtValorNota.Text = "1.234,56"
+        nota.txtValorBruto.Text = "1.234,56"
+        nota.txtValorBase.Text = "1.234,56"
+        nota.txtValorRetencaoPrincipal.Text = "135,80"
+        Assert.Contains("Registro salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() nota.btSalvar.PerformClick())))
+        nota.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReenviarR2010NaoEnviadoGeraDeNovoOEventoDoPeriodoEFicaPendente()
+        Arranjar()
+        Try
+            AbrirPrincipal()
+            RegistrarR2010()
+            Dim id = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'R-2010%REINFGER PRESTADOR'"))
+            Dim frm = AbrirGeracao()
+            Assert.Contains(Gerar(frm, "R-2010"), Function(m) m.Contains("Lote não enviado"))
+            Selecionar(frm, id)
+            Dim mensagens = ResponderMensagens(Sub() frm.mnReenviar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Lote não enviado"))
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("não localizad"))
+            Dim reenvio = CInt(Sql("SELECT MAX(id) FROM eventos_reinf WHERE evento LIKE 'R-2010%REINFGER PRESTADOR'"))
+            Assert.NotEqual(id, reenvio)
+            Assert.Contains("<perApur>" & Date.Today.Year & "-02</perApur>", ArquivoGerado(reenvio, "2010")(1))
+            Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", reenvio)))
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
     ''' <summary>The file row the event of id is linked to: codigo_geracao and texto_xml.</summary>
     Private Function ArquivoGerado(ByVal id As Integer, ByVal tabela As String) As String()
         Dim linha = CStr(Sql("SELECT CONCAT_WS('|', a.codigo_geracao, a.texto_xml) FROM arquivo_reinf_r_" & tabela & " a JOIN eventos_reinf e " &
@@ -265,21 +307,7 @@ Public Class ReinfGeracaoTests
             entidade.txtFimValidade.Text = "31122026"
             Assert.Contains("Entidade ligada salva com sucesso.", String.Join("|", ResponderMensagens(Sub() entidade.btSalvar.PerformClick())))
             entidade.Close()
-            Sql("INSERT INTO almox.fornecedor (nome, cnpj, fornecedor) VALUES ('REINFGER PRESTADOR', '11222333000181', 1)")
-            main.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem.PerformClick()
-            Dim nota = main.OwnedForms.OfType(Of FrmCadastroR2010).Last()
-            nota.cboConstrucao.SelectedIndex = 0
-            nota.cboCprb.SelectedIndex = 0
-            nota.txtMesAno.Text = "02" & Date.Today.Year
-            nota.LocalizarFornecedor(CDbl(Sql("SELECT id FROM almox.fornecedor WHERE nome = 'REINFGER PRESTADOR'")))
-            nota.txtNumero.Text = "7801"
-            nota.txtSerie.Text = "1"
-            nota.txtValorNota.Text = "1.234,56"
-            nota.txtValorBruto.Text = "1.234,56"
-            nota.txtValorBase.Text = "1.234,56"
-            nota.txtValorRetencaoPrincipal.Text = "135,80"
-            Assert.Contains("Registro salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() nota.btSalvar.PerformClick())))
-            nota.Close()
+            RegistrarR2010()
             Dim frm = AbrirGeracao()
             For Each evento In {Tuple.Create("R-1050%11444777000161", "1050", {"<cnpjLig>11444777000161</cnpjLig>", "<iniValid>2024-02</iniValid>"}),
                                 Tuple.Create("R-2010%REINFGER PRESTADOR", "2010", {"<perApur>" & Date.Today.Year & "-02</perApur>", "<vlrTotalBruto>1234,56</vlrTotalBruto>", "<vlrTotalRetPrinc>135,80</vlrTotalRetPrinc>"})}
