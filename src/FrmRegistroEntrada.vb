@@ -37,8 +37,8 @@ Public Class FrmRegistroEntrada
                                   Format(rsNotas.Fields("valor_icms").Value, "Standard"),
                                   Format(rsNotas.Fields("valor_isentas").Value, "Standard"),
                                   Format(rsNotas.Fields("valor_outras").Value, "Standard"))
-                dblValorContabil += rsNotas.Fields("valor_contabil").Value
-                dblICMS += rsNotas.Fields("valor_icms").Value
+                dblValorContabil += IIf(IsDBNull(rsNotas.Fields("valor_contabil").Value), 0, rsNotas.Fields("valor_contabil").Value)
+                dblICMS += IIf(IsDBNull(rsNotas.Fields("valor_icms").Value), 0, rsNotas.Fields("valor_icms").Value)
                 rsNotas.MoveNext()
             End While
             rsNotas.Close()
