@@ -172,7 +172,7 @@ Public Class FrmInformacaoBlocoF
     ''' Only the customer-type list is loaded here. Details load when a row is clicked, so the old
     ''' detail rows stay until then.
     ''' </summary>
-    Private Sub buscarBlocoF600()
+    Friend Sub buscarBlocoF600()
         Dim sql As String
         Dim rs As New ADODB.Recordset
 
@@ -208,7 +208,7 @@ Public Class FrmInformacaoBlocoF
     ''' <summary>
     ''' Totals the paid-invoice withholdings for the month into a single grid row for the given id.
     ''' </summary>
-    Private Sub buscarDetalheEmpresa(id As Integer)
+    Friend Sub buscarDetalheEmpresa(id As Integer)
         Dim sql As String
         Dim rs As New ADODB.Recordset
         Dim strAno As String = Mid(txtMesAno.Text, 3, 4)

@@ -176,20 +176,20 @@ Partial Public Class frmEFDContribuicoes
                 rs.MoveNext()
             Loop
         End If
-        ' The retention of each public client (Cliente - Serviço Público, Bloco F600) on its invoices paid in the month, summed
-        ' as the F600 tab of FrmInformacaoBlocoF sums it (its base is the invoices' base plus the retention), with its CNPJ.
-        Dim fat As String = "`" & classPrincipal.strBD_Faturamento & "`."
-        If classMySQL.Consultar("SELECT `c`.`cpf_cnpj`, MAX(`nf`.`datapag`) `data`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '0302020080')) `base`, " &
-                                "SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000001')) `pis`, SUM(" & fat & "`BUSCAVALORITEM`(`nf`.`itensserv`, '9090000002')) `cofins` " &
-                                "FROM " & fat & "`nf` `nf` INNER JOIN " & fat & "`consum` `c` ON `c`.`consreg` = `nf`.`cons_id` INNER JOIN `tipo_cliente` `t` ON `t`.`id` = `c`.`consreg` " &
-                                "WHERE `nf`.`datapag` BETWEEN @p0 AND @p1 AND `nf`.`flgst` = 'P' GROUP BY `c`.`consreg`, `c`.`cpf_cnpj` ORDER BY `c`.`consreg`", rs, True, True,
-                                {Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")}) Then
-            Do Until rs.EOF
-                Registro("F600", "01", Format(rs.Fields("data").Value, "ddMMyyyy"), Valor(rs.Fields("base").Value + rs.Fields("pis").Value + rs.Fields("cofins").Value),
-                         Valor(rs.Fields("pis").Value + rs.Fields("cofins").Value), "6147", "1", DesFormatar(rs.Fields("cpf_cnpj").Value & ""), Valor(rs.Fields("pis").Value), Valor(rs.Fields("cofins").Value), "0")
-                rs.MoveNext()
-            Loop
-        End If
+        ' The retention of each public client (Cliente - Serviço Público, Bloco F600) on its invoices paid in the month, as the
+        ' F600 tab of FrmInformacaoBlocoF shows it when the client is clicked (a client with no paid invoice has no date).
+        Dim blocoF As New FrmInformacaoBlocoF
+        blocoF.txtMesAno.Text = mesAno
+        blocoF.buscarBlocoF600()
+        For Each cliente As DataGridViewRow In blocoF.dgvBlocoF600Empresa.Rows
+            blocoF.buscarDetalheEmpresa(cliente.Cells(0).Value)
+            Dim f600 = blocoF.dgvBlocoF600detalhe.Rows(0).Cells
+            If f600(1).Value & "" <> "" Then
+                Registro("F600", "01", Format(CDate(f600(1).Value), "ddMMyyyy"), Valor(f600(2).Value), Valor(f600(3).Value), f600(4).Value, "1",
+                         DesFormatar(f600(6).Value & ""), Valor(f600(7).Value), Valor(f600(8).Value), "0")
+            End If
+        Next
+        blocoF.Dispose()
         FecharBloco("F", inicioF)
         Dim inicioI = linhasEFD.Count + 1
         Registro("I001", "1")
