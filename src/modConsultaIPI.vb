@@ -20,18 +20,10 @@ Module modConsultaIPI
     ''' <summary>
     ''' Runs sql for the month in txtMesAno while the wait window is up, replaces the grid's rows with
     ''' its rows (one cell per grid column, in order) and counts them in lblTotal. An empty or wrong
-    ''' month is refused with a message, as FrmConsultaNotaServico does.
+    ''' month is refused with CompetenciaValida's message, as FrmConsultaNotaServico's.
     ''' </summary>
     Friend Sub PreencherConsulta(ByVal frm As Form, ByVal txtMesAno As MaskedTextBox, ByVal grid As DataGridView, ByVal lblTotal As Label, ByVal sql As String)
-        If txtMesAno.Text.Length <= 0 Then
-            MsgBox("Selecione o mês/ano da Competência para consultar as notas.", MsgBoxStyle.Critical, "Fiscal.Net")
-            Exit Sub
-        End If
-        If Not IsDate("01/" & Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4)) Then
-            MsgBox("Mês/Ano não está com o dados corretos.", MsgBoxStyle.Exclamation, "Fiscal.NET")
-            txtMesAno.Focus()
-            Exit Sub
-        End If
+        If Not CompetenciaValida(txtMesAno) Then Exit Sub
         Dim parametros As Object() = ParametrosCompetencia(txtMesAno)
         Dim wait As New Apoio.UI.frmAguarde
         wait.Show(frm)
