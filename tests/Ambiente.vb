@@ -33,6 +33,18 @@ Public Module Ambiente
         End Using
     End Function
 
+    ''' <summary>Gives the program's setting nome (table configuracoes) the value valor (Nothing: no such row) and returns
+    ''' what it held, which put back the same way restores it.</summary>
+    Public Function MudarConfiguracao(ByVal nome As String, ByVal valor As Object) As Object
+        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = @p0", nome)
+        If valor Is Nothing Then
+            Sql("DELETE FROM configuracoes WHERE nome = @p0", nome)
+        Else
+            Sql("INSERT INTO configuracoes (nome, valorPar) VALUES (@p0, @p1) ON DUPLICATE KEY UPDATE valorPar = @p1", nome, valor)
+        End If
+        Return antes
+    End Function
+
     ''' <summary>Answers every message box that opens while acao runs (with Enter) and returns their texts.</summary>
     Public Function ResponderMensagens(ByVal acao As Action) As List(Of String)
         Dim textos As New List(Of String)

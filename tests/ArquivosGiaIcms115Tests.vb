@@ -142,8 +142,7 @@ Public Class ArquivosGiaIcms115Tests
         Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo, totaltributos) VALUES (@p0, 1, 1000.00, 450.30, 150.00), (@p0, 1, 234.56, 0, 0)", entrada)
         entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (2949, '2091-05-20', 987115, 'SP'); SELECT LAST_INSERT_ID()")
         Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo) VALUES (@p0, 1, 2345.67, 2345.67)", entrada)
-        Dim pasta = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'gia.diretorio'")
-        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('gia.diretorio', @p0) ON DUPLICATE KEY UPDATE valorPar = @p0", Diretorio)
+        Dim pasta = MudarConfiguracao("gia.diretorio", Diretorio)
         Try
             Dim principal = AbrirJanelaPrincipal()
             ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
@@ -163,7 +162,7 @@ Public Class ArquivosGiaIcms115Tests
             Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(nome, ".bak"))))
             frm.btFechar.PerformClick()
         Finally
-            If pasta Is Nothing Then Sql("DELETE FROM configuracoes WHERE nome = 'gia.diretorio'") Else Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'gia.diretorio'", pasta)
+            MudarConfiguracao("gia.diretorio", pasta)
             Limpar()
         End Try
     End Sub

@@ -238,14 +238,13 @@ Public Class ConfiguracaoTests
     ''' <summary>With the ICMS not credited (empresa.fiscal.rio = "S") the clicked invoice gets its C195 note and a C197 row per taxed item.</summary>
     <Fact>
     Public Sub InformacoesBlocoCSemCreditoMostraC195EC197()
-        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
         Sql("DELETE FROM almox.entrada_det WHERE id_entrada = 990021")
         Sql("DELETE FROM almox.entrada WHERE id = 990021")
         Sql("INSERT INTO almox.entrada (id, cfop, data_entrada, data_nf, id_fornecedor, nome_fornecedor, natureza, numero_nf, serie_nf, valor_nf) " &
             "VALUES (990021, 1102, '2099-10-15', '2099-10-10', 17, 'Fornecedor 17', 'Compras', 1721, '1', 450)")
         Sql("INSERT INTO almox.entrada_det (id_entrada, id_material, cst_icms, aliquota_icms, valor_total, valor_total_semimposto, icms, ipi) " &
             "VALUES (990021, 7, '000', 12, 250, 250, 30, 0), (990021, 8, '040', 0, 200, 200, 0, 0)")
-        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+        Dim antes = MudarConfiguracao("empresa.fiscal.rio", "S")
         Dim main = AbrirJanelaPrincipal()
         Try
             ResponderMensagens(Sub() main.InformaçõesBlocoCToolStripMenuItem.PerformClick())
@@ -261,11 +260,7 @@ Public Class ConfiguracaoTests
             Assert.Equal(1, frm.dgvBlocoC197.Rows.Count)
             Assert.Equal({"7", Format(250, "Standard"), Format(30, "Standard")}, {2, 3, 5}.Select(Function(i) CStr(frm.dgvBlocoC197(i, 0).Value)).ToArray())
         Finally
-            If antes Is Nothing Then
-                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
-            Else
-                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
-            End If
+            MudarConfiguracao("empresa.fiscal.rio", antes)
             Sql("DELETE FROM almox.entrada_det WHERE id_entrada = 990021")
             Sql("DELETE FROM almox.entrada WHERE id = 990021")
             main.Close()

@@ -196,8 +196,7 @@ Public Class EfdContribuicoesTests
 
     <Fact>
     Public Sub RelatorioEORelatorioDaCooperativaMostramAsSaidasIsentasEOResumoDoMes()
-        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
-        Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
+        Dim antes = MudarConfiguracao("empresa.fiscal.rio", Nothing)
         Arranjar()
         Try
             Dim main = AbrirJanelaPrincipal()
@@ -220,7 +219,7 @@ Public Class EfdContribuicoesTests
             visualizador.Close()
 
             ' A cooperative (empresa.fiscal.rio = "S") gets its own report, with the same month.
-            Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+            MudarConfiguracao("empresa.fiscal.rio", "S")
             Assert.Empty(ResponderMensagens(Sub() frm.btGerar.PerformClick()))
             visualizador = frm.OwnedForms.OfType(Of Apoio.UI.frmRelatorio).Last()
             Assert.EndsWith("RelSpeedContribuicaoCooperativa.rpt", visualizador.cryRpt.FileName)
@@ -229,11 +228,7 @@ Public Class EfdContribuicoesTests
             frm.Close()
             main.Close()
         Finally
-            If antes Is Nothing Then
-                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
-            Else
-                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
-            End If
+            MudarConfiguracao("empresa.fiscal.rio", antes)
             Apagar()
         End Try
     End Sub

@@ -152,8 +152,7 @@ Public Class SpedIcmsIpiTests
     <Fact>
     Public Sub GeraObservacoesAjustesEDetalheDaEnergiaSemCredito()
         Arranjar()
-        Dim antes = Sql("SELECT valorPar FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
-        Sql("INSERT INTO configuracoes (nome, valorPar) VALUES ('empresa.fiscal.rio', 'S') ON DUPLICATE KEY UPDATE valorPar = 'S'")
+        Dim antes = MudarConfiguracao("empresa.fiscal.rio", "S")
         Dim pr = Sql("INSERT INTO almox.fornecedor (nome, cnpj, inscricao_estadual, id_municipio, uf) VALUES ('Fornecedor SPED Teste 22 PR', '76.543.210/0001-04', '90.123.456-7', 4106902, 'PR'); SELECT LAST_INSERT_ID()")
         Dim sc = Sql("INSERT INTO almox.fornecedor (nome, cnpj, id_municipio, uf) VALUES ('Fornecedor SPED Teste 22 SC', '12.345.678/0001-95', 4205407, 'SC'); SELECT LAST_INSERT_ID()")
         Sql("INSERT INTO fornecedor (id, razao_social) VALUES (@p0, 'Outro Fornecedor SPED Teste 22')", sc)
@@ -185,11 +184,7 @@ Public Class SpedIcmsIpiTests
             Assert.Equal("|C990|" & linhas.Count(Function(l) l.StartsWith("|C")) & "|", linhas.Single(Function(l) l.StartsWith("|C990|")))
             main.Close()
         Finally
-            If antes Is Nothing Then
-                Sql("DELETE FROM configuracoes WHERE nome = 'empresa.fiscal.rio'")
-            Else
-                Sql("UPDATE configuracoes SET valorPar = @p0 WHERE nome = 'empresa.fiscal.rio'", antes)
-            End If
+            MudarConfiguracao("empresa.fiscal.rio", antes)
             Apagar()
             IO.File.Delete(arquivo)
         End Try
