@@ -7,6 +7,8 @@ Imports Modulos.classPrincipal
 ''' </summary>
 Public Class FrmApuracaoE110
 
+    Private salvoOk As Boolean
+
     Private Sub btNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNovo.Click
         Call limparDetalhe()
     End Sub
@@ -51,9 +53,10 @@ Public Class FrmApuracaoE110
     ''' </summary>
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         If (txtCodigoPrincipal.Text.Length > 0) Then
-            ' salvar reports a failure only by message, and the clear and reload below run either
-            ' way.
+            ' salvar reports a failure by message, and the clear and reload below run only when it
+            ' succeeded.
             Call salvar()
+            If Not salvoOk Then Exit Sub
             Call limparDetalhe()
             If (txtMesAno.Text.Length > 0) Then
                 Call buscarApuracao("MES_ANO")
@@ -75,10 +78,11 @@ Public Class FrmApuracaoE110
     End Sub
 
     ''' <summary>
-    ''' txtCodigoPrincipal is not cleared here, so btSalvar's guard still sees the last opened
-    ''' period.
+    ''' txtCodigoPrincipal is cleared here too, so btSalvar's guard needs another row to be
+    ''' opened.
     ''' </summary>
     Private Sub limparDetalhe()
+        txtCodigoPrincipal.Text = ""
         txtMesAnoDetalhe.Text = ""
         txtTotalDebitos.Text = ""
         txtTotalAjCreditos.Text = ""
@@ -324,6 +328,8 @@ Public Class FrmApuracaoE110
         Dim linhaAfetada As Integer
         Dim valido As Boolean = True
 
+        salvoOk = False
+
         'Alterar Registro
         Call VerificarCampos()
 
@@ -360,7 +366,7 @@ Public Class FrmApuracaoE110
             MsgBox("Problemas ao atualizar a apuração E-110.", MsgBoxStyle.Exclamation, "Processo cancelado")
             Exit Sub
         Else
-
+            salvoOk = True
         End If
 
     End Sub
