@@ -128,6 +128,7 @@ Public Class FrmCadastroAliquota
         If rs.RecordCount > 0 Then
             resultado = False
             mensagem = "Existe um registro cadastrado com essa competência."
+            rs.Close()
         Else
             rs.Close()
         End If
@@ -138,7 +139,7 @@ Public Class FrmCadastroAliquota
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
 
         Dim resultado As Boolean = True
-        If txtMesAno.Text = String.Empty Then
+        If txtMesAno.Text.Length < 6 OrElse Not IsNumeric(txtMesAno.Text) Then
             resultado = False
             mensagem = ("Mês/Ano competência é obrigatório." & vbNewLine)
         End If
@@ -188,8 +189,9 @@ Public Class FrmCadastroAliquota
             Dim anoMes As String = CStr(dgvBloco1(0, dgvBloco1.CurrentRow.Index).Value)
             Dim strSQL As String = "DELETE FROM `aliquota_pis_cofins` WHERE `ano_mes`=" & anoMes
 
-            classMySQL.Executar(strSQL, True, True, 0)
-            MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+            If classMySQL.Executar(strSQL, True, True, 0) Then
+                MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+            End If
             carregarDados()
             limparCampos()
         Else
