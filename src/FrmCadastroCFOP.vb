@@ -136,7 +136,7 @@ Public Class FrmCadastroCFOP
             'executa o comando de insert
             'verifica se já existe 
             Dim rst As New ADODB.Recordset
-            oSql = "SELECT * FROM cfop WHERE cfop = " & txtCodigo.Text
+            oSql = "SELECT * FROM cfop WHERE id = " & txtCodigo.Text
             Call classMySQL.Consultar(oSql, rst, True, True)
             If rst.RecordCount > 0 Then
                 podeIncluir = False
@@ -184,9 +184,12 @@ Public Class FrmCadastroCFOP
         'permitir que o usuario possa escolher o arquivo
         ofd.Title = "Abir arquivo texto de CFOP"
         ofd.Filter = "Arquivos Textos (*.txt)|*.txt"
-        ofd.ShowDialog(Me)
+        If ofd.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
 
         Dim arq As String = ofd.FileName
+        Dim falhou As Boolean = False
 
         Dim frm As New Apoio.UI.frmAguarde
         frm.Show(Me)
@@ -205,6 +208,7 @@ Public Class FrmCadastroCFOP
             Dim conta As String = ""
             Dim registro As Integer = 0
 
+            Try
             Do While Not reader.EndOfStream
                 'pega registro
                 registro += 1
@@ -216,7 +220,9 @@ Public Class FrmCadastroCFOP
                 End If
 
                 'começa a importar
-                cfop = Mid(conta, 1, 4)
+                If Not Integer.TryParse(Mid(conta, 1, 4), cfop) Then
+                    Continue Do
+                End If
                 descricao = Mid(conta, 5)
 
                 'gera o sql
@@ -227,15 +233,18 @@ Public Class FrmCadastroCFOP
                 sql &= "cfop=" & cfop & ","
                 sql &= "descricao='" & EscaparTexto(descricao) & "'"
 
-                classMySQL.Executar(sql, True, True, 0)
+                If Not classMySQL.Executar(sql, True, True, 0) Then falhou = True : Exit Do
 
                 'termina a importacao
             Loop
+            Finally
+                reader.Close()
+            End Try
         End If
 
         Me.Enabled = True
         frm.Close()
         'fim rotina de importacao
-        MsgBox("Importação realizada com sucesso.", vbInformation + vbOKOnly, "Importação")
+        If Not falhou Then MsgBox("Importação realizada com sucesso.", vbInformation + vbOKOnly, "Importação")
     End Sub
 End Class
