@@ -117,11 +117,15 @@ Public Class FrmCadastroCosumoProprio
         Dim strSQL As String
 
         strSQL = "SELECT `id` FROM `empresa_consumo_proprio` WHERE `id` = '" & Replace(txtIdFornecedor.Text, "'", "''") & "'"
-        classMySQL.Consultar(strSQL, consulta, True, True)
+        If Not classMySQL.Consultar(strSQL, consulta, True, True) Then
+            mensagem = "Não foi possível verificar o código da empresa"
+            Return False
+        End If
 
         If consulta.RecordCount > 0 Then
             controle = False
             mensagem = "Existe uma empresa cadastrada com esse código"
+            consulta.Close()
 
         Else
             consulta.Close()
@@ -166,6 +170,7 @@ Public Class FrmCadastroCosumoProprio
         txtIdFornecedor.Text = ""
         txtFornecedor.Text = ""
         txtCPF_Formatado.Text = ""
+        txtCPF.Text = ""
     End Sub
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
@@ -174,7 +179,7 @@ Public Class FrmCadastroCosumoProprio
             ' Column 0 is the `id` column. The count check above keeps an empty grid from reaching
             ' this read.
             id = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
-            classMySQL.Executar("DELETE FROM `empresa_consumo_proprio` WHERE `id`=" & id, True, True, 0)
+            If Not classMySQL.Executar("DELETE FROM `empresa_consumo_proprio` WHERE `id`=" & id, True, True, 0) Then Exit Sub
 
             MsgBox("Registro excluído com sucesso.", 64 + 0, "Confirmação")
             carregarLista()
