@@ -26,7 +26,9 @@ Public Class FrmCadastroDadosFinanceiro
             Dim sql As String = "DELETE FROM `dados_financeiro_bloco_m` " & _
                              "WHERE `ano_mes`=" & mesAno
 
-            classMySQL.Executar(sql, True, True, 0)
+            If classMySQL.Executar(sql, True, True, 0) = False Then
+                Exit Sub
+            End If
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             Call carregarLista()
             Call limparCampos()
@@ -134,13 +136,13 @@ Public Class FrmCadastroDadosFinanceiro
         sql = sql & "`id_fornecedor`=" & CLng(Val(txtIdFornecedor.Text.Trim)) & ","
         sql = sql & "`fornecedor`='" & Replace(txtFornecedor.Text.Trim, "'", "''") & "',"
 
-        sql = sql & "`conta_aplicacao_finaceira`='" & txtContaAplicacao.Text.Trim & "',"
+        sql = sql & "`conta_aplicacao_finaceira`='" & Replace(txtContaAplicacao.Text.Trim, "'", "''") & "',"
 
         sql = sql & "`id_conta_aplicacao_financeira`=" & CLng(Val(txtIdContaAplicacao.Text.Trim)) & ","
 
-        sql = sql & "`conta_baixa_renda`='" & txtContaBaixaRenda.Text.Trim & "',"
+        sql = sql & "`conta_baixa_renda`='" & Replace(txtContaBaixaRenda.Text.Trim, "'", "''") & "',"
         sql = sql & "`id_conta_baixa_renda`=" & CLng(Val(txtIdContaBaixaRenda.Text.Trim)) & ","
-        sql = sql & "`conta_cde`='" & txtContaCDE.Text.Trim & "',"
+        sql = sql & "`conta_cde`='" & Replace(txtContaCDE.Text.Trim, "'", "''") & "',"
         sql = sql & "`id_conta_cde`=" & CLng(Val(txtIdContaCDE.Text.Trim)) & ","
 
         ' data_cadastro comes from the date picker, not the competência, and is written as
@@ -166,9 +168,9 @@ Public Class FrmCadastroDadosFinanceiro
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         Dim StrRetorno As Boolean = True
 
-        ' With ExcludePromptAndLiterals, Text holds only the typed digits, so an untouched mask
-        ' counts as empty.
-        If txtMesAno.Text.Length <= 0 Then
+        ' With ExcludePromptAndLiterals, Text holds only the typed digits, so all six (month and
+        ' year) must be typed for Salvar to build a valid ano_mes key.
+        If txtMesAno.Text.Length < 6 OrElse Not IsNumeric(txtMesAno.Text) Then
             StrRetorno = False
             mensagem = "O Campo competência é obrigátorio." & Chr(13) & Chr(10)
         End If
@@ -221,15 +223,17 @@ Public Class FrmCadastroDadosFinanceiro
         strSQL = "SELECT `ano_mes` FROM `dados_financeiro_bloco_m` " & _
                  "WHERE `ano_mes` = " & ano_mes
 
-        classMySQL.Consultar(strSQL, Rst, True, True)
+        If classMySQL.Consultar(strSQL, Rst, True, True) = False Then
+            mensagem = "Não foi possível verificar a competência."
+            Return False
+        End If
         ' Any row means the competência is already taken.
         If Rst.RecordCount > 0 Then
             strRetorno = False
             mensagem = "Existe um registro cadastrado com essa competência."
 
-        Else
-            Rst.Close()
         End If
+        Rst.Close()
 
         Return strRetorno
     End Function
@@ -308,10 +312,10 @@ Public Class FrmCadastroDadosFinanceiro
             If Rst.RecordCount > 0 Then
                 'Coloca os dados dos campos trabalhados nos seus respectivos campos.
                 txtIdContaAplicacao.Text = id
-                ' Quotes are doubled here because Salvar puts this text into a quoted SQL literal
-                ' without escaping it again.
-                txtContaAplicacao.Text = Replace(Rst.Fields("conta").Value, "'", "''")
-                txtDescricaoAplicacao.Text = Replace(Rst.Fields("descricao").Value, "'", "''")
+                ' Shown as stored; Salvar doubles the quotes when it puts this text into a quoted
+                ' SQL literal.
+                txtContaAplicacao.Text = Rst.Fields("conta").Value
+                txtDescricaoAplicacao.Text = Rst.Fields("descricao").Value
             End If
             Rst.Close()
         End If
@@ -348,8 +352,8 @@ Public Class FrmCadastroDadosFinanceiro
             If Rst.RecordCount > 0 Then
                 'Coloca os dados dos campos trabalhados nos seus respectivos campos.
                 txtIdContaBaixaRenda.Text = id
-                txtContaBaixaRenda.Text = Replace(Rst.Fields("conta").Value, "'", "''")
-                txtDescricaoBaixaRenda.Text = Replace(Rst.Fields("descricao").Value, "'", "''")
+                txtContaBaixaRenda.Text = Rst.Fields("conta").Value
+                txtDescricaoBaixaRenda.Text = Rst.Fields("descricao").Value
             End If
             Rst.Close()
         End If
@@ -386,8 +390,8 @@ Public Class FrmCadastroDadosFinanceiro
             If Rst.RecordCount > 0 Then
                 'Coloca os dados dos campos trabalhados nos seus respectivos campos.
                 txtIdContaCDE.Text = id
-                txtContaCDE.Text = Replace(Rst.Fields("conta").Value, "'", "''")
-                txtDescricaoCDE.Text = Replace(Rst.Fields("descricao").Value, "'", "''")
+                txtContaCDE.Text = Rst.Fields("conta").Value
+                txtDescricaoCDE.Text = Rst.Fields("descricao").Value
             End If
             Rst.Close()
         End If
