@@ -21,6 +21,7 @@ Public Class FrmCadastroDimeRegimeEspecial46
 
         strsql = "delete from regime_especial_dime where ano_mes=" & txtCodigoPrincipal.Text
         blnt = Executar(strsql, True, True, lngAfectados)
+        If Not blnt Then Exit Sub
         ' Clearing txtCodigoPrincipal makes the next save an insert.
         Call LimparForm(Me)
         Call MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
@@ -51,6 +52,7 @@ Public Class FrmCadastroDimeRegimeEspecial46
                 resultado &= caractere
             End If
         Next
+        If resultado.Length = 0 Then Return "NULL"
         Return resultado
     End Function
 
@@ -65,7 +67,7 @@ Public Class FrmCadastroDimeRegimeEspecial46
         Dim strsqlQRY As String
         strsql = ""
         strsqlQRY = ""
-        If (txtMesAno.Text.Length <= 0) Then
+        If (txtMesAno.Text.Length < 6 OrElse Not IsNumeric(txtMesAno.Text)) Then
             MsgBox("Mês/Ano é obrigatório.", MsgBoxStyle.Critical, "Fiscal.Net")
             Exit Sub
         End If
@@ -112,6 +114,7 @@ Public Class FrmCadastroDimeRegimeEspecial46
         End If
         If Executar(strsql, True, True, lngAfectados) Then
             MsgBox("Registro incluído com sucesso.", MsgBoxStyle.Information, "Salvo com sucesso")
+            If txtCodigoPrincipal.Text.Length <= 0 Then txtCodigoPrincipal.Text = CStr(ano_mes)
         End If
 
     End Sub
