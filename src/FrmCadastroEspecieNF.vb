@@ -36,12 +36,13 @@ Public Class FrmCadastroEspecieNF
             With vRst
                 If .RecordCount > 0 Then
                     txtCodigo.Text = .Fields("id").Value
-                    txtSigla.Text = Replace(.Fields("sigla").Value, "'", "''")
+                    txtSigla.Text = .Fields("sigla").Value
                     txtCodigoPrincipal.Text = .Fields("id").Value
-                    txtDescricao.Text = Replace(.Fields("descricao").Value, "'", "''") & ""
+                    txtDescricao.Text = .Fields("descricao").Value & ""
                 End If
             End With
         End If
+        If vRst.State = ObjectStateEnum.adStateOpen Then vRst.Close()
     End Sub
 
    Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
@@ -122,7 +123,7 @@ Public Class FrmCadastroEspecieNF
             Dim Rst As New Recordset
             Dim sqlAux As String = "SELECT * FROM especieNF WHERE id = " & Val(txtCodigo.Text)
 
-            classMySQL.Consultar(sqlAux, Rst, True, True)
+            If Not classMySQL.Consultar(sqlAux, Rst, True, True) Then Exit Sub
 
             ' An insert under a code that already exists is refused, and the user is sent back to
             ' the code field.
@@ -137,6 +138,7 @@ Public Class FrmCadastroEspecieNF
                 SQL = SQL & "sigla='" & Replace(Replace(txtSigla.Text, "\", "\\"), "'", "''") & "', "
                 SQL = SQL & "descricao='" & Replace(Replace(txtDescricao.Text, "\", "\\"), "'", "''") & "' "
             End If
+            If Rst.State = ObjectStateEnum.adStateOpen Then Rst.Close()
 
         End If
 
