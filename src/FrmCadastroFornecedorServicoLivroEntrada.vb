@@ -120,14 +120,16 @@ Public Class FrmCadastroFornecedorServicoLivroEntrada
         Dim strSql As String
 
         strSql = "SELECT `id` FROM `tipo_fornecedor_livro_entrada` WHERE `id` = " & txtIdFornecedor.Text
-        classMySQL.Consultar(strSql, rsCod, True, True)
+        If classMySQL.Consultar(strSql, rsCod, True, True) = False Then
+            mensagem = "Não foi possível verificar o código do fornecedor"
+            Return False
+        End If
         If rsCod.RecordCount > 0 Then
             'Codigo existente
             valido = False
             mensagem = "Existe um fornecedor cadastrado com esse código"
-        Else
-            rsCod.Close()
         End If
+        rsCod.Close()
 
         Return valido
     End Function
@@ -173,7 +175,9 @@ Public Class FrmCadastroFornecedorServicoLivroEntrada
             Dim codigo As Integer = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
 
             Dim sql As String = "delete from tipo_fornecedor_livro_entrada where id=" & codigo
-            classMySQL.Executar(sql, True, True, Nothing)
+            If classMySQL.Executar(sql, True, True, Nothing) = False Then
+                Exit Sub
+            End If
 
             MsgBox("Registro excluído com sucesso.", vbInformation, "Confirmação")
             carregarLista()
