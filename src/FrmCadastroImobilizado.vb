@@ -23,10 +23,11 @@ Public Class FrmCadastroImobilizado
             ' only the display text.
             Dim mesAno As String = dgvBloco1.Item(2, dgvBloco1.CurrentRow.Index).Value
             Dim strSQL As String = "DELETE FROM `config_m105` WHERE `ano_mes`=" & mesAno & " AND `nat_base_credito` = 9"
-            classMySQL.Executar(strSQL, True, True, 0)
-            MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
-            Call carregarLista()
-            Call limparCampos()
+            If classMySQL.Executar(strSQL, True, True, 0) Then
+                MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+                Call carregarLista()
+                Call limparCampos()
+            End If
         Else
             MsgBox("Não existe itens para exclusão !", MsgBoxStyle.Information, "Atenção")
         End If
@@ -113,7 +114,7 @@ Public Class FrmCadastroImobilizado
             strSQL &= "`valor_base`=" & valorBase.ToString(CultureInfo.InvariantCulture) & ","
             ' Single quotes are doubled so the account text stays inside its string literal.
             strSQL &= "`conta`='" & Replace(txtConta.Text.Trim, "'", "''") & "',"
-            strSQL &= "`id_conta`=" & txtIdConta.Text & ","
+            strSQL &= "`id_conta`=" & If(txtIdConta.Text.Trim = "", "NULL", txtIdConta.Text) & ","
             strSQL &= "`descricao_conta`='" & Replace(txtDescricao.Text.Trim, "'", "''") & "',"
             strSQL &= "`nat_base_credito`=9"
 
@@ -130,7 +131,7 @@ Public Class FrmCadastroImobilizado
     ''' </summary>
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         VerificarCampos = True
-        If txtMesAno.Text.Length <= 0 Then
+        If txtMesAno.Text.Length < 6 OrElse Not IsNumeric(txtMesAno.Text) Then
             VerificarCampos = False
             mensagem = "O Campo competência é obrigátorio." & vbCrLf
         End If
@@ -158,6 +159,7 @@ Public Class FrmCadastroImobilizado
         If rst.RecordCount > 0 Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
+            rst.Close()
         Else
             rst.Close()
         End If
