@@ -57,9 +57,11 @@ Public Class FrmCadastroInfoNF
             ' the insert.
             If recItem.RecordCount > 0 Then
                 MsgBox("Código já existe na base de dados.", MsgBoxStyle.Critical, "Fiscal.Net")
+                recItem.Close()
                 Me.txtCodigo.Focus()
                 Exit Sub
             End If
+            recItem.Close()
 
             sql = "insert into informacao_nf set "
             sql = sql & "id=" & Val(txtCodigo.Text) & ","
@@ -126,7 +128,10 @@ Public Class FrmCadastroInfoNF
             rs.Close()
         End If
         sql = "delete from informacao_nf where id=" & Val(txtCodigoPrincipal.Text)
-        classMySQL.Executar(sql, True, True, 0)
+        If classMySQL.Executar(sql, True, True, 0) = False Then
+            MsgBox("Problemas ao excluir o registro.", MsgBoxStyle.Exclamation, "Processo cancelado")
+            Exit Sub
+        End If
 
         Call classPrincipal.LimparForm(Me)
 
