@@ -23,7 +23,9 @@ Public Class FrmCadastroNCM
 
         strSQL = "delete from ncm where id=" & txtCodigoPrincipal.Text
 
-        Call Modulos.classMySQL.Executar(strSQL, True, True, 0)
+        If Not Modulos.classMySQL.Executar(strSQL, True, True, 0) Then
+            Exit Sub
+        End If
 
         Call LimparForm(Me)
 
@@ -53,6 +55,8 @@ Public Class FrmCadastroNCM
 
             End If
         End If
+
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
 
     End Sub
 
@@ -156,6 +160,7 @@ Public Class FrmCadastroNCM
                 strSQL = strSQL & "unidade='" & TextoSQL(txtUnidade.Text) & "',"
                 strSQL = strSQL & "descricao='" & TextoSQL(txtDescricao.Text) & "' "
             End If
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
         End If
 
         If bolIncluir Then
