@@ -97,7 +97,7 @@ Public Class FrmCadastroR2010
 
             Dim sSQL As String
             sSQL = "DELETE FROM `cadastro_reinf_r_2010` WHERE `id`=" & txtCodigoPrincipal.Text
-            classMySQL.Executar(sSQL, True, True, 0)
+            If Not classMySQL.Executar(sSQL, True, True, 0) Then Exit Sub
 
             ' Limpa form
             classPrincipal.LimparForm(Me)
@@ -301,6 +301,7 @@ Public Class FrmCadastroR2010
             End Try
 
             txtCodigoPrincipal.Text = iId
+            bDuplicar = False
             MsgBox("Registro salvo com sucesso.", vbInformation + vbOKOnly, "Sucesso ao salvar")
 
         End If
@@ -375,6 +376,16 @@ Public Class FrmCadastroR2010
                 Exit For
             End If
         Next
+
+        If cboConstrucao.SelectedIndex < 0 Then
+            VerificarCampos = False
+            mensagem = mensagem & "O campo construção civil é obrigátorio" & vbNewLine
+        End If
+
+        If cboCprb.SelectedIndex < 0 Then
+            VerificarCampos = False
+            mensagem = mensagem & "O campo CPRB é obrigátorio" & vbNewLine
+        End If
 
         If txtSerie.Text.Length <= 0 Then
             VerificarCampos = False
@@ -499,7 +510,9 @@ Public Class FrmCadastroR2010
                     txtCodigoPrincipal.Text = ""
                 End If
 
-                txtCodigoPrincipal.Text = rs.Fields("id").Value
+                If bDuplicar = False Then
+                    txtCodigoPrincipal.Text = rs.Fields("id").Value
+                End If
 
                 ' FindString matches the start of the item text, so the "N - " prefix maps the
                 ' stored code back to its item.
@@ -624,8 +637,8 @@ Public Class FrmCadastroR2010
 
     Private Sub btDuplicar_Click(sender As Object, e As EventArgs) Handles btDuplicar.Click
 
-        ' The flag stays set until iniciarDados runs again. Until then, salvar treats the loaded
-        ' record as a copy.
+        ' The flag stays set until the copy is saved or iniciarDados runs again. Until then, salvar
+        ' treats the loaded record as a copy.
         bDuplicar = True
         PesquisaSimples()
 
@@ -655,9 +668,11 @@ Public Class FrmCadastroR2010
             If classMySQL.Consultar(sSQL, rs, True, True) Then
                 If rs.RecordCount > 0 Then
                     VerificarDocJaExiste = True
+                    rs.Close()
                     Exit Function
                 Else
                     VerificarDocJaExiste = False
+                    rs.Close()
                     Exit Function
                 End If
             End If
