@@ -91,14 +91,14 @@ Public Class FrmCadastroReceitaBruta
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         VerificarCampos = True
 
-        If (txtMesAno.Text.Length <= 0) Then
+        If (txtMesAno.Text.Length < 6) Then
             VerificarCampos = False
             mensagem = "O Campo competência é obrigátorio." & vbNewLine
         End If
 
         If (txtValor.Text.Length <= 0) Then
             VerificarCampos = False
-            mensagem = "O Campo valor é obrigátorio." & vbNewLine
+            mensagem = mensagem & "O Campo valor é obrigátorio." & vbNewLine
         Else
             If (CDbl(txtValor.Text) = 0) Then
                 VerificarCampos = False
@@ -123,6 +123,7 @@ Public Class FrmCadastroReceitaBruta
         If (valor > 0) Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
+            Rst.Close()
 
         Else
             Rst.Close()
@@ -134,11 +135,12 @@ Public Class FrmCadastroReceitaBruta
             ' Column 2 is the hidden anoMes column, which keeps the raw YYYYMM key for the delete.
             Dim ano_mes As String = CStr(CInt(dgvBloco1.Item(2, dgvBloco1.CurrentRow.Index).Value))
             Dim strSql = "DELETE FROM `renda_bruta` WHERE `ano_mes`=" & ano_mes & " "
-            Executar(strSql, True, True, 0)
+            If Executar(strSql, True, True, 0) Then
 
-            MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
-            carregarLista()
-            limparCampos()
+                MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+                carregarLista()
+                limparCampos()
+            End If
         Else
             MsgBox("Não existe itens para exclusão !", MsgBoxStyle.Information, "Atenção")
 
