@@ -78,26 +78,25 @@ Public Class FrmCadastroRetencaoPisCofins
 
         VerificarCampos = True
 
-        ' Each failing check overwrites the message, so only the last failing field's text is
-        ' shown.
-        If Not (txtMesAno.Text.Length > 0) Then
+        ' Each failing check appends its message, so every failing field's text is shown.
+        If Not (txtMesAno.Text.Length = 6) Then
             VerificarCampos = False
-            mensagem = "O Campo competência é obrigátorio." & vbCrLf
+            mensagem &= "O Campo competência é obrigátorio." & vbCrLf
         End If
 
         If Not (txtBase.Text.Length > 0) Then
             VerificarCampos = False
-            mensagem = "O Campo valor da base de calculo é obrigátorio." & vbCrLf
+            mensagem &= "O Campo valor da base de calculo é obrigátorio." & vbCrLf
         End If
 
         If Not (txtPis.Text.Length > 0) Then
             VerificarCampos = False
-            mensagem = "O Campo valor do PIS é obrigátorio." & vbCrLf
+            mensagem &= "O Campo valor do PIS é obrigátorio." & vbCrLf
         End If
 
         If Not (txtCofins.Text.Length > 0) Then
             VerificarCampos = False
-            mensagem = "O Campo valor do COFINS é obrigátorio." & vbCrLf
+            mensagem &= "O Campo valor do COFINS é obrigátorio." & vbCrLf
         End If
 
     End Function
@@ -119,6 +118,7 @@ Public Class FrmCadastroRetencaoPisCofins
         If rst.RecordCount > 0 Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
+            rst.Close()
         Else
             rst.Close()
         End If
@@ -177,7 +177,9 @@ Public Class FrmCadastroRetencaoPisCofins
             id = dgvBloco1(0, dgvBloco1.CurrentRow.Index).Value
 
             sql = "DELETE FROM `retencao_pis_cofins` WHERE `anomes`=" & id
-            Executar(sql, True, True, 0)
+            If Executar(sql, True, True, 0) = False Then
+                Exit Sub
+            End If
 
             MsgBox("Registro excluído com sucesso.", vbInformation, "Confirmação")
             carregarLista()
