@@ -85,7 +85,7 @@ Public Class FrmCadastroTipoFornecedor
 
                 Dim Consulta As String
                 Consulta = "INSERT INTO `tipo_fornecedor` SET "
-                Consulta = Consulta & "`id`=" & txtIdFornecedor.Text & ","
+                Consulta = Consulta & "`id`=" & CLng(txtIdFornecedor.Text) & ","
                 Consulta = Consulta & "`descricao`='" & Replace(txtFornecedor.Text.Trim, "'", "''") & "',"
                 ' For "02 - Fornecedor de Água", Left(…, 2) yields "02", which is written as 2,
                 ' and Mid(…, 6) skips the five-character "02 - " to yield "Fornecedor de Água".
@@ -106,9 +106,10 @@ Public Class FrmCadastroTipoFornecedor
     End Sub
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         Dim retorno As Boolean = True
+        Dim codigo As Long
 
         'código
-        If txtIdFornecedor.Text.Length <= 0 Then
+        If txtIdFornecedor.Text.Length <= 0 OrElse Not Long.TryParse(txtIdFornecedor.Text, codigo) Then
             retorno = False
             mensagem = "O Campo código é obrigátorio" & vbNewLine
         Else
@@ -136,14 +137,16 @@ Public Class FrmCadastroTipoFornecedor
         Dim rst As New ADODB.Recordset
 
         ' The supplier id is also this table's key, so each supplier can hold only one type.
-        txtSQL = "SELECT `id` FROM `tipo_fornecedor` WHERE `id` = " & txtIdFornecedor.Text
-        classMySQL.Consultar(txtSQL, rst, True, True)
+        txtSQL = "SELECT `id` FROM `tipo_fornecedor` WHERE `id` = " & CLng(txtIdFornecedor.Text)
+        If Not classMySQL.Consultar(txtSQL, rst, True, True) Then
+            mensagem = "Não foi possível verificar o código informado"
+            Return False
+        End If
         If rst.RecordCount > 0 Then
             retorno = False
             mensagem = "Existe um fornecedor cadastrado com esse código"
-        Else
-            rst.Close()
         End If
+        rst.Close()
 
         Return retorno
     End Function
@@ -194,7 +197,9 @@ Public Class FrmCadastroTipoFornecedor
             ' Column 0 holds the id loaded by carregarLista.
             Dim id As Integer = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
 
-            classMySQL.Executar("delete from tipo_fornecedor where id=" & id, True, True, 0)
+            If Not classMySQL.Executar("delete from tipo_fornecedor where id=" & id, True, True, 0) Then
+                Exit Sub
+            End If
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
 
             carregarLista()
