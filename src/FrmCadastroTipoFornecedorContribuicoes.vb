@@ -118,10 +118,14 @@ Public Class FrmCadastroTipoFornecedorContribuicoes
     Private Function VerificarCampos(ByRef mensagem As String) As Boolean
         Dim result As Boolean = True
 
+        Dim idNumerico As Integer
         ' The name is checked only when a code is present, so a missing code is reported once.
         If txtIdFornecedor.Text.Length <= 0 Then
             result = False
             mensagem = "O Campo código é obrigátorio" & vbCrLf
+        ElseIf Not Integer.TryParse(txtIdFornecedor.Text, idNumerico) Then
+            result = False
+            mensagem = "O Campo código deve ser numérico" & vbCrLf
         Else
             If txtFornecedor.Text.Length <= 0 Then
                 result = False
@@ -137,6 +141,9 @@ Public Class FrmCadastroTipoFornecedorContribuicoes
         If txtIdConta.Text.Length <= 0 Then
             result = False
             mensagem = mensagem & "O Campo código é obrigátorio" & vbCrLf
+        ElseIf Not Integer.TryParse(txtIdConta.Text, idNumerico) Then
+            result = False
+            mensagem = mensagem & "O Campo código da conta deve ser numérico" & vbCrLf
         Else
             If txtConta.Text.Length <= 0 Then
                 result = False
@@ -158,7 +165,10 @@ Public Class FrmCadastroTipoFornecedorContribuicoes
         Dim Rst As New Recordset
 
         SQL = "SELECT `id` FROM `tipo_fornecedor_contribuicoes` WHERE `id` = " & txtIdFornecedor.Text
-        classMySQL.Consultar(SQL, Rst, True, True)
+        If Not classMySQL.Consultar(SQL, Rst, True, True) Then
+            mensagem = "Não foi possível verificar o código do fornecedor"
+            Return False
+        End If
 
         If Rst.RecordCount > 0 Then
             result = False
@@ -230,7 +240,7 @@ Public Class FrmCadastroTipoFornecedorContribuicoes
 
             SQL = "delete from tipo_fornecedor_contribuicoes where id=" & id
 
-            classMySQL.Executar(SQL, True, True, 0)
+            If Not classMySQL.Executar(SQL, True, True, 0) Then Exit Sub
 
             MsgBox("Registro excluído com sucesso.", vbInformation, "Confirmação")
             carregarLista()
