@@ -70,7 +70,7 @@ Public Class FrmCadastroTipoMaterial
             mensagem = "O Campo código do arquivo é obrigátorio" & vbCrLf
         End If
 
-        If txtDescricaoArquivo.Text.Length <= 0 Then
+        If txtDescricaoArquivo.Text.Trim.Length <= 0 Then
             VerificarCampos = False
             mensagem &= "O Campo descrição arquivo é obrigátorio" & vbCrLf
         End If
@@ -90,7 +90,9 @@ Public Class FrmCadastroTipoMaterial
         End If
         ' Deletes by the code currently typed in the box, which may differ from the one loaded.
         strSQL = "delete from tipo_material where id='" & Replace(Replace(txtCodigoArquivo.Text, "\", "\\"), "'", "''") & "'"
-        Executar(strSQL, True, True, 0)
+        If Not Executar(strSQL, True, True, 0) Then
+            Exit Sub
+        End If
         MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
 
         txtCodigoArquivo.Text = ""
