@@ -49,8 +49,14 @@ Public Class FrmConfigApuracao
         ' YYYYMM to match the ano_mes columns.
         Dim data As String = Mid(str_MesAno, 1, 2) & "/" & Mid(str_MesAno, 3, 4)
         Dim mesAno As String = Mid(str_MesAno, 3, 4) & Mid(str_MesAno, 1, 2)
-        ' The field must hold an integer, because CInt fails on empty text. The report receives
+        ' Empty text is refused here, because CInt fails on it. The report receives
         ' the starting page minus one, so entering 5 passes 4.
+        If txtInicialFolha.Text.Trim() = "" Then
+            frmA.Close()
+            MsgBox("Informe a folha inicial.", MsgBoxStyle.Exclamation, "Fiscal")
+            txtInicialFolha.Focus()
+            Exit Sub
+        End If
         Dim numPagina As Integer = CInt(txtInicialFolha.Text) - 1
 
         Dim ano As String = Mid(str_MesAno, 3, 4)
@@ -136,11 +142,11 @@ Public Class FrmConfigApuracao
             strSQL &= vbTab & vbTab & "IF(`mesano_ref` = " & mesAno & ", REPLACE(FORMAT(" & strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302030009'), 2), ',', '') + REPLACE(FORMAT(" & strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302062009'), 2), ',', ''), 0) AS `vlr_icms_fx01`, " & vbCrLf
             strSQL &= vbTab & vbTab & "IF(`mesano_ref` = " & mesAno & ", REPLACE(FORMAT(" & strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302030010'), 2), ',', '') + REPLACE(FORMAT(" & strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302063001'), 2), ',', ''), 0) AS `vlr_icms_fx02`," & vbCrLf
 
-            strSQL &= "        (SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbCrLf
+            strSQL &= "        IFNULL((SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbCrLf
             strSQL &= "            FROM `" & strBD_Almox & "`.`entrada` `e` " & vbCrLf
             strSQL &= "            INNER JOIN `" & strBD_Almox & "`.`entrada_det` `ee` ON (`ee`.`id_entrada` = `e`.`id`) " & vbCrLf
-            strSQL &= "            WHERE `e`.`data_entrada` BETWEEN '" & inicial & "' AND '" & final & "') AS difal," & vbCrLf
-            strSQL &= "        (SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & mesAno & "') AS ciap, " & vbCrLf
+            strSQL &= "            WHERE `e`.`data_entrada` BETWEEN '" & inicial & "' AND '" & final & "'), 0) AS difal," & vbCrLf
+            strSQL &= "        IFNULL((SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & mesAno & "'), 0) AS ciap, " & vbCrLf
             strSQL &= "        (SELECT SUM(`imposto`) AS 'icms_st' FROM `resumo_cfop` WHERE `ano_mes` = '" & mesAno & "' AND `tipo` = 'ST') AS icms_st, " & vbCrLf
             strSQL &= "        (SELECT IFNULL(`valor2`,0) AS 'cultura' FROM `regime_especial_dime` WHERE `ano_mes` =  '" & mesAno & "') AS cultura " & vbCrLf
             strSQL &= "FROM " & strBD_Faturamento & ".`nf` " & vbCrLf
