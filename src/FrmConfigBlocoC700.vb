@@ -196,8 +196,8 @@ Public Class FrmConfigBlocoC700
             txtModeloDoc.Text = dgvBlocoC700.Item(3, dgvBlocoC700.CurrentRow.Index).Value
             txtOrdemInicial.Text = dgvBlocoC700.Item(4, dgvBlocoC700.CurrentRow.Index).Value
             txtOrdemFinal.Text = dgvBlocoC700.Item(5, dgvBlocoC700.CurrentRow.Index).Value
-            txtDataInicialEmissao.Value = dgvBlocoC700.Item(6, dgvBlocoC700.CurrentRow.Index).Value
-            txtDataFinalEmissao.Value = dgvBlocoC700.Item(7, dgvBlocoC700.CurrentRow.Index).Value
+            txtDataInicialEmissao.Value = If(CStr(dgvBlocoC700.Item(6, dgvBlocoC700.CurrentRow.Index).Value) = "", Date.Now, CDate(dgvBlocoC700.Item(6, dgvBlocoC700.CurrentRow.Index).Value))
+            txtDataFinalEmissao.Value = If(CStr(dgvBlocoC700.Item(7, dgvBlocoC700.CurrentRow.Index).Value) = "", Date.Now, CDate(dgvBlocoC700.Item(7, dgvBlocoC700.CurrentRow.Index).Value))
             txtNomeArquivo.Text = dgvBlocoC700.Item(8, dgvBlocoC700.CurrentRow.Index).Value
             txtChave.Text = dgvBlocoC700.Item(9, dgvBlocoC700.CurrentRow.Index).Value
         Else
