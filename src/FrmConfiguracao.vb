@@ -10,6 +10,7 @@ Public Class FrmConfiguracao
     Private Sub carregarConfiguracoes()
         Dim sql As String = "select * from ConfiguracaoLivro"
         Dim rst As ADODB.Recordset = New ADODB.Recordset
+        Dim usarFolhas As Boolean = False
         If classMySQL.Consultar(sql, rst, True, True) Then
             ' Only the first row is read; the screen treats the table as holding one
             ' configuration.
@@ -19,20 +20,20 @@ Public Class FrmConfiguracao
                 ' A NULL folha leaves the box with its earlier text, "0" on first load.
                 If Not IsDBNull(rst.Fields("folha").Value) Then
                     txtFolha.Text = rst.Fields("folha").Value
+                    usarFolhas = True
                 End If
                 If Not IsDBNull(rst.Fields("inicialFolha").Value) Then
                     txtInicialFolha.Text = rst.Fields("inicialFolha").Value
                 End If
             End If
         Else
-            txtCodigoPrincipal.Text = 0
+            txtCodigoPrincipal.Text = ""
             txtLivro.Text = 0
             txtFolha.Text = 0
             txtInicialFolha.Text = 0
         End If
-        ' Load always leaves this unchecked, so a save without ticking it again writes folha as
-        ' NULL even when a maximum was just loaded.
-        cbUsarQtdeFolhas.Checked = False
+        ' Load ticks this only when a maximum was loaded, so a save keeps the stored folha.
+        cbUsarQtdeFolhas.Checked = usarFolhas
     End Sub
 
 #End Region
@@ -57,10 +58,10 @@ Public Class FrmConfiguracao
         End If
 
         Dim sql As String = "delete from ConfiguracaoLivro where id=" & txtCodigoPrincipal.Text
-        classMySQL.Executar(sql, True, True, 0)
-
-        classPrincipal.LimparForm(Me)
-        MsgBox("Configuração excluída com sucesso.", MsgBoxStyle.Information, "Confirmação")
+        If classMySQL.Executar(sql, True, True, 0) Then
+            classPrincipal.LimparForm(Me)
+            MsgBox("Configuração excluída com sucesso.", MsgBoxStyle.Information, "Confirmação")
+        End If
     End Sub
 
     Private Sub btSalvar_Click(sender As System.Object, e As System.EventArgs) Handles btSalvar.Click
