@@ -159,13 +159,16 @@ Public Class FrmConfiguracaoContaPoste
 
         Dim rsRegistro As New ADODB.Recordset
         Dim strPesq As String = "SELECT `id_fornecedor` FROM `config_conta_poste` WHERE `id_fornecedor` = " & txtIdFornecedor.Text
-        Modulos.classMySQL.Consultar(strPesq, rsRegistro, True, True)
+        If Not Modulos.classMySQL.Consultar(strPesq, rsRegistro, True, True) Then
+            VerificarCodigo = False
+            mensagem = "Não foi possível verificar a conta do fornecedor"
+            Exit Function
+        End If
         If rsRegistro.RecordCount > 0 Then
             VerificarCodigo = False
             mensagem = "Existe uma conta cadastrada para esse fornecedor"
-        Else
-            rsRegistro.Close()
         End If
+        rsRegistro.Close()
 
     End Function
 
@@ -216,7 +219,9 @@ Public Class FrmConfiguracaoContaPoste
             ' one link per supplier, so this matches a single row.
             Dim codigoItem As Integer = dgvBloco1(0, dgvBloco1.CurrentRow.Index).Value
 
-            Modulos.classMySQL.Executar("delete from config_conta_poste where id_fornecedor=" & codigoItem, True, True, 0)
+            If Not Modulos.classMySQL.Executar("delete from config_conta_poste where id_fornecedor=" & codigoItem, True, True, 0) Then
+                Exit Sub
+            End If
 
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             carregarLista()
