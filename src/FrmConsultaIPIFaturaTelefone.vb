@@ -26,9 +26,12 @@ Public Class FrmConsultaIPIFaturaTelefone
         Dim frm As New Apoio.UI.frmAguarde
         frm.Show(Me)
         Me.Enabled = False
-        buscarD500()
-        Me.Enabled = True
-        frm.Close()
+        Try
+            buscarD500()
+        Finally
+            Me.Enabled = True
+            frm.Close()
+        End Try
     End Sub
 
     Private Sub buscarD500()
