@@ -26,10 +26,12 @@ Public Class FrmConsultaIPIFaturas
         wait.Show(Me)
         Me.Enabled = False
 
-        buscarC500()
-
-        Me.Enabled = True
-        wait.Close()
+        Try
+            buscarC500()
+        Finally
+            Me.Enabled = True
+            wait.Close()
+        End Try
     End Sub
 
     Private Sub buscarC500()
@@ -113,6 +115,7 @@ Public Class FrmConsultaIPIFaturas
                 txtN = IIf(IsDBNull(Rst.Fields("descricao_Estado").Value), "", Rst.Fields("descricao_Estado").Value.ToString.ToUpper)
             Else
                 MsgBox("Informações da empresa não localizadas.", MsgBoxStyle.Critical, "Fiscal.Net")
+                Rst.Close()
                 Exit Sub
             End If
 
@@ -178,7 +181,7 @@ Public Class FrmConsultaIPIFaturas
         sSQL &= "		  ELSE '04 - Comercial' " & vbCrLf
         sSQL &= "		END " & vbCrLf
         sSQL &= "            WHEN `codclas` BETWEEN 6400 AND 6499 THEN '07 - Iluminação Pública' " & vbCrLf
-        sSQL &= "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '8 - Serviço Público' " & vbCrLf
+        sSQL &= "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '08 - Serviço Público' " & vbCrLf
         sSQL &= "            WHEN `codclas` BETWEEN 7200 AND 7299 THEN '08 - Serviço Público' " & vbCrLf
         sSQL &= "            WHEN `codclas` BETWEEN 8000 AND 8999 THEN '09 - Consumo Próprio' " & vbCrLf
         sSQL &= "            WHEN `codclas` = 9101 THEN '10 - Residencial Normal' " & vbCrLf
@@ -284,6 +287,8 @@ Public Class FrmConsultaIPIFaturas
             sSQL &= " AND `uf` = '" & txtN & "' "
         End If
         sSQL &= ") AS `subquery` " & vbCrLf
+
+        dgvBlocoC500.Rows.Clear()
 
         If classMySQL.Consultar(sSQL, Rst, True, True) Then
             If Rst.RecordCount > 0 Then
