@@ -2,6 +2,9 @@ Imports Modulos
 
 Public Class FrmConsultaRegistroSaidaGrupo
 
+    ' Competence of the groups currently shown in dgvGrupos, used by the detail view.
+    Private dataCompetenciaGrupos As Integer
+
     Private Sub btFechar_Click(sender As Object, e As EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
@@ -45,6 +48,7 @@ Public Class FrmConsultaRegistroSaidaGrupo
         ' Year comes first, so the integer is YYYYMM, and it is compared as text against
         ' mesano_ref.
         Dim dataCompetencia As Integer = CInt(Ano & Mes)
+        dataCompetenciaGrupos = dataCompetencia
 
         Dim nTotalGrupos As Integer = 0
         ' Holds the sum of valorTotal across groups, not a count of invoices.
@@ -153,7 +157,7 @@ Public Class FrmConsultaRegistroSaidaGrupo
         Dim Ano As String = Mid(txtMesAno.Text, 3, 4)
         Dim Mes As String = Mid(txtMesAno.Text, 1, 2)
 
-        Dim dataCompetencia As Integer = CInt(Ano & Mes)
+        Dim dataCompetencia As Integer = dataCompetenciaGrupos
 
         Dim strData, strStatus, totalParcela As String
 
