@@ -201,6 +201,7 @@ Public Class FrmConsultaSaldos
                     rs.MoveNext()
                 Loop
             End If
+            rs.Close()
         End If
     End Sub
 
@@ -336,15 +337,15 @@ Public Class FrmConsultaSaldos
         ' icms_des_pis is reused for every tax and reset before each block, so a C from one row
         ' never carries into the next.
         lvImpostos.Items.Add("COFINS")
-        If valorEntradaCOFINS_energia < 0.0 Then
-            valorEntradaCOFINS_energia = valorEntradaCOFINS_energia * (-1)
+        If cofins_Cred_des < 0.0 Then
+            cofins_Cred_des = cofins_Cred_des * (-1)
             icms_des_pis = True
         End If
         lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add(Format(cofins_Cred_des, "Standard"))
         If icms_des_pis Then
             lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("C")
         Else
-            If valorEntradaCOFINS_energia = 0.0 Then
+            If cofins_Cred_des = 0.0 Then
                 lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("")
             Else
                 lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("D")
@@ -360,15 +361,15 @@ Public Class FrmConsultaSaldos
         'pis
         icms_des_pis = False
         lvImpostos.Items.Add("PIS")
-        If valorEntradaPIS_energia < 0.0 Then
-            valorEntradaPIS_energia = valorEntradaPIS_energia * (-1)
+        If pis_Cred_des < 0.0 Then
+            pis_Cred_des = pis_Cred_des * (-1)
             icms_des_pis = True
         End If
         lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add(Format(pis_Cred_des, "Standard"))
         If icms_des_pis Then
             lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("C")
         Else
-            If valorEntradaPIS_energia = 0.0 Then
+            If pis_Cred_des = 0.0 Then
                 lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("")
             Else
                 lvImpostos.Items(lvImpostos.Items.Count - 1).SubItems.Add("D")
@@ -469,6 +470,11 @@ Public Class FrmConsultaSaldos
             lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add("0,00")
             lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add("0,00")
             lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add(Format(totalNotaAlmox, "Standard"))
+        Else
+            lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add(Format(totalNotaAlmox, "Standard"))
+            lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add(Format(valorImposto, "Standard"))
+            lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add("0,00")
+            lvImpostoInfo.Items(lvImpostoInfo.Items.Count - 1).SubItems.Add("0,00")
         End If
 
         ' SAIDA
