@@ -48,12 +48,14 @@ Public Class FrmCreditoImposto
     Sub localizarImposto(ByVal id As Integer)
         Dim sSQL As String = "select * from impostos where id = " & id
         Dim rst As New Recordset
-        ' The fields are only overwritten when the id exists, so an unknown id leaves the previous
-        ' tax on screen.
+        ' The fields are overwritten when the id exists, and an unknown id clears the previous
+        ' tax description.
         If classMySQL.Consultar(sSQL, rst, True, True) Then
             If rst.RecordCount > 0 Then
                 txtIdImposto.Text = rst.Fields("id").Value
                 txtImposto.Text = rst.Fields("descricao").Value
+            Else
+                txtImposto.Text = ""
             End If
             rst.Close()
         End If
@@ -130,6 +132,9 @@ Public Class FrmCreditoImposto
         If txtMesAno.Text.Length <= 0 Then
             Tudook = False
             mensagem = "O Campo competência é obrigátorio." & vbCrLf
+        ElseIf txtMesAno.Text.Length <> 6 OrElse Not IsNumeric(txtMesAno.Text) OrElse CInt(Mid(txtMesAno.Text, 1, 2)) < 1 OrElse CInt(Mid(txtMesAno.Text, 1, 2)) > 12 Then
+            Tudook = False
+            mensagem = "O Campo competência é inválido." & vbCrLf
         End If
 
         If txtValor.Text.Length <= 0 Then
@@ -171,7 +176,7 @@ Public Class FrmCreditoImposto
             varID = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
             Dim ComandoSQL As String
             ComandoSQL = "DELETE FROM `credito_imposto` WHERE `id`=" & varID
-            classMySQL.Executar(ComandoSQL, True, True, 0)
+            If String.IsNullOrEmpty(varID) OrElse Not classMySQL.Executar(ComandoSQL, True, True, 0) Then Exit Sub
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             carregarLista()
             limparCampos()
@@ -283,7 +288,7 @@ Public Class FrmCreditoImposto
             instrucao = instrucao + "PRIMARY KEY (id)"
             instrucao = instrucao + ")"
 
-            classMySQL.Executar(instrucao, True, True, 0)
+            If Not classMySQL.Executar(instrucao, True, True, 0) Then Return False
 
             Return True
         Catch x As Exception
