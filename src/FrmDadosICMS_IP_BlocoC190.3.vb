@@ -275,9 +275,9 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         carregarCompetencia()
     End Sub
     Private Sub carregarCompetencia()
+        Dim rcs As New ADODB.Recordset
         Try
             Dim msg As String = String.Empty
-            Dim rcs As New ADODB.Recordset
             Dim _mes As String = String.Empty
             Dim _ano As String = String.Empty
 
@@ -306,6 +306,13 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Try
+                If Not rcs Is Nothing Then
+                    rcs.Close()
+                End If
+            Catch ex As Exception
+            End Try
         End Try
     End Sub
 
