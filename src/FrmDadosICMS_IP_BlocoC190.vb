@@ -27,6 +27,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         ' Disabling the form blocks a second Import click or a Close while the loads below are
         ' still running, so the grids are never filled twice at once or torn down mid-load.
         Me.Enabled = False
+        Try
 
         ' The calls run on the UI thread, so the form does not respond to input until all four
         ' have returned.
@@ -34,12 +35,14 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         buscarC500()
         buscarC700()
         buscarC790()
+        Finally
 
         ' Re-enable before closing the wait window. When an owned window closes, Windows activates
         ' its owner, and a disabled owner cannot take the focus, so it would go to some other
         ' window.
         Me.Enabled = True
         f.Close()
+        End Try
     End Sub
 
     ''' <summary>The month of txtMesAno (MMYYYY) as its first and last day, yyyy-MM-dd.</summary>
