@@ -46,7 +46,7 @@ Public Class FrmDetalheItens
                 txtDescricao.Text = rs_consulta.Fields("descricao_item").Value
                 txtQuantidade.Text = rs_consulta.Fields("quantidade").Value
                 txtSiglaUnidade.Text = rs_consulta.Fields("unidade").Value
-                txtDescricaoUnidade.Text = Replace(rs_consulta.Fields("descricao").Value, "'", "''")
+                txtDescricaoUnidade.Text = rs_consulta.Fields("descricao").Value
                 ' "Standard" format adds thousands separators and two decimals, e.g. 1234.5 shows
                 ' as "1,234.50" under an en-US culture.
                 txtValorContabil.Text = Format(rs_consulta.Fields("valor_contabil").Value, "Standard")
@@ -87,7 +87,7 @@ Public Class FrmDetalheItens
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
                 txt_icms_codigo.Text = rs.Fields("id").Value
-                txt_icms_descricao.Text = Replace(rs.Fields("descricao").Value, "'", "''")
+                txt_icms_descricao.Text = rs.Fields("descricao").Value
             End If
             rs.Close()
         End If
@@ -102,7 +102,7 @@ Public Class FrmDetalheItens
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
                 txt_pis_codigo.Text = rs.Fields("id").Value
-                txt_pis_descricao.Text = Replace(rs.Fields("descricao").Value, "'", "''")
+                txt_pis_descricao.Text = rs.Fields("descricao").Value
             End If
             rs.Close()
         End If
@@ -117,7 +117,7 @@ Public Class FrmDetalheItens
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
                 txt_cofins_codigo.Text = rs.Fields("id").Value
-                txt_cofins_descricao.Text = Replace(rs.Fields("descricao").Value, "'", "''")
+                txt_cofins_descricao.Text = rs.Fields("descricao").Value
             End If
             rs.Close()
         End If
@@ -192,7 +192,7 @@ Public Class FrmDetalheItens
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
                 txt_ipi_codigo.Text = rs.Fields("id").Value
-                txt_ipi_descricao.Text = Replace(rs.Fields("descricao").Value, "'", "''")
+                txt_ipi_descricao.Text = rs.Fields("descricao").Value
             End If
             rs.Close()
         End If
