@@ -205,8 +205,9 @@ Partial Public Class FrmGeracaoArquivoDime
 
             Return True
         Catch ex As Exception
-            ' Any exception ends as False with no message, and the wait cursor set above is not
-            ' reset.
+            ' Any exception ends as False after showing its message and resetting the wait cursor.
+            Me.Cursor = Cursors.Default
+            Call MsgBox(ex.Message, vbCritical, "Fiscal.Net")
             Return False
         End Try
     End Function
@@ -217,9 +218,9 @@ Partial Public Class FrmGeracaoArquivoDime
     End Sub
 
     Public Sub Localizar(ByVal id As Double)
+        Dim rs As Recordset = New Recordset()
         Try
             Dim vSql As String = "select * from empresa where id='" & id & "'"
-            Dim rs As Recordset = New Recordset()
             If classMySQL.Consultar(vSql, rs, True, True) Then
                 ' When the id is not found, the fields keep their previous values; they are
                 ' cleared only when the query fails.
@@ -243,7 +244,10 @@ Partial Public Class FrmGeracaoArquivoDime
                 txtNomeContribuinte.Text = ""
             End If
         Catch ex As Exception
-
+            If rs.State = ObjectStateEnum.adStateOpen Then
+                rs.Close()
+            End If
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -484,6 +488,10 @@ Partial Public Class FrmGeracaoArquivoDime
             End If
         Catch ex As Exception
             Return False
+        Finally
+            If rsQuery.State = ObjectStateEnum.adStateOpen Then
+                rsQuery.Close()
+            End If
         End Try
     End Function
 
