@@ -54,6 +54,7 @@ Partial Public Class FrmGeracaoArquivoDime
                     SQL = SQL & "`valor2` = " & Valor2 & ", " & vbNewLine
                     SQL = SQL & "`quantidade_funcionario` = " & QuantidadeTrab & " " & vbNewLine
                 End If
+                If rec.State = ObjectStateEnum.adStateOpen Then rec.Close()
             Else
                 ' When the lookup itself fails, an insert is still attempted, and Executar reports
                 ' any failure.
@@ -156,6 +157,7 @@ Partial Public Class FrmGeracaoArquivoDime
                 ' The screen always opens on its first tab.
                 .tcGrupo80.SelectedIndex = 0
                 .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Hand)
