@@ -63,7 +63,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, rst, True, True) Then
                 If Not rst.EOF Then
-                    mNaturezaJuridica = IIf(String.IsNullOrEmpty(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
+                    mNaturezaJuridica = IIf(IsDBNull(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
 
                     If mNaturezaJuridica <> String.Empty Then
                         ' InStr = 1 means texto starts with the natureza jurídica code. In that
@@ -209,7 +209,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             ' Counts authorized R-2010 events for the same period. vInfoComplementar in MMyyyy is
             ' reordered to yyyyMM, e.g. "032024" becomes "202403". Backslashes and quotes are
-            ' doubled for the MySQL literal.
+            ' doubled for the MySQL literal. A caller that passes no vInfoComplementar closes the
+            ' period of vPerApur, which is in the same MMyyyy form.
+            If vInfoComplementar = String.Empty Then vInfoComplementar = vPerApur
             sql = "Select Count(Ifnull(er.info_complementar,0)) As arquivo_existe "
             sql += "From eventos_reinf er "
             sql += "Where er.evento_arquivo_reinf = '2010' "
@@ -258,9 +260,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             linha = "email_15=" & mEmailResponsavel
             PrintLine(1, TAB(0), linha)
 
-            ' evtServTm_17 is the only indicator set to S. All other event indicators are declared
-            ' as N.
-            linha = "evtServTm_17=S"
+            ' evtServTm_17 is S only when authorized R-2010 events exist for the period. All other
+            ' event indicators are declared as N.
+            linha = "evtServTm_17=" & IIf(mEventoExistente > 0, "S", "N")
             PrintLine(1, TAB(0), linha)
             linha = "evtServPr_18=N"
             PrintLine(1, TAB(0), linha)
@@ -418,9 +420,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             Else
 
-                ' Max(id), read inside the open transaction, is taken as the id of the row just
-                ' inserted.
-                sql = "Select Max(ifnull(id,0)) As id From " & mySqlDataBase & ".arquivo_reinf_r_2099 "
+                ' LAST_INSERT_ID(), read inside the open transaction on the same connection, is
+                ' taken as the id of the row just inserted.
+                sql = "Select LAST_INSERT_ID() As id "
                 If classMySQL.Consultar(sql, rst, True, True) Then
                     If Not rst.EOF Then
                         vIdEventoReinf = IIf(IsDBNull(rst.Fields("id").Value), 0, rst.Fields("id").Value)
@@ -481,6 +483,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         Catch ex As Exception
             ' Errors thrown anywhere above, such as a failed CInt or Mid, arrive here. The cursor
             ' is restored and the call reports failure.
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message(), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
