@@ -82,7 +82,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, rst, True, True) Then
                 If Not rst.EOF Then
-                    vNatureza_juridica = IIf(String.IsNullOrEmpty(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
+                    vNatureza_juridica = IIf(IsDBNull(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
                     ' Only the first 8 characters of the stored CNPJ are kept, and that root is
                     ' what goes to nrInsc_9 below. For example, "12345678000190" becomes
                     ' "12345678".
@@ -368,8 +368,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            ' ifnull and IIf turn a missing id into 0, which the check below treats as a failure.
-            sql = "Select Max(ifnull(id,0)) As id From " & mySqlDataBase & ".arquivo_reinf_r_9000 "
+            ' IIf turns a missing id into 0, which the check below treats as a failure.
+            sql = "Select LAST_INSERT_ID() As id "
             If classMySQL.Consultar(sql, rst, True, True) Then
                 If Not rst.EOF Then
                     'Verificar se o mesmo é maior que zero
@@ -385,7 +385,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 rst.Close()
             End If
 
-            If idGerado > 0 Then
+            If Val(idGerado) > 0 Then
                 sql = "Update " & mySqlDataBase & ".eventos_reinf "
                 sql += "SET id_evento_reinf = '" & EscaparTextoSql(idGerado) & "', evento_arquivo_reinf = '9000' "
                 ' vPkey defaults to empty, and then the WHERE matches only rows whose pkey is
@@ -432,6 +432,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         Catch ex As Exception
             ' Any unexpected exception, including failed CInt conversions, ends here with the
             ' message shown and False returned.
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
