@@ -54,11 +54,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             If Not rsB Is Nothing Then rsB.Close()
 
             If vEnvio Then
-                vSQLx = "SELECT SUBSTRING(evento,3,4) As evento, pkey, info_complementar, identificador, data "
+                vSQLx = "SELECT SUBSTRING(evento,1,6) As evento, pkey, info_complementar, identificador, data "
                 vSQLx += "FROM eventos_reinf "
                 ' In send mode the selected text is used as the row id, and the row is read only
                 ' while its status is still PendenteEnvio. vEvento is then replaced by characters
-                ' 3-6 of the stored evento.
+                ' 1-6 of the stored evento.
                 vSQLx += "WHERE id = " & vEvento & " "
                 vSQLx += "AND Ifnull(status,'') = 'PendenteEnvio' "
                 If classMySQL.Consultar(vSQLx, rsA, True, True) Then
@@ -237,7 +237,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 If Not rsB Is Nothing Then rsB.Close()
 
-                ' Errors inside this block are swallowed, so the list reload below still runs
+                ' Errors inside this block are shown, and the list reload below still runs
                 ' after a failed insert or generation.
                 Try
                     vIdx = vIdx + 1
@@ -264,6 +264,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         Call RetornoLoteAutomatico(vPkey, "2098")
                     End If
                 Catch ex2 As Exception
+                    MessageBox.Show(ex2.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             ElseIf vEvento = "R-2099" Then
@@ -304,6 +305,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         Call RetornoLoteAutomatico(vPkey, "2099")
                     End If
                 Catch ex2 As Exception
+                    MessageBox.Show(ex2.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             ElseIf vEvento = "R-3010" Then
@@ -346,9 +348,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         End If
                         rsA.MoveNext()
                     End While
-                    ' This message appears whenever rows were found, even when the loop stopped at
-                    ' a failed generation.
-                    MsgBox("Arquivos gerados!", MsgBoxStyle.Information, "Folha.Net")
+                    ' This message appears only when the loop went through every row without
+                    ' stopping at a failed generation.
+                    If rsA.EOF Then MsgBox("Arquivos gerados!", MsgBoxStyle.Information, "Folha.Net")
                 Else
                     vOk = True
                 End If
@@ -391,7 +393,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         End If
                         rsA.MoveNext()
                     End While
-                    MsgBox("Arquivos gerados!", MsgBoxStyle.Information, "Folha.Net")
+                    If rsA.EOF Then MsgBox("Arquivos gerados!", MsgBoxStyle.Information, "Folha.Net")
                 Else
                     vOk = True
                 End If
@@ -518,6 +520,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         Exit Function
                     End If
                 Catch ex2 As Exception
+                    MessageBox.Show(ex2.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             ElseIf vEvento = "R-9000" Then
@@ -550,6 +553,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Else
                 CarregarEventosIdentificacao("", "", "")
             End If
+            GerarArquivo = True
             txtMesAno.Focus()
         Catch ex As Exception
             ' Any error shown here ends the run without reloading the list.
