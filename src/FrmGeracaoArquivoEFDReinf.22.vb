@@ -28,7 +28,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' The period is rebuilt from its first two characters (month) and its last four
             ' (year). So "03/2024" and "032024" both become "032024", and the filters below rely
             ' on that MMyyyy shape.
-            Dim _DataEventoComplementar As String = Microsoft.VisualBasic.Left(DataGeracao, 2).ToString.PadLeft(2, "0") & Microsoft.VisualBasic.Right(DataGeracao, 4)
+            Dim _DataEventoComplementar As String = If(DataGeracao = "", "", Microsoft.VisualBasic.Left(DataGeracao, 2).ToString.PadLeft(2, "0") & Microsoft.VisualBasic.Right(DataGeracao, 4))
             ' The period is also concatenated into the SQL. Only backslashes and single quotes are
             ' removed from it; nothing else about its content is checked.
             DataGeracao = Replace(Replace(_DataEventoComplementar, "\", ""), "'", "")
