@@ -45,9 +45,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 vEvento = Microsoft.VisualBasic.Left(item.SubItems(1).Text, 6)
                 vIdEventoInterno = item.SubItems(7).Text
 
-                If vEvento <> "" And vStatus <> 4 Then
-                    GerarR9000(vEvento, vIdEventoInterno, txtMesAno.Text, 1, "")
-                End If
+                Try
+                    If vEvento <> "" And vStatus <> "4" Then
+                        GerarR9000(vEvento, vIdEventoInterno, txtMesAno.Text, 1, "")
+                    End If
+                Catch exItem As Exception
+                    MsgBox(exItem.Message, vbCritical + vbOKOnly, "Fiscal.Net")
+                End Try
 
             Next
 
@@ -278,6 +282,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 vSql = vSql + "data_processamento = '" + Format(Date.Now, "yyyy-MM-dd HH:mm:ss") + "' "
                 vSql = vSql + "Where id = '" & CLng(vId) & "' "
 
+                If Not (Executar(vSql, True, True, 0)) Then
+
+                    MsgBox("Erro na atualização da tabela eventos_reinf.", vbCritical + vbOKOnly, "Folha.Net")
+                    Me.Cursor = Cursors.Default
+
+                End If
 
             ElseIf Microsoft.VisualBasic.Left(vRetornoConsulta, 10) = "AUTORIZADO" Then
 
@@ -304,7 +314,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                 End If
 
-            ElseIf Microsoft.VisualBasic.Left(vRetornoConsulta, 10) = "REJEITADO" Then
+            ElseIf Microsoft.VisualBasic.Left(vRetornoConsulta, 9) = "REJEITADO" Then
 
                 vSql = "Update eventos_reinf SET "
                 vSql = vSql + "status = '" + "Rejeitado no processamento" + "', "
@@ -334,7 +344,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
