@@ -14,12 +14,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
     ''' <summary>
     ''' Logs a new pending row for the selected event, regenerates and sends it, marks the row sent,
-    ''' and reloads the list. Exceptions are caught and discarded without a message.
+    ''' and reloads the list. Exceptions are caught and shown to the user.
     ''' </summary>
     Private Sub ReenviarLote()
+        Dim recordBaixado As ADODB.Recordset = Nothing
         Try
 
-            Dim recordBaixado As ADODB.Recordset
             recordBaixado = New ADODB.Recordset
             Dim recordControle As ADODB.Recordset
             recordControle = New ADODB.Recordset
@@ -61,7 +61,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 descricao_evento = x.SubItems(11).Text
                 identificador = x.SubItems(8).Text
                 ' SubItems text is converted implicitly to Long. Non-numeric text throws here, and
-                ' the outer Catch then ends the method with no message and no list refresh.
+                ' the outer Catch then ends the method with an error message and no list refresh.
                 registro = x.SubItems(10).Text
 
                 info_complementar = x.SubItems(13).Text
@@ -133,9 +133,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' Only the last four characters are stored, e.g. "R-2010" becomes "2010". A shorter
             ' text is stored whole.
             lcSQL = lcSQL & "'" & Microsoft.VisualBasic.Right(descricao_evento, 4).Replace("'", "''") & "', "
-            ' evento_exclusao is filled only when the description is exactly "9000". Every other
+            ' evento_exclusao is filled only when the description ends in "9000". Every other
             ' value writes NULL.
-            If descricao_evento = "9000" Then
+            If Microsoft.VisualBasic.Right(descricao_evento, 4) = "9000" Then
                 lcSQL = lcSQL & "'" & tipoEventoExclusao.Replace("'", "''") & "' "
             Else
                 lcSQL = lcSQL & "NULL "
@@ -501,12 +501,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
         Catch ex As Exception
-
+            If Not recordBaixado Is Nothing AndAlso recordBaixado.State <> ADODB.ObjectStateEnum.adStateClosed Then recordBaixado.Close()
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
     ''' <summary>
-    ''' Errors from ArquivoExclusao are shown to the user, unlike ReenviarLote, which discards them.
+    ''' Errors from ArquivoExclusao are shown to the user, as in ReenviarLote.
     ''' </summary>
     Private Sub mnEnviarExclusao_Click(sender As System.Object, e As System.EventArgs) Handles mnEnviarExclusao.Click
         Try
