@@ -52,8 +52,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ''eventos de saida
                     If Microsoft.VisualBasic.Right(item.SubItems(11).Text.ToString.Trim, 4) = "2010" Then 'R2010
                         ' The type comes from the last four characters of column 11 after
-                        ' trimming, so "R-4010" gives 4010. A value matching no branch keeps the
-                        ' previous selected row's type, or 0 for the first row.
+                        ' trimming, so "R-4010" gives 4010. A row whose value matches no branch
+                        ' is skipped.
                         vTipoArquivoReinf = "2010"
 
                     ElseIf Microsoft.VisualBasic.Right(item.SubItems(11).Text.ToString.Trim, 4) = "4010" Then 'R-4010-Beneficiario PF
@@ -72,6 +72,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         vTipoArquivoReinf = "4080"
                         vEventoTabela = "retencao_recebimento"
 
+                    Else
+                        Continue For
 
                     End If
 
@@ -81,8 +83,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vID = item.SubItems(8).Text.ToString.Trim 'id da nota a ser gerado rF
                     vid_EventoDeclaracao = item.SubItems(13).Text.ToString.Trim 'id do evento principal a ser considerado
                     ' Assigning this text to an Integer raises a conversion error for non-numeric
-                    ' text, and the empty Catch at the end of the method ends the whole run with
-                    ' no message.
+                    ' text, and the Catch at the end of the method ends the whole run with an
+                    ' error message.
                     vID_EVENTOS_CODNYC = item.SubItems(10).Text.ToString.Trim 'recupera o numero para retificação
                     vCompetencia = item.SubItems(13).Text.ToString.Trim 'recupera a competência
 
@@ -183,10 +185,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                             vSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPKEY & "' "
 
                             classMySQL.Executar(vSQL, True, True)
-                            ' Returning here means only the first selected row that generates
-                            ' successfully is handled; later selected rows and the grid reload at
-                            ' the end of the method are not reached.
-                            Exit Sub
+                            ' Processing continues with the next selected row, and the grid is
+                            ' reloaded at the end of the method.
+                            Continue For
 
                         End If
                         ''#Evento R-4010 Pagamento a Beneficiário Pessoa Física
@@ -197,7 +198,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                             vSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPKEY & "' "
 
                             classMySQL.Executar(vSQL, True, True)
-                            Exit Sub
+                            Continue For
 
                         End If
                         ''#Evento R-4020 Pagamento a Beneficiário Pessoa Jurídica
@@ -207,7 +208,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                             vSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPKEY & "' "
 
                             classMySQL.Executar(vSQL, True, True)
-                            Exit Sub
+                            Continue For
 
                         End If
                     ElseIf vTipoArquivoReinf = "4040" Then
@@ -216,7 +217,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                             vSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPKEY & "' "
 
                             classMySQL.Executar(vSQL, True, True)
-                            Exit Sub
+                            Continue For
 
                         End If
                     ElseIf vTipoArquivoReinf = "4080" Then
@@ -225,7 +226,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                             vSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & vPKEY & "' "
 
                             classMySQL.Executar(vSQL, True, True)
-                            Exit Sub
+                            Continue For
 
                         End If
 
@@ -256,7 +257,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -351,6 +352,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ElseIf Microsoft.VisualBasic.Right(item.SubItems(11).Text.ToString.Trim, 4) = "4099" Then 'R-4099
                         vTipoArquivoReinf = "4099"
 
+                    Else
+                        Continue For
 
                     End If
 
@@ -419,8 +422,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vSQL = "insert into eventos_reinf ("
                     vSQL = vSQL & "id, evento, status, data, id_empresa, pkey, identificador, evento_arquivo_reinf, info_complementar, evento_exclusao) Values ("
                     vSQL = vSQL & vID_EVENTOS & ", "
-                    ' A type matching none of the generator branches below is still inserted, with
-                    ' a description such as "R-0 - ...", and keeps the pending status.
+                    ' A row whose type matches none of the branches above was skipped, so no
+                    ' "R-0 - ..." row is inserted here.
                     vSQL = vSQL & "'R-" & vTipoArquivoReinf & " - Exclusão de Eventos - " & TextoSQL(vRecibo) & ".', "
                     vSQL = vSQL & "'" & (reinfPendenteEnvio & "', ")
                     vSQL = vSQL & "'" & vData_geracao & "', "
@@ -500,6 +503,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
         Catch ex As Exception
+            Throw
 
         End Try
 
