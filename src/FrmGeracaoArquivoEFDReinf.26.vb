@@ -16,7 +16,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
     ''' <summary>
     ''' Builds a correction event for each selected row that has a delivery receipt. It inserts a
     ''' new eventos_reinf row, calls the generator for the row's type, marks the row as sent on
-    ''' success, and finally reloads the list. Any exception ends the method without a message.
+    ''' success, and finally reloads the list. Any exception ends the method and shows its message.
     ''' </summary>
     Private Sub ArquivoRetificacao()
 
@@ -71,9 +71,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 If item.SubItems(7).Text <> "" Then
 
                     ' Only the last four characters of trimmed column 11 decide the type; for
-                    ' example "R-1050" gives "1050". If no branch matches, vTipoEvento and the
-                    ' opening/closing flag keep their values from the previous selected row, or 0
-                    ' and False for the first row.
+                    ' example "R-1050" gives "1050". If no branch matches, the row is rejected
+                    ' and processing stops.
                     If Strings.Right(item.SubItems(11).Text.ToString.Trim, 4) = "1000" Then
 
                         vTipoEvento = "1000"
@@ -108,6 +107,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         vEvento_Abertura_Encerramento = True
                     ElseIf Strings.Right(item.SubItems(11).Text.ToString.Trim, 4) = "4099" Then
                         vEvento_Abertura_Encerramento = True
+                    Else
+                        MsgBox("Evento não está autorizado a gerar arquivo de retificação.", MsgBoxStyle.Critical, "Fiscal.Net")
+                        Exit Sub
                     End If
 
                     vIdentificador_Recibo = item.SubItems(16).Text.ToString.Trim
@@ -139,6 +141,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     If vIdentificador_Recibo = String.Empty Then
                         MsgBox("Recibo não está autorizado.", MsgBoxStyle.Critical, "Fiscal.Net")
+                        Exit Sub
+                    End If
+
+                    ' 4020 rows are rejected before any eventos_reinf row is inserted.
+                    If vTipoEvento = "4020" Then
+                        MsgBox("Evento não está autorizado a gerar arquivo de retificação.", MsgBoxStyle.Critical, "Fiscal.Net")
                         Exit Sub
                     End If
 
@@ -245,15 +253,6 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     End If
 
-                    If vTipoEvento = "4020" Then
-
-                        ' 4020 rows reach this point with their eventos_reinf row already
-                        ' inserted.
-                        MsgBox("Evento não está autorizado a gerar arquivo de retificação.", MsgBoxStyle.Critical, "Fiscal.Net")
-                        Exit Sub
-
-                    End If
-
                     If vTipoEvento = "4040" Then
 
                         If GerarR4040(vIdentificador, TIPOEVENTORETIFICACAO, vIdentificador_Recibo, vProcessoGuid) Then
@@ -301,7 +300,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -327,7 +326,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
