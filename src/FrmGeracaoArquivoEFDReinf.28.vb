@@ -260,6 +260,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     strSQL = strSQL & "status = 'EmProcessamento', "
                     strSQL = strSQL & "data_processamento = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' "
                     strSQL = strSQL & "Where id = '" & CLng(strID) & "' "
+                    If classMySQL.Executar(strSQL, True, True, 0) = False Then
+                        Cursor = Cursors.Default
+                        Exit Sub
+                    End If
                 ElseIf Microsoft.VisualBasic.Left(strChecagem, 10) = "AUTORIZADO" Then
                     ' Expects "AUTORIZADO#receipt", e.g. "AUTORIZADO#12345" gives status
                     ' "AUTORIZADO" and receipt "12345". A reply without "#" makes vRetorno(1)
@@ -276,7 +280,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         Cursor = Cursors.Default
                         Exit Sub
                     End If
-                ElseIf Microsoft.VisualBasic.Left(strChecagem, 10) = "REJEITADO" Then
+                ElseIf Microsoft.VisualBasic.Left(strChecagem, 9) = "REJEITADO" Then
                     strSQL = "Update eventos_reinf SET "
                     strSQL = strSQL & "status = 'Rejeitado no processamento', "
                     strSQL = strSQL & "data_processamento = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' "
