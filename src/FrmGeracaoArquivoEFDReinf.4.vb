@@ -12,6 +12,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
     ''' malformed datum or failed step. It returns True only after the database rows are committed.
     ''' </summary>
     Public Function GerarR1000(vTipoDeEvento As Integer, Optional vPkey As String = "", Optional vRecibo As String = "") As Boolean
+        Dim transacaoIniciada As Boolean = False
         Try
             ' The file name carries the date and time down to the second, for example ...090503 at
             ' 9:05:03. Two runs in the same second produce the same name, and the existing file is
@@ -61,7 +62,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, rsEmitente, True, True) = True Then
                 If rsEmitente.EOF = False Then
-                    natureza_juridica = IIf(String.IsNullOrEmpty(rsEmitente.Fields("natureza_juridica").Value), "", rsEmitente.Fields("natureza_juridica").Value)
+                    natureza_juridica = IIf(IsDBNull(rsEmitente.Fields("natureza_juridica").Value), "", rsEmitente.Fields("natureza_juridica").Value).ToString
                     ' If the legal nature is empty, no CNPJ is read either, so the nature check
                     ' below is the one that reports the failure.
                     If natureza_juridica <> String.Empty Then
@@ -197,9 +198,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' Only the first two characters of the environment setting are kept. tpAmb_4
                     ' converts them with CInt, so non-numeric text ends in the outer Catch.
                     vAmbiente = Strings.Left(rsEmitente.Fields("ambiente").Value.ToString.Trim, 2)
-                    ideEventoverProc = IIf(IsDBNull(rsEmitente.Fields("prefixo").Value), "", rsEmitente.Fields("prefixo").Value) & ".0"
+                    Dim prefixo As String = IIf(IsDBNull(rsEmitente.Fields("prefixo").Value), "", rsEmitente.Fields("prefixo").Value).ToString
+                    ideEventoverProc = IIf(prefixo = String.Empty, "", prefixo & ".0")
                 Else
                     MsgBox("Ambiente não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
+                    rsEmitente.Close()
                     Me.Cursor = Cursors.Default
                     Return False
                 End If
@@ -474,6 +477,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
             '
             Call classMySQL.Executar("START TRANSACTION;", True, True, 0)
+            transacaoIniciada = True
             '
             sql = "Insert Into " & mySqlDataBase & ".arquivo_reinf_r_1000 ("
             sql = sql & "tipo_inscricao, "
@@ -528,7 +532,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
             '
-            sql = "Select Max(ifnull(id,0)) As id From " & mySqlDataBase & ".arquivo_reinf_r_1000 "
+            sql = "Select LAST_INSERT_ID() As id "
             ' If the query itself fails, the id stays 0 and the branch below rolls back.
             If classMySQL.Consultar(sql, rsEmitente, True, True) = True Then
                 If rsEmitente.EOF = False Then
@@ -558,6 +562,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 '
                 Call classMySQL.Executar("COMMIT;", True, True, 0)
+                transacaoIniciada = False
                 ' A batch that was not sent (500) keeps its code, so the check below fails and the
                 ' event stays pending.
                 If cStatus <> "500" Then cStatus = 1
@@ -582,6 +587,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             '
         Catch ex As Exception
             ' Any other exception is shown to the user, and the method returns False.
+            If transacaoIniciada Then Call classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
