@@ -73,7 +73,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' and the checks below stop the run.
             If classMySQL.Consultar(sql, vRs, True, True) Then
                 If Not vRs.EOF Then
-                    sNatJ = IIf(String.IsNullOrEmpty(vRs("natureza_juridica").Value), "", vRs("natureza_juridica").Value)
+                    sNatJ = IIf(IsDBNull(vRs("natureza_juridica").Value), "", vRs("natureza_juridica").Value)
                     ' Only the first eight characters of the stored CNPJ go into nrInsc_12. The
                     ' whole trimmed value goes into nrInscEstab_16.
                     sNRInscEmpregador = Mid(vRs("cnpj").Value.ToString.Trim, 1, 8)
@@ -144,6 +144,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ideEventoverProc = IIf(IsDBNull(vRs("prefixo").Value), "", vRs("prefixo").Value)
                 Else
                     MsgBox("Ambiente não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
+                    Me.Cursor = Cursors.Default
                     Return False
                 End If
             End If
@@ -308,7 +309,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 PrintLine(1, TAB(0), sReg)
 
                 ' --------------------------------------------------------------------------------------------------------------------------------------
-                sReg = "indObra_20==" & sIndObra
+                sReg = "indObra_20=" & sIndObra
                 PrintLine(1, TAB(0), sReg)
 
                 ' --------------------------------------------------------------------------------------------------------------------------------------
