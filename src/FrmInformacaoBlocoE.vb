@@ -15,6 +15,7 @@ Public Class FrmInformacaoBlocoE
         Aguarde.Show(Me)
         ' Disabled while the queries run so the buttons cannot start a second search.
         Me.Enabled = False
+        Try
         Dim rioEmpresa As String = getConfig("empresa.fiscal.rio", "")
         buscarE100()
         ' Only the exact value "N" uses the standard computation; any other value, including the
@@ -25,8 +26,10 @@ Public Class FrmInformacaoBlocoE
             buscarE110Rio()
         End If
         buscarE116()
-        Me.Enabled = True
-        Aguarde.Close()
+        Finally
+            Me.Enabled = True
+            Aguarde.Close()
+        End Try
     End Sub
 
     Private Sub buscarE100()
@@ -188,11 +191,14 @@ Public Class FrmInformacaoBlocoE
                         ' The month must be two digits, since the search methods read fixed
                         ' positions of this MMYYYY text.
                         txtMesAno.Text = strMes & strAno
+                        rst2.Close()
                     Else
+                        rst2.Close()
                         MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                         Exit Sub
                     End If
                 Else
+                    rst2.Close()
                     MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                     Exit Sub
                 End If
@@ -248,11 +254,11 @@ Public Class FrmInformacaoBlocoE
         sql += "REPLACE(FORMAT(" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302063001'), 2), ',', ''), 0) AS `vlr_icms_fx02`," & vbCrLf
         ' These scalar subqueries do not depend on the note row, so every inner row carries the
         ' same value and the outer query reads it once beside the SUM.
-        sql += "        (SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbCrLf
+        sql += "        IFNULL((SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbCrLf
         sql += "            FROM `" & classPrincipal.strBD_Almox & "`.`entrada` `e` " & vbCrLf
         sql += "            INNER JOIN `" & classPrincipal.strBD_Almox & "`.`entrada_det` `ee` ON (`ee`.`id_entrada` = `e`.`id`) " & vbCrLf
-        sql += "            WHERE `e`.`data_entrada` BETWEEN '" & datIni & "' AND '" & datFim & "') AS difal," & vbCrLf
-        sql += "        (SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & intMesAno & "') AS ciap, " & vbCrLf
+        sql += "            WHERE `e`.`data_entrada` BETWEEN '" & datIni & "' AND '" & datFim & "'), 0) AS difal," & vbCrLf
+        sql += "        IFNULL((SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & intMesAno & "'), 0) AS ciap, " & vbCrLf
         sql += "        (SELECT SUM(`imposto`) AS 'icms_st' FROM `resumo_cfop` WHERE `ano_mes` = '" & intMesAno & "' AND `tipo` = 'ST') AS icms_st, " & vbCrLf
         ' The inner IFNULL applies only when a row exists; with no row the value is NULL and the
         ' outer IFNULL turns it into 0.
@@ -301,6 +307,7 @@ Public Class FrmInformacaoBlocoE
                                       Format(strTotalDebitos, "Standard"))
                 dgvBlocoE110.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             End If
+            rst.Close()
         End If
 
     End Sub
