@@ -23,9 +23,15 @@ Public Class FrmInformacaoBlocoH
         ' month "02" and year "2024".
         Dim anoComp As String = Mid(Me.txtMesAno.Text, 3, 4)
         Dim mesComp As String = Mid(Me.txtMesAno.Text, 1, 2)
-        ' This needs six digits in txtMesAno. If carregarCompetencia left it empty, the conversion
-        ' throws.
-        Dim ultimoDiaComp As Integer = Date.DaysInMonth(CType(anoComp, Integer), CType(mesComp, Integer))
+        ' This needs six digits in txtMesAno. If carregarCompetencia left it empty or incomplete,
+        ' nothing is loaded.
+        Dim anoNum, mesNum As Integer
+        If Not Integer.TryParse(anoComp, anoNum) OrElse Not Integer.TryParse(mesComp, mesNum) OrElse mesNum < 1 OrElse mesNum > 12 OrElse anoNum < 1 OrElse anoNum > 9999 Then
+            Me.Enabled = True
+            f.Close()
+            Exit Sub
+        End If
+        Dim ultimoDiaComp As Integer = Date.DaysInMonth(anoNum, mesNum)
 
         Dim dtInicialComp As String = "01/" & mesComp & "/" & anoComp
         Dim dtFinalComp As String = CStr(ultimoDiaComp) & "/" & mesComp & "/" & anoComp
@@ -206,9 +212,9 @@ Public Class FrmInformacaoBlocoH
     ''' when several are open depends on the server.
     ''' </summary>
     Private Sub carregarCompetencia()
+        Dim rs As New ADODB.Recordset
         Try
             Dim Sql = String.Empty
-            Dim rs As New ADODB.Recordset
 
             Dim v_MES As String = String.Empty
             Dim v_ANO As String = String.Empty
@@ -238,6 +244,13 @@ Public Class FrmInformacaoBlocoH
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Try
+                If Not rs Is Nothing Then
+                    rs.Close()
+                End If
+            Catch ex As Exception
+            End Try
         End Try
     End Sub
 End Class
