@@ -100,7 +100,9 @@ Public Class FrmNaturezaOperacao
         Dim Sql As String = "delete from naturezaOperacao where id=" & txtCodigoPrincipal.Text
         Dim Retorno As Integer = 0
 
-        Modulos.classMySQL.Executar(Sql, True, True, Retorno)
+        If Not (Modulos.classMySQL.Executar(Sql, True, True, Retorno)) Then
+            Exit Sub
+        End If
         Modulos.classPrincipal.LimparForm(Me)
         MsgBox("Natureza Operação excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
     End Sub
@@ -149,6 +151,10 @@ Public Class FrmNaturezaOperacao
                 txtCodigoPrincipal.Text = txtCodigo.Text
                 txtDescricao.Text = CStr(ds.Fields("descricao").Value) & ""
             End If
+        End If
+
+        If (ds.State = ADODB.ObjectStateEnum.adStateOpen) Then
+            ds.Close()
         End If
 
     End Sub
