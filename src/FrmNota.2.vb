@@ -119,8 +119,9 @@ Partial Public Class FrmNota
             If rst.RecordCount > 0 Then
                 ' The id is padded to five digits, so id 42 shows as "00042".
                 txtIdTipoTransacao.Text = Format(id, "00000")
-                txtTipoTransacao.Text = Replace(rst.Fields("descricao").Value, "'", "''") & ""
+                txtTipoTransacao.Text = rst.Fields("descricao").Value & ""
             End If
+            rst.Close()
         End If
     End Sub
 
@@ -153,7 +154,7 @@ Partial Public Class FrmNota
             If rst.RecordCount > 0 Then
                 ' Unlike the transaction id, this id is shown without padding.
                 txtIdNaturezaOperacao.Text = id
-                txtNaturezaOperacao.Text = Replace(rst.Fields("descricao").Value, "'", "''") & ""
+                txtNaturezaOperacao.Text = rst.Fields("descricao").Value & ""
             End If
             rst.Close()
         End If
