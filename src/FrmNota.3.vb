@@ -147,7 +147,7 @@ Partial Public Class FrmNota
                 ' same regional settings.
                 txtTotalNota.Text = Format(txtTotalNota.Text, "Standard")
 
-                If txtIsentasTotal.Text > 0 Then
+                If txtIsentasTotal.Text.Length > 0 AndAlso txtIsentasTotal.Text > 0 Then
                     txtOutrasTotal.Text = txtTotalNota.Text - txtIsentasTotal.Text
                     txtOutrasTotal.Text = Format(txtOutrasTotal.Text, "Standard")
                     txtIsentasTotal.Text = Format(txtIsentasTotal.Text, "Standard")
@@ -177,8 +177,8 @@ Partial Public Class FrmNota
     End Sub
 
     ''' <summary>
-    ''' Same rule as for the invoice totals: leaving the "other" field derives exempt from it. This
-    ''' handler does not do that, though. It derives "other" from exempt, just like
+    ''' Same rule as for the invoice totals: leaving the "other" field derives exempt from it. If
+    ''' "other" is zero, it derives "other" from exempt, just like
     ''' calcularIsentasOutrasMateriais.
     ''' </summary>
     Private Sub txtValorOutrasItemMaterial_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorOutrasItemMaterial.LostFocus
@@ -186,7 +186,11 @@ Partial Public Class FrmNota
             If txtValorTotalItemMaterial.Text > 0 Then
                 txtValorTotalItemMaterial.Text = Format(txtValorTotalItemMaterial.Text, "Standard")
 
-                If txtValorIsentasItemMaterial.Text > 0 Then
+                If txtValorOutrasItemMaterial.Text.Length > 0 AndAlso txtValorOutrasItemMaterial.Text > 0 Then
+                    txtValorIsentasItemMaterial.Text = txtValorTotalItemMaterial.Text - txtValorOutrasItemMaterial.Text
+                    txtValorOutrasItemMaterial.Text = Format(txtValorOutrasItemMaterial.Text, "Standard")
+                    txtValorIsentasItemMaterial.Text = Format(txtValorIsentasItemMaterial.Text, "Standard")
+                ElseIf txtValorIsentasItemMaterial.Text > 0 Then
                     txtValorOutrasItemMaterial.Text = txtValorTotalItemMaterial.Text - txtValorIsentasItemMaterial.Text
                     txtValorOutrasItemMaterial.Text = Format(txtValorOutrasItemMaterial.Text, "Standard")
                     txtValorIsentasItemMaterial.Text = Format(txtValorIsentasItemMaterial.Text, "Standard")
@@ -215,7 +219,7 @@ Partial Public Class FrmNota
             If txtValorTotalItemMaterial.Text > 0 Then
                 txtValorTotalItemMaterial.Text = Format(txtValorTotalItemMaterial.Text, "Standard")
 
-                If txtValorIsentasItemMaterial.Text > 0 Then
+                If txtValorIsentasItemMaterial.Text.Length > 0 AndAlso txtValorIsentasItemMaterial.Text > 0 Then
                     txtValorOutrasItemMaterial.Text = txtValorTotalItemMaterial.Text - txtValorIsentasItemMaterial.Text
                     txtValorOutrasItemMaterial.Text = Format(txtValorOutrasItemMaterial.Text, "Standard")
                     txtValorIsentasItemMaterial.Text = Format(txtValorIsentasItemMaterial.Text, "Standard")
@@ -280,7 +284,7 @@ Partial Public Class FrmNota
             If txtValorFrete.Text > 0 Then
                 txtValorFrete.Text = Format(txtValorFrete.Text, "Standard")
 
-                If txtIsentasTransporte.Text > 0 Then
+                If txtIsentasTransporte.Text.Length > 0 AndAlso txtIsentasTransporte.Text > 0 Then
                     txtOutrasTransportes.Text = txtValorFrete.Text - txtIsentasTransporte.Text
                     txtOutrasTransportes.Text = Format(txtOutrasTransportes.Text, "Standard")
                     txtIsentasTransporte.Text = Format(txtIsentasTransporte.Text, "Standard")
@@ -347,7 +351,7 @@ Partial Public Class FrmNota
             If rstAux.RecordCount > 0 Then
                 Dim idProduto As String = rstAux.Fields("id").Value
                 descricaoProduto = IIf(IsDBNull(rstAux.Fields("descricao").Value), "<Descrição não encontrada; Verifique o cadastro do material!>", rstAux.Fields("descricao").Value)
-                unidadeProduto = rstAux.Fields("unidade").Value
+                unidadeProduto = IIf(IsDBNull(rstAux.Fields("unidade").Value), "", rstAux.Fields("unidade").Value)
                 resultado = True
             End If
             rstAux.Close()
@@ -461,7 +465,7 @@ Partial Public Class FrmNota
         SQL = "UPDATE `nota` SET `bloquear` = 0  WHERE `id` = '" & EscaparSQL(txtCodigoPrincipal.Text) & "'"
 
         If Not Modulos.classMySQL.Executar(SQL, True, True, 0) Then
-            rs.Close()
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
             MsgBox("Problemas ao atualizar as informações referente a nota de saída.", MsgBoxStyle.Critical, "Fiscal")
             Exit Sub
         Else
