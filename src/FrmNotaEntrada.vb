@@ -35,9 +35,9 @@ Public Class FrmNotaEntrada
         iString_valor_nota = valor_nota
         iString_cfop_nota = cfop_nota
         iString_chave_nota = chave_nota
-        ' id_fornecedor arrives as text and is converted to Integer on assignment, so it must hold
-        ' a whole number.
-        iInt_id_fornecedor = id_fornecedor
+        ' id_fornecedor arrives as text and is converted to Integer on assignment; empty text keeps
+        ' the id 0.
+        If (id_fornecedor <> "") Then iInt_id_fornecedor = id_fornecedor
         iInt_ciap = ciap
 
     End Sub
@@ -50,10 +50,9 @@ Public Class FrmNotaEntrada
         carregarModalidade()
         txtCodigoPrincipal.Text = iInt_id_nota_entrada
         If iString_data_entrada <> "" Then txtDataEntrada.Value = CDate(iString_data_entrada)
-        ' data_nota must hold a parseable date, because unlike the entry date it is converted with
-        ' no empty check. With the parameterless constructor it stays empty and cannot be
-        ' converted here.
-        txtDataNota.Value = CDate(iString_data_nota)
+        ' Like the entry date, an empty data_nota (the parameterless constructor) leaves the
+        ' picker as it is.
+        If iString_data_nota <> "" Then txtDataNota.Value = CDate(iString_data_nota)
         txtNumero.Text = iString_numero_nota
         txtSerie.Text = iString_serie_nota
         txtValor.Text = iString_valor_nota
@@ -81,7 +80,7 @@ Public Class FrmNotaEntrada
             ' If no supplier has this id, the supplier fields keep their current values.
             If rcdLocal.RecordCount > 0 Then
                 txtIdFornecedor.Text = rcdLocal.Fields("id").Value
-                txtFornecedor.Text = Replace(rcdLocal.Fields("nome").Value, "'", "''")
+                txtFornecedor.Text = rcdLocal.Fields("nome").Value
             End If
             rcdLocal.Close()
         End If
@@ -163,7 +162,7 @@ Public Class FrmNotaEntrada
         If classMySQL.Consultar(ssql, rcdLocal, True, True) = True Then
             If rcdLocal.RecordCount > 0 Then
                 txtIdTransporte.Text = rcdLocal.Fields("id").Value
-                txtTransporte.Text = Replace(rcdLocal.Fields("nome").Value, "'", "''")
+                txtTransporte.Text = rcdLocal.Fields("nome").Value
             End If
             rcdLocal.Close()
         End If
@@ -290,9 +289,9 @@ Public Class FrmNotaEntrada
         End If
         ssql = ssql & "`chave_eletronica_nf`='" & EscaparSql(txtChave.Text) & "',"
 
-        ' The id is written unquoted, so the box must hold the numeric id that localizarFornecedor
-        ' filled in. The box is disabled and cannot be typed into.
-        ssql = ssql & "`id_fornecedor`=" & txtIdFornecedor.Text & ","
+        ' The id is written unquoted, so the box holds the numeric id that localizarFornecedor
+        ' filled in, or is empty and writes NULL. The box is disabled and cannot be typed into.
+        ssql = ssql & "`id_fornecedor`=" & IIf(txtIdFornecedor.Text.Length > 0, txtIdFornecedor.Text, "NULL") & ","
         ssql = ssql & "`nome_fornecedor`='" & EscaparSql(txtFornecedor.Text) & "'"
 
         ssql = ssql & " WHERE `id`=" & txtCodigoPrincipal.Text
