@@ -45,7 +45,7 @@ Public Class FrmNotaServico
         iString_valor_nota = valor_nota
         iString_cfop_nota = cfop_nota
         iString_chave_nota = chave_nota
-        iInt_id_fornecedor = id_fornecedor
+        If (id_fornecedor <> "") Then iInt_id_fornecedor = id_fornecedor
     End Sub
 
     Private Sub FrmNotaServico_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -53,7 +53,7 @@ Public Class FrmNotaServico
         If (iString_data_entrada <> "") Then
             txtDataEntrada.Value = iString_data_entrada
         End If
-        txtDataNota.Value = iString_data_nota
+        If (iString_data_nota <> "") Then txtDataNota.Value = iString_data_nota
         txtNumero.Text = iString_numero_nota
         txtSerie.Text = iString_serie_nota
         txtValor.Text = iString_valor_nota
@@ -124,9 +124,9 @@ Public Class FrmNotaServico
         sql = sql & "`data_nf`='" & Format(txtDataNota.Value, "yyyy-MM-dd") & "',"
         sql = sql & "`serie_nf`='" & Replace(Replace(txtSerie.Text, "\", "\\"), "'", "''") & "',"
         sql = sql & "`numero_nf`='" & Replace(Replace(txtNumero.Text, "\", "\\"), "'", "''") & "',"
-        sql = sql & "`cfop`=" & txtCFOP.Text & ","
+        sql = sql & "`cfop`=" & IIf(txtCFOP.Text.Length > 0, txtCFOP.Text, "NULL") & ","
         sql = sql & "`chave_eletronica_nf`='" & Replace(Replace(txtChave.Text, "\", "\\"), "'", "''") & "',"
-        sql = sql & "`id_fornecedor`=" & txtIdFornecedor.Text & ","
+        sql = sql & "`id_fornecedor`=" & IIf(txtIdFornecedor.Text.Length > 0, txtIdFornecedor.Text, "NULL") & ","
         sql = sql & "`nome_fornecedor`='" & Replace(Replace(txtFornecedor.Text, "\", "\\"), "'", "''") & "'"
         sql = sql & " WHERE `id`=" & txtCodigoPrincipal.Text
         If classMySQL.Executar(sql, True, True, 0) = False Then
