@@ -36,7 +36,7 @@ Public Class FrmRegistroSaida
         ' where the culture reads the day first. buscarNotas expects all six digits to be present.
         strTextoData = "01" & "/" & Mid(txtMesAno.Text, 1, 2) & "/" & Mid(txtMesAno.Text, 3, 4)
 
-        If IsDate(strTextoData) = False Then
+        If IsDate(strTextoData) = False OrElse Len(txtMesAno.Text) <> 6 Then
             MsgBox("Mês/Ano não está com o dados corretos.", MsgBoxStyle.Exclamation, "Fiscal.NET")
             txtMesAno.Focus()
             Return
@@ -154,7 +154,7 @@ Public Class FrmRegistroSaida
         strSQL &= vbTab & vbTab & "  ELSE '04 - Comercial' " & vbNewLine
         strSQL &= vbTab & vbTab & "END " & vbNewLine
         strSQL &= "            WHEN `codclas` BETWEEN 6400 AND 6499 THEN '07 - Iluminação Pública' " & vbNewLine
-        strSQL &= "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '8 - Serviço Público' " & vbNewLine
+        strSQL &= "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '08 - Serviço Público' " & vbNewLine
         strSQL &= "            WHEN `codclas` BETWEEN 7200 AND 7299 THEN '08 - Serviço Público' " & vbNewLine
         strSQL &= "            WHEN `codclas` BETWEEN 8000 AND 8999 THEN '09 - Consumo Próprio' " & vbNewLine
         ' Codes 9104, 9105 and 9106 share class 11 and differ only in the text in parentheses.
