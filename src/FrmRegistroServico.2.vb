@@ -726,7 +726,7 @@ Partial Public Class FrmRegistroServico
                     End If
 
                     ' When the helper reports failure, the user is told, a ROLLBACK is sent and
-                    ' the routine leaves at once. Exit Sub skips rsImpA.Close and the final count
+                    ' the routine leaves at once. rsImpA is closed and Exit Sub skips the final count
                     ' message, so after a failure the user sees only this box and no number of
                     ' rows. Each earlier row was sent as its own statement before reaching this
                     ' point.
@@ -735,6 +735,7 @@ Partial Public Class FrmRegistroServico
                         ' The ROLLBACK is sent through the same Executar helper and with the same
                         ' arguments as the inserts.
                         classMySQL.Executar("ROLLBACK;", True, True, 0)
+                        rsImpA.Close()
                         Exit Sub
                     End If
 
