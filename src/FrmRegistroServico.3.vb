@@ -36,7 +36,7 @@ Partial Public Class FrmRegistroServico
 
         strSql = "SELECT * FROM `" & classPrincipal.strBD_Faturamento & "`." & _
             "`temp_fatura_nf3e_b_copy` WHERE " & _
-            "`anomes_fat` = " & strMesAno_Aux & strMesAno & " AND numnf IN (38019,38020,38021,38022,38023,38024)"
+            "`anomes_fat` = " & strMesAno_Aux & strMesAno
 
         If classMySQL.Consultar(strSql, rs, True, True) Then
             If rs.RecordCount > 0 Then
@@ -101,7 +101,7 @@ Partial Public Class FrmRegistroServico
                     If Not IsDBNull(rs.Fields("ocorrencia").Value) Then strSql = strSql & ",`ocorrencia`='" & rs.Fields("ocorrencia").Value & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("codbarra").Value) Then strSql = strSql & ",`codbarra`='" & rs.Fields("codbarra").Value & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("dvcodbarra").Value) Then strSql = strSql & ",`dvcodbarra`='" & rs.Fields("dvcodbarra").Value & "'" & vbNewLine
-                    If Not IsDBNull(rs.Fields("mensagem").Value) Then strSql = strSql & ",`mensagem`='" & rs.Fields("mensagem").Value & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("mensagem").Value) Then strSql = strSql & ",`mensagem`='" & textoSql(rs.Fields("mensagem").Value) & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("valorpend").Value) Then strSql = strSql & ",`valorpend`=" & Replace(rs.Fields("valorpend").Value, ",", ".") & " " & vbNewLine
                     If Not IsDBNull(rs.Fields("totalpend").Value) Then strSql = strSql & ",`totalpend`=" & Replace(rs.Fields("totalpend").Value, ",", ".") & " " & vbNewLine
                     If Not IsDBNull(rs.Fields("dec_meta").Value) Then strSql = strSql & ",`dec_meta`=" & Replace(rs.Fields("dec_meta").Value, ",", ".") & " " & vbNewLine
@@ -117,9 +117,9 @@ Partial Public Class FrmRegistroServico
                     If Not IsDBNull(rs.Fields("dmic_rea").Value) Then strSql = strSql & ",`dmic_rea`=" & Replace(rs.Fields("dmic_rea").Value, ",", ".") & " " & vbNewLine
                     If Not IsDBNull(rs.Fields("refindicador").Value) Then strSql = strSql & ",`refindicador`='" & rs.Fields("refindicador").Value & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("cidade").Value) Then strSql = strSql & ",`cidade`='" & rs.Fields("cidade").Value & "'" & vbNewLine
-                    If Not IsDBNull(rs.Fields("distrito").Value) Then strSql = strSql & ",`distrito`='" & rs.Fields("distrito").Value & "'" & vbNewLine
-                    If Not IsDBNull(rs.Fields("bairro").Value) Then strSql = strSql & ",`bairro`='" & rs.Fields("bairro").Value & "'" & vbNewLine
-                    If Not IsDBNull(rs.Fields("rua").Value) Then strSql = strSql & ",`rua`='" & rs.Fields("rua").Value & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("distrito").Value) Then strSql = strSql & ",`distrito`='" & textoSql(rs.Fields("distrito").Value) & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("bairro").Value) Then strSql = strSql & ",`bairro`='" & textoSql(rs.Fields("bairro").Value) & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("rua").Value) Then strSql = strSql & ",`rua`='" & textoSql(rs.Fields("rua").Value) & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("numero").Value) Then strSql = strSql & ",`numero`='" & rs.Fields("numero").Value & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("complement").Value) Then strSql = strSql & ",`complement`='" & Replace(rs.Fields("complement").Value, "'", "''") & "'" & vbNewLine
                     If Not IsDBNull(rs.Fields("cep").Value) Then strSql = strSql & ",`cep`='" & rs.Fields("cep").Value & "'" & vbNewLine
@@ -216,20 +216,21 @@ Partial Public Class FrmRegistroServico
                     If Not IsDBNull(rs.Fields("anomes_fat").Value) Then strSql = strSql & ",`anomes_fat`=" & Replace(rs.Fields("anomes_fat").Value, ",", ".") & " " & vbNewLine
                     If Not IsDBNull(rs.Fields("saldoacumulado").Value) Then strSql = strSql & ",`saldoacumulado`=" & Replace(rs.Fields("saldoacumulado").Value, ",", ".") & " " & vbNewLine
                     If Not IsDBNull(rs.Fields("enviadonf3e").Value) Then strSql = strSql & ",`enviadonf3e`=" & Replace(rs.Fields("enviadonf3e").Value, ",", ".") & " " & vbNewLine
-                    If Not IsDBNull(rs.Fields("jsondadossefaz").Value) Then strSql = strSql & ",`jsondadossefaz`='" & rs.Fields("jsondadossefaz").Value & "'" & vbNewLine
-                    If Not IsDBNull(rs.Fields("JSONDADOSSEFAZ_ORI").Value) Then strSql = strSql & ",`JSONDADOSSEFAZ_ORI`='" & rs.Fields("JSONDADOSSEFAZ_ORI").Value & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("jsondadossefaz").Value) Then strSql = strSql & ",`jsondadossefaz`='" & textoSql(rs.Fields("jsondadossefaz").Value) & "'" & vbNewLine
+                    If Not IsDBNull(rs.Fields("JSONDADOSSEFAZ_ORI").Value) Then strSql = strSql & ",`JSONDADOSSEFAZ_ORI`='" & textoSql(rs.Fields("JSONDADOSSEFAZ_ORI").Value) & "'" & vbNewLine
 
 
                     If Not classMySQL.Executar(strSql, True, True, False) Then
                         MsgBox("Problemas ao salvar a nota fiscal.", MsgBoxStyle.Exclamation, "Processo cancelado")
                         classMySQL.Executar("ROLLBACK;", True, True, False)
+                        rs.Close()
                         Exit Sub
                     End If
                     intContador = intContador + 1
                     rs.MoveNext()
                 End While
-                rs.Close()
             End If
+            rs.Close()
             MsgBox("Foram importados " & intContador & " registros", MsgBoxStyle.Information, "Fiscal.NET")
         End If
     End Sub
