@@ -102,6 +102,7 @@ Partial Public Class FrmRelatorioContribuicoes
 
                 ' Efetuar cadastro de Dados Financeiro
                 frmDadosFinanceiro.ShowDialog()
+                frmDadosFinanceiro.Dispose()
                 strSQL = "Select * FROM `dados_financeiro_bloco_m` WHERE `ano_mes` = " & strAnoMes
                 ' A second recordset is used because rsRel is still open at this point. Both are
                 ' closed before exiting.
@@ -144,6 +145,7 @@ Partial Public Class FrmRelatorioContribuicoes
 
                 ' Telas para cadastramento
                 frmCadastroAliquota.ShowDialog()
+                frmCadastroAliquota.Dispose()
                 strSQL = "Select * FROM `aliquota_pis_cofins` WHERE `ano_mes` = " & strAnoMes
                 If classMySQL.Consultar(strSQL, rsRelEntrada, True, True) Then
                     If rsRelEntrada.RecordCount <= 0 Then
@@ -198,6 +200,7 @@ Partial Public Class FrmRelatorioContribuicoes
 
                 ' Telas para cadastramento
                 frmCadastroImobilizado.ShowDialog()
+                frmCadastroImobilizado.Dispose()
                 strSQL = "select * from `config_m105` WHERE `ano_mes` = " & strAnoMes & " AND `nat_base_credito` = 9"
                 If classMySQL.Consultar(strSQL, rsRelEntrada, True, True) Then
                     If rsRelEntrada.RecordCount <= 0 Then
