@@ -179,9 +179,13 @@ Public Class FrmResumoCiap
                     frm.cryRpt = xRpt
                     frm.Show(Me)
                 Else
+                    rs.Close()
+                    xRpt.Dispose()
                     MsgBox("Relatório não encontrado.", MsgBoxStyle.Critical, "Fiscal")
                 End If
             Else
+                rs.Close()
+                xRpt.Dispose()
                 MsgBox("Não existe informações para geração do relatório.", MsgBoxStyle.Critical, "Fiscal")
             End If
         Else

@@ -59,6 +59,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
+        ''' <summary>Nothing is held open here: the .rpt file is never read.</summary>
+        Public Sub Dispose()
+        End Sub
+
         Private Shared Function CopiarRegistros(ByVal recordset As ADODB.Recordset) As DataTable
             Dim linhas As New List(Of Object())
             recordset.MoveFirst()
