@@ -53,8 +53,9 @@ Public Class FrmTipoContaContabil
         If dgvBloco1.Rows.Count > 0 Then
             ' Column 0 holds the id loaded by carregarLista.
             Dim id As Integer = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
-            Executar("delete from tipo_conta where id=" & id, True, True, 0)
-            MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+            If Executar("delete from tipo_conta where id=" & id, True, True, 0) Then
+                MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
+            End If
             carregarLista()
             limparCampos()
         Else
@@ -165,11 +166,11 @@ Public Class FrmTipoContaContabil
         VerificarCodigo = True
         Dim rsCod As New Recordset
         Dim varSQL As String = "SELECT `id` FROM `tipo_conta` WHERE `id` = " & txtIdConta.Text
-        Consultar(varSQL, rsCod, True, True)
-        If rsCod.RecordCount > 0 Then
-            VerificarCodigo = False
-            mensagem = "Existe uma conta cadastrada com esse código"
-        Else
+        If Consultar(varSQL, rsCod, True, True) Then
+            If rsCod.RecordCount > 0 Then
+                VerificarCodigo = False
+                mensagem = "Existe uma conta cadastrada com esse código"
+            End If
             rsCod.Close()
         End If
     End Function
