@@ -24,7 +24,9 @@ Public Class FrmTransacao
 
             sqlDel = "delete from transacao where id=" & txtCodigoPrincipal.Text
 
-            Call classMySQL.Executar(sqlDel, True, True, 0)
+            If Not classMySQL.Executar(sqlDel, True, True, 0) Then
+                Exit Sub
+            End If
 
             ' Clearing the form also empties the hidden key, so the next save is treated as a new
             ' record.
@@ -130,21 +132,24 @@ Public Class FrmTransacao
         ofd.Filter = "Arquivos Textos (*.txt)|*.txt"
 
 
-        ofd.ShowDialog(Me)
+        If ofd.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         Dim arquivo As String
         arquivo = ofd.FileName
+        If Not IO.File.Exists(arquivo) Then Exit Sub
 
 
         Dim Frm As New Apoio.UI.frmAguarde
+        Dim ler As IO.StreamReader = Nothing
+        Dim sucesso As Boolean = False
 
         Frm.Show(Me)
         Me.Enabled = False
 
+        Try
         If IO.File.Exists(arquivo) Then
 
 
             Dim sqlCommand As String
-            Dim ler As IO.StreamReader
             Dim cod As Double
             Dim ativo As Integer
             Dim desc As String
@@ -153,7 +158,7 @@ Public Class FrmTransacao
 
             'apaga todos os dados da tabela
             sqlCommand = "delete from transacao"
-            Call classMySQL.Executar(sqlCommand, True, True, 0)
+            If Not classMySQL.Executar(sqlCommand, True, True, 0) Then Exit Try
 
             ' ANALYZE TABLE refreshes MySQL's key statistics after the mass delete.
             sqlCommand = "analyze table transacao"
@@ -186,22 +191,30 @@ Public Class FrmTransacao
                     sqlIsert = sqlIsert & "id=" & cod & ","
                     sqlIsert = sqlIsert & "ativo=" & ativo & ","
                     sqlIsert = sqlIsert & "descricao='" & TextoSql(desc) & "'"
-                    Call classMySQL.Executar(sqlIsert, True, True, 0)
+                    If Not classMySQL.Executar(sqlIsert, True, True, 0) Then Exit Try
                 Else
                     Exit Do
                 End If
             Loop
+            sucesso = True
 
 
         End If
 
+        Finally
+            If ler IsNot Nothing Then ler.Close()
 
-        ' The form is re-enabled before the wait form closes, so focus can come back here instead
-        ' of going to another window.
-        Me.Enabled = True
-        Frm.Close()
+            ' The form is re-enabled before the wait form closes, so focus can come back here instead
+            ' of going to another window.
+            Me.Enabled = True
+            Frm.Close()
+        End Try
 
-        MsgBox("Importação realizada com sucesso.", vbInformation, "Importação")
+        If sucesso Then
+            MsgBox("Importação realizada com sucesso.", vbInformation, "Importação")
+        Else
+            MsgBox("Falha na importação das transações.", vbCritical, "Importação")
+        End If
 
     End Sub
 
