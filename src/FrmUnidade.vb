@@ -25,7 +25,7 @@ Partial Public Class FrmUnidade
             ' Deletes by the loaded record's id, not by whatever is typed in txtCodigo.
             Dim sSQL As String = "delete from unidade where id=" & txtCodigoPrincipal.Text
 
-            Executar(sSQL, True, True, 0)
+            If Not Executar(sSQL, True, True, 0) Then Exit Sub
 
             LimparForm(Me)
 
@@ -72,7 +72,7 @@ Partial Public Class FrmUnidade
         ofd.Title = "Abir arquivo texto de Unidades"
         ofd.Filter = "Arquivos Textos (*.txt)|*.txt"
 
-        ofd.ShowDialog(Me)
+        If ofd.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim PathArquivo As String = ofd.FileName
 
@@ -82,13 +82,14 @@ Partial Public Class FrmUnidade
         ' form closes.
         Me.Enabled = False
 
+        Try
         ' The table is emptied only when the chosen path exists.
         If IO.File.Exists(PathArquivo) Then
 
             Executar("delete from unidade", True, True, 0)
             Executar("analyze table unidade", True, True, 0)
 
-            Dim arq As New System.IO.StreamReader(PathArquivo, System.Text.Encoding.UTF8)
+            Using arq As New System.IO.StreamReader(PathArquivo, System.Text.Encoding.UTF8)
 
             Dim codigo As Double = 0
             Dim iunidade As Integer = 0
@@ -113,7 +114,7 @@ Partial Public Class FrmUnidade
 
                     sSQL = sSQL & "descricao='" & TextoSQL(descricao) & "'"
 
-                    Executar(sSQL, True, True, 0)
+                    If Not Executar(sSQL, True, True, 0) Then Exit Sub
 
                 Else
                     Exit While
@@ -121,11 +122,17 @@ Partial Public Class FrmUnidade
 
 
             End While
+            End Using
 
         End If
 
-        Me.Enabled = True
-        f.Close()
+        Catch ex As Exception
+            MsgBox("Erro na importação: " & ex.Message, MsgBoxStyle.Critical, "Importação")
+            Exit Sub
+        Finally
+            Me.Enabled = True
+            f.Close()
+        End Try
         MsgBox("Importação realizada com sucesso.", MsgBoxStyle.Information, "Importação")
 
 
