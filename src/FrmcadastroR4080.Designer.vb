@@ -349,7 +349,7 @@ Partial Class FrmcadastroR4080
         Me.txtObseervacao.Enabled = False
         Me.txtObseervacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtObseervacao.Location = New System.Drawing.Point(86, 219)
-        Me.txtObseervacao.MaxLength = 4
+        Me.txtObseervacao.MaxLength = 32767
         Me.txtObseervacao.Name = "txtObseervacao"
         Me.txtObseervacao.Size = New System.Drawing.Size(813, 20)
         Me.txtObseervacao.TabIndex = 10
