@@ -136,6 +136,7 @@ Public Class FrmcadastroR4080
                 txtValorRetencaoSusp.Text = Format(rsPrincipal.Fields("vlrNIR").Value, "Standard")
                 txtValorDepositoSusp.Text = Format(rsPrincipal.Fields("vlrDepIR").Value, "Standard")
             End If
+            rsPrincipal.Close()
         End If
     End Sub
     Private Function efetivaValidacao(ByVal cnpj As String) As Boolean
@@ -143,10 +144,11 @@ Public Class FrmcadastroR4080
         Dim soma, resto As Integer
         Dim dig13, dig14 As Integer
 
-        ' Expects exactly 14 digits after DesFormatar, because Substring throws when the text is
-        ' shorter.
+        ' Expects 14 digits after DesFormatar. Shorter text or a position that is not a digit is
+        ' treated as an invalid tax id.
+        If cnpj.Length < mult.Length Then Return False
         For nCount = 0 To mult.Length - 1
-            mult(nCount) = CInt(cnpj.Substring(nCount, 1))
+            If Not Integer.TryParse(cnpj.Substring(nCount, 1), mult(nCount)) Then Return False
         Next
 
         ' The first check digit uses weights 5,4,3,2,9,8,7,6,5,4,3,2 over the first 12 digits.
@@ -457,7 +459,9 @@ Public Class FrmcadastroR4080
             Return
         End If
         Dim instrucao_SQL As String = "DELETE FROM `retencao_recebimento` WHERE `id`=" & Me.txtCodigoPrincipal.Text
-        classMySQL.Executar(instrucao_SQL, True, True, 0)
+        If Not classMySQL.Executar(instrucao_SQL, True, True, 0) Then
+            Exit Sub
+        End If
         LimparForm(Me)
         iniciarCamposValores()
         MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
@@ -500,12 +504,15 @@ Public Class FrmcadastroR4080
             strSQL &= "AND `mes` = '" + mes & "' "
             strSQL &= "AND IFNULL(`fechamento`,'') <> '' "
             If Consultar(strSQL, rsCadastro, True, True) Then
-                If rsCadastro.RecordCount > 0 Then
+                Dim fechado As Boolean = rsCadastro.RecordCount > 0
+                rsCadastro.Close()
+                If fechado Then
                     Return 2
                 Else
                     Return 1 'não existe fechamento de competência
                 End If
             End If
+            Return 3 'erro na pesquisa
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return 3 'erro na pesquisa
