@@ -27,7 +27,7 @@ Public Class frmCadastroCategoria
         End If
 
         Dim sql As String = "delete from categoria where id=" & Val(Me.txtCodigoPrincipal.Text)
-        classMySQL.Executar(sql, True, True, 0)
+        If Not classMySQL.Executar(sql, True, True, 0) Then Exit Sub
 
         classPrincipal.LimparForm(Me)
 
@@ -56,6 +56,8 @@ Public Class frmCadastroCategoria
                 Me.txtDescricao.Text = CStr(rs.Fields("descricao").Value) & ""
             End If
         End If
+
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
 
     ''' <summary>
@@ -67,9 +69,10 @@ Public Class frmCadastroCategoria
         ofd.Title = "Abir arquivo texto das categorias"
         ofd.Filter = "Arquivos Textos (*.txt)|*.txt"
 
-        ofd.ShowDialog(Me)
+        If ofd.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK OrElse Not System.IO.File.Exists(ofd.FileName) Then Exit Sub
 
         Dim nomeArquivo As String = ofd.FileName
+        Dim falhou As Boolean = False
 
         Dim f As Apoio.UI.frmAguarde = New Apoio.UI.frmAguarde()
         f.Show(Me)
@@ -96,8 +99,12 @@ Public Class frmCadastroCategoria
 
             Dim insert As String = ""
 
+            Dim linha As String = ""
+
             Do While objReader.EndOfStream = False
-                cont = CDbl(Microsoft.VisualBasic.Mid(objReader.ReadLine(), 1, 4))
+                linha = objReader.ReadLine()
+                If Not IsNumeric(Microsoft.VisualBasic.Mid(linha, 1, 4)) Then Continue Do
+                cont = CDbl(Microsoft.VisualBasic.Mid(linha, 1, 4))
                 descricao = Microsoft.VisualBasic.Mid(objReader.ReadLine(), 8)
 
                 insert = "insert into categoria set "
@@ -108,8 +115,10 @@ Public Class frmCadastroCategoria
                 ' and quotes are doubled so they stay inside it.
                 insert = insert & "descricao='" & descricao.Replace("\", "\\").Replace("'", "''") & "'"
 
-                classMySQL.Executar(insert, True, True, 0)
+                If Not classMySQL.Executar(insert, True, True, 0) Then falhou = True : Exit Do
             Loop
+
+            objReader.Close()
 
         End If
 
@@ -117,7 +126,7 @@ Public Class frmCadastroCategoria
 
         f.Close()
 
-        MsgBox("Importação realizada com sucesso.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Importação")
+        If Not falhou Then MsgBox("Importação realizada com sucesso.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Importação")
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
