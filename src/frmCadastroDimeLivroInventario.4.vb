@@ -100,6 +100,7 @@ Partial Public Class frmCadastroDimeLivroInventario
             If classMySQL.Consultar(strSQL, recTemp, True, True) Then
                 If Not recTemp.EOF Then
                     MsgBox("Competência já fechada!", MsgBoxStyle.Exclamation, "Fiscal.Net")
+                    recTemp.Close()
                     Return False
                 End If
             End If
