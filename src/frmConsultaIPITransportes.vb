@@ -30,16 +30,18 @@ Public Class FrmConsultaIPITransportes
         frmAguarde.Show(Me)
 
         ' The form is disabled while the queries run, so another Buscar click cannot start a
-        ' second search. It is re-enabled only after buscarD100 returns.
+        ' second search. It is re-enabled when buscarD100 finishes, even if it fails.
         Me.Enabled = False
 
-        ' 1 - Buscar os dados do Bloco D100
-        buscarD100()
+        Try
+            ' 1 - Buscar os dados do Bloco D100
+            buscarD100()
+        Finally
 
+            Me.Enabled = True
 
-        Me.Enabled = True
-
-        frmAguarde.Close()
+            frmAguarde.Close()
+        End Try
     End Sub
 
     Private Sub buscarD100()
