@@ -31,13 +31,15 @@ Partial Public Class frmEFDContribuicoes
         Dim Aguarde As New Apoio.UI.frmAguarde
         Aguarde.Show(Me)
         ' Disabling the form blocks a second generate click while the file is built. It is
-        ' re-enabled only after EFDContribuicoes_Gerar returns.
+        ' re-enabled only after EFDContribuicoes_Gerar returns or fails.
         Me.Enabled = False
 
-        Call EFDContribuicoes_Gerar(txtMesAno.Text, EmpresaFiscal, SiglaPIS, Mid(cbFinalidade.SelectedItem, 2, 1))
-
-        Me.Enabled = True
-        Aguarde.Close()
+        Try
+            Call EFDContribuicoes_Gerar(txtMesAno.Text, EmpresaFiscal, SiglaPIS, Mid(cbFinalidade.SelectedItem, 2, 1))
+        Finally
+            Me.Enabled = True
+            Aguarde.Close()
+        End Try
     End Sub
 
     Private Sub frmEFDContribuicoes_Load(sender As Object, e As EventArgs) Handles Me.Load
