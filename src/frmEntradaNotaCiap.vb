@@ -142,8 +142,10 @@ Public Class FrmEntradaNotaCiap
         For Each row As DataGridViewRow In dgvGrupos.Rows
             ' A row whose entry date was null or 01/01/1900 shows a blank date and is never saved.
             If row.Cells(0).Value.ToString <> "" Then
-                ' Items with a zero installment value get no schedule.
-                If CDbl(row.Cells(9).Value.ToString) > 0 Then
+                If Not IsNumeric(row.Cells(8).Value) Then
+                    MsgBox("A nota " + row.Cells(1).Value.ToString + " - material " + row.Cells(3).Value.ToString + " está sem quantidade de parcelas.", MsgBoxStyle.Critical, "CIAP - FISCAL")
+                    ' Items with a zero installment value get no schedule.
+                ElseIf CDbl(row.Cells(9).Value.ToString) > 0 Then
 
                     Dim verificacao As Boolean = verificarParcelaAnteriorPaga(CInt(row.Cells(3).Value.ToString), row.Cells(1).Value.ToString)
                     If Not verificacao Then
@@ -166,6 +168,7 @@ Public Class FrmEntradaNotaCiap
 
                         ' Converts the grid's dd/MM/yyyy text to MySQL's yyyy-MM-dd.
                         dataCompe = Mid(row.Cells(0).Value.ToString(), 7, 4) + "-" + Mid(row.Cells(0).Value.ToString(), 4, 2) + "-" + Mid(row.Cells(0).Value.ToString(), 1, 2)
+                        Dim valorParcela As Double = Math.Round(CDbl(row.Cells(6).Value.ToString) / CInt(row.Cells(8).Value.ToString), 2, MidpointRounding.AwayFromZero)
 
                         For i = 1 To CInt(row.Cells(8).Value.ToString)
 
@@ -187,7 +190,7 @@ Public Class FrmEntradaNotaCiap
                                     ' ICMS goes into the last one. For example, 100,00 over 48
                                     ' shows 2,08; 2,08 × 48 = 99,84, so dif = −0,16 and the last
                                     ' installment is 2,24, which brings the total back to 100,00.
-                                    valorDemaisParcelas = CDbl(row.Cells(9).Value.ToString) * i
+                                    valorDemaisParcelas = valorParcela * i
                                     valorDemaisParcelas = Math.Round(valorDemaisParcelas, 2)
                                     dif = valorDemaisParcelas - CDbl(row.Cells(6).Value.ToString)
                                     dif = Math.Round(dif, 2)
@@ -204,7 +207,7 @@ Public Class FrmEntradaNotaCiap
                             Else
                                 ' The first pass fixes the installment value that every later pass
                                 ' reuses. Only the installment-48 branch changes it afterwards.
-                                valorUltimaParcela = Truncate(CDbl(row.Cells(9).Value.ToString), 2)
+                                valorUltimaParcela = Truncate(valorParcela, 2)
                                 anoMesParcela = ano_mes
                             End If
 
