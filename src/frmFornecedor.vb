@@ -439,7 +439,7 @@ Public Class frmFornecedor
         ' Both deletes use the loaded supplier's id. Contacts are removed separately from the
         ' supplier row.
         _sql = "delete from fornecedor where id=" & txtCodigoPrincipal.Text
-        classMySQL.Executar(_sql, True, True, 0)
+        If Not classMySQL.Executar(_sql, True, True, 0) Then Exit Sub
 
         _sql = "delete from fornecedor_telefone where id_fornecedor=" & txtCodigoPrincipal.Text
         classMySQL.Executar(_sql, True, True, 0)
@@ -474,54 +474,54 @@ Public Class frmFornecedor
             If rs.RecordCount > 0 Then
                 txtCodigoPrincipal.Text = Format(id, "00000")
                 txtCodigo.Text = Format(id, "00000")
-                txtRazaoSocial.Text = Replace(rs.Fields("razao_social").Value, "'", "''") & ""
-                txtSigla.Text = Replace(rs.Fields("sigla").Value, "'", "''") & ""
-                txtCNPJ.Text = Replace(rs.Fields("cnpj").Value, "'", "''") & ""
+                txtRazaoSocial.Text = rs.Fields("razao_social").Value & ""
+                txtSigla.Text = rs.Fields("sigla").Value & ""
+                txtCNPJ.Text = rs.Fields("cnpj").Value & ""
 
                 If Not IsDBNull(rs.Fields("fantasia").Value) Then
-                    txtFantasia.Text = Replace(rs.Fields("fantasia").Value, "'", "''") & ""
+                    txtFantasia.Text = rs.Fields("fantasia").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("tipo_endereco").Value) Then
                     cmbTipoEndereco.SelectedIndex = cmbTipoEndereco.FindString(Format(rs.Fields("tipo_endereco").Value, "00") & " - ")
                 End If
                 If Not IsDBNull(rs.Fields("descricao_logradouro").Value) Then
-                    txtDescrLogra.Text = Replace(rs.Fields("descricao_logradouro").Value, "'", "''") & ""
+                    txtDescrLogra.Text = rs.Fields("descricao_logradouro").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("numero").Value) Then
-                    txtNumero.Text = Replace(rs.Fields("numero").Value, "'", "''") & ""
+                    txtNumero.Text = rs.Fields("numero").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("complemento").Value) Then
-                    txtComplemento.Text = Replace(rs.Fields("complemento").Value, "'", "''") & ""
+                    txtComplemento.Text = rs.Fields("complemento").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("descricao_bairro").Value) Then
-                    txtBairro.Text = Replace(rs.Fields("descricao_bairro").Value, "'", "''") & ""
+                    txtBairro.Text = rs.Fields("descricao_bairro").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("cep").Value) Then
-                    txtCEP.Text = Replace(rs.Fields("cep").Value, "'", "''") & ""
+                    txtCEP.Text = rs.Fields("cep").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("descricao_cidade").Value) Then
-                    txtCidade.Text = Replace(rs.Fields("descricao_cidade").Value, "'", "''") & ""
+                    txtCidade.Text = rs.Fields("descricao_cidade").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("id_estado").Value) Then
                     cmbEstado.SelectedIndex = cmbEstado.FindString(Format(rs.Fields("id_estado").Value, "00") & " - ")
                 End If
                 If Not IsDBNull(rs.Fields("Site").Value) Then
-                    txtSite.Text = Replace(rs.Fields("Site").Value, "'", "''") & ""
+                    txtSite.Text = rs.Fields("Site").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("tipo_icms").Value) Then
-                    txtTipoICMS.Text = Replace(rs.Fields("tipo_icms").Value, "'", "''") & ""
+                    txtTipoICMS.Text = rs.Fields("tipo_icms").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("ativo").Value) Then
                     If rs.Fields("ativo").Value = 1 Then chkAtivo.Checked = True
                 End If
                 If Not IsDBNull(rs.Fields("inscricao_estadual").Value) Then
-                    txtInscrEstadual.Text = Replace(rs.Fields("inscricao_estadual").Value, "'", "''") & ""
+                    txtInscrEstadual.Text = rs.Fields("inscricao_estadual").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("inscricao_municipal").Value) Then
-                    txtInscrMunicipal.Text = Replace(rs.Fields("inscricao_municipal").Value, "'", "''") & ""
+                    txtInscrMunicipal.Text = rs.Fields("inscricao_municipal").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("identificacaoEstrangeira").Value) Then
-                    txtIdentEstrangeira.Text = Replace(rs.Fields("identificacaoEstrangeira").Value, "'", "''") & ""
+                    txtIdentEstrangeira.Text = rs.Fields("identificacaoEstrangeira").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("id_grupo").Value) Then
                     txtCodigoGrupo.Text = rs.Fields("id_grupo").Value
@@ -535,13 +535,13 @@ Public Class frmFornecedor
                     txtDataInscricao.Value = rs.Fields("data_cadastro").Value
                 End If
                 If Not IsDBNull(rs.Fields("tipo_orgao").Value) Then
-                    txtOrgao.Text = Replace(rs.Fields("tipo_orgao").Value, "'", "''") & ""
+                    txtOrgao.Text = rs.Fields("tipo_orgao").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("avaliacao_periodica").Value) Then
-                    txtPeriodica.Text = Replace(rs.Fields("avaliacao_periodica").Value, "'", "''") & ""
+                    txtPeriodica.Text = rs.Fields("avaliacao_periodica").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("conta").Value) Then
-                    txtConta.Text = Replace(rs.Fields("conta").Value, "'", "''") & ""
+                    txtConta.Text = rs.Fields("conta").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("nota").Value) Then
                     ' "Standard" formats with two decimals in the current culture. Salvar undoes
@@ -550,10 +550,10 @@ Public Class frmFornecedor
                     txtNota.Text = Format(rs.Fields("nota").Value, "Standard")
                 End If
                 If Not IsDBNull(rs.Fields("observacao").Value) Then
-                    txtObservacao.Text = Replace(rs.Fields("observacao").Value, "'", "''") & ""
+                    txtObservacao.Text = rs.Fields("observacao").Value & ""
                 End If
                 If Not IsDBNull(rs.Fields("tipo_fornecedor").Value) Then
-                    txtTipoFornecedor.Text = Replace(rs.Fields("tipo_fornecedor").Value, "'", "''") & ""
+                    txtTipoFornecedor.Text = rs.Fields("tipo_fornecedor").Value & ""
                 End If
 
                 If Not IsDBNull(rs.Fields("id_contaContabil").Value) Then
@@ -593,7 +593,7 @@ Public Class frmFornecedor
                 li.SubItems.Add(rs.Fields("responsavel").Value)
                 li.SubItems.Add(rs.Fields("id_tipo_telefone").Value & "- " & rs.Fields("descricaoTipoTelefone").Value)
                 li.SubItems.Add(rs.Fields("telefone").Value)
-                li.SubItems.Add(rs.Fields("email").Value)
+                li.SubItems.Add(rs.Fields("email").Value & "")
                 rs.MoveNext()
             End While
         End If
@@ -604,9 +604,9 @@ Public Class frmFornecedor
 
         ofd.Title = "Abir arquivo texto de Fornecedores"
         ofd.Filter = "Arquivos Textos (*.txt)|*.txt"
-        ofd.ShowDialog(Me)
+        If ofd.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
 
-        ' The File.Exists test below is the only thing that decides whether the table is replaced.
+        ' After the dialog is confirmed, the File.Exists test below decides whether the table is replaced.
         Dim arquivo As String = ofd.FileName
 
         Dim form As New Apoio.UI.frmAguarde
@@ -615,6 +615,7 @@ Public Class frmFornecedor
         ' afterwards.
         Me.Enabled = False
 
+        Try
         If IO.File.Exists(arquivo) Then
 
             ' The whole supplier table is emptied before the file is read, so the file replaces
@@ -625,7 +626,7 @@ Public Class frmFornecedor
             _sql = "analyze table fornecedor"
             classMySQL.Executar(_sql, True, True, 0)
 
-            Dim leitor As New IO.StreamReader(arquivo, System.Text.Encoding.UTF8)
+            Using leitor As New IO.StreamReader(arquivo, System.Text.Encoding.UTF8)
 
             Dim id As Double = 0, sigla As Integer = 0, razao As String = ""
             Dim linha As String = "", i As String = ""
@@ -648,17 +649,20 @@ Public Class frmFornecedor
                     i = i & "id=" & id & ","
                     i = i & "sigla=" & sigla & ","
                     i = i & "razao_social='" & TextoSql(razao) & "'"
-                    classMySQL.Executar(i, True, True, 0)
+                    If Not classMySQL.Executar(i, True, True, 0) Then Exit Sub
                 Else
                     ' The first blank line ends the import, and any lines after it are ignored.
                     Exit Do
                 End If
             Loop
+            End Using
 
         End If
 
+        Finally
         Me.Enabled = True
         form.Close()
+        End Try
 
         MsgBox("Importação realizada com sucesso.", MsgBoxStyle.Information, "Importação")
     End Sub
