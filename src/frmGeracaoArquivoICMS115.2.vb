@@ -253,7 +253,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         ' the newer tariff date on or after the previous flag's start add the
                         ' previous flag value. Days before the newer flag's start add the newer
                         ' flag value. Days matching neither add nothing.
-                        While dteDTFIMLeitatual <= dteVigencia Or dteDTFIMLeitatual < dteDataTarifa
+                        While dteDTFIMLeitatual < dteVigencia Or dteDTFIMLeitatual < dteDataTarifa
 
                             If dteDTFIMLeitatual >= dteVigencia_Ant And dteDTFIMLeitatual < dteDataTarifa Then
 
@@ -285,7 +285,7 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                     ' In the single-side cases the divisor is 1, so the result is the flag value
                     ' itself.
-                    dblValorTarifa = dblValorTarifa / (lngDias + lngDiasAntes)
+                    dblValorTarifa = dblValorTarifa / Math.Abs(lngDias + lngDiasAntes)
 
                 End If
             End If
@@ -296,9 +296,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
         Catch ex As Exception
 
-            ' Any failure, including an unparsable DESCONTO_SP_DATA, returns 0, which callers
-            ' cannot tell apart from a zero tariff.
-            TarifaProporcional = 0
+            ' Any failure, including an unparsable DESCONTO_SP_DATA, goes to the caller, so a
+            ' missing tariff is not written as a zero one.
+            Throw
 
         End Try
 
