@@ -89,6 +89,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                 Else
                     SCT_Arquivo = "S01"
                 End If
+                If SCR_temp.State = ADODB.ObjectStateEnum.adStateOpen Then SCR_temp.Close()
             End If
 
             VerificaTipoArquivo = SCT_Arquivo
@@ -145,6 +146,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("nome_arquivo_mestre").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("nome_arquivo_mestre").Value
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -166,6 +168,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("valor").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("valor").Value + 1
+                                SCR_rst.Close()
 
                                 Exit Function
                             End If
@@ -190,6 +193,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("nome_arquivo_item").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("nome_arquivo_item").Value
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -207,6 +211,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("valor").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("valor").Value + 1
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -230,6 +235,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("nome_arquivo_dados_cadastrais").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("nome_arquivo_dados_cadastrais").Value
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -247,6 +253,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("valor").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("valor").Value + 1
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -271,6 +278,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("nome_arquivo_controle_identificacao").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("nome_arquivo_controle_identificacao").Value
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
@@ -288,6 +296,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         If Not SCR_rst.EOF Then
                             If Not IsDBNull(SCR_rst.Fields("valor").Value) Then
                                 VerificarNomeArquivo = SCR_rst.Fields("valor").Value + 1
+                                SCR_rst.Close()
                                 Exit Function
                             End If
                         End If
