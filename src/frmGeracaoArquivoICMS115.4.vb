@@ -318,8 +318,8 @@ Partial Public Class frmGeracaoArquivoICMS115
                 File.Delete(DiretorioIcms115 & "\" & NomeArquivo)
             End If
 
-            If File.Exists(DiretorioIcms115 & "\Backup" & NomeArquivoBackup) Then
-                File.Delete(DiretorioIcms115 & "\Backup" & NomeArquivoBackup)
+            If File.Exists(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup) Then
+                File.Delete(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup)
             End If
 
             'Muda o cursor
@@ -387,7 +387,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         ' vCOD_Nota_Fiscal_PF passed here still hold the previous row's values,
                         ' because they are only reassigned further below.
                         If i > 0 Then
-                            While vRSTemp("numero").Value <> i
+                            While vRSTemp("numero").Value > i
                                 incluirChumbadoArquivoM(i, vUF, vAnoArquivo2digito, vMesArquivo, vDataEmissao, vCodItem, vCOD_Nota_Fiscal_PF)
                                 i = i + 1
                             End While
@@ -422,15 +422,16 @@ Partial Public Class frmGeracaoArquivoICMS115
                         'Pego o Valor Total do Item
                         '#9
                         vValorItem = Trim(IIf(IsDBNull(vRSTemp("valor_total").Value), "", vRSTemp("valor_total").Value)).Replace(",", "").Replace(".", "")
+                        valorTotalMestre += Val(vValorItem) / 100
                         vBaseICMS = Trim(IIf(IsDBNull(vRSTemp("bc_icms").Value), "", vRSTemp("bc_icms").Value)).Replace(",", "").Replace(".", "")
                         vICMS = Trim(IIf(IsDBNull(vRSTemp("icms_destacado").Value), "", vRSTemp("icms_destacado").Value)).Replace(",", "").Replace(".", "")
                         vVALOR_ISENTO_NT = Trim(IIf(IsDBNull(vRSTemp("oper_isentas").Value), "", vRSTemp("oper_isentas").Value)).Replace(",", "").Replace(".", "")
-                        vVALOR_OUTRAS_NT = Trim(IIf(IsDBNull(vRSTemp("outros_valores").Value), "", vRSTemp("outros_valores").Value))
+                        vVALOR_OUTRAS_NT = Trim(IIf(IsDBNull(vRSTemp("outros_valores").Value), "", vRSTemp("outros_valores").Value)).Replace(",", "").Replace(".", "")
 
                         vSituacao = Trim(IIf(IsDBNull(vRSTemp("situacao").Value), "", vRSTemp("situacao").Value))
                         vANO_MES = Trim(IIf(IsDBNull(vRSTemp("ano_mes").Value), "", vRSTemp("ano_mes").Value))
 
-                        vNumItem = Trim(IIf(IsDBNull(vRSTemp("referencia_item").Value), "", vRSTemp("referencia_item").Value))
+                        vNumItem = Trim(IIf(IsDBNull(vRSTemp("referencia_item").Value), "0", vRSTemp("referencia_item").Value))
                         vCOD_ANALITICO = Trim(IIf(IsDBNull(vRSTemp("terminal_tel").Value), "", vRSTemp("terminal_tel").Value))
                         vTipoPessoa = Trim(IIf(IsDBNull(vRSTemp("tipo_cnpj_cpf").Value), "", vRSTemp("tipo_cnpj_cpf").Value))
                         vSUB_ITEM = Trim(IIf(IsDBNull(vRSTemp("sub_classe").Value), "", vRSTemp("sub_classe").Value))
@@ -448,7 +449,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         ' must already be stripped of separators at this point.
                         vchaveNF = vCodFornecedor.PadLeft(14, "0")
                         vchaveNF += vNumDocFiscal.PadLeft(9, "0")
-                        vchaveNF += vVALOR_OUTRAS_NT.PadLeft(12, "0")
+                        vchaveNF += vValorItem.PadLeft(12, "0")
                         vchaveNF += vBaseICMS.PadLeft(12, "0")
                         vchaveNF += vICMS.PadLeft(12, "0")
                         vchaveNF += vDataEmissao.PadLeft(8, " ")
@@ -471,15 +472,15 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                         vCod_Reg_Entr237 = String.Empty
 
-                        ' PadLeft and PadRight only widen a value and never cut it. A value longer
-                        ' than its width, such as a company name over 35 characters, shifts every
-                        ' later field. With all widths respected, the body is 393 characters and
+                        ' PadLeft and PadRight only widen a value and never cut it, so the company
+                        ' name and the class are cut to their widths first; a longer value shifts
+                        ' every later field. With all widths respected, the body is 393 characters and
                         ' the line is 425 characters including the hash.
                         vCod_Reg_Entr237 += vCodFornecedor.PadLeft(14, "0")
                         vCod_Reg_Entr237 += vIE.PadRight(14, " ")
-                        vCod_Reg_Entr237 += vRazaoSocial.PadRight(35, " ")
+                        vCod_Reg_Entr237 += Strings.Left(vRazaoSocial, 35).PadRight(35, " ")
                         vCod_Reg_Entr237 += vUFConsumidor.PadLeft(2, " ")
-                        vCod_Reg_Entr237 += vCLASSE_CONSUMO.PadLeft(1, "0")
+                        vCod_Reg_Entr237 += Strings.Left(vCLASSE_CONSUMO, 1).PadLeft(1, "0")
                         vCod_Reg_Entr237 += vFase.PadLeft(1, "0")
                         vCod_Reg_Entr237 += vGrupoTensao.PadLeft(2, "0")
                         vCod_Reg_Entr237 += vIdentConsumidor.PadLeft(12, "0")
@@ -488,7 +489,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                         vCod_Reg_Entr237 += vSerieDocFiscal.PadRight(3, " ")
                         vCod_Reg_Entr237 += vNumDocFiscal.PadLeft(9, "0")
                         vCod_Reg_Entr237 += vCONTROLE_VEICULO.PadLeft(32, " ")
-                        vCod_Reg_Entr237 += vVALOR_OUTRAS_NT.PadLeft(12, "0")
+                        vCod_Reg_Entr237 += vValorItem.PadLeft(12, "0")
                         vCod_Reg_Entr237 += vBaseICMS.PadLeft(12, "0")
                         vCod_Reg_Entr237 += vICMS.PadLeft(12, "0")
                         vCod_Reg_Entr237 += vVALOR_ISENTO_NT.PadLeft(12, "0")
@@ -625,7 +626,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                 ' The first three characters of the selected file type must be numeric, otherwise
                 ' CInt throws and the Catch below deletes the file. arquivo_gerado always starts
                 ' as 0.
-                vSQL &= Replace(valorTotalMestre, ",", ".") & ", " & GetValorComboBoxDDS(cmbResponsavel, 0) & ", " & CInt(Mid(cmbTipoArquivo.SelectedItem, 1, 3)) & ", '" & vUF & "', " & VerificarNome & ", 0)"
+                vSQL &= Replace(valorTotalMestre, ",", ".") & ", " & GetValorComboBoxDDS(cmbResponsavel, 0) & ", " & CInt(Mid(cmbTipoArquivo.SelectedItem, 1, 3)) & ", '" & vUF & "', " & vVerificarNome & ", 0)"
 
                 If Not Executar(vSQL, True, True) Then
                     MsgBox("Problemas ao salvar o log c700.", MsgBoxStyle.Exclamation, "Processo cancelado")
