@@ -252,8 +252,8 @@ Partial Public Class frmGeracaoArquivoICMS115
                 IO.File.Delete(DiretorioIcms115 & "\" & NomeArquivo)
             End If
 
-            If IO.File.Exists(DiretorioIcms115 & "\Backup" & NomeArquivoBackup) Then
-                IO.File.Delete(DiretorioIcms115 & "\Backup" & NomeArquivoBackup)
+            If IO.File.Exists(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup) Then
+                IO.File.Delete(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup)
             End If
 
             'gerando aquivo txt
@@ -310,7 +310,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                             ' only works because the query orders by numnf ascending.
                             If cont2 > 0 Then
                                 'verifica arquivo pular nota
-                                Do Until objArquivo.Fields("numnf").Value = cont2
+                                Do Until objArquivo.Fields("numnf").Value <= cont2
 
                                     ' DataEmissao is read later in the loop body, so here it still
                                     ' holds the emission date of the previous invoice.
@@ -434,6 +434,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                             ' flgmedfat defaults to 0, so a null value never builds the extra
                             ' information text.
                             If vFlgMEdFat = "S" Then
+                                sEstado = siglaEstad
                                 vVerificaLinha = vDataDocFiscal & "_" & "06".PadLeft(2, "0") & "_" & sEstado.PadRight(3, " ") & "_" & vNumDocFiscalCanc.PadLeft(9, "0") & "_" & vDataLeitAnter
                             Else
                                 vVerificaLinha = ""
@@ -533,6 +534,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                                         While rsTemp.EOF = False
                                             vQuantVariavel = vQuantVariavel + 1
                                             vCodVariavel = rsTemp.Fields("num").Value
+                                            vCodVariavel115 = vCodVariavel
 
                                             vServicoPrestado = rsTemp.Fields("descricao_consumo").Value
 
@@ -1016,7 +1018,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                             'CHAVE
                             sSql &= "'" & conteudoHash & "', "
                             'NUMERO_ARQUIVO
-                            sSql &= "" & VerificarNome & ", "
+                            sSql &= "" & lAnuSoci & ", "
 
                             'UF
                             sSql &= "'" & EstadoFixo & "', "
