@@ -115,8 +115,8 @@ Partial Public Class frmGeracaoArquivoICMS115
             If File.Exists(DiretorioIcms115 & "\" & NomeArquivo) Then
                 File.Delete(DiretorioIcms115 & "\" & NomeArquivo)
             End If
-            If File.Exists(DiretorioIcms115 & "\Backup" & NomeArquivoBackup) Then
-                File.Delete(DiretorioIcms115 & "\Backup" & NomeArquivoBackup)
+            If File.Exists(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup) Then
+                File.Delete(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup)
             End If
             Me.Cursor = Cursors.WaitCursor
             Try
@@ -138,7 +138,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                 If rsReg0000.State = ObjectStateEnum.adStateOpen Then
                     While Not rsReg0000.EOF
                         If Num_Pos > 0 Then
-                            While rsReg0000.Fields("numnf").Value <> Num_Pos
+                            While rsReg0000.Fields("numnf").Value > Num_Pos
                                 incluirChumbadoArquivoD(Num_Pos, UF, DataGeracao)
                                 Num_Pos += 1
                             End While
@@ -293,7 +293,7 @@ Final:
                 strSqlReg0000 &= "'" & NomeArquivo & "', "
                 strSqlReg0000 &= "'" & ChaveArquivo & "', "
                 strSqlReg0000 &= CInt(Mid(cmbTipoArquivo.SelectedItem, 1, 3)) & ", "
-                strSqlReg0000 &= VerificarNome & ", "
+                strSqlReg0000 &= If(IsNumeric(VerificarNome), CStr(VerificarNome), CStr(Val(Mid(NomeArquivo, InStrRev(NomeArquivo, ".") + 1)))) & ", "
                 strSqlReg0000 &= "'" & UF & "', "
                 strSqlReg0000 &= "0)"
 
