@@ -77,10 +77,10 @@ Partial Public Class frmGeracaoArquivoICMS115
             Dim vQtdRegistrosA_VolumeTotalgeralLivre As Long = 0
             Dim vQtdRegistrosB_VolumeTotalgeralLivre As Long = 0
 
-            Dim vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre As Long = 0
-            Dim vQuantidadeRegistros_QuantidadeRegistrosVolumeTotalLivre As Long = 0
+            Dim vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre As Decimal = 0
+            Dim vQuantidadeRegistros_QuantidadeRegistrosVolumeTotalLivre As Decimal = 0
             Dim vTA_VolumeTotalgeralLivre As String = String.Empty
-            Dim vValorContabil_VolumeTotalgeralLivre As Long = 0
+            Dim vValorContabil_VolumeTotalgeralLivre As Decimal = 0
 
             Dim vOutros_SubValorOperacao As String = String.Empty
 
@@ -92,11 +92,11 @@ Partial Public Class frmGeracaoArquivoICMS115
 
             Dim vQuantidade_NotasFiscaisArquivo As String = String.Empty
 
-            Dim vOUTROS1 As Long = 0
-            Dim vOUTROS2 As Long = 0
-            Dim vOUTROS3 As Long = 0
+            Dim vOUTROS1 As Decimal = 0
+            Dim vOUTROS2 As Decimal = 0
+            Dim vOUTROS3 As Decimal = 0
 
-            Dim vOutrosPorconta As Long = 0
+            Dim vOutrosPorconta As Decimal = 0
 
             DiretorioIcms115 = txtDiretorio.Text.Trim
 
@@ -364,13 +364,16 @@ Partial Public Class frmGeracaoArquivoICMS115
                                         vTA_VolumeTotalgeralLivre = Mid(Trim(IIf(IsDBNull(rstControle.Fields("vTA_ArquivoMestre").Value), "01B100", rstControle.Fields("vTA_ArquivoMestre").Value)), 3, 2)
 
 
-                                        vValorContabil_VolumeTotalgeralLivre = IIf(IsDBNull(rstControle.Fields("vValorContabil_ArquivoMestre").Value), "", rstControle.Fields("vValorContabil_ArquivoMestre").Value)
+                                        vValorContabil_VolumeTotalgeralLivre = IIf(IsDBNull(rstControle.Fields("vValorContabil_ArquivoMestre").Value), 0, rstControle.Fields("vValorContabil_ArquivoMestre").Value)
 
-                                        vOUTROS1 += CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "9070"))
-                                        ' vOUTROS1 is kept non-negative before it is subtracted
-                                        ' from vOUTROS3.
-                                        If vOUTROS1 < 0 Then vOUTROS1 = vOUTROS1 * -1
-                                        vOUTROS2 += CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "0302030020"))
+                                        Dim vOutros1Nota As Decimal = CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "9070"))
+                                        ' The invoice's "9070" amount is kept non-negative before
+                                        ' it is subtracted from vOUTROS3.
+                                        If vOutros1Nota < 0 Then vOutros1Nota = vOutros1Nota * -1
+                                        vOUTROS1 += vOutros1Nota
+                                        Dim vOutros2Nota As Decimal = CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "0302030020"))
+                                        vOUTROS2 += vOutros2Nota
+                                        Dim vOUTROS3Anterior As Decimal = vOUTROS3
 
                                         If Not IsDBNull(rstControle.Fields("itensserv").Value) Then
                                             vOUTROS3 += BuscaValorItem(rstControle.Fields("itensserv").Value, "9030")
@@ -380,13 +383,13 @@ Partial Public Class frmGeracaoArquivoICMS115
                                             vOUTROS3 += BuscaValorItem(rstControle.Fields("itensserv").Value, "0301000003")
                                             vOUTROS3 += BuscaValorItem(rstControle.Fields("itensserv").Value, "0302990041")
 
-                                            vOUTROS3 = vOUTROS3 - vOUTROS1
+                                            vOUTROS3 = vOUTROS3 - vOutros1Nota
 
-                                            vOUTROS3 = vOUTROS3 + vOUTROS2
+                                            vOUTROS3 = vOUTROS3 + vOutros2Nota
                                         End If
 
                                         If Not IsDBNull(rstControle.Fields("itensserv").Value) Then
-                                            vOutros_SubValorOperacao = BuscaValorItem(rstControle.Fields("itensserv").Value, "9070000087")
+                                            vOutros_SubValorOperacao += BuscaValorItem(rstControle.Fields("itensserv").Value, "9070000087")
                                             vOutros_SubValorOperacao += BuscaValorItem(rstControle.Fields("itensserv").Value, "9070000001")
                                             vOutros_SubValorOperacao += BuscaValorItem(rstControle.Fields("itensserv").Value, "9070000002")
                                             vOutros_SubValorOperacao += BuscaValorItem(rstControle.Fields("itensserv").Value, "9070000003")
@@ -401,18 +404,20 @@ Partial Public Class frmGeracaoArquivoICMS115
 
 
 
-                                        vOutrosPorconta += CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "0302020032"))
+                                        Dim vOutrosPorcontaNota As Decimal = CDec(BuscaValorItem(rstControle.Fields("itensserv").Value, "0302020032"))
+                                        vOutrosPorconta += vOutrosPorcontaNota
 
                                         ' Per invoice: when the "0302030002" item is zero, the
                                         ' "0302020034" item is used. If that is also zero and TA
-                                        ' starts with "A", valortot minus vOUTROS3 is used. A
+                                        ' starts with "A", valortot minus the invoice's own share
+                                        ' of vOUTROS3 is used. A
                                         ' non-zero "0302030002" item sets the value to 0.
                                         If vQtdRegistrosA_VolumeTotalgeralLivre = 0 Then
                                             vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre = vQtdRegistrosB_VolumeTotalgeralLivre
 
                                             If vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre = 0 Then
                                                 If Microsoft.VisualBasic.Left(vTA_VolumeTotalgeralLivre, 1) = "A" Then
-                                                    vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre = vValorContabil_VolumeTotalgeralLivre - vOUTROS3
+                                                    vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre = vValorContabil_VolumeTotalgeralLivre - (vOUTROS3 - vOUTROS3Anterior)
                                                 End If
                                             End If
 
@@ -420,7 +425,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                                             vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre = 0
                                         End If
 
-                                        vQuantidadeRegistros_QuantidadeRegistrosVolumeTotalLivre += vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre + vOutrosPorconta
+                                        vQuantidadeRegistros_QuantidadeRegistrosVolumeTotalLivre += vSERVTOTNF_QuantidadeRegistrosVolumeTotalLivre + vOutrosPorcontaNota
 
                                         rstControle.MoveNext()
 
@@ -459,6 +464,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                         Else
 
+                            FileClose(1)
+                            ExcluirArquivo(NomeArquivo)
+                            Me.Cursor = Cursors.Default
                             GerarICMS115_Controle_Identificacao = False
 
                             Exit Function
@@ -467,6 +475,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                     Else
 
+                        FileClose(1)
+                        ExcluirArquivo(NomeArquivo)
+                        Me.Cursor = Cursors.Default
                         GerarICMS115_Controle_Identificacao = False
 
                         Exit Function
@@ -475,6 +486,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                 Else
 
+                    FileClose(1)
+                    ExcluirArquivo(NomeArquivo)
+                    Me.Cursor = Cursors.Default
                     GerarICMS115_Controle_Identificacao = False
 
                     Exit Function
@@ -566,6 +580,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                         Else
 
+                            FileClose(1)
+                            ExcluirArquivo(NomeArquivo)
+                            Me.Cursor = Cursors.Default
                             GerarICMS115_Controle_Identificacao = False
 
                             Exit Function
@@ -574,6 +591,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                     Else
 
+                        FileClose(1)
+                        ExcluirArquivo(NomeArquivo)
+                        Me.Cursor = Cursors.Default
                         GerarICMS115_Controle_Identificacao = False
 
                         Exit Function
@@ -582,6 +602,9 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                 Else
 
+                    FileClose(1)
+                    ExcluirArquivo(NomeArquivo)
+                    Me.Cursor = Cursors.Default
                     GerarICMS115_Controle_Identificacao = False
 
                     Exit Function
@@ -824,7 +847,7 @@ rstFechar:
                     ' item starting "002" stores 2. Otherwise CInt throws and the outer Catch
                     ' reports it.
                     sSQL &= CInt(Mid(cmbTipoArquivo.SelectedItem, 1, 3)) & ", "
-                    sSQL &= VerificarNome & ", "
+                    sSQL &= vNumeroArquivoGeradoBridevia & ", "
                     sSQL &= "'" & EscaparTextoSql(vUF) & "', "
                     sSQL &= "1)"
 
