@@ -50,6 +50,7 @@ Partial Public Class frmGeracaoArquivoICMS115
             vSQL &= ")"
             If Not Modulos.classMySQL.Executar(vSQL, True, True, 0) Then
                 MsgBox("Problemas ao salvar o log.", MsgBoxStyle.Exclamation, "Erro")
+                If myRecordLog.State = 1 Then myRecordLog.Close()
                 Exit Sub
             End If
             ' Each logged file is offered for approval (frmAprovacaoArquivoICMS115).
@@ -95,11 +96,14 @@ Partial Public Class frmGeracaoArquivoICMS115
                         vAno = IIf(IsDBNull(myRecord.Fields("ano").Value), "", myRecord.Fields("ano").Value)
                         ' Month and year are joined with no separator to fill the mask.
                         txtMesAno.Text = vMes & vAno
+                        myRecord.Close()
                     Else
+                        myRecord.Close()
                         MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                         Exit Sub
                     End If
                 Else
+                    myRecord.Close()
                     MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                     Exit Sub
                 End If
@@ -480,7 +484,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                 MsgBox("Empresa sem configuração para geração do convênio 115.", MsgBoxStyle.Exclamation, "ERRO")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
