@@ -11,9 +11,6 @@ Partial Public Class frmGeracaoArquivos
     ''' </summary>
     Private Sub GerarICMS115()
         Try
-            ' Every table below is qualified with this shared name, which stays set after the
-            ' method returns.
-            classPrincipal.strBD_FatWin = "Fatf_melvodex"
             Dim strSQL As String = String.Empty
             Dim strColunas As String = String.Empty
             Dim strColunas_ComumAverbadas As String = String.Empty
@@ -107,11 +104,11 @@ Partial Public Class frmGeracaoArquivos
             Dim sit As String = String.Empty
             ' The period must be present and exactly six characters long. Either check stops the
             ' method before anything is written.
-            If txtMesAno.Text = String.Empty Then
+            If txtMesAnoICMS115.Text = String.Empty Then
                 MsgBox("É necessário informar o período para geração.", MsgBoxStyle.Exclamation, "Informação requerida")
                 Exit Sub
             End If
-            If Len(txtMesAno.Text) <> 6 Then
+            If Len(txtMesAnoICMS115.Text) <> 6 Then
                 MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation, "ERRO")
                 Exit Sub
             End If
@@ -208,8 +205,8 @@ Partial Public Class frmGeracaoArquivos
             If File.Exists(DiretorioIcms115 & "\" & NomeArquivo) Then
                 File.Delete(DiretorioIcms115 & "\" & NomeArquivo)
             End If
-            If File.Exists(DiretorioIcms115 & "\Backup" & NomeArquivoBackup) Then
-                File.Delete(DiretorioIcms115 & "\Backup" & NomeArquivoBackup)
+            If File.Exists(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup) Then
+                File.Delete(DiretorioIcms115 & "\Backup\" & NomeArquivoBackup)
             End If
             ' File number 1 is shared with PrintLine and FileClose below, so it must not already
             ' be open.
@@ -358,7 +355,7 @@ Partial Public Class frmGeracaoArquivos
                         End If
 
                         If Not IsDBNull(rsEntrada("itensserv").Value) Then
-                            outrasnt = BuscaValorItem(rsEntrada("itensserv").Value, "0302030001") + BuscaValorItem(rsEntrada("valor_base_icms").Value, "0302030003")
+                            outrasnt = rsEntrada("itensserv").Value
                         End If
 
                         If Not IsDBNull(rsEntrada("valor_deducoes").Value) Then
@@ -458,9 +455,8 @@ Partial Public Class frmGeracaoArquivos
                             valor_isentasnt = 0
                         End If
 
-                        ' & joins the two values as text rather than adding them, and the result
-                        ' fills one 12-wide field.
-                        isobases = valor_isentasnt & iesCodigos
+                        ' The two values are added, and the sum fills one 12-wide field.
+                        isobases = CDbl(IIf(valor_isentasnt = String.Empty, 0, valor_isentasnt)) + CDbl(IIf(iesCodigos = String.Empty, 0, iesCodigos))
 
                         strColunas = String.Empty
 
@@ -472,8 +468,9 @@ Partial Public Class frmGeracaoArquivos
                         strColunas &= "AND livro = '" & Replace(Replace(livro, "\", "\\"), "'", "''") & "' "
                         strColunas &= "AND conta = '" & Replace(Replace(conta, "\", "\\"), "'", "''") & "' "
 
-                        ' uf is set only when uc_faturamento returns a row. With no match it keeps
-                        ' the previous invoice's state.
+                        ' uf is set only when uc_faturamento returns a row. With no match it is
+                        ' left blank.
+                        uf = String.Empty
                         If classMySQL.Consultar(strColunas, rsSaida, True, True) Then
                             With rsSaida
                                 ' A closed recordset ends the run the same way: flg is set to 0,
@@ -489,6 +486,9 @@ Partial Public Class frmGeracaoArquivos
                                 End If
                             End With
                             flg = 1
+                        Else
+                            flg = 0
+                            GoTo 1
                         End If
                         strSQL = String.Empty
                         'Linha 0000 - Informações Gerais
@@ -496,9 +496,9 @@ Partial Public Class frmGeracaoArquivos
 
                         strSQL &= pessoa.PadLeft(14, "0")
                         strSQL &= ies.PadLeft(14, "0")
-                        strSQL &= nome.PadLeft(35, " ")
+                        strSQL &= Strings.Left(nome, 35).PadLeft(35, " ")
                         strSQL &= uf.PadLeft(2, " ")
-                        strSQL &= classe.PadLeft(1, "0")
+                        strSQL &= Strings.Left(classe, 1).PadLeft(1, "0")
                         strSQL &= tipofat.PadLeft(1, "0")
                         strSQL &= codigoval.PadLeft(2, "0")
                         strSQL &= num.PadLeft(12, " ")
@@ -513,16 +513,16 @@ Partial Public Class frmGeracaoArquivos
                         strSQL &= isobases.PadLeft(12, "0")
 
                         ' The sign is dropped and only the first comma or dot is removed, so the
-                        ' digits follow CDbl's text form in the current culture. For example,
+                        ' digits follow the two-decimal text form in the current culture. For example,
                         ' 1234.56 becomes "123456" and is written as 000000123456.
                         If outros < 0 Then
                             outros = outros * -1
-                            outros = CDbl(outros)
+                            outros = Format(CDbl(outros), "0.00")
                             outros = Replace(outros, ",", "", 1)
                             outros = Replace(outros, ".", "", 1)
                             strSQL &= outros.PadLeft(12, "0")
                         Else
-                            outros = CDbl(outros)
+                            outros = Format(CDbl(outros), "0.00")
                             outros = Replace(outros, ",", "", 1)
                             outros = Replace(outros, ".", "", 1)
                             strSQL &= outros.PadLeft(12, "0")
@@ -665,6 +665,7 @@ Partial Public Class frmGeracaoArquivos
             FileClose(1)
             FileCopy(DiretorioIcms115 & "\" & NomeArquivo, DiretorioIcms115 & "\Backup\" & NomeArquivoBackup)
 1:
+            FileClose(1)
             Try
                 If Not (rsEntrada Is Nothing) Then
                     rsEntrada.Close()
@@ -679,6 +680,7 @@ Partial Public Class frmGeracaoArquivos
             End If
         Catch exErr As System.Exception
             ' Any exception also deletes the partly written file before the message is shown.
+            FileClose(1)
             ExcluirArquivoICMS115(NomeArquivo)
             MessageBox.Show(exErr.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
