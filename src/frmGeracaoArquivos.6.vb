@@ -16,20 +16,16 @@ Partial Public Class frmGeracaoArquivos
     ''' any exception, ends the run and calls ExcluirArquivoICMS115 for the file name.
     ''' </summary>
     Private Sub GerarICMS115_Item()
-        Try
-            ' This assigns a shared field on classPrincipal, so every query below, and any other
-            ' code that reads strBD_FatWin afterwards, uses this database name.
-            classPrincipal.strBD_FatWin = "Fatf_melvodex"
+        Dim rst As New ADODB.Recordset
 
+        Dim rstHash As New ADODB.Recordset
+
+        Dim rstAUX As New ADODB.Recordset
+
+        Try
             Dim linha As String = String.Empty
             Dim script As String = String.Empty
             Dim documento As String = String.Empty
-
-            Dim rst As New ADODB.Recordset
-
-            Dim rstHash As New ADODB.Recordset
-
-            Dim rstAUX As New ADODB.Recordset
 
             Dim strEmpresaEstado As String = String.Empty
 
@@ -70,6 +66,7 @@ Partial Public Class frmGeracaoArquivos
             Dim datDataEmissao As Date
 
             Dim dblAliquotaICMS As Double = 0
+            Dim dblAliquotaICMSNF As Double = 0
             Dim dblSubSocDadas01 As Double = 0
             Dim dblBaseICMS As Double = 0
             Dim dblBaseICMS01 As Double = 0
@@ -145,11 +142,11 @@ Partial Public Class frmGeracaoArquivos
             Dim vlrOutros As Double = 0
 
             ' Verifica se foi informado o período
-            If txtMesAno.Text = String.Empty Then
+            If txtMesAnoICMS115.Text = String.Empty Then
                 MsgBox("É necessário informar o período para geração.", MsgBoxStyle.Exclamation, "Informação requerida")
                 Exit Sub
             Else
-                If Len(txtMesAno.Text) <> 6 Then
+                If Len(txtMesAnoICMS115.Text) <> 6 Then
                     MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation, "ERRO")
                     Exit Sub
                 End If
@@ -270,11 +267,11 @@ Partial Public Class frmGeracaoArquivos
 
                             Do While Not .EOF
 
-                                ' Only these four are reset per invoice. Values set further down,
-                                ' such as dblQtdeFaixa, dblQtdeExcedente, strQtdeCalc and
-                                ' dblValorAUX, carry over from the previous invoice until
-                                ' reassigned.
+                                ' Only these are reset per invoice. Values set further down,
+                                ' such as dblQtdeExcedente and dblValorAUX, carry over from the
+                                ' previous invoice until reassigned.
                                 lngSequencial = 0
+                                dblQtdeFaixa = 0
                                 dblBaseICMS = 0
                                 dblBaseICMS01 = 0
                                 dblBaseICMS03 = 0
@@ -385,6 +382,7 @@ Partial Public Class frmGeracaoArquivos
 
                                 ' Alíquota do ICMS
                                 dblAliquotaICMS = BuscaValorItem(strItensNF, "0302030002")
+                                dblAliquotaICMSNF = dblAliquotaICMS
 
                                 dblSubSocDadas01 = BuscaValorItem(strItensNF, "0302030013")
                                 dblPISTarifa = BuscaValorItem(strItensNF, "0302990303")
@@ -415,11 +413,6 @@ Partial Public Class frmGeracaoArquivos
                                         dblTarifaER(4) = 0
                                     End If
                                 End If
-
-                                ' dblQtdeFaixa is only assigned in the item loop further down, so
-                                ' this test sees the value left by the previous invoice. On the
-                                ' first invoice it is 0, so band 1's tariff is used.
-                                If dblQtdeFaixa > 0 Then dblTarifaERMedia = dblTarifaER(0) Else dblTarifaERMedia = dblTarifaER(1)
 
                                 dblFaixa9QTDE = BuscaValorItem(strItensNF, "903000")
                                 dblFaixa1QTDE = BuscaValorItem(strItensNF, "904000") + BuscaValorItem(strItensNF, "905000")
@@ -483,8 +476,7 @@ Partial Public Class frmGeracaoArquivos
 
                                 ' The bound is the character length of the item string, and the
                                 ' index is passed to BuscaItemNf. After the loop, strItens and
-                                ' strItemDescricao hold what the last call left, and those values
-                                ' are written into every line of this invoice.
+                                ' strItemDescricao hold what the last call left.
                                 For intItemNF As Integer = 1 To Len(Trim(strItensNF))
 
                                     ' Pega um item da NF
@@ -519,6 +511,10 @@ Partial Public Class frmGeracaoArquivos
 
                                     End If
                                 Next
+
+                                ' dblQtdeFaixa starts at 0 for each invoice and is assigned in the
+                                ' item loop above; while it stays 0, band 1's tariff is used.
+                                If dblQtdeFaixa > 0 Then dblTarifaERMedia = dblTarifaER(0) Else dblTarifaERMedia = dblTarifaER(1)
 
 
                                 ' strValor is a String throughout. Numbers assigned to it become
@@ -573,6 +569,8 @@ Partial Public Class frmGeracaoArquivos
 
                                                         For intIndiceFaixa = 0 To intFaixas
                                                             dblJuros = 0
+                                                            strQtdeCalc = "0"
+                                                            dblAliquotaICMS = dblAliquotaICMSNF
                                                             ' vlrOutros is always 0 here, so "strValor -
                                                             ' vlrOutros" equals strValor and the outros field is
                                                             ' written as zeros.
@@ -628,8 +626,8 @@ Partial Public Class frmGeracaoArquivos
 
                                                             End If
 
-                                                            ' Without a codigoqtde, strQtdeCalc keeps whatever
-                                                            ' an earlier step or code left in it.
+                                                            ' Without a codigoqtde, strQtdeCalc keeps what the
+                                                            ' steps above set for this value, or 0.
                                                             If Len(Trim(strCodigosReceita)) > 0 Then strQtdeCalc = BuscaValorItem(strItensNF, strCodigosReceita)
                                                             ' Quantities below 1, including zero and negatives,
                                                             ' are written as 1.
@@ -646,11 +644,11 @@ Partial Public Class frmGeracaoArquivos
 
                                                             ' Lines are written only for non-zero values, with
                                                             ' 0502020001 as the one exception. A zero value for
-                                                            ' any other code takes the Else below, which ends
-                                                            ' the whole run through FIM.
+                                                            ' any other code writes no line.
                                                             If Not strValor = 0 Or strCodigoReceituario = "0502020001" Then
 
                                                                 lngQtdeRegistros = lngQtdeRegistros + 1
+                                                                lngSequencial = lngSequencial + 1
 
                                                                 If dblAliquotaICMS > 0 Then
                                                                     If blnDocumentoComplementar Then
@@ -672,9 +670,9 @@ Partial Public Class frmGeracaoArquivos
                                                                 Else
                                                                     dblICMSVLR = 0
                                                                     dblBaseICMSEntrada = 0
-                                                                    ' The rate is read only once per invoice. Zeroing it
-                                                                    ' here, or in the juros branch below, also zeroes
-                                                                    ' ICMS on every later line of the same invoice.
+                                                                    ' The invoice rate is restored for each value, so
+                                                                    ' zeroing it here, or in the juros branch below,
+                                                                    ' affects only this line.
                                                                     dblAliquotaICMS = 0
                                                                 End If
 
@@ -756,7 +754,7 @@ Partial Public Class frmGeracaoArquivos
                                                                 ' width shifts every field after it, including the
                                                                 ' hash.
                                                                 linha = String.Empty
-                                                                linha = linha & strCPF_CNPJ.ToString.PadRight(14, "0")
+                                                                linha = linha & strCPF_CNPJ.ToString.PadLeft(14, "0")
                                                                 linha = linha & strCodigoEstado.ToString.PadLeft(2, " ")
                                                                 linha = linha & PegaCodClasse(strCodClassif).ToString.PadLeft(1, " ")
                                                                 ' PadLeft here applies only to the inner IIf; every
@@ -770,9 +768,9 @@ Partial Public Class frmGeracaoArquivos
                                                                 linha = linha & CStr(dblNumNF).ToString.PadLeft(9, "0")
 
                                                                 linha += strCFOP.ToString.PadLeft(4, " ")
-                                                                linha = linha & CStr(lngSequencial).ToString.PadRight(3, "0") ' Número sequencial
-                                                                linha += strItens.ToString.PadLeft(10, " ") ' Código do item de documento
-                                                                linha += strItemDescricao.ToString.PadLeft(40, " ") ' Descrição do item de documento
+                                                                linha = linha & CStr(lngSequencial).ToString.PadLeft(3, "0") ' Número sequencial
+                                                                linha += strCodigoReceituario.ToString.PadLeft(10, " ") ' Código do item de documento
+                                                                linha += strDescricaoItem.ToString.PadLeft(40, " ") ' Descrição do item de documento
                                                                 linha = linha & strCodSubItem.ToString.PadLeft(4, " ") ' Código do sub item
                                                                 linha += strUnidadeMedidaItem.ToString.PadLeft(6, " ") ' Unidade de medida do sub item
                                                                 linha += DesFormatar(Format(CDec(strQtdeCalc), "#,##0.000")).ToString.PadLeft(11, "0") ' Quantidade do item
@@ -836,9 +834,6 @@ Partial Public Class frmGeracaoArquivos
                                                                     intMSGEnviada = 0
                                                                     GoTo FIM
                                                                 End If
-                                                            Else
-                                                                intMSGEnviada = 0
-                                                                GoTo FIM
                                                             End If
                                                         Next
                                                     Else
@@ -942,6 +937,18 @@ FIM:
             Try
                 FileClose(1)
             Catch exArquivo As Exception
+            End Try
+            Try
+                If Not rst Is Nothing Then rst.Close()
+            Catch exRst As Exception
+            End Try
+            Try
+                If Not rstHash Is Nothing Then rstHash.Close()
+            Catch exRstHash As Exception
+            End Try
+            Try
+                If Not rstAUX Is Nothing Then rstAUX.Close()
+            Catch exRstAUX As Exception
             End Try
             ExcluirArquivoICMS115(NomeArquivo)
             Cursor = Cursors.Default
