@@ -9,9 +9,8 @@ Partial Public Class frmGeracaoArquivos
     Public Function TarifaProporcional(ByVal adteLeitAnterior As Date, ByVal adteLeitAtual As Date,
                                 ByVal astrCodTarifa As String, ByVal aintTipoBandeira As Integer,
                                 Optional ByVal astrTexto As String = "", Optional ByVal aintTipoTarifa As Integer = 0) As Double
-        ' Any exception inside ends the function with the Double default, 0, because the Catch is
-        ' empty. A missing DESCONTO_SP_DATA makes LeConfig return "-1", which CDate rejects, so
-        ' that case also returns 0.
+        ' Any exception inside is passed on to the caller. A missing DESCONTO_SP_DATA makes
+        ' LeConfig return "-1", which CDate rejects, so that case also raises an exception.
         Try
             'CALCULA O VALOR DA TARIFA PROPORCIONAL, COM BASE NO PERIODO DE FATURAMENTO E A DATA DA  
             'ALERACAO DE TARIFAS NO. POR EXEMPLO : LEITURA ANTERIOR DE 12/10/06 E LEITURA ATUAL EM  
@@ -201,7 +200,7 @@ Partial Public Class frmGeracaoArquivos
                         ' Sums one flag value per day starting at the previous reading. Days
                         ' before the tariff change use the previous row's values, and later days
                         ' up to the current flag's start use the current row's values.
-                        While dor <= dteVigBandeira Or dor < dteDataNova
+                        While dor < dteVigBandeira Or dor < dteDataNova
                             If dor >= dteVigBandeiraAnterior And dor < dteDataNova Then
                                 curValor = curValor + IIf(lngTipoBandeiraCodigo = 1, curValorAmaBD,
                                     IIf(lngTipoBandeiraCodigo = 2, curValorVerBD, 0))
@@ -231,7 +230,7 @@ Partial Public Class frmGeracaoArquivos
             ' formatted text parses back.
             TarifaProporcional = CDbl(Format(curValor, "#,##0.00"))
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
