@@ -20,9 +20,6 @@ Partial Public Class frmGeracaoArquivos
         Try
             Me.Cursor = Cursors.Default
 
-            ' Definindo banco
-            strBD_FatWin = "Fatf_melvodex"
-
             Dim strLinha As String = String.Empty
             Dim strSql As String = String.Empty
             Dim strSql_Empresa As String = String.Empty
@@ -67,7 +64,7 @@ Partial Public Class frmGeracaoArquivos
             Dim strNomeUsuario As String = String.Empty
             Dim strCnpjUsuario As String = String.Empty
             Dim strInscricaoUsuario As String = String.Empty
-            Dim strDataEmissao As String = String.Empty
+            Dim strDataEmissao As Date = Nothing
             Dim sngTotalFatura As Double = 0
             Dim strCodigoVerificador As Double = 0
 
@@ -81,12 +78,12 @@ Partial Public Class frmGeracaoArquivos
             strMesAnoReferenciaFormatado = Format(txtMesAnoICMS115.Text, "mm/yyyy")
 
             ' Consistindo
-            If txtMesAno.Text = String.Empty Then
+            If txtMesAnoICMS115.Text = String.Empty Then
                 MsgBox("É necessário informar o período para geração.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Informação requerida")
                 Exit Sub
             End If
             ' The period must be exactly six characters, read later as MMYYYY.
-            If Len(txtMesAno.Text) <> 6 Then
+            If Len(txtMesAnoICMS115.Text) <> 6 Then
                 MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
                 Exit Sub
             End If
@@ -253,7 +250,8 @@ Partial Public Class frmGeracaoArquivos
                                         lngOperacao = 1
                                     End With
                                 Else
-                                    lngOperacao = 1
+                                    lngOperacao = 0
+                                    GoTo Erro
                                 End If
                                 ' --------------------------------------------------------------------------------
 
@@ -293,7 +291,7 @@ Partial Public Class frmGeracaoArquivos
                                         ' whole and shifts every later field.
                                         strLinha = strCnpjUsuario.ToString.Trim.PadLeft(14, "0")
                                         strLinha &= strInscricaoUsuario.ToString.Trim.PadLeft(14, "0")
-                                        strLinha &= strNomeUsuario.ToString.Trim.PadRight(35, " ")
+                                        strLinha &= Strings.Left(strNomeUsuario.ToString.Trim, 35).PadRight(35, " ")
                                         strLinha &= strEnderecoUsuario.ToString.Trim.PadRight(45, " ")
                                         strLinha &= strNumeroUsuario.ToString.Trim.PadLeft(5, "0")
                                         strLinha &= strComplementoUsuario.ToString.Trim.PadRight(15, " ")
@@ -313,7 +311,7 @@ Partial Public Class frmGeracaoArquivos
                                         strLinha &= "".ToString.Trim.PadRight(5, " ")
                                         ' The hash is 32 upper-case hex characters computed by
                                         ' MySQL. An empty result is written as 32 spaces.
-                                        strLinha &= GeraHash(strSerieNF).ToString.Trim.PadRight(32, " ")
+                                        strLinha &= GeraHash(strLinha).ToString.Trim.PadRight(32, " ")
                                         ' PrintLine ends each record with a line break.
                                         PrintLine(1, TAB(0), strLinha)
                                     End With
@@ -350,6 +348,7 @@ Partial Public Class frmGeracaoArquivos
 ' here, and errors from closing one that is already closed are ignored.
 Erro:
 
+            FileClose(1)
             Try
                 If Not rst Is Nothing Then rst.Close()
             Catch ex As System.Exception
@@ -382,6 +381,7 @@ Erro:
 
         Catch ex As System.Exception
             ' An exception at any step also deletes the file for this period.
+            FileClose(1)
             ExcluirArquivoICMS115(NomeArquivo)
             Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -409,6 +409,8 @@ Erro:
 
                     GeraHash = String.Empty
                 End If
+            Else
+                GeraHash = String.Empty
             End If
 
             If rst.State = 1 Then rst.Close()
