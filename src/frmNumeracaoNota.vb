@@ -51,9 +51,10 @@ Public Class FrmNumeracaoNota
         End If
         Dim strsql As String
         strsql = "delete from numeracaoNota where id=" & txtCodigoPrincipal.Text
-        classMySQL.Executar(strsql, True, True, 0)
-        classPrincipal.LimparForm(Me)
-        MsgBox("Numeração excluída com sucesso.", MsgBoxStyle.Information, "Confirmação")
+        If classMySQL.Executar(strsql, True, True, 0) Then
+            classPrincipal.LimparForm(Me)
+            MsgBox("Numeração excluída com sucesso.", MsgBoxStyle.Information, "Confirmação")
+        End If
     End Sub
 
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
@@ -77,8 +78,8 @@ Public Class FrmNumeracaoNota
         Else
             strSql = "insert into numeracaoNota set "
             ' Insert always writes id 1, so the table is meant to hold a single row.
-            ' txtCodigoPrincipal is not filled here, so a second save before reopening takes this
-            ' branch again.
+            ' txtCodigoPrincipal is filled after a successful insert, so a second save before
+            ' reopening takes the update branch.
             strSql = strSql & "id=1,"
             strSql = strSql & "numeroSaida=" & Val(txtNumeroSaida.Text) & ","
             If (cmbNumeracaoUnica.Text = "01 - SIM") Then
@@ -88,6 +89,7 @@ Public Class FrmNumeracaoNota
             End If
         End If
         If classMySQL.Executar(strSql, True, True, 0) Then
+            If txtCodigoPrincipal.Text.Length = 0 Then txtCodigoPrincipal.Text = "1"
             MsgBox("Numeração incluído com sucesso.", MsgBoxStyle.Information, "Salvo com sucesso")
         End If
     End Sub
