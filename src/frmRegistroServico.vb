@@ -198,12 +198,17 @@ Partial Public Class FrmRegistroServico
                     telaRel.cryRpt = oRpt
                     telaRel.Show(Me)
                 Else
+                    Rst.Close()
+                    oRpt.Dispose()
                     MsgBox("Relatório não encontrado.", MsgBoxStyle.Critical, "Fiscal")
                 End If
             Else
+                Rst.Close()
+                oRpt.Dispose()
                 MsgBox("Não existe informações para geração do relatório.", MsgBoxStyle.Critical, "Fiscal")
             End If
         Else
+            oRpt.Dispose()
             MsgBox("Não existe informações para geração do relatório.", MsgBoxStyle.Critical, "Fiscal")
         End If
 
