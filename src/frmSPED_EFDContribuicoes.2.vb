@@ -23,6 +23,7 @@ Partial Public Class frmSPED_EFDContribuicoes
                 Else
                     ' A zero billing count jumps past the purchase check, so the result is False
                     ' without querying resumo_cfop.
+                    rst.Close()
                     GoTo Resumo_FAT
                 End If
             End If
@@ -39,6 +40,7 @@ Partial Public Class frmSPED_EFDContribuicoes
                     ' A zero purchase count resets the result to False even when billing rows
                     ' exist.
                     ret = False
+                    rst.Close()
                     GoTo Resumo_FAT
                 End If
             End If
