@@ -33,6 +33,7 @@ Public Module modFaturamento
                 inPosDec = InStr(1, strConteudo, "?")
                 inPosDecChar = InStr(1, strConteudo, "$")
                 strCodigoTexto = Microsoft.VisualBasic.Left(strConteudo, inPosDec - 1)
+                dblValor = 0
 
                 If inPosDecChar > 0 Then
 
