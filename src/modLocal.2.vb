@@ -116,6 +116,7 @@ Partial Module modLocal
             Sql = Sql & " WHERE diario.data BETWEEN '" & Format(data1, "yyyy-MM-dd") & "' AND '" & Format(datafim, "yyyy-MM-dd") & "' AND diario.id=diario_det.id_diario "
             Call classMySQL.Executar(Sql)
         End If
+        RsD.Close()
     End Sub
 
     Public Sub ProcessarBMP(anomes As Double, ByRef pgb As ToolStripProgressBar, tipo As String)
@@ -228,7 +229,7 @@ Partial Module modLocal
                                 Sql = Sql & "debito=debito+" & classPrincipal.SetDoubleMySql(saldo_deb) & ","
                                 Sql = Sql & "credito=credito+" & classPrincipal.SetDoubleMySql(saldo_cred) & ","
                                 Sql = Sql & "saldo_atual=saldo_atual+" & classPrincipal.SetDoubleMySql(saldo_fin)
-                                Sql = Sql & " where grau=" & CStr(g)
+                                Sql = Sql & " where grau=" & CStr(g) & " and anomes=" & anomes
                                 Sql = Sql & " and mid(conta_formatada,1," & CStr(contas(g - 1)) & ")='" & EscaparSql(Mid(rs.Fields("conta_impressao").Value, 1, contas(g - 1))) & "'"
                                 Sql = Sql & " and tipo='" & tipo & "'"
                                 Call classMySQL.Executar(Sql)
@@ -305,7 +306,7 @@ Partial Module modLocal
 
 
             'agora é alimentado o campo imprimir=1 para as contas que por ventura sejam de lançamento e estejam com saldo
-            Sql = "SELECT LEFT(conta_impressao," & contas(5) & ") as conta_impressao FROM saldo_bmp WHERE grau=7 and anomes=" & anomes & " AND (saldo_anterior<>0 OR debito<>0 OR credito<>0 OR saldo_atual<>0) GROUP BY LEFT(conta_impressao," & contas(5) & ")"
+            Sql = "SELECT LEFT(conta_impressao," & contas(5) & ") as conta_impressao FROM saldo_bmp WHERE grau=7 and anomes=" & anomes & " and tipo='" & tipo & "' AND (saldo_anterior<>0 OR debito<>0 OR credito<>0 OR saldo_atual<>0) GROUP BY LEFT(conta_impressao," & contas(5) & ")"
             If classMySQL.Consultar(Sql, rs) = True Then
 
                 If rs.RecordCount > 0 Then
@@ -316,7 +317,7 @@ Partial Module modLocal
                         For g As Integer = 6 To 1 Step -1
 
                             Sql = "update saldo_bmp set imprimir=1 where grau=" & CStr(g) & " and mid(conta_formatada,1," & CStr(contas(g - 1)) & ")='" & EscaparSql(Mid(rs.Fields("conta_impressao").Value, 1, contas(g - 1))) & "'"
-                            Sql = Sql & " and tipo='" & tipo & "'"
+                            Sql = Sql & " and tipo='" & tipo & "' and anomes=" & anomes
                             Call classMySQL.Executar(Sql)
                         Next
 
@@ -324,7 +325,7 @@ Partial Module modLocal
                         ' a prefix starting "1234" this tries "1234", "123", "12" and "1".
                         For g As Integer = 4 To 1 Step -1
                             Sql = "update saldo_bmp set imprimir=1 where grau=1 and conta_impressao='" & EscaparSql(Mid(rs.Fields("conta_impressao").Value, 1, g)) & "'"
-                            Sql = Sql & " and tipo='" & tipo & "'"
+                            Sql = Sql & " and tipo='" & tipo & "' and anomes=" & anomes
                             Call classMySQL.Executar(Sql)
                         Next
 
@@ -332,6 +333,7 @@ Partial Module modLocal
                         rs.MoveNext()
                     Loop
                 End If
+                rs.Close()
             End If
             ' Posting accounts are printed only when they have a nonzero value.
             Sql = "UPDATE saldo_bmp SET imprimir=1 WHERE grau=7 AND (saldo_anterior<>0 OR debito<>0 OR credito<>0 OR saldo_atual<>0)"
