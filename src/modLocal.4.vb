@@ -124,7 +124,7 @@ Partial Module modLocal
             SQL += "		  ELSE '04 - Comercial' " & vbNewLine
             SQL += "		END " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 6400 AND 6499 THEN '07 - Iluminação Pública' " & vbNewLine
-            SQL += "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '8 - Serviço Público' " & vbNewLine
+            SQL += "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '08 - Serviço Público' " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 7200 AND 7299 THEN '08 - Serviço Público' " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 8000 AND 8999 THEN '09 - Consumo Próprio' " & vbNewLine
             SQL += "            WHEN `codclas` = 9101 THEN '10 - Residencial Normal' " & vbNewLine
@@ -240,7 +240,7 @@ Partial Module modLocal
             SQL += "		  ELSE '04 - Comercial' " & vbNewLine
             SQL += "		END " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 6400 AND 6499 THEN '07 - Iluminação Pública' " & vbNewLine
-            SQL += "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '8 - Serviço Público' " & vbNewLine
+            SQL += "            WHEN `codclas` BETWEEN 7100 AND 7199 OR `codclas` BETWEEN 7300 AND 7999 THEN '08 - Serviço Público' " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 7200 AND 7299 THEN '08 - Serviço Público' " & vbNewLine
             SQL += "            WHEN `codclas` BETWEEN 8000 AND 8999 THEN '09 - Consumo Próprio' " & vbNewLine
             SQL += "            WHEN `codclas` = 9101 THEN '10 - Residencial Normal' " & vbNewLine
@@ -638,7 +638,7 @@ Partial Module modLocal
             End While
             rst.Close()
         End If
-        SQL = "SELECT SUM(`base_fx2`) base2, SUM(`imposto_fx2`) imposto2 FROM `aux_resumo_aliquota` WHERE `ano_mes` =" & ano_mes
+        SQL = "SELECT IFNULL(SUM(`base_fx2`), 0) base2, IFNULL(SUM(`imposto_fx2`), 0) imposto2 FROM `aux_resumo_aliquota` WHERE `ano_mes` =" & ano_mes
         If classMySQL.Consultar(SQL, rst, True, True) Then
             dblBaseICMS_02 += IIf(IsDBNull(rst.Fields("base2").Value), 0, rst.Fields("base2").Value)
             dblICMS_02 += IIf(IsDBNull(rst.Fields("imposto2").Value), 0, rst.Fields("imposto2").Value)
