@@ -81,7 +81,7 @@ Partial Module modLocal
         sSQL &= "        WHEN LEFT(`codclas`, 2) = 43 THEN '05 - Serviço de Comunicação' " & vbNewLine
         sSQL &= "        Else '04 - Comercial' END " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 6400 And 6499 THEN '07 - Iluminação Pública'  " & vbNewLine
-        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '8 - Serviço Público'  " & vbNewLine
+        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 7200 And 7299 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 8000 And 8999 THEN '09 - Consumo Próprio'  " & vbNewLine
         ' Only 9101 and 9104 to 9106 count as residential. Any other codclas from 9000 up falls to
@@ -220,7 +220,7 @@ Partial Module modLocal
         sSQL &= "        WHEN LEFT(`codclas`, 2) = 43 THEN '05 - Serviço de Comunicação' " & vbNewLine
         sSQL &= "        Else '04 - Comercial' END " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 6400 And 6499 THEN '07 - Iluminação Pública'  " & vbNewLine
-        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '8 - Serviço Público'  " & vbNewLine
+        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 7200 And 7299 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 8000 And 8999 THEN '09 - Consumo Próprio'  " & vbNewLine
         sSQL &= "    WHEN `codclas` = 9101 THEN '10 - Residencial Normal'  " & vbNewLine
@@ -295,7 +295,7 @@ Partial Module modLocal
         sSQL &= "        WHEN LEFT(`codclas`, 2) = 43 THEN '05 - Serviço de Comunicação' " & vbNewLine
         sSQL &= "        Else '04 - Comercial' END " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 6400 And 6499 THEN '07 - Iluminação Pública'  " & vbNewLine
-        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '8 - Serviço Público'  " & vbNewLine
+        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 7200 And 7299 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 8000 And 8999 THEN '09 - Consumo Próprio'  " & vbNewLine
         sSQL &= "    WHEN `codclas` = 9101 THEN '10 - Residencial Normal'  " & vbNewLine
@@ -390,7 +390,7 @@ Partial Module modLocal
         sSQL &= "        WHEN LEFT(`codclas`, 2) = 43 THEN '05 - Serviço de Comunicação' " & vbNewLine
         sSQL &= "        Else '04 - Comercial' END " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 6400 And 6499 THEN '07 - Iluminação Pública'  " & vbNewLine
-        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '8 - Serviço Público'  " & vbNewLine
+        sSQL &= "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 7200 And 7299 THEN '08 - Serviço Público'  " & vbNewLine
         sSQL &= "    WHEN `codclas` BETWEEN 8000 And 8999 THEN '09 - Consumo Próprio'  " & vbNewLine
         sSQL &= "    WHEN `codclas` = 9101 THEN '10 - Residencial Normal'  " & vbNewLine
