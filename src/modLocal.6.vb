@@ -57,7 +57,7 @@ Partial Module modLocal
         strSQL = strSQL & "        WHEN LEFT(`codclas`, 2) = 43 THEN '05 - Serviço de Comunicação' " & vbCrLf
         strSQL = strSQL & "        Else '04 - Comercial' END " & vbCrLf
         strSQL = strSQL & "    WHEN `codclas` BETWEEN 6400 And 6499 THEN '07 - Iluminação Pública'  " & vbCrLf
-        strSQL = strSQL & "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '8 - Serviço Público'  " & vbCrLf
+        strSQL = strSQL & "    WHEN `codclas` BETWEEN 7100 And 7199 Or `codclas` BETWEEN 7300 And 7999 THEN '08 - Serviço Público'  " & vbCrLf
         strSQL = strSQL & "    WHEN `codclas` BETWEEN 7200 And 7299 THEN '08 - Serviço Público'  " & vbCrLf
         strSQL = strSQL & "    WHEN `codclas` BETWEEN 8000 And 8999 THEN '09 - Consumo Próprio'  " & vbCrLf
         ' Only these four residential codes are classified here. Any other code outside the listed
