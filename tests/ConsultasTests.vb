@@ -254,6 +254,8 @@ Public Class ConsultasTests
             Assert.Equal("100,00", linha.Cells(12).Value)
             Assert.Equal("17,00", linha.Cells(13).Value)
             Assert.Equal("42310300000000000000660010009875011000000019", linha.Cells(31).Value)
+            Buscar(frm, "032031")
+            Assert.Equal({"987501"}, Coluna(frm.dgvBlocoC500, 0).Where(Function(n) n.StartsWith("9875")))
             frm.Close()
             main.Close()
         Finally

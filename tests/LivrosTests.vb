@@ -169,6 +169,8 @@ Public Class LivrosTests
         ImportarFaturamento()
         principal.LivroPorFaturaToolStripMenuItem.PerformClick()
         Dim frm = Aberto(Of Global.fiscal.NET.FrmRegistroSaida)()
+        frm.txtMesAno.Text = "0731"
+        Assert.Contains(ResponderMensagens(Sub() frm.btImportar.PerformClick()), Function(m) m.Contains("Mês/Ano não está com o dados corretos"))
         frm.txtMesAno.Text = MES
         frm.btImportar.PerformClick()
         Assert.Equal(2, frm.dgvNotas.Rows.Count)
