@@ -245,7 +245,7 @@ Partial Public Class frmSPED_EFDContribuicoes
         Me.cbFinalidade.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbFinalidade.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cbFinalidade.FormattingEnabled = True
-        Me.cbFinalidade.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
+        Me.cbFinalidade.Items.AddRange(New Object() {"[0] Remessa do arquivo original", "[1] Remessa do arquivo substituto"})
         Me.cbFinalidade.Location = New System.Drawing.Point(95, 106)
         Me.cbFinalidade.Name = "cbFinalidade"
         Me.cbFinalidade.Size = New System.Drawing.Size(423, 21)
