@@ -171,8 +171,8 @@ Partial Public Class frmGeracaoArquivos
             If System.IO.File.Exists(Diretorio & "\" & NomeArquivo) Then
                 System.IO.File.Delete(Diretorio & "\" & NomeArquivo)
             End If
-            If System.IO.File.Exists(Diretorio & "\Backup" & NomeArquivoBackup) Then
-                System.IO.File.Delete(Diretorio & "\Backup" & NomeArquivoBackup)
+            If System.IO.File.Exists(Diretorio & "\Backup\" & NomeArquivoBackup) Then
+                System.IO.File.Delete(Diretorio & "\Backup\" & NomeArquivoBackup)
             End If
 
             ' The header record carries the generation date as yyyyMMdd and the time as HHmmss.
