@@ -205,7 +205,7 @@ Public Class CadastroTests
     End Sub
 
     <Fact>
-    Public Sub CFOPComCodigoExistenteMostraOErroDoBanco()
+    Public Sub CFOPComCodigoExistenteMostraQueJaExiste()
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroCFOP)(principal, principal.CFOPToolStripMenuItem)
@@ -213,7 +213,8 @@ Public Class CadastroTests
             Clicar(frm.btSalvar)
             frm.btNovo.PerformClick()
             frm.txtCodigo.Text = "988" : frm.txtCFOP.Text = "9989" : frm.txtDescricao.Text = "CFOP CadTeste 2"
-            Assert.Contains(Clicar(frm.btSalvar), Function(m) m.StartsWith("MySQL: Erro ao acessar o banco de dados") AndAlso m.Contains("Duplicate"))
+            ' The code box is the id: a code already saved is found by the form's own check, not left to the database.
+            Assert.Contains("Fiscal.Net: CFOP já existe na base de dados.", Clicar(frm.btSalvar))
             Assert.Equal(0L, Sql("SELECT COUNT(*) FROM cfop WHERE cfop=9989"))
         Finally
             principal.Close()
