@@ -104,6 +104,37 @@ Public Class CadastroImportacaoTests
     End Sub
 
     <Fact>
+    Public Sub CFOPImportacaoCanceladaDepoisDeOutraMantemATabela()
+        ' A second import in the same window whose dialog is cancelled reads no file: not even the first one, changed since.
+        Dim copia = "importacaotests_copia_cfop"
+        If CLng(Sql("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = 'fiscal' AND table_name = @p0", copia)) = 0 Then
+            Sql("CREATE TABLE " & copia & " LIKE cfop")
+            Sql("INSERT INTO " & copia & " SELECT * FROM cfop")
+        End If
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "CadastroImportacaoTests-cfop-cancelada.txt")
+        IO.File.WriteAllText(arquivo, "5102Venda importada" & vbCrLf, New Text.UTF8Encoding(False))
+        Dim principal = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        Try
+            ResponderMensagens(Sub() principal.Show())
+            Dim frm = AbrirPeloMenu(Of FrmCadastroCFOP)(principal, principal.CFOPToolStripMenuItem)
+            Dim visivel = frm.btImportar.Available
+            frm.btImportar.Available = True
+            Assert.Contains("Importação: Importação realizada com sucesso.", NotaTests.ResponderArquivo(arquivo, Sub() frm.btImportar.PerformClick()))
+            IO.File.WriteAllText(arquivo, "6102Venda fora do estado" & vbCrLf, New Text.UTF8Encoding(False))
+            Cancelar(Sub() frm.btImportar.PerformClick())
+            frm.btImportar.Available = visivel
+            Assert.True(frm.Enabled)
+            Assert.Equal("1|5102|Venda importada", CStr(Sql("SELECT GROUP_CONCAT(CONCAT_WS('|', id, cfop, descricao) ORDER BY id SEPARATOR '/') FROM cfop")))
+        Finally
+            principal.Close()
+            IO.File.Delete(arquivo)
+            Sql("DELETE FROM cfop")
+            Sql("INSERT INTO cfop SELECT * FROM " & copia)
+            Sql("DROP TABLE " & copia)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportacaoCanceladaMantemATabela()
         Sql("DELETE FROM unidade WHERE id = 9876")
         Sql("INSERT INTO unidade SET id = 9876, unidade = 'IMP', descricao = 'Unidade ImportacaoTests'")

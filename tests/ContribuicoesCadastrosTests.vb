@@ -198,6 +198,10 @@ Public Class ContribuicoesCadastrosTests
             frm.txtBaixaRenda.Text = "320,10"
             frm.txtCDE.Text = "45,00"
             Assert.Contains(Clicar(frm.btSalvar), Function(m) m.Contains("O Campo competência é obrigátorio."))
+            ' Only the month typed: no ano_mes can be built from it.
+            frm.txtMesAno.Text = "10"
+            Assert.Contains(Clicar(frm.btSalvar), Function(m) m.Contains("O Campo competência é obrigátorio."))
+            Assert.Equal(0L, Sql("SELECT COUNT(*) FROM dados_financeiro_bloco_m WHERE ano_mes=10"))
             frm.txtMesAno.Text = "101901"
             Clicar(frm.btSalvar)
             Assert.Contains("10/1901", Coluna(frm.dgvBloco1, 0))
@@ -206,7 +210,7 @@ Public Class ContribuicoesCadastrosTests
                              "conta_baixa_renda, id_conta_baixa_renda, conta_cde, id_conta_cde) FROM dados_financeiro_bloco_m WHERE ano_mes=190110"))
             frm.Close()
         Finally
-            Sql("DELETE FROM dados_financeiro_bloco_m WHERE ano_mes=190110")
+            Sql("DELETE FROM dados_financeiro_bloco_m WHERE ano_mes IN (190110, 10)")
             Sql("DELETE FROM almox.fornecedor WHERE id=9187")
             Sql("DELETE FROM ctb.plano_contas WHERE id IN (918071, 918072, 918073)")
             main.Close()

@@ -180,6 +180,10 @@ Public Class DimeTests
             reg.txtValor.Text = "12,34"
             Assert.Contains(ResponderMensagens(Sub() reg.btSalvar.PerformClick()), Function(m) m.Contains("incluído com sucesso"))
             Assert.Equal(12.34D, Sql("SELECT valor FROM regime_especial_dime WHERE ano_mes = 209108"))
+            ' Saved again after an edit: the record just inserted is updated.
+            reg.txtIdentificacaoRegime2.Text = "777"
+            Assert.Contains(ResponderMensagens(Sub() reg.btSalvar.PerformClick()), Function(m) m.Contains("incluído com sucesso"))
+            Assert.Equal("777", Sql("SELECT GROUP_CONCAT(identificacao_regime_especial2) FROM regime_especial_dime WHERE ano_mes = 209108"))
 
             reg.btNovo.PerformClick()
             reg.Localizar(209108)
