@@ -34,7 +34,11 @@ Public Class CadastroImportacaoTests
             botaoImportar.Available = True
             Dim mensagens = If(linhas.Length > 0, NotaTests.ResponderArquivo(arquivo, Sub() botaoImportar.PerformClick()), Cancelar(Sub() botaoImportar.PerformClick()))
             botaoImportar.Available = visivel
-            Assert.Contains("Importação: Importação realizada com sucesso.", mensagens)
+            If linhas.Length > 0 Then
+                Assert.Contains("Importação: Importação realizada com sucesso.", mensagens)
+            Else
+                Assert.DoesNotContain("Importação: Importação realizada com sucesso.", mensagens)
+            End If
             Assert.True(frm.Enabled)
             Return CStr(Sql("SELECT GROUP_CONCAT(CONCAT_WS('|', " & colunas & ") ORDER BY id SEPARATOR '/') FROM " & tabela)).Split("/"c).ToList()
         Finally
