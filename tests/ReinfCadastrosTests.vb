@@ -271,8 +271,6 @@ Public Class ReinfCadastrosTests
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroR2010)(principal, principal.R2010RetençãoContribuiçãoPrevidenciáriaServiçosTomadosToolStripMenuItem)
-            frm.cboConstrucao.SelectedIndex = 0
-            frm.cboCprb.SelectedIndex = 0
             frm.txtMesAno.Text = "032024"
             frm.LocalizarFornecedor(CDbl(fornecedor))
             frm.txtNumero.Text = "7701"
@@ -280,6 +278,10 @@ Public Class ReinfCadastrosTests
             frm.txtValorNota.Text = "1.000,00"
             frm.txtValorBase.Text = "1.000,00"
             frm.txtValorRetencaoNotaFiscal.Text = "110,00"
+            ' The construction and CPRB options start unselected and are asked for.
+            Assert.Contains("O campo construção civil é obrigátorio", Clicar(frm.btSalvar))
+            frm.cboConstrucao.SelectedIndex = 0
+            frm.cboCprb.SelectedIndex = 0
             Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
             Dim id = frm.txtCodigoPrincipal.Text
             Assert.Equal("202403|7701|1000.00|110.00", Sql("SELECT CONCAT_WS('|',ano_mes,numero_nf,valor_nf,valor_retencao_nota_fiscal) FROM cadastro_reinf_r_2010 WHERE id=@p0", id))
@@ -296,6 +298,8 @@ Public Class ReinfCadastrosTests
             ' Duplicate: the search's callback loads the record; the same note is refused, another is saved apart.
             frm.btDuplicar.PerformClick()
             frm.Localizar(CDbl(id))
+            ' The copy shows no id, so Excluir can't reach the source record.
+            Assert.Equal("", frm.txtCodigoPrincipal.Text)
             Assert.Contains("Documento já existe", Clicar(frm.btSalvar))
             frm.txtNumero.Text = "7702"
             Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
@@ -324,12 +328,15 @@ Public Class ReinfCadastrosTests
         Try
             Dim frm = AbrirPeloMenu(Of FrmcadastroR4080)(principal, principal.menuR4080RetencaoNoRecebimentoToolStripMenuItem)
             frm.txtMesAno.Text = "032024"
-            frm.txtCNPJ.Text = "11222333000181"
+            frm.txtCNPJ.Text = "1122233300"
             frm.LocalizarNaturezaRendimento(99801)
             frm.txtValorBruto.Text = "2.000,00"
             frm.txtValorBase.Text = "2.000,00"
             frm.txtValorImposto.Text = "30,00"
             frm.txtNumeroProcesso.Text = "REINFTESTE-4080"
+            ' A CNPJ typed only in part is refused as invalid.
+            Assert.Contains("Número CNPJ inválido !", Clicar(frm.btSalvar))
+            frm.txtCNPJ.Text = "11222333000181"
             Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
             Dim id = frm.txtCodigoPrincipal.Text
             Assert.Equal("202403|11222333000181|99801|2000.00|30.00", Sql("SELECT CONCAT_WS('|',ano_mes,cnpjfont,natrend,vlrbruto,vlrir) FROM retencao_recebimento WHERE id=@p0", id))
