@@ -285,6 +285,15 @@ Public Class CadastroTests
             Dim lista = pesquisa.Controls.OfType(Of ListView).Single()
             Assert.Equal({"Fornecedor CadTeste"}, lista.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
             pesquisa.Close()
+            ' A name with an apostrophe opens as it was typed, and saving it again keeps it.
+            frm.txtRazaoSocial.Text = "Fornecedor D'Água CadTeste"
+            Clicar(frm.btSalvar)
+            frm.btNovo.PerformClick()
+            frm.txtCodigo.Text = "98765"
+            Assert.Empty(ResponderMensagens(enter))
+            Assert.Equal("Fornecedor D'Água CadTeste", frm.txtRazaoSocial.Text)
+            Clicar(frm.btSalvar)
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM fornecedor WHERE id=98765 AND razao_social=@p0", "Fornecedor D'Água CadTeste"))
         Finally
             principal.Close()
             Sql("DELETE FROM fornecedor WHERE id=98765")
