@@ -27,7 +27,7 @@ Public Class ReinfGeracaoTests
     End Function
 
     Private Sub Apagar()
-        For Each tabela In {"1000", "1050", "1070", "2010", "4080", "9000"}
+        For Each tabela In {"1000", "1050", "1070", "2010", "4020", "4080", "9000"}
             Sql("DELETE a FROM arquivo_reinf_r_" & tabela & " a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = @p0 " &
                 "WHERE e.pkey LIKE 'REINFGER-%' OR e.evento LIKE '%REINFGER%' OR e.evento LIKE 'R-1000%98765432000198' OR e.evento LIKE 'R-1050%11444777000161'", tabela)
         Next
@@ -383,6 +383,59 @@ Public Class ReinfGeracaoTests
             Assert.Contains(mensagens, Function(m) m.Contains("Lote 987499 (R-4080) não processado: nada foi enviado"))
             Assert.Equal("Enviado", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = 987403")))
             Assert.True(IsDBNull(Sql("SELECT recibo FROM eventos_reinf WHERE id = 987403")))
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PesquisaPorLoteSemPeriodoListaOsEventosDeTodosOsPeriodos()
+        Arranjar(987405, "REINFGER-5")
+        Try
+            Sql("INSERT INTO arquivo_reinf_r_4080 (id_retencao_recebimento, data_geracao, usuario, codigo_geracao, id_lote) VALUES (987405, NOW(), 'reinfger', '201', '987498')")
+            Sql("UPDATE eventos_reinf SET status = 'Enviado', evento_arquivo_reinf = '4080', id_evento_reinf = (SELECT MAX(id) FROM arquivo_reinf_r_4080 WHERE id_retencao_recebimento = 987405) WHERE id = 987405")
+            Dim frm = AbrirGeracao()
+            frm.txtMesAno.Text = ""
+            frm.txtLote.Text = "987498"
+            Assert.Empty(ResponderMensagens(Sub() frm.btPesquisa.PerformClick()))
+            Assert.StartsWith("R-4080", Linha(frm, 987405).SubItems(1).Text)
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RetificacaoDeR4020AutorizadoERecusadaSemDeixarEventoPendente()
+        Arranjar()
+        Try
+            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
+                "VALUES (987411, 'R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER', 'PendenteEnvio', NOW(), '987411', 'REINFGER-11', @p0)", anoMes)
+            Autorizar(987411, "4020")
+            Dim frm = AbrirGeracao()
+            Selecionar(frm, 987411)
+            Dim mensagens = ResponderMensagens(Sub() frm.mnRetificacao.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Evento não está autorizado a gerar arquivo de retificação"))
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM eventos_reinf WHERE evento LIKE 'S-4020 - Retificação de Eventos - 1.2.REINFGER-987411%'")))
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GerarR4010ER4020QueNaoGeramNaoDizemQueGeraram()
+        Arranjar()
+        Try
+            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
+                "VALUES (987412, 'R-4010 - Pagamento a Beneficiário Pessoa Física. - REINFGER', 'PendenteEnvio', NOW(), '987412', 'REINFGER-12', @p0)", anoMes)
+            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
+                "VALUES (987413, 'R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER', 'PendenteEnvio', NOW(), '987413', 'REINFGER-13', @p0)", anoMes)
+            Dim frm = AbrirGeracao()
+            Dim mensagens = Gerar(frm, "R-4010").Concat(Gerar(frm, "R-4020")).ToList()
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("Arquivos gerados"))
+            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM eventos_reinf WHERE id IN (987412, 987413) AND status = 'PendenteEnvio'")))
             frm.Close()
         Finally
             Apagar()
