@@ -101,6 +101,8 @@ Public Class ArquivosGiaIcms115Tests
                          {(82, 8), (95, 9), (136, 12), (148, 12), (160, 12), (285, 8), (293, 8)}.Select(Function(c) Mid(mestre, c.Item1, c.Item2)))
 
             ' One log row per file, each offered for approval; approving the first marks it.
+            ' The master's control row keeps the month's total value.
+            Assert.Equal(1234.56D, CDec(Sql("SELECT valorTotal FROM config_bloco_c700 WHERE ano_mes = '209105'")))
             Assert.Equal(4L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
             Dim aprovacao = frm.OwnedForms.OfType(Of Global.fiscal.NET.frmAprovacaoArquivoICMS115)().First()
             Dim id = CInt(aprovacao.txtID.Text)
@@ -110,6 +112,32 @@ Public Class ArquivosGiaIcms115Tests
             Assert.Equal("S", Sql("SELECT aprovado FROM arquivo_geracao_icms115 WHERE id = @p0", id))
             frm.btFechar.PerformClick()
             Assert.Empty(principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)())
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GerarIcms115DeNovoNoMesmoMesReusaOsNomes()
+        Arrumar()
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
+            frm.txtMesAno.Text = "052091"
+            frm.txtDiretorio.Text = Diretorio
+            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            Dim arquivos = IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).OrderBy(Function(a) a).ToList()
+
+            ' The second run of the month finds the names kept by the first and writes the same four files again.
+            mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            Assert.Equal(arquivos, IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).OrderBy(Function(a) a).ToList())
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM config_bloco_c700 WHERE ano_mes = '209105'"))
+            Assert.Equal(8L, Sql("SELECT COUNT(*) FROM arquivo_geracao_icms115 WHERE competencia = '05/2091'"))
+            frm.btFechar.PerformClick()
         Finally
             Limpar()
         End Try
