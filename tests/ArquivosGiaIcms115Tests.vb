@@ -144,6 +144,29 @@ Public Class ArquivosGiaIcms115Tests
     End Sub
 
     <Fact>
+    Public Sub ControleIcms115GuardaOsCentavosDasDeducoes()
+        Arrumar()
+        ' The invoice also carries a third-party collection of 10,50.
+        Sql("UPDATE faturamento.nf SET itensserv = CONCAT(itensserv, '9030000001?10.50$;') WHERE numnf = 987115")
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
+            frm.txtMesAno.Text = "052091"
+            frm.txtDiretorio.Text = Diretorio
+            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            ' The control record: the month's total and, after the two volumes and the free total, the other amounts (cents).
+            Dim controle = IO.File.ReadAllText(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("C."))).TrimEnd(ChrW(13), ChrW(10))
+            Assert.Equal({"00000000123456", "00000000001050"}, {(355, 14), (411, 14)}.Select(Function(c) Mid(controle, c.Item1, c.Item2)))
+            frm.btFechar.PerformClick()
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Gerar115SemDiretorioAvisaENaoGera()
         Arrumar()
         Try
