@@ -317,6 +317,21 @@ Public Class CadastroTests
     End Sub
 
     <Fact>
+    Public Sub LivroDeServicosSalvoDeNovoGuardaOMaximoDeFolhas()
+        Dim principal = AbrirJanelaPrincipal()
+        Try
+            Sql("INSERT INTO configuracaolivro (livro, folha, inicialFolha) VALUES (976, 300, 7)")
+            Dim frm = AbrirPeloMenu(Of FrmConfiguracao)(principal, principal.menuLivroRegistroServicosToolStripMenuItem)
+            Assert.Equal("976", frm.txtLivro.Text)
+            Clicar(frm.btSalvar)
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM configuracaolivro WHERE livro=976 AND folha=300 AND inicialFolha=7"))
+        Finally
+            principal.Close()
+            Sql("DELETE FROM configuracaolivro WHERE livro=976")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VersoesDoSpedSaoGravadas()
         Dim principal = AbrirJanelaPrincipal()
         Dim fiscalAntes = Sql("SELECT versao_sped_fiscal FROM versao_sped WHERE id=1")
