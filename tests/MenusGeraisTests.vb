@@ -155,6 +155,23 @@ Public Class MenusGeraisTests
     End Sub
 
     <Fact>
+    Public Sub ExportarContabilidadeDeOutroMesNaoMudaOGrupoDoMesAnterior()
+        Try
+            Dim conta = ArranjarLancamento()
+            Sql("INSERT INTO ctb.plano_contas (ativo, conta, conta_impressao, descricao, grau, id_empresa, tipo, regulatoria) VALUES (1, '9.9.99.99.999.99', '9.9.99.99.999.99', 'MenusGerais conta', 6, 0, 'S', 1)")
+            Dim main = AbrirJanelaPrincipal()
+            ResponderEntradas(Sub() main.ExportarContabilidadeToolStripMenuItem.PerformClick(), "03/1990")
+            Assert.Equal("0.00|100.00|40.00|60.00", Sql("SELECT CONCAT_WS('|', saldo_anterior, debito, credito, saldo_atual) FROM saldo_bmp WHERE anomes = 199003 AND tipo = 'R' AND conta_formatada = '9.9.99.99.999.99'"))
+            ResponderEntradas(Sub() main.ExportarContabilidadeToolStripMenuItem.PerformClick(), "04/1990")
+            Assert.Equal("0.00|100.00|40.00|60.00", Sql("SELECT CONCAT_WS('|', saldo_anterior, debito, credito, saldo_atual) FROM saldo_bmp WHERE anomes = 199003 AND tipo = 'R' AND conta_formatada = '9.9.99.99.999.99'"))
+            Assert.Equal("60.00|0.00|0.00|60.00", Sql("SELECT CONCAT_WS('|', saldo_anterior, debito, credito, saldo_atual) FROM saldo_bmp WHERE anomes = 199004 AND tipo = 'R' AND conta_formatada = '9.9.99.99.999.99'"))
+            main.Close()
+        Finally
+            LimparContabilidade()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VerificarAtualizacoesDizQueNenhumServidorResponde()
         Dim main = AbrirJanelaPrincipal()
         Dim mensagens = ResponderMensagens(Sub() main.VerificarAtualizaçõesToolStripMenuItem.PerformClick())
