@@ -180,6 +180,23 @@ Public Class EfdContribuicoesTests
     End Sub
 
     <Fact>
+    Public Sub GerarNumaPastaQueNaoExisteDevolveAJanela()
+        Arranjar()
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_pasta_inexistente", "efd_contrib_203305.txt")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = AbrirGeracao(main, arquivo)
+            Assert.ThrowsAny(Of IO.IOException)(Sub() ResponderMensagens(Sub() frm.btGerar.PerformClick()))
+            Assert.True(frm.Enabled)
+            Assert.Empty(Application.OpenForms.OfType(Of Apoio.UI.frmAguarde)())
+            frm.Close()
+            main.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MesSemAliquotasNaoGeraArquivo()
         Apagar()
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "efd_contrib_sem_aliquota.txt")
