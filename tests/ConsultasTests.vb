@@ -288,6 +288,28 @@ Public Class ConsultasTests
     End Sub
 
     <Fact>
+    Public Sub BlocoESemCiapNemDifalMostraOSaldoDoIcmsDasFaturas()
+        ' Outside Rio (empresa.fiscal.rio "N"): one invoice of 03/2031 with 180,00 of ICMS, no CIAP installment and no
+        ' difal in the month; the balance (Saldo devedor apurado and ICMS a recolher, which E110 takes) is that ICMS.
+        Sql("DELETE FROM faturamento.nf WHERE numnf = 987601")
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, valortot, flgst, itensserv) VALUES (987601, 203103, '203103', 1000, 'N', '0302030009?180,00;')")
+        Dim rio = MudarConfiguracao("empresa.fiscal.rio", "N")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmInformacaoBlocoE)(main, main.BlocoEApuraçãoImpostoToolStripMenuItem)
+            Buscar(frm, "032031")
+            Assert.Equal("180,00", frm.dgvBlocoE110.Rows(0).Cells(1).Value)
+            Assert.Equal("180,00", frm.dgvBlocoE110.Rows(0).Cells(10).Value)
+            Assert.Equal("180,00", frm.dgvBlocoE110.Rows(0).Cells(12).Value)
+            frm.Close()
+            main.Close()
+        Finally
+            MudarConfiguracao("empresa.fiscal.rio", rio)
+            Sql("DELETE FROM faturamento.nf WHERE numnf = 987601")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CreditoDeImpostoGravaListaEExclui()
         Sql("DELETE FROM impostos WHERE descricao = 'Imposto ConsultasTests'")
         Dim idImposto = CInt(Sql("INSERT INTO impostos (descricao) VALUES ('Imposto ConsultasTests'); SELECT LAST_INSERT_ID()"))
