@@ -235,6 +235,28 @@ Public Class ConfiguracaoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BlocoC700SemDatasAbreODetalheDaLinha()
+        Sql("DELETE FROM config_bloco_c700 WHERE nome_arquivo_mestre = 'MESTRE_TESTE_17'")
+        Sql("INSERT INTO config_bloco_c700 (ano_mes, serie, modelo, n_ordem_inicial, n_ordem_final, data_inicial, data_final, nome_arquivo_mestre, chave) VALUES " &
+            "(209911, 'U', '06', 1, 9, NULL, NULL, 'MESTRE_TESTE_17', 'CHAVE17')")
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.BlocoC700ToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmConfigBlocoC700)(main)
+            frm.txtMesAno.Text = "112099"
+            ResponderMensagens(Sub() frm.btBuscar.PerformClick())
+            Dim linha = frm.dgvBlocoC700.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(8).Value) = "MESTRE_TESTE_17")
+            frm.dgvBlocoC700.CurrentCell = linha.Cells(1)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.dgvBlocoC700, {EventArgs.Empty})
+            Assert.Equal({"112099", "U", "06", "1", "9", "MESTRE_TESTE_17", "CHAVE17"},
+                         {frm.txtMesAnoDetalhe.Text, frm.txtSerie.Text, frm.txtModeloDoc.Text, frm.txtOrdemInicial.Text, frm.txtOrdemFinal.Text, frm.txtNomeArquivo.Text, frm.txtChave.Text})
+        Finally
+            Sql("DELETE FROM config_bloco_c700 WHERE nome_arquivo_mestre = 'MESTRE_TESTE_17'")
+            main.Close()
+        End Try
+    End Sub
+
     ''' <summary>With the ICMS not credited (empresa.fiscal.rio = "S") the clicked invoice gets its C195 note and a C197 row per taxed item.</summary>
     <Fact>
     Public Sub InformacoesBlocoCSemCreditoMostraC195EC197()
