@@ -257,6 +257,22 @@ Public Class ConfiguracaoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BlocoHSemCompetenciaNaoTravaOFormulario()
+        Dim main = AbrirJanelaPrincipal()
+        Try
+            ResponderMensagens(Sub() main.menuInformacaoBlocoHToolStripMenuItem.PerformClick())
+            Dim frm = Aberto(Of FrmInformacaoBlocoH)(main)
+            frm.txtMesAno.Text = ""
+            ResponderMensagens(Sub() frm.btImportar.PerformClick())
+            Assert.True(frm.Enabled)
+            Assert.Empty(frm.OwnedForms.OfType(Of Apoio.UI.frmAguarde)())
+            frm.Close()
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
     ''' <summary>With the ICMS not credited (empresa.fiscal.rio = "S") the clicked invoice gets its C195 note and a C197 row per taxed item.</summary>
     <Fact>
     Public Sub InformacoesBlocoCSemCreditoMostraC195EC197()
