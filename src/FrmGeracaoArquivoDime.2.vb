@@ -749,11 +749,11 @@ Partial Public Class FrmGeracaoArquivoDime
             sql += "        SELECT '" & dataApur15 & "' parcela01, '" & dataApur & "' parcela02, "
             sql += vbTab & vbTab & "IF(`mesano_ref` = " & vPerApur2 & ", REPLACE(FORMAT(" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302030009'), 2), ',', '') + REPLACE(FORMAT(" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302062009'), 2), ',', ''), 0) AS `vlr_icms_fx01`, " & vbNewLine
             sql += vbTab & vbTab & "IF(`mesano_ref` = " & vPerApur2 & ", REPLACE(FORMAT(" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302030010'), 2), ',', '') + REPLACE(FORMAT(" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(`ITENSSERV`, '0302063001'), 2), ',', ''), 0) AS `vlr_icms_fx02`," & vbNewLine
-            sql += "        (SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbNewLine
+            sql += "        IFNULL((SELECT SUM(`ee`.`valordifal`) AS 'difal' " & vbNewLine
             sql += "            FROM `" & classPrincipal.strBD_Almox & "`.`entrada` `e` " & vbNewLine
             sql += "            INNER JOIN `" & classPrincipal.strBD_Almox & "`.`entrada_det` `ee` ON (`ee`.`id_entrada` = `e`.`id`) " & vbNewLine
-            sql += "            WHERE `e`.`data_entrada` BETWEEN '" & datInicio & "' AND '" & datFim & "') AS difal," & vbNewLine
-            sql += "        (SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & vPerApur2 & "') AS ciap, " & vbNewLine
+            sql += "            WHERE `e`.`data_entrada` BETWEEN '" & datInicio & "' AND '" & datFim & "'), 0) AS difal," & vbNewLine
+            sql += "        IFNULL((SELECT SUM(`valor_parcela_paga`) AS 'ciap' FROM `ciap` WHERE `ano_mes_parcela` = '" & vPerApur2 & "'), 0) AS ciap, " & vbNewLine
             sql += "        (SELECT SUM(`imposto`) AS 'icms_st' FROM `resumo_cfop` WHERE `ano_mes` = '" & vPerApur2 & "' AND `tipo` = 'ST') AS icms_st, " & vbNewLine
             sql += "        (SELECT IFNULL(`valor2`,0) AS 'cultura' FROM `regime_especial_dime` WHERE `ano_mes` =  '" & vPerApur2 & "') AS cultura " & vbNewLine
             sql += "FROM " & classPrincipal.strBD_Faturamento & ".`nf` " & vbNewLine
