@@ -53,11 +53,14 @@ Public Class FrmInformacaoBlocoF
                         ' The mask fills ##/#### in order, so this relies on mes arriving as two
                         ' digits. A one-digit month would shift every digit one place left.
                         txtMesAno.Text = mes & ano
+                        rs.Close()
                     Else
+                        rs.Close()
                         MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
                         Exit Sub
                     End If
                 Else
+                    rs.Close()
                     MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
                     Exit Sub
                 End If
