@@ -28,11 +28,14 @@ Partial Public Class frmGeracaoArquivos
                         ' year's digits fills it as 05 and then the year.
                         Me.txtMesAno.Text = vMes + vAno
                         Me.txtMesAnoICMS115.Text = vMes + vAno
+                        rs.Close()
                     Else
+                        rs.Close()
                         MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                         Exit Sub
                     End If
                 Else
+                    rs.Close()
                     MsgBox("Erro na obtenção da competência, não é possível prosseguir.", MsgBoxStyle.Exclamation, "ERRO")
                     Exit Sub
                 End If
