@@ -215,9 +215,57 @@ Public Class ReinfGeracaoTests
                 Assert.Equal("500", gerado(0))
                 Assert.Contains(evento.Item3, gerado(1))
             Next
+            ' The R-4080 groups close inside one another: one ideRend holding one infoRec, none reopened empty.
+            Dim r4080Xml = ArquivoGerado(r4080, "4080")(1)
+            Assert.Equal(1, Text.RegularExpressions.Regex.Matches(r4080Xml, "<ideRend[ />]", Text.RegularExpressions.RegexOptions.IgnoreCase).Count)
+            Assert.Equal(1, Text.RegularExpressions.Regex.Matches(r4080Xml, "<infoRec[ />]", Text.RegularExpressions.RegexOptions.IgnoreCase).Count)
             frm.txtMesAno.Text = mesAno
             ResponderMensagens(Sub() frm.btPesquisa.PerformClick())
             Assert.Equal("Aguardando envio", Linha(frm, r4080).SubItems(3).Text)
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FechamentoR2099DeclaraServicosTomadosSoComR2010AutorizadoNoPeriodo()
+        Arranjar()
+        Dim ultimo = CLng(Sql("SELECT IFNULL(MAX(id), 0) FROM eventos_reinf"))
+        Try
+            Sql("INSERT INTO contador (cpf, nome, email) VALUES ('12345678909', 'REINFGER CONTADOR', 'contador@reinfger.test')")
+            Dim frm = AbrirGeracao()
+            ' No R-2010 of the period is authorized: no services taken are declared.
+            Assert.Contains(Gerar(frm, "R-2099"), Function(m) m.Contains("Lote não enviado"))
+            Dim semR2010 = CInt(Sql("SELECT MAX(id) FROM eventos_reinf WHERE evento LIKE 'R-2099%'"))
+            Assert.Contains("<evtServTm>N</evtServTm>", ArquivoGerado(semR2010, "2099")(1))
+            Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = @p0", semR2010)))
+            ' An R-2010 of the period authorized earlier: the closing declares them.
+            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar, evento_arquivo_reinf) " &
+                "VALUES (987411, 'R-2010 - REINFGER', 'Autorizado', NOW(), '987411', 'REINFGER-11', @p0, '2010')", anoMes)
+            Assert.Contains(Gerar(frm, "R-2099"), Function(m) m.Contains("Lote não enviado"))
+            Dim comR2010 = CInt(Sql("SELECT MAX(id) FROM eventos_reinf WHERE evento LIKE 'R-2099%'"))
+            Assert.NotEqual(semR2010, comR2010)
+            Assert.Contains("<evtServTm>S</evtServTm>", ArquivoGerado(comR2010, "2099")(1))
+            frm.Close()
+        Finally
+            Sql("DELETE a FROM arquivo_reinf_r_2099 a JOIN eventos_reinf e ON e.id_evento_reinf = a.id AND e.evento_arquivo_reinf = '2099' WHERE e.id > @p0", ultimo)
+            Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-2099%' AND id > @p0", ultimo)
+            Sql("DELETE FROM contador WHERE nome = 'REINFGER CONTADOR'")
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GerarSemNaturezaJuridicaAvisaEDeixaOEventoPendente()
+        Arranjar(987412, "REINFGER-12")
+        Try
+            Sql("UPDATE empresa SET natureza_juridica = NULL WHERE razao_social = 'REINFGER TESTE LTDA'")
+            Dim frm = AbrirGeracao()
+            Dim mensagens = Gerar(frm)
+            Assert.Contains(mensagens, Function(m) m.Contains("Natureza jurídica não localizada"))
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("DBNull"))
+            Assert.Equal("PendenteEnvio", CStr(Sql("SELECT status FROM eventos_reinf WHERE id = 987412")))
             frm.Close()
         Finally
             Apagar()
