@@ -60,7 +60,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & classPrincipal.mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, rst, True, True) = True Then
                 If rst.EOF = False Then
-                    vNaturezajuridica = IIf(String.IsNullOrEmpty(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
+                    vNaturezajuridica = IIf(IsDBNull(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
                     ' nrInsc uses only the first 8 characters of the stored CNPJ. For example,
                     ' "12345678000190" gives "12345678".
                     vCNPJ = Mid(rst.Fields("cnpj").Value.ToString().Trim, 1, 8)
@@ -181,6 +181,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ideEventoverProc = IIf(IsDBNull(rst.Fields("prefixo").Value) = True, "", rst.Fields("prefixo").Value)
                 Else
                     MsgBox("Ambiente não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
+                    Cursor = System.Windows.Forms.Cursors.Default
                     Return False
                 End If
             End If
@@ -483,7 +484,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             'Obtem o ID do evento criado
-            sql = "Select Max(ifnull(id,0)) As id From " & classPrincipal.mySqlDataBase & ".arquivo_reinf_r_1050 "
+            sql = "Select LAST_INSERT_ID() As id "
             If classMySQL.Consultar(sql, rst, True, True) = True Then
                 If rst.EOF = False Then
                     vId_evento_reinf_registro = IIf(IsDBNull(rst.Fields("id").Value) = True, 0, rst.Fields("id").Value)
@@ -547,6 +548,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Return True
 
         Catch ex As Exception
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Cursor = System.Windows.Forms.Cursors.Default
             Return False
