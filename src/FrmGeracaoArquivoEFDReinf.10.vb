@@ -60,7 +60,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, rst, True, True) Then 'True = descarrega o DataSet
                 If Not rst.EOF Then
-                    vNatureza_juridica = IIf(String.IsNullOrEmpty(rst.Fields("natureza_juridica").Value),
+                    vNatureza_juridica = IIf(IsDBNull(rst.Fields("natureza_juridica").Value),
                                                                   "",
                                                                   rst.Fields("natureza_juridica").Value)
                     If vNatureza_juridica <> String.Empty Then
@@ -310,9 +310,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            ' This runs inside the same transaction, right after the insert. The largest id is
+            ' This runs inside the same transaction, right after the insert. The id it generated is
             ' taken as the row just written and is then linked to the eventos_reinf row by pkey.
-            sql = "Select Max(ifnull(id,0)) As id From " & mySqlDataBase & ".arquivo_reinf_r_2098 "
+            sql = "Select LAST_INSERT_ID() As id "
             If classMySQL.Consultar(sql, rst, True, True) Then 'True = descarrega o DataSet
                 If Not rst.EOF Then
                     vId_Evento = IIf(IsDBNull(rst.Fields("id").Value),
@@ -360,6 +360,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Return True
 
         Catch ex As Exception
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
