@@ -150,7 +150,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & Modulos.classPrincipal.mySqlDataBase & ".`Empresa`"
             If Modulos.classMySQL.Consultar(sql, RsTemp, True, True) Then
                 If Not RsTemp.EOF Then
-                    infoFG_natjur = IIf(String.IsNullOrEmpty(RsTemp.Fields("natureza_juridica").Value), "", RsTemp.Fields("natureza_juridica").Value)
+                    infoFG_natjur = IIf(IsDBNull(RsTemp.Fields("natureza_juridica").Value), "", RsTemp.Fields("natureza_juridica").Value)
                     ' The inscription is the CNPJ root, its first 8 characters; the establishment
                     ' uses the full value. For example, "12345678000190" gives "12345678".
                     ideEmpregadornrinsc = Mid(RsTemp.Fields("cnpj").Value.ToString().Trim(), 1, 8)
@@ -487,6 +487,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ideEventoverProc = IIf(IsDBNull(RsTemp.Fields("prefixo").Value), "", RsTemp.Fields("prefixo").Value)
                 Else
                     MsgBox("Ambiente não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
+                    Me.Cursor = Cursors.Default
                     Return False
                 End If
             End If
@@ -1041,7 +1042,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            sql = "Select Max(ifnull(id,0)) As id From " & Modulos.classPrincipal.mySqlDataBase & ".arquivo_reinf_r_4010 "
+            sql = "Select LAST_INSERT_ID() As id "
             If Modulos.classMySQL.Consultar(sql, RsTemp, True, True) Then
                 If Not RsTemp.EOF Then
                     idEventoReinf = IIf(IsDBNull(RsTemp.Fields("id").Value), 0, RsTemp.Fields("id").Value)
@@ -1101,6 +1102,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         Catch ex As Exception
             ' Any exception ends here with a message and False. File number 1 may be left open,
             ' and it is released at the start of the next run.
+            Modulos.classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
