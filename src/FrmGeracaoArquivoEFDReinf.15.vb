@@ -109,7 +109,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = "Select * From " & mySqlDataBase & ".`Empresa`"
             If classMySQL.Consultar(sql, objTemp, True, True) Then
                 If Not objTemp.EOF Then
-                    vnatJur = IIf(String.IsNullOrEmpty(CStr(objTemp.Fields("natureza_juridica").Value)), "", objTemp.Fields("natureza_juridica").Value)
+                    vnatJur = IIf(IsDBNull(objTemp.Fields("natureza_juridica").Value), "", objTemp.Fields("natureza_juridica").Value)
                     ' The first 8 characters of the CNPJ are the root that goes into nrInsc.
                     ' The full trimmed CNPJ is the establishment number. A null CNPJ becomes
                     ' an empty string here and is stopped by the checks below.
@@ -318,6 +318,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ideEventoverProc = IIf(IsDBNull(objTemp.Fields("prefixo").Value) = True, "", objTemp.Fields("prefixo").Value)
                 Else
                     MsgBox("Ambiente não localizado. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
+                    Me.Cursor = Cursors.Default
                     Return False
                 End If
             End If
@@ -1238,11 +1239,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
 
-            ' The row just inserted is taken to be the one with the highest id.
-            sql = "Select Max(ifnull(id,0)) As id From " & mySqlDataBase & ".arquivo_reinf_r_4020 "
+            ' The row just inserted is taken to be the one whose id the insert generated.
+            sql = "Select LAST_INSERT_ID() As id "
             If classMySQL.Consultar(sql, objTemp, True, True) Then
                 If Not objTemp.EOF Then
-                    ' A null maximum yields 0, which the check below treats as a failure.
+                    ' A null id yields 0, which the check below treats as a failure.
                     vVlrIdEventoReinf = IIf(IsDBNull(objTemp.Fields("id").Value) = True, 0, objTemp.Fields("id").Value)
                 Else
                     MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
@@ -1303,6 +1304,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' Any unhandled error, such as a failed conversion, a file error or a bad date,
             ' ends here. The message is shown, the cursor is reset and the function returns
             ' False.
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
             Return False
