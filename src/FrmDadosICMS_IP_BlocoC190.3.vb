@@ -307,12 +307,7 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            Try
-                If Not rcs Is Nothing Then
-                    rcs.Close()
-                End If
-            Catch ex As Exception
-            End Try
+            If rcs.State = ADODB.ObjectStateEnum.adStateOpen Then rcs.Close()
         End Try
     End Sub
 

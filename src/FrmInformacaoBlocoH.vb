@@ -245,12 +245,7 @@ Public Class FrmInformacaoBlocoH
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            Try
-                If Not rs Is Nothing Then
-                    rs.Close()
-                End If
-            Catch ex As Exception
-            End Try
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Sub
 End Class

@@ -938,18 +938,9 @@ FIM:
                 FileClose(1)
             Catch exArquivo As Exception
             End Try
-            Try
-                If Not rst Is Nothing Then rst.Close()
-            Catch exRst As Exception
-            End Try
-            Try
-                If Not rstHash Is Nothing Then rstHash.Close()
-            Catch exRstHash As Exception
-            End Try
-            Try
-                If Not rstAUX Is Nothing Then rstAUX.Close()
-            Catch exRstAUX As Exception
-            End Try
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+            If rstHash.State = ADODB.ObjectStateEnum.adStateOpen Then rstHash.Close()
+            If rstAUX.State = ADODB.ObjectStateEnum.adStateOpen Then rstAUX.Close()
             ExcluirArquivoICMS115(NomeArquivo)
             Cursor = Cursors.Default
             MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
