@@ -62,18 +62,23 @@ Public Class ArquivosGiaIcms115Tests
         Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, '0302020001', 'VALOR CONSUMO', 1234.56)")
     End Sub
 
+    ''' <summary>Opens Geração - 115 from the main window and generates 05/2091 into the test directory.</summary>
+    Private Function GerarIcms115() As Global.fiscal.NET.frmGeracaoArquivoICMS115
+        Dim principal = AbrirJanelaPrincipal()
+        ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
+        Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
+        frm.txtMesAno.Text = "052091"
+        frm.txtDiretorio.Text = Diretorio
+        frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
+        Assert.Contains(ResponderMensagens(Sub() frm.btGerar.PerformClick()), Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+        Return frm
+    End Function
+
     <Fact>
     Public Sub GeraArquivosIcms115DoMesLeDeVoltaEAprova()
         Arrumar()
         Try
-            Dim principal = AbrirJanelaPrincipal()
-            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
-            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
-            frm.txtMesAno.Text = "052091"
-            frm.txtDiretorio.Text = Diretorio
-            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
-            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
-            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            Dim frm = GerarIcms115()
 
             Dim arquivos = IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).ToList()
             Assert.Equal(4, arquivos.Count)
@@ -107,11 +112,11 @@ Public Class ArquivosGiaIcms115Tests
             Dim aprovacao = frm.OwnedForms.OfType(Of Global.fiscal.NET.frmAprovacaoArquivoICMS115)().First()
             Dim id = CInt(aprovacao.txtID.Text)
             Assert.Equal(CStr(Sql("SELECT arquivo FROM arquivo_geracao_icms115 WHERE id = @p0", id)), aprovacao.txtNome.Text)
-            mensagens = ResponderMensagens(Sub() aprovacao.btSalvar.PerformClick())
+            Dim mensagens = ResponderMensagens(Sub() aprovacao.btSalvar.PerformClick())
             Assert.Contains("Ok: Arquivo aprovado com sucesso.", mensagens)
             Assert.Equal("S", Sql("SELECT aprovado FROM arquivo_geracao_icms115 WHERE id = @p0", id))
             frm.btFechar.PerformClick()
-            Assert.Empty(principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)())
+            Assert.Empty(janela.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)())
         Finally
             Limpar()
         End Try
@@ -121,18 +126,11 @@ Public Class ArquivosGiaIcms115Tests
     Public Sub GerarIcms115DeNovoNoMesmoMesReusaOsNomes()
         Arrumar()
         Try
-            Dim principal = AbrirJanelaPrincipal()
-            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
-            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
-            frm.txtMesAno.Text = "052091"
-            frm.txtDiretorio.Text = Diretorio
-            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
-            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
-            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            Dim frm = GerarIcms115()
             Dim arquivos = IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).OrderBy(Function(a) a).ToList()
 
             ' The second run of the month finds the names kept by the first and writes the same four files again.
-            mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
             Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
             Assert.Equal(arquivos, IO.Directory.GetFiles(Diretorio).Select(Function(a) IO.Path.GetFileName(a)).OrderBy(Function(a) a).ToList())
             Assert.Equal(1L, Sql("SELECT COUNT(*) FROM config_bloco_c700 WHERE ano_mes = '209105'"))
@@ -149,14 +147,7 @@ Public Class ArquivosGiaIcms115Tests
         ' The invoice also carries a third-party collection of 10,50.
         Sql("UPDATE faturamento.nf SET itensserv = CONCAT(itensserv, '9030000001?10.50$;') WHERE numnf = 987115")
         Try
-            Dim principal = AbrirJanelaPrincipal()
-            ResponderMensagens(Sub() principal.GeraçãoICMS115ToolStripMenuItem.PerformClick())
-            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivoICMS115)().Last()
-            frm.txtMesAno.Text = "052091"
-            frm.txtDiretorio.Text = Diretorio
-            frm.cmbResponsavel.SelectedIndex = frm.cmbResponsavel.FindString("Contador ArquivosGiaIcms115Tests")
-            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
-            Assert.Contains(mensagens, Function(m) m.Contains("Arquivo(s) gerado(s) no diretório " & Diretorio))
+            Dim frm = GerarIcms115()
             ' The control record: the month's total and, after the two volumes and the free total, the other amounts (cents).
             Dim controle = IO.File.ReadAllText(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("C."))).TrimEnd(ChrW(13), ChrW(10))
             Assert.Equal({"00000000123456", "00000000001050"}, {(355, 14), (411, 14)}.Select(Function(c) Mid(controle, c.Item1, c.Item2)))

@@ -57,8 +57,13 @@ Public Class ReinfGeracaoTests
     Private Sub Arranjar(ByVal id As Integer, ByVal pkey As String)
         Arranjar()
         Sql("INSERT INTO retencao_recebimento (id, ano_mes, cnpjfont, natrend, dtfg, vlrbruto, vlrbaseir, vlrir) VALUES (@p0, @p1, '11222333000181', 20001, CURDATE(), 1000, 1000, 15)", id, anoMes)
+        Pendente(id, "R-4080 - Retenção no Recebimento. - Processo: REINFGER", pkey)
+    End Sub
+
+    ''' <summary>An event (id, its description) of the period pending in eventos_reinf under pkey.</summary>
+    Private Sub Pendente(ByVal id As Integer, ByVal evento As String, ByVal pkey As String)
         Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
-            "VALUES (@p0, 'R-4080 - Retenção no Recebimento. - Processo: REINFGER', 'PendenteEnvio', NOW(), @p0, @p1, @p2)", id, pkey, anoMes)
+            "VALUES (@p0, @p1, 'PendenteEnvio', NOW(), @p0, @p2, @p3)", id, evento, pkey, anoMes)
     End Sub
 
     ''' <summary>Saves an R-4080 record of the period (MMyyyy) in its register, from the main window; returns the id of the event it leaves pending.</summary>
@@ -458,8 +463,7 @@ Public Class ReinfGeracaoTests
     Public Sub RetificacaoDeR4020AutorizadoERecusadaSemDeixarEventoPendente()
         Arranjar()
         Try
-            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
-                "VALUES (987411, 'R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER', 'PendenteEnvio', NOW(), '987411', 'REINFGER-11', @p0)", anoMes)
+            Pendente(987411, "R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER", "REINFGER-11")
             Autorizar(987411, "4020")
             Dim frm = AbrirGeracao()
             Selecionar(frm, 987411)
@@ -476,10 +480,8 @@ Public Class ReinfGeracaoTests
     Public Sub GerarR4010ER4020QueNaoGeramNaoDizemQueGeraram()
         Arranjar()
         Try
-            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
-                "VALUES (987412, 'R-4010 - Pagamento a Beneficiário Pessoa Física. - REINFGER', 'PendenteEnvio', NOW(), '987412', 'REINFGER-12', @p0)", anoMes)
-            Sql("INSERT INTO eventos_reinf (id, evento, status, data, identificador, pkey, info_complementar) " &
-                "VALUES (987413, 'R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER', 'PendenteEnvio', NOW(), '987413', 'REINFGER-13', @p0)", anoMes)
+            Pendente(987412, "R-4010 - Pagamento a Beneficiário Pessoa Física. - REINFGER", "REINFGER-12")
+            Pendente(987413, "R-4020 - Pagamento a Beneficiário Pessoa Jurídica. - REINFGER", "REINFGER-13")
             Dim frm = AbrirGeracao()
             Dim mensagens = Gerar(frm, "R-4010").Concat(Gerar(frm, "R-4020")).ToList()
             Assert.DoesNotContain(mensagens, Function(m) m.Contains("Arquivos gerados"))
