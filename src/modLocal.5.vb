@@ -20,14 +20,14 @@ Partial Module modLocal
         Dim valor_isento As Double
         Dim devolucao_servicos_taxados As Double
 
-        ' The month must be exactly six digits, year first, then month. The month range is not
-        ' checked here: "202413" passes, and Date.DaysInMonth below throws
-        ' ArgumentOutOfRangeException.
+        ' The month must be exactly six digits, year first, then month. A month part outside 01
+        ' to 12, such as "202413", returns False.
         If Not (ano_mes Like "######") Then Return False
 
         Dim anoFat, mesFat As String
         anoFat = Mid(ano_mes, 1, 4)
         mesFat = Mid(ano_mes, 5, 2)
+        If CInt(mesFat) < 1 OrElse CInt(mesFat) > 12 Then Return False
         ' The String parts convert implicitly to Integer. For "202402", inicio_mes is "2024-02-01"
         ' and fim_mes is "2024-02-29". The day needs no padding because DaysInMonth is always 28
         ' to 31.
@@ -101,7 +101,6 @@ Partial Module modLocal
         sSQL &= " (" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080') - " & vbNewLine
         sSQL &= " (" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000098') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000092') + " & vbNewLine
-        sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000204') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000204') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000207') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000208') + " & vbNewLine
@@ -406,7 +405,6 @@ Partial Module modLocal
         sSQL &= " (" & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000098') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000092') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000204') + " & vbNewLine
-        sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000204') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000207') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000208') + " & vbNewLine
         sSQL &= " " & classPrincipal.strBD_Faturamento & ".`BUSCAVALORITEM`(ITENSSERV, '9080000210'))) AS `receita_financeira9080`, " & vbNewLine
@@ -482,6 +480,7 @@ Partial Module modLocal
         ' then skipped, and the month keeps only the rows the other blocks wrote.
         Return True
 erro:
+        rst.Close()
         Return False
     End Function
 
