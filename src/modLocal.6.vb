@@ -109,7 +109,7 @@ Partial Module modLocal
                     strSQL = strSQL & "`valor_pis`=" & Replace(rst.Fields("valor_pis").Value, ",", ".") & ", "
                     strSQL = strSQL & "`diferido`=" & Replace(rst.Fields("diferido").Value, ",", ".") & " "
 
-                    If Not classMySQL.Executar(strSQL, True, True, 0) Then Return False
+                    If Not classMySQL.Executar(strSQL, True, True, 0) Then rst.Close() : Return False
 
                     rst.MoveNext()
                 Loop
@@ -210,7 +210,7 @@ Partial Module modLocal
                             strSQL = strSQL & "`base_calculo`=" & Replace(dblBase_Calc1, ",", ".") & ", "
                             strSQL = strSQL & "`imposto`=" & Replace(dblTotalImposto1, ",", ".") & " "
 
-                            If Not classMySQL.Executar(strSQL, True, True, 0) Then Return False
+                            If Not classMySQL.Executar(strSQL, True, True, 0) Then rst.Close() : rstUF.Close() : Return False
                         End If
 
                         If dblTotalBase2 > 0 Then
@@ -223,7 +223,7 @@ Partial Module modLocal
                             strSQL = strSQL & "`base_calculo`=" & Replace(dblTotalBase2, ",", ".") & ", "
                             strSQL = strSQL & "`imposto`=" & Replace(dblTotalImposto2, ",", ".") & " "
 
-                            If Not classMySQL.Executar(strSQL, True, True, 0) Then Return False
+                            If Not classMySQL.Executar(strSQL, True, True, 0) Then rst.Close() : rstUF.Close() : Return False
                         End If
 
                         rst.Close()
@@ -251,7 +251,7 @@ Partial Module modLocal
                         strSQL = strSQL & "`valor_contabil`=" & Replace(dblIsentas, ",", ".") & ", "
                         strSQL = strSQL & "`isentas`=" & Replace(dblIsentas, ",", ".") & " "
 
-                        If Not classMySQL.Executar(strSQL, True, True, 0) Then Return False
+                        If Not classMySQL.Executar(strSQL, True, True, 0) Then rst.Close() : rstUF.Close() : Return False
                         rst.Close()
                     End If
 
@@ -273,13 +273,14 @@ Partial Module modLocal
                         strSQL = strSQL & "`outras`=" & Replace(dblValor_Outras, ",", ".") & " "
                         strSQL = strSQL & " WHERE `ano_mes`=" & TextoSQL(ano_mes) & " AND `aliquota`= 0 AND `ibge` = " & TextoSQL(rstUF.Fields("ibge").Value)
 
-                        If Not classMySQL.Executar(strSQL, True, True, 0) Then Return False
+                        If Not classMySQL.Executar(strSQL, True, True, 0) Then rst.Close() : rstUF.Close() : Return False
                         rst.Close()
                     End If
 
                     rstUF.MoveNext()
                 Loop
             End If
+            rstUF.Close()
         End If
 
         Return True
