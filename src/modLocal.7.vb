@@ -53,7 +53,11 @@ Partial Module modLocal
                             sql += "`valor_cofins`=" & Replace(RsNFs("valor_cofins").Value, ",", ".") & ", "
                             sql += "`valor_pis`=" & Replace(RsNFs("valor_pis").Value, ",", ".") & ", "
                             sql += "`imposto`=" & Replace(RsNFs("total_icms").Value, ",", ".") & " "
-                            If Not Executar(sql, True, True, 0) Then Return False
+                            If Not Executar(sql, True, True, 0) Then
+                                RsNFs.Close()
+                                RsNFs3.Close()
+                                Return False
+                            End If
 
                             RsNFs.MoveNext()
                         End While
@@ -93,7 +97,7 @@ Partial Module modLocal
 
                                 End If
 
-                                If Not Executar(sql, True, True, 0) Then Return False
+                                If Not Executar(sql, True, True, 0) Then RsNFs2.Close() : RsNFs.Close() : RsNFs3.Close() : Return False
                                 RsNFs2.Close()
                             End If
 
@@ -132,7 +136,7 @@ Partial Module modLocal
 
                                 End If
 
-                                If Not Executar(sql, True, True, 0) Then Return False
+                                If Not Executar(sql, True, True, 0) Then RsNFs2.Close() : RsNFs.Close() : RsNFs3.Close() : Return False
                                 RsNFs2.Close()
                             End If
 
@@ -144,6 +148,7 @@ Partial Module modLocal
                     RsNFs3.MoveNext()
                 End While
             End If
+            RsNFs3.Close()
         End If
 
         Return True
@@ -185,7 +190,7 @@ Partial Module modLocal
                 sql += "`ibge`='" & RsNFs("ibge").Value & "', "
                 sql += "`fase`='" & RsNFs("fase").Value & "' "
 
-                If Not Executar(sql, True, True, 0) Then Return False
+                If Not Executar(sql, True, True, 0) Then RsNFs.Close() : Return False
                 RsNFs.MoveNext()
             End While
             RsNFs.Close()
@@ -211,7 +216,7 @@ Partial Module modLocal
                 sql += "`ibge`='" & RsNFs("ibge").Value & "', " & vbCrLf
                 sql += "`tipo`='ST' "
 
-                If Not Executar(sql, True, True, 0) Then Return False
+                If Not Executar(sql, True, True, 0) Then RsNFs.Close() : Return False
                 RsNFs.MoveNext()
             End While
             RsNFs.Close()
