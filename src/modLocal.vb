@@ -77,6 +77,7 @@ Partial Module modLocal
         Dim aRegistro As String
         Dim query As String = ""
         Dim comando_iniciar_execucao As Boolean = False
+        Dim executou As Boolean
         'Verificando última versão
         Dim v2 As String = ModPrincipal.getConfig("sistema.versaoBancoDados", "")
         ' When no version has been stored yet, it counts as 0 and is saved, so every block in the
@@ -106,30 +107,33 @@ Partial Module modLocal
                             If Left(aRegistro, 7) = "--- END" Then
                                 'atualiza versão
                                 If Trim(query) <> "" Then
+                                    executou = False
                                     Try
                                         ' {contabil} is replaced by the configured accounting
                                         ' database name before the statement runs.
                                         If query.Contains("{contabil}") Then query = Replace(query, "{contabil}", ModPrincipal.getConfig("integracao.bd.ContabSELTEZA", ""))
-                                        classMySQL.Executar(query, True, True, 0)
+                                        executou = classMySQL.Executar(query, True, True, 0)
                                     Catch ex As Exception
 
                                     End Try
-                                    ' The stored version advances after every END, even when
-                                    ' execution raised an exception and it was swallowed above. A
-                                    ' failed block is therefore not attempted again on a later
-                                    ' run.
-                                    v2 = pos_novo_comando
-                                    classPrincipal.SetConfig("sistema.versaoBancoDados", "String", v2, "", "", 0, "", "")
+                                    If Not executou Then Exit While
                                 End If
+                                ' The stored version advances after an END only when every
+                                ' statement of the block ran; on a failure processing stops, so
+                                ' the block is attempted again on a later run.
+                                v2 = pos_novo_comando
+                                classPrincipal.SetConfig("sistema.versaoBancoDados", "String", v2, "", "", 0, "", "")
                                 comando_iniciar_execucao = False
                                 query = ""
                             ElseIf aRegistro = "/" And Trim(query) <> "" Then
+                                executou = False
                                 Try
                                     If query.Contains("{contabil}") Then query = Replace(query, "{contabil}", ModPrincipal.getConfig("integracao.bd.ContabSELTEZA", ""))
-                                    classMySQL.Executar(query, True, True, 0)
+                                    executou = classMySQL.Executar(query, True, True, 0)
                                 Catch ex As Exception
 
                                 End Try
+                                If Not executou Then Exit While
                                 query = ""
                             Else
                                 query &= aRegistro & vbLf & vbCr
@@ -350,7 +354,7 @@ Partial Module modLocal
     Public Sub CompletaBanco()
         Dim bd_contabil = ModPrincipal.getConfig("integracao.bd.ContabSELTEZA", "")
 
-        Dim sql As String = "UPDATE " & bd_contabil & ".ctb_ctb.plano_contas t1, ctb_plano_conta_bp t2"
+        Dim sql As String = "UPDATE " & bd_contabil & ".plano_contas t1, ctb_plano_conta_bp t2"
         sql &= " SET t1.grupo_bp = t2.conta_bp"
         sql &= " WHERE Left(t1.conta, 13) = Left(t2.conta, 13)"
         ' Only accounts with an empty or NULL grupo_bp are filled, matched on the first 13
@@ -402,15 +406,10 @@ Partial Module modLocal
             erro += 1
         End If
 
-        sql = "optimize table saldo_diario"
-        If Not classMySQL.Executar(sql, True, True, 0) Then
-            erro += 1
-        End If
-
         'Para cada dia da competência
-        While MDataIni <> MDataFim
+        While MDataIni <= MDataFim
             sql = "SELECT id_conta,conta_formatada,SUM(valor) AS valor,deb_cred, descricao_conta FROM diario_det, diario "
-            sql &= "WHERE diario.data BETWEEN '" & Format(MDataIni, "yyyy-MM-dd") & "' AND '" & Format(MDataFim, "yyyy-MM-dd") & "' AND diario.id=diario_det.id_diario "
+            sql &= "WHERE diario.data BETWEEN '" & Format(MDataIni, "yyyy-MM-dd") & "' AND '" & Format(MDataIni, "yyyy-MM-dd") & "' AND diario.id=diario_det.id_diario "
             sql &= " and id_conta>0 "
             sql &= "GROUP BY id_conta, deb_cred"
             If classMySQL.Consultar(sql, rst, True, True) Then
@@ -458,7 +457,7 @@ Partial Module modLocal
             MDataIni = MDataIni.AddDays(1)
         End While
 
-        ' Only the delete and optimize steps add to erro. Results of the per-day updates and
+        ' Only the delete step adds to erro before this point. Results of the per-day updates and
         ' inserts do not affect whether the work is committed or rolled back.
         If erro = 0 Then
             output = True
@@ -466,6 +465,11 @@ Partial Module modLocal
         Else
             output = False
             classMySQL.Executar("ROLLBACK", True, True, 0)
+        End If
+
+        sql = "optimize table saldo_diario"
+        If Not classMySQL.Executar(sql, True, True, 0) Then
+            erro += 1
         End If
 
         Return output
