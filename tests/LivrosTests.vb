@@ -33,7 +33,7 @@ Public Class LivrosTests
         Sql("DELETE d FROM almox.entrada_det d INNER JOIN almox.entrada e ON e.id = d.id_entrada WHERE e.nome_fornecedor = 'LIVROS TESTE'")
         Sql("DELETE FROM almox.entrada WHERE nome_fornecedor = 'LIVROS TESTE'")
         Sql("DELETE FROM almox.entrada_servicos WHERE nome_fornecedor = 'LIVROS TESTE'")
-        Sql("DELETE FROM faturamento.nf WHERE numnf IN (9910001, 9910002)")
+        Sql("DELETE FROM faturamento.nf WHERE numnf IN (9910001, 9910002, 9910003)")
         Sql("DELETE FROM faturamento.classe WHERE codigo = 9199")
         Sql("DELETE FROM bsmunicipio WHERE codibge = 9999991")
         Sql("DELETE FROM empresa WHERE razao_social = 'LIVROS TESTE'")
@@ -149,8 +149,11 @@ Public Class LivrosTests
 
     <Fact>
     Public Sub ImportarFaturamentoGeraOsResumosDoMes()
+        ' Financial revenue (items 9080…) of 1.300,25 and 50,10 in sub-item 9080000204, which is left out: exempt 1.300,25.
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, cfop, codclas, uf, ibge, flgst, ta, valortot, itensserv) VALUES (9910003, 203107, '203107', '5258', 9199, 'SC', 9999991, 'P', 'B1', 0, '9080000001?1300.25;9080000204?50.10;')")
         Assert.Contains(ImportarFaturamento(), Function(m) m.Contains("Importação finalizada com sucesso"))
         Assert.Equal(300D, CDec(Sql("SELECT SUM(valor_contabil) FROM resumo_cfop WHERE ano_mes = 203107 AND tipo = 'ICMS'")))
+        Assert.Equal(1300.25D, CDec(Sql("SELECT SUM(isentas_financeiro) FROM resumo_isentas WHERE ano_mes = 203107")))
     End Sub
 
     <Fact>

@@ -132,7 +132,7 @@ Public Class MenusGeraisTests
             Assert.Contains(mensagens, Function(m) m.Contains("Processamento concluído"))
             Assert.Equal("0.00|100.00|40.00|60.00", Sql("SELECT CONCAT_WS('|', saldo_anterior, debito, credito, saldo_atual) FROM saldo WHERE anomes = 199003 AND tipo = 'R' AND id_conta = @p0", conta))
             Assert.Equal("100.00|40.00|60.00|1", Sql("SELECT CONCAT_WS('|', debito, credito, saldo_atual, imprimir) FROM saldo_bmp WHERE anomes = 199003 AND tipo = 'R' AND id_conta = @p0", conta))
-            Assert.Equal("100.00|40.00", Sql("SELECT CONCAT_WS('|', debito, credito) FROM saldo_diario WHERE anomes = 199003 AND id_conta = @p0 AND data = '1990-03-10'", conta))
+            Assert.Equal("1990-03-10 100.00|40.00", Sql("SELECT GROUP_CONCAT(data, ' ', CONCAT_WS('|', debito, credito)) FROM saldo_diario WHERE anomes = 199003 AND id_conta = @p0", conta))
             main.Close()
         Finally
             LimparContabilidade()

@@ -46,4 +46,21 @@ Public Class PrincipalTests
         Assert.Equal("", frm.labelNomeEmpresa.Text)
         frm.Close()
     End Sub
+
+    ' A block whose statement ends with "/" counts as applied; a block that fails stays to be tried again.
+    <Fact>
+    Public Sub AtualizacaoDoBancoGuardaSoAVersaoDoBlocoQueRodou()
+        Dim arquivo = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db_update.txt")
+        Dim antes = MudarConfiguracao("sistema.versaoBancoDados", "0")
+        Try
+            IO.File.WriteAllLines(arquivo, {"--- BEG # 9001", "SELECT 1", "/", "--- END", "--- BEG # 9002", "SELECT * FROM tabela_que_nao_existe", "--- END"})
+            Global.fiscal.NET.My.MyProject.Forms.frmPrincipal = Nothing
+            Dim frm = AbrirJanelaPrincipal()
+            Assert.Equal("9001", Sql("SELECT valorPar FROM configuracoes WHERE nome = 'sistema.versaoBancoDados'"))
+            frm.Close()
+        Finally
+            IO.File.Delete(arquivo)
+            MudarConfiguracao("sistema.versaoBancoDados", antes)
+        End Try
+    End Sub
 End Class
