@@ -457,7 +457,7 @@ Partial Module modLocal
             MDataIni = MDataIni.AddDays(1)
         End While
 
-        ' Only the delete step adds to erro before this point. Results of the per-day updates and
+        ' Only the delete step adds to erro. Results of the per-day updates and
         ' inserts do not affect whether the work is committed or rolled back.
         If erro = 0 Then
             output = True
@@ -467,10 +467,7 @@ Partial Module modLocal
             classMySQL.Executar("ROLLBACK", True, True, 0)
         End If
 
-        sql = "optimize table saldo_diario"
-        If Not classMySQL.Executar(sql, True, True, 0) Then
-            erro += 1
-        End If
+        classMySQL.Executar("optimize table saldo_diario", True, True, 0)
 
         Return output
     End Function
