@@ -1,4 +1,0 @@
-Partial Class FrmConfigucaoECF
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FrmImportacaoNota
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmCadastroDimeLivroInventario
-    Inherits System.Windows.Forms.Form
-
-End Class
