@@ -1,4 +1,4 @@
-' Tests of the imports of the auxiliary registers (issue 8): the menu item, the form's Importar, a text file of our own
+' Tests of the imports of the auxiliary registers: the menu item, the form's Importar, a text file of our own
 ' in the layout the form reads, answered in the file dialog, and the table after. Each import replaces its whole table,
 ' so the table's rows are kept in a copy table first and put back after (also after a run that was killed).
 Imports fiscal.NET

@@ -1,4 +1,4 @@
-' Configuração › EFD Contribuições: its registers and Bloco F (issue 18), driven from the main window.
+' Configuração › EFD Contribuições: its registers and Bloco F, driven from the main window.
 ' Accounts, suppliers and clients are rows of their own in ctb.plano_contas, almox.fornecedor and faturamento.consum.
 Public Class ContribuicoesCadastrosTests
 
