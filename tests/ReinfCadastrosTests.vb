@@ -32,7 +32,7 @@ Public Class ReinfCadastrosTests
         Sql("DELETE FROM configuracoes_reinf")
         Dim principal = AbrirJanelaPrincipal()
         Try
-            ' Opened as frmPrincipal.vb's ConfiguraçãoToolStripMenuItem1_Click does (that file is out of the build).
+            ' Opened as frmPrincipal.vb's ConfiguraçãoToolStripMenuItem1_Click does.
             Dim frm As New FrmConfiguracaoReinf : frm.Show(principal)
             frm.cboAmbiente.SelectedIndex = 1
             frm.cboTipoInscricao.SelectedIndex = 0
@@ -138,7 +138,7 @@ Public Class ReinfCadastrosTests
         Dim principal = AbrirJanelaPrincipal()
         Try
             Dim frm = AbrirPeloMenu(Of FrmCadastroR4010)(principal, principal.R4010ToolStripMenuItem)
-            ' The Load (now handled) puts the zero amounts in.
+            ' The Load puts the zero amounts in.
             Assert.Equal("0,00", frm.txtRendimentotributaval.Text)
             frm.gbImopstos.SelectedTab = frm.Dependente
             Application.DoEvents()
