@@ -57,7 +57,7 @@ Public Class CadastroImportacaoTests
                                    Dim dialogo = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "DialogForm")
                                    If dialogo Is Nothing Then Exit Sub
                                    timer.Stop()
-                                   DirectCast(dialogo.CancelButton, Button).PerformClick()
+                                   dialogo.CancelButton.PerformClick()
                                End Sub
         timer.Start()
         Try

@@ -21,9 +21,8 @@ Public Class ConsultasTests
 
     ''' <summary>Types the month and clicks Buscar.</summary>
     Private Sub Buscar(ByVal frm As Form, ByVal mesAno As String)
-        Dim txt = DirectCast(frm.Controls("txtMesAno"), MaskedTextBox)
-        txt.Text = mesAno
-        DirectCast(DirectCast(frm.Controls("tsMenuPrincipal"), ToolStrip).Items("btImportar"), ToolStripButton).PerformClick()
+        frm.Controls("txtMesAno").Text = mesAno
+        DirectCast(frm.Controls("tsMenuPrincipal"), ToolStrip).Items("btImportar").PerformClick()
     End Sub
 
     Private Function Coluna(ByVal grid As DataGridView, ByVal col As Integer) As List(Of String)

@@ -217,7 +217,7 @@ Public Class NotaTests
                                    If dialogo Is Nothing Then Exit Sub
                                    timer.Stop()
                                    dialogo.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivo
-                                   DirectCast(dialogo.AcceptButton, Button).PerformClick()
+                                   dialogo.AcceptButton.PerformClick()
                                End Sub
         timer.Start()
         Try
