@@ -86,7 +86,7 @@ Public Class ArquivosGiaIcms115Tests
                 Assert.StartsWith("RJ11222333000181" & "06U  " & "9105N01", arquivo)
                 If arquivo.Contains("C.") Then
                     ' The control record's key (kept in config_bloco_c700_controle_identificacao) is the MD5 of the record's MD5.
-                    Dim controle = IO.File.ReadAllText(IO.Path.Combine(Diretorio, arquivo)).TrimEnd(ChrW(13), ChrW(10))
+                    Dim controle = IO.File.ReadAllText(IO.Path.Combine(Diretorio, arquivo)).TrimEnd(ControlChars.Cr, ControlChars.Lf)
                     Assert.Equal(Md5(Md5(controle)), Sql("SELECT chave FROM config_bloco_c700_controle_identificacao WHERE ano_mes = '209105'"))
                     Continue For
                 End If
@@ -149,7 +149,7 @@ Public Class ArquivosGiaIcms115Tests
         Try
             Dim frm = GerarIcms115()
             ' The control record: the month's total and, after the two volumes and the free total, the other amounts (cents).
-            Dim controle = IO.File.ReadAllText(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("C."))).TrimEnd(ChrW(13), ChrW(10))
+            Dim controle = IO.File.ReadAllText(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("C."))).TrimEnd(ControlChars.Cr, ControlChars.Lf)
             Assert.Equal({"00000000123456", "00000000001050"}, {(355, 14), (411, 14)}.Select(Function(c) Mid(controle, c.Item1, c.Item2)))
             frm.btFechar.PerformClick()
         Finally

@@ -10,7 +10,7 @@ Namespace Modulos
 
         ''' <summary>Enter moves on to the next field of the active window in tab order, as Tab does; True when the key was Enter.</summary>
         Public Function EnterToTab(ByVal codigoTecla As Integer) As Boolean
-            If codigoTecla <> 13 Then Return False
+            If codigoTecla <> Keys.Enter Then Return False
             Dim janela = Form.ActiveForm
             If janela IsNot Nothing Then janela.SelectNextControl(janela.ActiveControl, True, True, True, True)
             Return True
