@@ -234,10 +234,10 @@ Partial Class FrmNota
         'txtCodigoPrincipal
         '
         Me.txtCodigoPrincipal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodigoPrincipal.Location = New System.Drawing.Point(424, coluna_pis_perc)
+        Me.txtCodigoPrincipal.Location = New System.Drawing.Point(424, 12)
         Me.txtCodigoPrincipal.Name = "txtCodigoPrincipal"
         Me.txtCodigoPrincipal.ReadOnly = True
-        Me.txtCodigoPrincipal.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtCodigoPrincipal.Size = New System.Drawing.Size(50, 20)
         Me.txtCodigoPrincipal.TabIndex = 137
         Me.txtCodigoPrincipal.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtCodigoPrincipal.Visible = False
@@ -348,8 +348,8 @@ Partial Class FrmNota
         Me.cboEspecieNF.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cboEspecieNF.Location = New System.Drawing.Point(762, 121)
         Me.cboEspecieNF.Name = "cboEspecieNF"
-        Me.cboEspecieNF.Size = New System.Drawing.Size(143, coluna_difal_valor)
-        Me.cboEspecieNF.TabIndex = coluna_ipi_valor
+        Me.cboEspecieNF.Size = New System.Drawing.Size(143, 21)
+        Me.cboEspecieNF.TabIndex = 17
         '
         'Label95
         '
@@ -357,7 +357,7 @@ Partial Class FrmNota
         Me.Label95.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label95.Location = New System.Drawing.Point(691, 124)
         Me.Label95.Name = "Label95"
-        Me.Label95.Size = New System.Drawing.Size(65, coluna_pis_valor)
+        Me.Label95.Size = New System.Drawing.Size(65, 13)
         Me.Label95.TabIndex = 177
         Me.Label95.Text = "Espécie NF:"
         '
@@ -367,8 +367,8 @@ Partial Class FrmNota
         Me.txtDataEmissao.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.txtDataEmissao.Location = New System.Drawing.Point(762, 88)
         Me.txtDataEmissao.Name = "txtDataEmissao"
-        Me.txtDataEmissao.Size = New System.Drawing.Size(95, coluna_difal_perc)
-        Me.txtDataEmissao.TabIndex = coluna_cofins_valor
+        Me.txtDataEmissao.Size = New System.Drawing.Size(95, 20)
+        Me.txtDataEmissao.TabIndex = 15
         '
         'Label37
         '
@@ -376,7 +376,7 @@ Partial Class FrmNota
         Me.Label37.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label37.Location = New System.Drawing.Point(686, 92)
         Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(75, coluna_pis_valor)
+        Me.Label37.Size = New System.Drawing.Size(75, 13)
         Me.Label37.TabIndex = 174
         Me.Label37.Text = "Data Emissão:"
         '
@@ -387,7 +387,7 @@ Partial Class FrmNota
         Me.txtChaveAcesso.MaxLength = 44
         Me.txtChaveAcesso.Multiline = True
         Me.txtChaveAcesso.Name = "txtChaveAcesso"
-        Me.txtChaveAcesso.Size = New System.Drawing.Size(485, coluna_vOrigem)
+        Me.txtChaveAcesso.Size = New System.Drawing.Size(485, 22)
         Me.txtChaveAcesso.TabIndex = 16
         '
         'Label36
@@ -396,7 +396,7 @@ Partial Class FrmNota
         Me.Label36.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label36.Location = New System.Drawing.Point(36, 124)
         Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(79, coluna_pis_valor)
+        Me.Label36.Size = New System.Drawing.Size(79, 13)
         Me.Label36.TabIndex = 173
         Me.Label36.Text = "Chave Acesso:"
         '
@@ -409,8 +409,8 @@ Partial Class FrmNota
         Me.cboModelo.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cboModelo.Location = New System.Drawing.Point(762, 58)
         Me.cboModelo.Name = "cboModelo"
-        Me.cboModelo.Size = New System.Drawing.Size(143, coluna_difal_valor)
-        Me.cboModelo.TabIndex = coluna_outras
+        Me.cboModelo.Size = New System.Drawing.Size(143, 21)
+        Me.cboModelo.TabIndex = 10
         '
         'Label30
         '
@@ -418,7 +418,7 @@ Partial Class FrmNota
         Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label30.Location = New System.Drawing.Point(686, 62)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(75, coluna_pis_valor)
+        Me.Label30.Size = New System.Drawing.Size(75, 13)
         Me.Label30.TabIndex = 166
         Me.Label30.Text = "Modelo Fiscal:"
         '
@@ -431,7 +431,7 @@ Partial Class FrmNota
         Me.cmbStatus.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cmbStatus.Location = New System.Drawing.Point(762, 25)
         Me.cmbStatus.Name = "cmbStatus"
-        Me.cmbStatus.Size = New System.Drawing.Size(154, coluna_difal_valor)
+        Me.cmbStatus.Size = New System.Drawing.Size(154, 21)
         Me.cmbStatus.TabIndex = 5
         '
         'Label5
@@ -440,7 +440,7 @@ Partial Class FrmNota
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.Location = New System.Drawing.Point(716, 29)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(40, coluna_pis_valor)
+        Me.Label5.Size = New System.Drawing.Size(40, 13)
         Me.Label5.TabIndex = 169
         Me.Label5.Text = "Status:"
         '
@@ -452,8 +452,8 @@ Partial Class FrmNota
         Me.txtTipoTransacao.Location = New System.Drawing.Point(259, 88)
         Me.txtTipoTransacao.Name = "txtTipoTransacao"
         Me.txtTipoTransacao.ReadOnly = True
-        Me.txtTipoTransacao.Size = New System.Drawing.Size(367, coluna_difal_perc)
-        Me.txtTipoTransacao.TabIndex = coluna_cofins_perc
+        Me.txtTipoTransacao.Size = New System.Drawing.Size(367, 20)
+        Me.txtTipoTransacao.TabIndex = 14
         Me.txtTipoTransacao.TabStop = False
         '
         'Label4
@@ -462,7 +462,7 @@ Partial Class FrmNota
         Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(35, 91)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(85, coluna_pis_valor)
+        Me.Label4.Size = New System.Drawing.Size(85, 13)
         Me.Label4.TabIndex = 168
         Me.Label4.Text = "Tipo Transação:"
         '
@@ -474,8 +474,8 @@ Partial Class FrmNota
         Me.txtIdTipoTransacao.Location = New System.Drawing.Point(141, 88)
         Me.txtIdTipoTransacao.MaxLength = 4
         Me.txtIdTipoTransacao.Name = "txtIdTipoTransacao"
-        Me.txtIdTipoTransacao.Size = New System.Drawing.Size(50, coluna_difal_perc)
-        Me.txtIdTipoTransacao.TabIndex = coluna_base_pis_cofins
+        Me.txtIdTipoTransacao.Size = New System.Drawing.Size(50, 20)
+        Me.txtIdTipoTransacao.TabIndex = 11
         Me.txtIdTipoTransacao.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btnPesqTipoTransacao
@@ -485,7 +485,7 @@ Partial Class FrmNota
         Me.btnPesqTipoTransacao.Location = New System.Drawing.Point(199, 85)
         Me.btnPesqTipoTransacao.Name = "btnPesqTipoTransacao"
         Me.btnPesqTipoTransacao.Size = New System.Drawing.Size(24, 24)
-        Me.btnPesqTipoTransacao.TabIndex = coluna_pis_perc
+        Me.btnPesqTipoTransacao.TabIndex = 12
         Me.btnPesqTipoTransacao.UseVisualStyleBackColor = True
         '
         'btnLimparTipoTransacao
@@ -495,7 +495,7 @@ Partial Class FrmNota
         Me.btnLimparTipoTransacao.Location = New System.Drawing.Point(229, 86)
         Me.btnLimparTipoTransacao.Name = "btnLimparTipoTransacao"
         Me.btnLimparTipoTransacao.Size = New System.Drawing.Size(24, 24)
-        Me.btnLimparTipoTransacao.TabIndex = coluna_pis_valor
+        Me.btnLimparTipoTransacao.TabIndex = 13
         Me.btnLimparTipoTransacao.UseVisualStyleBackColor = True
         '
         'txtNaturezaOperacao
@@ -506,7 +506,7 @@ Partial Class FrmNota
         Me.txtNaturezaOperacao.Location = New System.Drawing.Point(259, 59)
         Me.txtNaturezaOperacao.Name = "txtNaturezaOperacao"
         Me.txtNaturezaOperacao.ReadOnly = True
-        Me.txtNaturezaOperacao.Size = New System.Drawing.Size(367, coluna_difal_perc)
+        Me.txtNaturezaOperacao.Size = New System.Drawing.Size(367, 20)
         Me.txtNaturezaOperacao.TabIndex = 9
         Me.txtNaturezaOperacao.TabStop = False
         '
@@ -516,7 +516,7 @@ Partial Class FrmNota
         Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label32.Location = New System.Drawing.Point(35, 62)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(103, coluna_pis_valor)
+        Me.Label32.Size = New System.Drawing.Size(103, 13)
         Me.Label32.TabIndex = 167
         Me.Label32.Text = "Natureza Operação:"
         '
@@ -528,7 +528,7 @@ Partial Class FrmNota
         Me.txtIdNaturezaOperacao.Location = New System.Drawing.Point(141, 59)
         Me.txtIdNaturezaOperacao.MaxLength = 4
         Me.txtIdNaturezaOperacao.Name = "txtIdNaturezaOperacao"
-        Me.txtIdNaturezaOperacao.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtIdNaturezaOperacao.Size = New System.Drawing.Size(50, 20)
         Me.txtIdNaturezaOperacao.TabIndex = 6
         Me.txtIdNaturezaOperacao.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -558,7 +558,7 @@ Partial Class FrmNota
         Me.txtDataNota.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.txtDataNota.Location = New System.Drawing.Point(605, 26)
         Me.txtDataNota.Name = "txtDataNota"
-        Me.txtDataNota.Size = New System.Drawing.Size(95, coluna_difal_perc)
+        Me.txtDataNota.Size = New System.Drawing.Size(95, 20)
         Me.txtDataNota.TabIndex = 4
         '
         'Label3
@@ -567,7 +567,7 @@ Partial Class FrmNota
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(537, 29)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(65, coluna_pis_valor)
+        Me.Label3.Size = New System.Drawing.Size(65, 13)
         Me.Label3.TabIndex = 165
         Me.Label3.Text = "Data Saída:"
         '
@@ -580,7 +580,7 @@ Partial Class FrmNota
         Me.cmbTipoNota.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cmbTipoNota.Location = New System.Drawing.Point(141, 26)
         Me.cmbTipoNota.Name = "cmbTipoNota"
-        Me.cmbTipoNota.Size = New System.Drawing.Size(115, coluna_difal_valor)
+        Me.cmbTipoNota.Size = New System.Drawing.Size(115, 21)
         Me.cmbTipoNota.TabIndex = 1
         '
         'Label15
@@ -589,7 +589,7 @@ Partial Class FrmNota
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.Location = New System.Drawing.Point(35, 29)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(57, coluna_pis_valor)
+        Me.Label15.Size = New System.Drawing.Size(57, 13)
         Me.Label15.TabIndex = 164
         Me.Label15.Text = "Tipo Nota:"
         '
@@ -599,7 +599,7 @@ Partial Class FrmNota
         Me.txtNumero.Location = New System.Drawing.Point(414, 26)
         Me.txtNumero.MaxLength = 9
         Me.txtNumero.Name = "txtNumero"
-        Me.txtNumero.Size = New System.Drawing.Size(117, coluna_difal_perc)
+        Me.txtNumero.Size = New System.Drawing.Size(117, 20)
         Me.txtNumero.TabIndex = 3
         '
         'Label2
@@ -608,7 +608,7 @@ Partial Class FrmNota
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(355, 29)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(47, coluna_pis_valor)
+        Me.Label2.Size = New System.Drawing.Size(47, 13)
         Me.Label2.TabIndex = 163
         Me.Label2.Text = "Numero:"
         '
@@ -618,7 +618,7 @@ Partial Class FrmNota
         Me.txtSerie.Location = New System.Drawing.Point(299, 26)
         Me.txtSerie.MaxLength = 3
         Me.txtSerie.Name = "txtSerie"
-        Me.txtSerie.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtSerie.Size = New System.Drawing.Size(50, 20)
         Me.txtSerie.TabIndex = 2
         '
         'Label1
@@ -627,7 +627,7 @@ Partial Class FrmNota
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(262, 29)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(34, coluna_pis_valor)
+        Me.Label1.Size = New System.Drawing.Size(34, 13)
         Me.Label1.TabIndex = 162
         Me.Label1.Text = "Série:"
         '
@@ -638,7 +638,7 @@ Partial Class FrmNota
         Me.observacao.Controls.Add(Me.txtObservacao)
         Me.observacao.Controls.Add(Me.Label29)
         Me.observacao.Controls.Add(Me.Label28)
-        Me.observacao.Location = New System.Drawing.Point(4, coluna_vOrigem)
+        Me.observacao.Location = New System.Drawing.Point(4, 22)
         Me.observacao.Name = "observacao"
         Me.observacao.Padding = New System.Windows.Forms.Padding(3)
         Me.observacao.Size = New System.Drawing.Size(1008, 433)
@@ -668,7 +668,7 @@ Partial Class FrmNota
         'txtObservacao
         '
         Me.txtObservacao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtObservacao.Location = New System.Drawing.Point(84, coluna_cofins_valor)
+        Me.txtObservacao.Location = New System.Drawing.Point(84, 15)
         Me.txtObservacao.MaxLength = 2000
         Me.txtObservacao.Multiline = True
         Me.txtObservacao.Name = "txtObservacao"
@@ -679,9 +679,9 @@ Partial Class FrmNota
         '
         Me.Label29.AutoSize = True
         Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label29.Location = New System.Drawing.Point(coluna_cofins_perc, 93)
+        Me.Label29.Location = New System.Drawing.Point(14, 93)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(149, coluna_pis_valor)
+        Me.Label29.Size = New System.Drawing.Size(149, 13)
         Me.Label29.TabIndex = 6
         Me.Label29.Text = "Informações Complementares:"
         '
@@ -689,16 +689,16 @@ Partial Class FrmNota
         '
         Me.Label28.AutoSize = True
         Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label28.Location = New System.Drawing.Point(coluna_cofins_perc, coluna_difal_perc)
+        Me.Label28.Location = New System.Drawing.Point(14, 20)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(68, coluna_pis_valor)
+        Me.Label28.Size = New System.Drawing.Size(68, 13)
         Me.Label28.TabIndex = 4
         Me.Label28.Text = "Observação:"
         '
         'Frete
         '
         Me.Frete.Controls.Add(Me.GroupBox3)
-        Me.Frete.Location = New System.Drawing.Point(4, coluna_vOrigem)
+        Me.Frete.Location = New System.Drawing.Point(4, 22)
         Me.Frete.Name = "Frete"
         Me.Frete.Padding = New System.Windows.Forms.Padding(3)
         Me.Frete.Size = New System.Drawing.Size(1008, 433)
@@ -760,7 +760,7 @@ Partial Class FrmNota
         Me.GroupBox24.Controls.Add(Me.Label92)
         Me.GroupBox24.Controls.Add(Me.Label24)
         Me.GroupBox24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox24.Location = New System.Drawing.Point(coluna_cofins_perc, 186)
+        Me.GroupBox24.Location = New System.Drawing.Point(14, 186)
         Me.GroupBox24.Name = "GroupBox24"
         Me.GroupBox24.Size = New System.Drawing.Size(777, 49)
         Me.GroupBox24.TabIndex = 207
@@ -771,18 +771,18 @@ Partial Class FrmNota
         '
         Me.Label91.AutoSize = True
         Me.Label91.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label91.Location = New System.Drawing.Point(480, coluna_difal_valor)
+        Me.Label91.Location = New System.Drawing.Point(480, 21)
         Me.Label91.Name = "Label91"
-        Me.Label91.Size = New System.Drawing.Size(185, coluna_pis_valor)
+        Me.Label91.Size = New System.Drawing.Size(185, 13)
         Me.Label91.TabIndex = 98
         Me.Label91.Text = "Operação sm crédito de imposto (R$):"
         '
         'txtOutrasTransportes
         '
         Me.txtOutrasTransportes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtOutrasTransportes.Location = New System.Drawing.Point(668, coluna_ipi_valor)
+        Me.txtOutrasTransportes.Location = New System.Drawing.Point(668, 17)
         Me.txtOutrasTransportes.Name = "txtOutrasTransportes"
-        Me.txtOutrasTransportes.Size = New System.Drawing.Size(79, coluna_difal_perc)
+        Me.txtOutrasTransportes.Size = New System.Drawing.Size(79, 20)
         Me.txtOutrasTransportes.TabIndex = 30
         Me.txtOutrasTransportes.Text = "0,00"
         Me.txtOutrasTransportes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -791,10 +791,10 @@ Partial Class FrmNota
         '
         Me.txtValorFrete.AccessibleDescription = "Valor Frete"
         Me.txtValorFrete.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorFrete.Location = New System.Drawing.Point(99, coluna_ipi_valor)
-        Me.txtValorFrete.MaxLength = coluna_pis_perc
+        Me.txtValorFrete.Location = New System.Drawing.Point(99, 17)
+        Me.txtValorFrete.MaxLength = 12
         Me.txtValorFrete.Name = "txtValorFrete"
-        Me.txtValorFrete.Size = New System.Drawing.Size(72, coluna_difal_perc)
+        Me.txtValorFrete.Size = New System.Drawing.Size(72, 20)
         Me.txtValorFrete.TabIndex = 206
         Me.txtValorFrete.Text = "0,00"
         Me.txtValorFrete.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -802,9 +802,9 @@ Partial Class FrmNota
         'txtIsentasTransporte
         '
         Me.txtIsentasTransporte.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtIsentasTransporte.Location = New System.Drawing.Point(390, coluna_ipi_valor)
+        Me.txtIsentasTransporte.Location = New System.Drawing.Point(390, 17)
         Me.txtIsentasTransporte.Name = "txtIsentasTransporte"
-        Me.txtIsentasTransporte.Size = New System.Drawing.Size(79, coluna_difal_perc)
+        Me.txtIsentasTransporte.Size = New System.Drawing.Size(79, 20)
         Me.txtIsentasTransporte.TabIndex = 29
         Me.txtIsentasTransporte.Text = "0,00"
         Me.txtIsentasTransporte.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -813,9 +813,9 @@ Partial Class FrmNota
         '
         Me.Label92.AutoSize = True
         Me.Label92.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label92.Location = New System.Drawing.Point(210, coluna_difal_valor)
+        Me.Label92.Location = New System.Drawing.Point(210, 21)
         Me.Label92.Name = "Label92"
-        Me.Label92.Size = New System.Drawing.Size(178, coluna_pis_valor)
+        Me.Label92.Size = New System.Drawing.Size(178, 13)
         Me.Label92.TabIndex = 97
         Me.Label92.Text = "Valor isentas ou não tributadas (R$):"
         '
@@ -823,9 +823,9 @@ Partial Class FrmNota
         '
         Me.Label24.AutoSize = True
         Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label24.Location = New System.Drawing.Point(32, coluna_difal_valor)
+        Me.Label24.Location = New System.Drawing.Point(32, 21)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(61, coluna_pis_valor)
+        Me.Label24.Size = New System.Drawing.Size(61, 13)
         Me.Label24.TabIndex = 151
         Me.Label24.Text = "Valor Frete:"
         '
@@ -836,7 +836,7 @@ Partial Class FrmNota
         Me.txtIdUfFornecedorTransporte.Location = New System.Drawing.Point(668, 143)
         Me.txtIdUfFornecedorTransporte.MaxLength = 3
         Me.txtIdUfFornecedorTransporte.Name = "txtIdUfFornecedorTransporte"
-        Me.txtIdUfFornecedorTransporte.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtIdUfFornecedorTransporte.Size = New System.Drawing.Size(50, 20)
         Me.txtIdUfFornecedorTransporte.TabIndex = 109
         Me.txtIdUfFornecedorTransporte.Visible = False
         '
@@ -849,7 +849,7 @@ Partial Class FrmNota
         Me.cmbModalidadeFrete.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cmbModalidadeFrete.Location = New System.Drawing.Point(313, 52)
         Me.cmbModalidadeFrete.Name = "cmbModalidadeFrete"
-        Me.cmbModalidadeFrete.Size = New System.Drawing.Size(440, coluna_difal_valor)
+        Me.cmbModalidadeFrete.Size = New System.Drawing.Size(440, 21)
         Me.cmbModalidadeFrete.TabIndex = 204
         '
         'dtpDataEmissaoFrete
@@ -858,7 +858,7 @@ Partial Class FrmNota
         Me.dtpDataEmissaoFrete.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpDataEmissaoFrete.Location = New System.Drawing.Point(86, 53)
         Me.dtpDataEmissaoFrete.Name = "dtpDataEmissaoFrete"
-        Me.dtpDataEmissaoFrete.Size = New System.Drawing.Size(99, coluna_difal_perc)
+        Me.dtpDataEmissaoFrete.Size = New System.Drawing.Size(99, 20)
         Me.dtpDataEmissaoFrete.TabIndex = 112
         Me.dtpDataEmissaoFrete.Value = New Date(1900, 1, 1, 0, 0, 0, 0)
         '
@@ -868,7 +868,7 @@ Partial Class FrmNota
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.Location = New System.Drawing.Point(199, 57)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(107, coluna_pis_valor)
+        Me.Label7.Size = New System.Drawing.Size(107, 13)
         Me.Label7.TabIndex = 153
         Me.Label7.Text = "Modalidade de Frete:"
         '
@@ -878,7 +878,7 @@ Partial Class FrmNota
         Me.Label78.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label78.Location = New System.Drawing.Point(6, 57)
         Me.Label78.Name = "Label78"
-        Me.Label78.Size = New System.Drawing.Size(75, coluna_pis_valor)
+        Me.Label78.Size = New System.Drawing.Size(75, 13)
         Me.Label78.TabIndex = 106
         Me.Label78.Text = "Data Emissão:"
         '
@@ -886,10 +886,10 @@ Partial Class FrmNota
         '
         Me.txt_cst_transporte.AccessibleDescription = ""
         Me.txt_cst_transporte.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txt_cst_transporte.Location = New System.Drawing.Point(623, coluna_difal_valor)
+        Me.txt_cst_transporte.Location = New System.Drawing.Point(623, 21)
         Me.txt_cst_transporte.MaxLength = 3
         Me.txt_cst_transporte.Name = "txt_cst_transporte"
-        Me.txt_cst_transporte.Size = New System.Drawing.Size(45, coluna_difal_perc)
+        Me.txt_cst_transporte.Size = New System.Drawing.Size(45, 20)
         Me.txt_cst_transporte.TabIndex = 6
         '
         'Label16
@@ -898,7 +898,7 @@ Partial Class FrmNota
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.Location = New System.Drawing.Point(586, 25)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(31, coluna_pis_valor)
+        Me.Label16.Size = New System.Drawing.Size(31, 13)
         Me.Label16.TabIndex = 100
         Me.Label16.Text = "CST:"
         '
@@ -908,9 +908,9 @@ Partial Class FrmNota
         Me.cmbTipoNotaFiscalTransporte.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbTipoNotaFiscalTransporte.FormattingEnabled = True
         Me.cmbTipoNotaFiscalTransporte.Items.AddRange(New Object() {"CIF - Por conta do Remetente (Fornecedor)", "FOB - Por conta do Destinatário (Empresa)"})
-        Me.cmbTipoNotaFiscalTransporte.Location = New System.Drawing.Point(761, coluna_difal_valor)
+        Me.cmbTipoNotaFiscalTransporte.Location = New System.Drawing.Point(761, 21)
         Me.cmbTipoNotaFiscalTransporte.Name = "cmbTipoNotaFiscalTransporte"
-        Me.cmbTipoNotaFiscalTransporte.Size = New System.Drawing.Size(218, coluna_difal_valor)
+        Me.cmbTipoNotaFiscalTransporte.Size = New System.Drawing.Size(218, 21)
         Me.cmbTipoNotaFiscalTransporte.TabIndex = 7
         '
         'Label23
@@ -919,7 +919,7 @@ Partial Class FrmNota
         Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label23.Location = New System.Drawing.Point(673, 25)
         Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(87, coluna_pis_valor)
+        Me.Label23.Size = New System.Drawing.Size(87, 13)
         Me.Label23.TabIndex = 94
         Me.Label23.Text = "Tipo Nota Fiscal:"
         '
@@ -927,10 +927,10 @@ Partial Class FrmNota
         '
         Me.txtSerieTransp.AccessibleDescription = "Número da Nota Fiscal"
         Me.txtSerieTransp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtSerieTransp.Location = New System.Drawing.Point(237, coluna_difal_valor)
+        Me.txtSerieTransp.Location = New System.Drawing.Point(237, 21)
         Me.txtSerieTransp.MaxLength = 3
         Me.txtSerieTransp.Name = "txtSerieTransp"
-        Me.txtSerieTransp.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtSerieTransp.Size = New System.Drawing.Size(50, 20)
         Me.txtSerieTransp.TabIndex = 3
         '
         'Label69
@@ -939,7 +939,7 @@ Partial Class FrmNota
         Me.Label69.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label69.Location = New System.Drawing.Point(199, 25)
         Me.Label69.Name = "Label69"
-        Me.Label69.Size = New System.Drawing.Size(34, coluna_pis_valor)
+        Me.Label69.Size = New System.Drawing.Size(34, 13)
         Me.Label69.TabIndex = 90
         Me.Label69.Text = "Série:"
         '
@@ -949,7 +949,7 @@ Partial Class FrmNota
         Me.txtChaveEletronicaTransp.Location = New System.Drawing.Point(99, 146)
         Me.txtChaveEletronicaTransp.MaxLength = 44
         Me.txtChaveEletronicaTransp.Name = "txtChaveEletronicaTransp"
-        Me.txtChaveEletronicaTransp.Size = New System.Drawing.Size(359, coluna_difal_perc)
+        Me.txtChaveEletronicaTransp.Size = New System.Drawing.Size(359, 20)
         Me.txtChaveEletronicaTransp.TabIndex = 26
         '
         'Label70
@@ -958,7 +958,7 @@ Partial Class FrmNota
         Me.Label70.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label70.Location = New System.Drawing.Point(6, 150)
         Me.Label70.Name = "Label70"
-        Me.Label70.Size = New System.Drawing.Size(91, coluna_pis_valor)
+        Me.Label70.Size = New System.Drawing.Size(91, 13)
         Me.Label70.TabIndex = 92
         Me.Label70.Text = "Chave Eletrônica:"
         '
@@ -970,7 +970,7 @@ Partial Class FrmNota
         Me.txtCnpfTransportadora.Location = New System.Drawing.Point(578, 84)
         Me.txtCnpfTransportadora.Name = "txtCnpfTransportadora"
         Me.txtCnpfTransportadora.ReadOnly = True
-        Me.txtCnpfTransportadora.Size = New System.Drawing.Size(213, coluna_difal_perc)
+        Me.txtCnpfTransportadora.Size = New System.Drawing.Size(213, 20)
         Me.txtCnpfTransportadora.TabIndex = 205
         Me.txtCnpfTransportadora.TabStop = False
         '
@@ -978,9 +978,9 @@ Partial Class FrmNota
         '
         Me.txtcfoptranp.Enabled = False
         Me.txtcfoptranp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtcfoptranp.Location = New System.Drawing.Point(531, coluna_difal_valor)
+        Me.txtcfoptranp.Location = New System.Drawing.Point(531, 21)
         Me.txtcfoptranp.Name = "txtcfoptranp"
-        Me.txtcfoptranp.Size = New System.Drawing.Size(37, coluna_difal_perc)
+        Me.txtcfoptranp.Size = New System.Drawing.Size(37, 20)
         Me.txtcfoptranp.TabIndex = 5
         '
         'txtIdTransportadora
@@ -990,7 +990,7 @@ Partial Class FrmNota
         Me.txtIdTransportadora.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtIdTransportadora.Location = New System.Drawing.Point(96, 84)
         Me.txtIdTransportadora.Name = "txtIdTransportadora"
-        Me.txtIdTransportadora.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtIdTransportadora.Size = New System.Drawing.Size(50, 20)
         Me.txtIdTransportadora.TabIndex = 201
         Me.txtIdTransportadora.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1000,9 +1000,9 @@ Partial Class FrmNota
         Me.cmbcfop.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbcfop.FormattingEnabled = True
         Me.cmbcfop.Items.AddRange(New Object() {"Dentro Estado", "Fora do Estado"})
-        Me.cmbcfop.Location = New System.Drawing.Point(429, coluna_difal_valor)
+        Me.cmbcfop.Location = New System.Drawing.Point(429, 21)
         Me.cmbcfop.Name = "cmbcfop"
-        Me.cmbcfop.Size = New System.Drawing.Size(96, coluna_difal_valor)
+        Me.cmbcfop.Size = New System.Drawing.Size(96, 21)
         Me.cmbcfop.TabIndex = 4
         '
         'txtTransportadora
@@ -1013,7 +1013,7 @@ Partial Class FrmNota
         Me.txtTransportadora.Location = New System.Drawing.Point(204, 84)
         Me.txtTransportadora.Name = "txtTransportadora"
         Me.txtTransportadora.ReadOnly = True
-        Me.txtTransportadora.Size = New System.Drawing.Size(363, coluna_difal_perc)
+        Me.txtTransportadora.Size = New System.Drawing.Size(363, 20)
         Me.txtTransportadora.TabIndex = 204
         Me.txtTransportadora.TabStop = False
         '
@@ -1023,7 +1023,7 @@ Partial Class FrmNota
         Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label25.Location = New System.Drawing.Point(390, 25)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(38, coluna_pis_valor)
+        Me.Label25.Size = New System.Drawing.Size(38, 13)
         Me.Label25.TabIndex = 87
         Me.Label25.Text = "CFOP:"
         '
@@ -1032,8 +1032,8 @@ Partial Class FrmNota
         Me.txtLocDestino.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtLocDestino.Location = New System.Drawing.Point(556, 118)
         Me.txtLocDestino.Name = "txtLocDestino"
-        Me.txtLocDestino.Size = New System.Drawing.Size(50, coluna_difal_perc)
-        Me.txtLocDestino.TabIndex = coluna_vOrigem
+        Me.txtLocDestino.Size = New System.Drawing.Size(50, 20)
+        Me.txtLocDestino.TabIndex = 22
         Me.txtLocDestino.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btPesquisaLocDestino
@@ -1052,7 +1052,7 @@ Partial Class FrmNota
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.Location = New System.Drawing.Point(7, 88)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(82, coluna_pis_valor)
+        Me.Label6.Size = New System.Drawing.Size(82, 13)
         Me.Label6.TabIndex = 145
         Me.Label6.Text = "Transportadora:"
         '
@@ -1092,7 +1092,7 @@ Partial Class FrmNota
         Me.txtLocDestinoDescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtLocDestinoDescr.Location = New System.Drawing.Point(662, 118)
         Me.txtLocDestinoDescr.Name = "txtLocDestinoDescr"
-        Me.txtLocDestinoDescr.Size = New System.Drawing.Size(316, coluna_difal_perc)
+        Me.txtLocDestinoDescr.Size = New System.Drawing.Size(316, 20)
         Me.txtLocDestinoDescr.TabIndex = 25
         '
         'txtLocOrigem
@@ -1100,8 +1100,8 @@ Partial Class FrmNota
         Me.txtLocOrigem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtLocOrigem.Location = New System.Drawing.Point(97, 118)
         Me.txtLocOrigem.Name = "txtLocOrigem"
-        Me.txtLocOrigem.Size = New System.Drawing.Size(50, coluna_difal_perc)
-        Me.txtLocOrigem.TabIndex = coluna_icms_st_perc
+        Me.txtLocOrigem.Size = New System.Drawing.Size(50, 20)
+        Me.txtLocOrigem.TabIndex = 18
         Me.txtLocOrigem.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btPesquisaLocOrigem
@@ -1111,7 +1111,7 @@ Partial Class FrmNota
         Me.btPesquisaLocOrigem.Location = New System.Drawing.Point(153, 116)
         Me.btPesquisaLocOrigem.Name = "btPesquisaLocOrigem"
         Me.btPesquisaLocOrigem.Size = New System.Drawing.Size(24, 24)
-        Me.btPesquisaLocOrigem.TabIndex = coluna_icms_st_valor
+        Me.btPesquisaLocOrigem.TabIndex = 19
         Me.btPesquisaLocOrigem.UseVisualStyleBackColor = True
         '
         'btLocOrigemDel
@@ -1121,7 +1121,7 @@ Partial Class FrmNota
         Me.btLocOrigemDel.Location = New System.Drawing.Point(176, 116)
         Me.btLocOrigemDel.Name = "btLocOrigemDel"
         Me.btLocOrigemDel.Size = New System.Drawing.Size(24, 24)
-        Me.btLocOrigemDel.TabIndex = coluna_difal_perc
+        Me.btLocOrigemDel.TabIndex = 20
         Me.btLocOrigemDel.UseVisualStyleBackColor = True
         '
         'txtLocOrigemDescr
@@ -1130,8 +1130,8 @@ Partial Class FrmNota
         Me.txtLocOrigemDescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtLocOrigemDescr.Location = New System.Drawing.Point(202, 118)
         Me.txtLocOrigemDescr.Name = "txtLocOrigemDescr"
-        Me.txtLocOrigemDescr.Size = New System.Drawing.Size(256, coluna_difal_perc)
-        Me.txtLocOrigemDescr.TabIndex = coluna_difal_valor
+        Me.txtLocOrigemDescr.Size = New System.Drawing.Size(256, 20)
+        Me.txtLocOrigemDescr.TabIndex = 21
         '
         'Label26
         '
@@ -1139,7 +1139,7 @@ Partial Class FrmNota
         Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label26.Location = New System.Drawing.Point(466, 122)
         Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(90, coluna_pis_valor)
+        Me.Label26.Size = New System.Drawing.Size(90, 13)
         Me.Label26.TabIndex = 71
         Me.Label26.Text = "Local de Destino:"
         '
@@ -1149,17 +1149,17 @@ Partial Class FrmNota
         Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label31.Location = New System.Drawing.Point(8, 122)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(87, coluna_pis_valor)
+        Me.Label31.Size = New System.Drawing.Size(87, 13)
         Me.Label31.TabIndex = 70
         Me.Label31.Text = "Local de Origem:"
         '
         'txtNrConhecimentoFrete
         '
         Me.txtNrConhecimentoFrete.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNrConhecimentoFrete.Location = New System.Drawing.Point(86, coluna_difal_valor)
+        Me.txtNrConhecimentoFrete.Location = New System.Drawing.Point(86, 21)
         Me.txtNrConhecimentoFrete.MaxLength = 9
         Me.txtNrConhecimentoFrete.Name = "txtNrConhecimentoFrete"
-        Me.txtNrConhecimentoFrete.Size = New System.Drawing.Size(80, coluna_difal_perc)
+        Me.txtNrConhecimentoFrete.Size = New System.Drawing.Size(80, 20)
         Me.txtNrConhecimentoFrete.TabIndex = 2
         '
         'Label35
@@ -1168,7 +1168,7 @@ Partial Class FrmNota
         Me.Label35.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label35.Location = New System.Drawing.Point(4, 25)
         Me.Label35.Name = "Label35"
-        Me.Label35.Size = New System.Drawing.Size(47, coluna_pis_valor)
+        Me.Label35.Size = New System.Drawing.Size(47, 13)
         Me.Label35.TabIndex = 37
         Me.Label35.Text = "Numero:"
         '
@@ -1184,7 +1184,7 @@ Partial Class FrmNota
         Me.itens.Controls.Add(Me.GroupBox21)
         Me.itens.Controls.Add(Me.GroupBox22)
         Me.itens.Controls.Add(Me.lvItens)
-        Me.itens.Location = New System.Drawing.Point(4, coluna_vOrigem)
+        Me.itens.Location = New System.Drawing.Point(4, 22)
         Me.itens.Name = "itens"
         Me.itens.Padding = New System.Windows.Forms.Padding(3)
         Me.itens.Size = New System.Drawing.Size(1008, 433)
@@ -1198,7 +1198,7 @@ Partial Class FrmNota
         Me.Label68.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label68.Location = New System.Drawing.Point(731, 404)
         Me.Label68.Name = "Label68"
-        Me.Label68.Size = New System.Drawing.Size(157, coluna_pis_valor)
+        Me.Label68.Size = New System.Drawing.Size(157, 13)
         Me.Label68.TabIndex = 163
         Me.Label68.Text = "Valor Total dos Itens (R$):"
         '
@@ -1208,7 +1208,7 @@ Partial Class FrmNota
         Me.txtValorTotalMaterial.Location = New System.Drawing.Point(894, 401)
         Me.txtValorTotalMaterial.Name = "txtValorTotalMaterial"
         Me.txtValorTotalMaterial.ReadOnly = True
-        Me.txtValorTotalMaterial.Size = New System.Drawing.Size(100, coluna_difal_perc)
+        Me.txtValorTotalMaterial.Size = New System.Drawing.Size(100, 20)
         Me.txtValorTotalMaterial.TabIndex = 164
         Me.txtValorTotalMaterial.Text = "0,00"
         Me.txtValorTotalMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1229,7 +1229,7 @@ Partial Class FrmNota
         Me.btExcluirItem.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btExcluirItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btExcluirItem.Image = My.Resources.Resources.remove1
-        Me.btExcluirItem.Location = New System.Drawing.Point(44, coluna_base_pis_cofins)
+        Me.btExcluirItem.Location = New System.Drawing.Point(44, 11)
         Me.btExcluirItem.Name = "btExcluirItem"
         Me.btExcluirItem.Size = New System.Drawing.Size(34, 34)
         Me.btExcluirItem.TabIndex = 58
@@ -1240,7 +1240,7 @@ Partial Class FrmNota
         Me.btSalvarItem.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btSalvarItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btSalvarItem.Image = My.Resources.Resources.add1
-        Me.btSalvarItem.Location = New System.Drawing.Point(7, coluna_base_pis_cofins)
+        Me.btSalvarItem.Location = New System.Drawing.Point(7, 11)
         Me.btSalvarItem.Name = "btSalvarItem"
         Me.btSalvarItem.Size = New System.Drawing.Size(34, 34)
         Me.btSalvarItem.TabIndex = 57
@@ -1250,7 +1250,7 @@ Partial Class FrmNota
         '
         Me.btAlterar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btAlterar.Image = CType(resources.GetObject("btAlterar.Image"), System.Drawing.Image)
-        Me.btAlterar.Location = New System.Drawing.Point(82, coluna_base_pis_cofins)
+        Me.btAlterar.Location = New System.Drawing.Point(82, 11)
         Me.btAlterar.Name = "btAlterar"
         Me.btAlterar.Size = New System.Drawing.Size(34, 34)
         Me.btAlterar.TabIndex = 59
@@ -1274,18 +1274,18 @@ Partial Class FrmNota
         '
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.Location = New System.Drawing.Point(9, coluna_difal_valor)
+        Me.Label11.Location = New System.Drawing.Point(9, 21)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(67, coluna_pis_valor)
+        Me.Label11.Size = New System.Drawing.Size(67, 13)
         Me.Label11.TabIndex = 45
         Me.Label11.Text = "Alíquota (%):"
         '
         'txtAliqDifal
         '
         Me.txtAliqDifal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAliqDifal.Location = New System.Drawing.Point(79, coluna_ipi_valor)
+        Me.txtAliqDifal.Location = New System.Drawing.Point(79, 17)
         Me.txtAliqDifal.Name = "txtAliqDifal"
-        Me.txtAliqDifal.Size = New System.Drawing.Size(49, coluna_difal_perc)
+        Me.txtAliqDifal.Size = New System.Drawing.Size(49, 20)
         Me.txtAliqDifal.TabIndex = 45
         Me.txtAliqDifal.Text = "0"
         Me.txtAliqDifal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1294,9 +1294,9 @@ Partial Class FrmNota
         '
         Me.Label17.AutoSize = True
         Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label17.Location = New System.Drawing.Point(168, coluna_vOrigem)
+        Me.Label17.Location = New System.Drawing.Point(168, 22)
         Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(57, coluna_pis_valor)
+        Me.Label17.Size = New System.Drawing.Size(57, 13)
         Me.Label17.TabIndex = 46
         Me.Label17.Text = "Valor (R$):"
         '
@@ -1304,9 +1304,9 @@ Partial Class FrmNota
         '
         Me.txtValorDifal.Enabled = False
         Me.txtValorDifal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorDifal.Location = New System.Drawing.Point(227, coluna_icms_st_perc)
+        Me.txtValorDifal.Location = New System.Drawing.Point(227, 18)
         Me.txtValorDifal.Name = "txtValorDifal"
-        Me.txtValorDifal.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorDifal.Size = New System.Drawing.Size(84, 20)
         Me.txtValorDifal.TabIndex = 46
         Me.txtValorDifal.Text = "0,00"
         Me.txtValorDifal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1317,7 +1317,7 @@ Partial Class FrmNota
         Me.GroupBox12.Controls.Add(Me.Label72)
         Me.GroupBox12.Controls.Add(Me.txtValorICMSSubst)
         Me.GroupBox12.Controls.Add(Me.Label71)
-        Me.GroupBox12.Location = New System.Drawing.Point(coluna_pis_valor, 237)
+        Me.GroupBox12.Location = New System.Drawing.Point(13, 237)
         Me.GroupBox12.Name = "GroupBox12"
         Me.GroupBox12.Size = New System.Drawing.Size(323, 49)
         Me.GroupBox12.TabIndex = 41
@@ -1327,9 +1327,9 @@ Partial Class FrmNota
         'txtAliqicmsSub
         '
         Me.txtAliqicmsSub.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAliqicmsSub.Location = New System.Drawing.Point(83, coluna_icms_st_perc)
+        Me.txtAliqicmsSub.Location = New System.Drawing.Point(83, 18)
         Me.txtAliqicmsSub.Name = "txtAliqicmsSub"
-        Me.txtAliqicmsSub.Size = New System.Drawing.Size(49, coluna_difal_perc)
+        Me.txtAliqicmsSub.Size = New System.Drawing.Size(49, 20)
         Me.txtAliqicmsSub.TabIndex = 42
         Me.txtAliqicmsSub.Text = "0"
         Me.txtAliqicmsSub.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1338,9 +1338,9 @@ Partial Class FrmNota
         '
         Me.Label72.AutoSize = True
         Me.Label72.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label72.Location = New System.Drawing.Point(coluna_pis_perc, coluna_vOrigem)
+        Me.Label72.Location = New System.Drawing.Point(12, 22)
         Me.Label72.Name = "Label72"
-        Me.Label72.Size = New System.Drawing.Size(67, coluna_pis_valor)
+        Me.Label72.Size = New System.Drawing.Size(67, 13)
         Me.Label72.TabIndex = 55
         Me.Label72.Text = "Alíquota (%):"
         '
@@ -1348,9 +1348,9 @@ Partial Class FrmNota
         '
         Me.txtValorICMSSubst.Enabled = False
         Me.txtValorICMSSubst.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorICMSSubst.Location = New System.Drawing.Point(214, coluna_difal_valor)
+        Me.txtValorICMSSubst.Location = New System.Drawing.Point(214, 21)
         Me.txtValorICMSSubst.Name = "txtValorICMSSubst"
-        Me.txtValorICMSSubst.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorICMSSubst.Size = New System.Drawing.Size(84, 20)
         Me.txtValorICMSSubst.TabIndex = 43
         Me.txtValorICMSSubst.Text = "0,00"
         Me.txtValorICMSSubst.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1361,7 +1361,7 @@ Partial Class FrmNota
         Me.Label71.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label71.Location = New System.Drawing.Point(155, 25)
         Me.Label71.Name = "Label71"
-        Me.Label71.Size = New System.Drawing.Size(57, coluna_pis_valor)
+        Me.Label71.Size = New System.Drawing.Size(57, 13)
         Me.Label71.TabIndex = 53
         Me.Label71.Text = "Valor (R$):"
         '
@@ -1377,7 +1377,7 @@ Partial Class FrmNota
         Me.GroupBox17.Controls.Add(Me.Label87)
         Me.GroupBox17.Controls.Add(Me.txtAliqPIS)
         Me.GroupBox17.Controls.Add(Me.Label88)
-        Me.GroupBox17.Location = New System.Drawing.Point(coluna_pis_valor, 180)
+        Me.GroupBox17.Location = New System.Drawing.Point(13, 180)
         Me.GroupBox17.Name = "GroupBox17"
         Me.GroupBox17.Size = New System.Drawing.Size(981, 49)
         Me.GroupBox17.TabIndex = 26
@@ -1388,9 +1388,9 @@ Partial Class FrmNota
         '
         Me.txtBasePIS_COFINS.AccessibleDescription = "Base PIS COFINS"
         Me.txtBasePIS_COFINS.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtBasePIS_COFINS.Location = New System.Drawing.Point(83, coluna_difal_valor)
+        Me.txtBasePIS_COFINS.Location = New System.Drawing.Point(83, 21)
         Me.txtBasePIS_COFINS.Name = "txtBasePIS_COFINS"
-        Me.txtBasePIS_COFINS.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtBasePIS_COFINS.Size = New System.Drawing.Size(84, 20)
         Me.txtBasePIS_COFINS.TabIndex = 36
         Me.txtBasePIS_COFINS.Text = "0,00"
         Me.txtBasePIS_COFINS.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1399,18 +1399,18 @@ Partial Class FrmNota
         '
         Me.Label84.AutoSize = True
         Me.Label84.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label84.Location = New System.Drawing.Point(coluna_pis_perc, 25)
+        Me.Label84.Location = New System.Drawing.Point(12, 25)
         Me.Label84.Name = "Label84"
-        Me.Label84.Size = New System.Drawing.Size(61, coluna_pis_valor)
+        Me.Label84.Size = New System.Drawing.Size(61, 13)
         Me.Label84.TabIndex = 53
         Me.Label84.Text = "Valor Base:"
         '
         'txtAliqCofins
         '
         Me.txtAliqCofins.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAliqCofins.Location = New System.Drawing.Point(722, coluna_difal_valor)
+        Me.txtAliqCofins.Location = New System.Drawing.Point(722, 21)
         Me.txtAliqCofins.Name = "txtAliqCofins"
-        Me.txtAliqCofins.Size = New System.Drawing.Size(49, coluna_difal_perc)
+        Me.txtAliqCofins.Size = New System.Drawing.Size(49, 20)
         Me.txtAliqCofins.TabIndex = 39
         Me.txtAliqCofins.Text = "0"
         Me.txtAliqCofins.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1421,7 +1421,7 @@ Partial Class FrmNota
         Me.Label85.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label85.Location = New System.Drawing.Point(613, 25)
         Me.Label85.Name = "Label85"
-        Me.Label85.Size = New System.Drawing.Size(109, coluna_pis_valor)
+        Me.Label85.Size = New System.Drawing.Size(109, 13)
         Me.Label85.TabIndex = 51
         Me.Label85.Text = "Alíquota COFINS (%):"
         '
@@ -1431,7 +1431,7 @@ Partial Class FrmNota
         Me.Label86.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label86.Location = New System.Drawing.Point(782, 25)
         Me.Label86.Name = "Label86"
-        Me.Label86.Size = New System.Drawing.Size(99, coluna_pis_valor)
+        Me.Label86.Size = New System.Drawing.Size(99, 13)
         Me.Label86.TabIndex = 50
         Me.Label86.Text = "Valor COFINS (R$):"
         '
@@ -1439,9 +1439,9 @@ Partial Class FrmNota
         '
         Me.txtValorCofins.Enabled = False
         Me.txtValorCofins.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorCofins.Location = New System.Drawing.Point(884, coluna_difal_valor)
+        Me.txtValorCofins.Location = New System.Drawing.Point(884, 21)
         Me.txtValorCofins.Name = "txtValorCofins"
-        Me.txtValorCofins.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorCofins.Size = New System.Drawing.Size(84, 20)
         Me.txtValorCofins.TabIndex = 40
         Me.txtValorCofins.Text = "0,00"
         Me.txtValorCofins.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1450,9 +1450,9 @@ Partial Class FrmNota
         '
         Me.txtValorPIS.Enabled = False
         Me.txtValorPIS.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorPIS.Location = New System.Drawing.Point(468, coluna_difal_valor)
+        Me.txtValorPIS.Location = New System.Drawing.Point(468, 21)
         Me.txtValorPIS.Name = "txtValorPIS"
-        Me.txtValorPIS.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorPIS.Size = New System.Drawing.Size(84, 20)
         Me.txtValorPIS.TabIndex = 38
         Me.txtValorPIS.Text = "0,00"
         Me.txtValorPIS.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1463,16 +1463,16 @@ Partial Class FrmNota
         Me.Label87.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label87.Location = New System.Drawing.Point(388, 25)
         Me.Label87.Name = "Label87"
-        Me.Label87.Size = New System.Drawing.Size(77, coluna_pis_valor)
+        Me.Label87.Size = New System.Drawing.Size(77, 13)
         Me.Label87.TabIndex = 46
         Me.Label87.Text = "Valor PIS (R$):"
         '
         'txtAliqPIS
         '
         Me.txtAliqPIS.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAliqPIS.Location = New System.Drawing.Point(327, coluna_difal_valor)
+        Me.txtAliqPIS.Location = New System.Drawing.Point(327, 21)
         Me.txtAliqPIS.Name = "txtAliqPIS"
-        Me.txtAliqPIS.Size = New System.Drawing.Size(49, coluna_difal_perc)
+        Me.txtAliqPIS.Size = New System.Drawing.Size(49, 20)
         Me.txtAliqPIS.TabIndex = 37
         Me.txtAliqPIS.Text = "0"
         Me.txtAliqPIS.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1483,7 +1483,7 @@ Partial Class FrmNota
         Me.Label88.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label88.Location = New System.Drawing.Point(236, 25)
         Me.Label88.Name = "Label88"
-        Me.Label88.Size = New System.Drawing.Size(87, coluna_pis_valor)
+        Me.Label88.Size = New System.Drawing.Size(87, 13)
         Me.Label88.TabIndex = 45
         Me.Label88.Text = "Alíquota PIS (%):"
         '
@@ -1496,16 +1496,16 @@ Partial Class FrmNota
         Me.GroupBox16.Location = New System.Drawing.Point(537, 121)
         Me.GroupBox16.Name = "GroupBox16"
         Me.GroupBox16.Size = New System.Drawing.Size(327, 49)
-        Me.GroupBox16.TabIndex = coluna_icms_st_perc
+        Me.GroupBox16.TabIndex = 18
         Me.GroupBox16.TabStop = False
         Me.GroupBox16.Text = "IPI"
         '
         'txtAliqIPI
         '
         Me.txtAliqIPI.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAliqIPI.Location = New System.Drawing.Point(83, coluna_icms_st_valor)
+        Me.txtAliqIPI.Location = New System.Drawing.Point(83, 19)
         Me.txtAliqIPI.Name = "txtAliqIPI"
-        Me.txtAliqIPI.Size = New System.Drawing.Size(49, coluna_difal_perc)
+        Me.txtAliqIPI.Size = New System.Drawing.Size(49, 20)
         Me.txtAliqIPI.TabIndex = 24
         Me.txtAliqIPI.Text = "0"
         Me.txtAliqIPI.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1514,9 +1514,9 @@ Partial Class FrmNota
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.Location = New System.Drawing.Point(coluna_pis_perc, 23)
+        Me.Label8.Location = New System.Drawing.Point(12, 23)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(67, coluna_pis_valor)
+        Me.Label8.Size = New System.Drawing.Size(67, 13)
         Me.Label8.TabIndex = 47
         Me.Label8.Text = "Alíquota (%):"
         '
@@ -1524,9 +1524,9 @@ Partial Class FrmNota
         '
         Me.txtValorIPIMaterial.AccessibleDescription = "Valor IPI"
         Me.txtValorIPIMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorIPIMaterial.Location = New System.Drawing.Point(228, coluna_icms_st_valor)
+        Me.txtValorIPIMaterial.Location = New System.Drawing.Point(228, 19)
         Me.txtValorIPIMaterial.Name = "txtValorIPIMaterial"
-        Me.txtValorIPIMaterial.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorIPIMaterial.Size = New System.Drawing.Size(84, 20)
         Me.txtValorIPIMaterial.TabIndex = 25
         Me.txtValorIPIMaterial.Text = "0,00"
         Me.txtValorIPIMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1537,8 +1537,8 @@ Partial Class FrmNota
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.Location = New System.Drawing.Point(167, 23)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(57, coluna_pis_valor)
-        Me.Label9.TabIndex = coluna_difal_perc
+        Me.Label9.Size = New System.Drawing.Size(57, 13)
+        Me.Label9.TabIndex = 20
         Me.Label9.Text = "Valor (R$):"
         '
         'GroupBox21
@@ -1547,20 +1547,20 @@ Partial Class FrmNota
         Me.GroupBox21.Controls.Add(Me.Label89)
         Me.GroupBox21.Controls.Add(Me.txtValorIsentasItemMaterial)
         Me.GroupBox21.Controls.Add(Me.Label90)
-        Me.GroupBox21.Location = New System.Drawing.Point(coluna_pis_valor, 121)
+        Me.GroupBox21.Location = New System.Drawing.Point(13, 121)
         Me.GroupBox21.Name = "GroupBox21"
         Me.GroupBox21.Size = New System.Drawing.Size(518, 49)
-        Me.GroupBox21.TabIndex = coluna_cofins_valor
+        Me.GroupBox21.TabIndex = 15
         Me.GroupBox21.TabStop = False
         Me.GroupBox21.Text = "DADOS FISCAIS"
         '
         'txtValorOutrasItemMaterial
         '
         Me.txtValorOutrasItemMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorOutrasItemMaterial.Location = New System.Drawing.Point(425, coluna_ipi_valor)
+        Me.txtValorOutrasItemMaterial.Location = New System.Drawing.Point(425, 17)
         Me.txtValorOutrasItemMaterial.Name = "txtValorOutrasItemMaterial"
-        Me.txtValorOutrasItemMaterial.Size = New System.Drawing.Size(84, coluna_difal_perc)
-        Me.txtValorOutrasItemMaterial.TabIndex = coluna_ipi_valor
+        Me.txtValorOutrasItemMaterial.Size = New System.Drawing.Size(84, 20)
+        Me.txtValorOutrasItemMaterial.TabIndex = 17
         Me.txtValorOutrasItemMaterial.Text = "0,00"
         Me.txtValorOutrasItemMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1568,18 +1568,18 @@ Partial Class FrmNota
         '
         Me.Label89.AutoSize = True
         Me.Label89.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label89.Location = New System.Drawing.Point(262, coluna_difal_valor)
+        Me.Label89.Location = New System.Drawing.Point(262, 21)
         Me.Label89.Name = "Label89"
-        Me.Label89.Size = New System.Drawing.Size(161, coluna_pis_valor)
+        Me.Label89.Size = New System.Drawing.Size(161, 13)
         Me.Label89.TabIndex = 184
         Me.Label89.Text = "Op. sem crédito de imposto (R$):"
         '
         'txtValorIsentasItemMaterial
         '
         Me.txtValorIsentasItemMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtValorIsentasItemMaterial.Location = New System.Drawing.Point(171, coluna_ipi_valor)
+        Me.txtValorIsentasItemMaterial.Location = New System.Drawing.Point(171, 17)
         Me.txtValorIsentasItemMaterial.Name = "txtValorIsentasItemMaterial"
-        Me.txtValorIsentasItemMaterial.Size = New System.Drawing.Size(84, coluna_difal_perc)
+        Me.txtValorIsentasItemMaterial.Size = New System.Drawing.Size(84, 20)
         Me.txtValorIsentasItemMaterial.TabIndex = 16
         Me.txtValorIsentasItemMaterial.Text = "0,00"
         Me.txtValorIsentasItemMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -1588,9 +1588,9 @@ Partial Class FrmNota
         '
         Me.Label90.AutoSize = True
         Me.Label90.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label90.Location = New System.Drawing.Point(4, coluna_difal_valor)
+        Me.Label90.Location = New System.Drawing.Point(4, 21)
         Me.Label90.Name = "Label90"
-        Me.Label90.Size = New System.Drawing.Size(162, coluna_pis_valor)
+        Me.Label90.Size = New System.Drawing.Size(162, 13)
         Me.Label90.TabIndex = 182
         Me.Label90.Text = "Valor Isento/Não Tributado (R$):"
         '
@@ -1616,7 +1616,7 @@ Partial Class FrmNota
         Me.GroupBox22.Controls.Add(Me.txtMaterialCFOP)
         Me.GroupBox22.Controls.Add(Me.Label79)
         Me.GroupBox22.Controls.Add(Me.cboOrigem)
-        Me.GroupBox22.Location = New System.Drawing.Point(coluna_pis_valor, coluna_cofins_valor)
+        Me.GroupBox22.Location = New System.Drawing.Point(13, 15)
         Me.GroupBox22.Name = "GroupBox22"
         Me.GroupBox22.Size = New System.Drawing.Size(981, 100)
         Me.GroupBox22.TabIndex = 162
@@ -1629,7 +1629,7 @@ Partial Class FrmNota
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.Location = New System.Drawing.Point(166, 47)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(96, coluna_pis_valor)
+        Me.Label19.Size = New System.Drawing.Size(96, 13)
         Me.Label19.TabIndex = 8
         Me.Label19.Text = "Valor Unitário (R$):"
         '
@@ -1639,8 +1639,8 @@ Partial Class FrmNota
         Me.txtValorUnitMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorUnitMaterial.Location = New System.Drawing.Point(268, 43)
         Me.txtValorUnitMaterial.Name = "txtValorUnitMaterial"
-        Me.txtValorUnitMaterial.Size = New System.Drawing.Size(84, coluna_difal_perc)
-        Me.txtValorUnitMaterial.TabIndex = coluna_base_pis_cofins
+        Me.txtValorUnitMaterial.Size = New System.Drawing.Size(84, 20)
+        Me.txtValorUnitMaterial.TabIndex = 11
         Me.txtValorUnitMaterial.Text = "0,00"
         Me.txtValorUnitMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1650,7 +1650,7 @@ Partial Class FrmNota
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.Location = New System.Drawing.Point(6, 47)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(33, coluna_pis_valor)
+        Me.Label14.Size = New System.Drawing.Size(33, 13)
         Me.Label14.TabIndex = 6
         Me.Label14.Text = "Qtde:"
         '
@@ -1660,8 +1660,8 @@ Partial Class FrmNota
         Me.txtQtdeMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtQtdeMaterial.Location = New System.Drawing.Point(47, 43)
         Me.txtQtdeMaterial.Name = "txtQtdeMaterial"
-        Me.txtQtdeMaterial.Size = New System.Drawing.Size(59, coluna_difal_perc)
-        Me.txtQtdeMaterial.TabIndex = coluna_outras
+        Me.txtQtdeMaterial.Size = New System.Drawing.Size(59, 20)
+        Me.txtQtdeMaterial.TabIndex = 10
         Me.txtQtdeMaterial.Text = "0,00"
         Me.txtQtdeMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1669,10 +1669,10 @@ Partial Class FrmNota
         '
         Me.txtCstIcms.AccessibleDescription = "Alíquota ICMS"
         Me.txtCstIcms.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCstIcms.Location = New System.Drawing.Point(835, coluna_icms_st_perc)
+        Me.txtCstIcms.Location = New System.Drawing.Point(835, 18)
         Me.txtCstIcms.MaxLength = 3
         Me.txtCstIcms.Name = "txtCstIcms"
-        Me.txtCstIcms.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtCstIcms.Size = New System.Drawing.Size(50, 20)
         Me.txtCstIcms.TabIndex = 8
         '
         'Label22
@@ -1681,17 +1681,17 @@ Partial Class FrmNota
         Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label22.Location = New System.Drawing.Point(718, 47)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(147, coluna_pis_valor)
-        Me.Label22.TabIndex = coluna_outras
+        Me.Label22.Size = New System.Drawing.Size(147, 13)
+        Me.Label22.TabIndex = 10
         Me.Label22.Text = "Valor Total do Item (R$):"
         '
         'Label20
         '
         Me.Label20.AutoSize = True
         Me.Label20.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label20.Location = New System.Drawing.Point(803, coluna_difal_valor)
+        Me.Label20.Location = New System.Drawing.Point(803, 21)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(31, coluna_pis_valor)
+        Me.Label20.Size = New System.Drawing.Size(31, 13)
         Me.Label20.TabIndex = 181
         Me.Label20.Text = "CST:"
         '
@@ -1701,8 +1701,8 @@ Partial Class FrmNota
         Me.txtValorTotalItemMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorTotalItemMaterial.Location = New System.Drawing.Point(871, 43)
         Me.txtValorTotalItemMaterial.Name = "txtValorTotalItemMaterial"
-        Me.txtValorTotalItemMaterial.Size = New System.Drawing.Size(105, coluna_difal_perc)
-        Me.txtValorTotalItemMaterial.TabIndex = coluna_pis_valor
+        Me.txtValorTotalItemMaterial.Size = New System.Drawing.Size(105, 20)
+        Me.txtValorTotalItemMaterial.TabIndex = 13
         Me.txtValorTotalItemMaterial.Text = "0,00"
         Me.txtValorTotalItemMaterial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -1710,19 +1710,19 @@ Partial Class FrmNota
         '
         Me.txtNCM.AccessibleDescription = "NCM"
         Me.txtNCM.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtNCM.Location = New System.Drawing.Point(734, coluna_icms_st_perc)
+        Me.txtNCM.Location = New System.Drawing.Point(734, 18)
         Me.txtNCM.MaxLength = 8
         Me.txtNCM.Name = "txtNCM"
-        Me.txtNCM.Size = New System.Drawing.Size(63, coluna_difal_perc)
+        Me.txtNCM.Size = New System.Drawing.Size(63, 20)
         Me.txtNCM.TabIndex = 7
         '
         'Label27
         '
         Me.Label27.AutoSize = True
         Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label27.Location = New System.Drawing.Point(699, coluna_difal_valor)
+        Me.Label27.Location = New System.Drawing.Point(699, 21)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(34, coluna_pis_valor)
+        Me.Label27.Size = New System.Drawing.Size(34, 13)
         Me.Label27.TabIndex = 180
         Me.Label27.Text = "NCM:"
         '
@@ -1730,9 +1730,9 @@ Partial Class FrmNota
         '
         Me.Label38.AutoSize = True
         Me.Label38.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label38.Location = New System.Drawing.Point(5, coluna_difal_valor)
+        Me.Label38.Location = New System.Drawing.Point(5, 21)
         Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(43, coluna_pis_valor)
+        Me.Label38.Size = New System.Drawing.Size(43, 13)
         Me.Label38.TabIndex = 0
         Me.Label38.Text = "Código:"
         '
@@ -1740,9 +1740,9 @@ Partial Class FrmNota
         '
         Me.txtCodigoMaterial.AccessibleDescription = "Código do Material"
         Me.txtCodigoMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodigoMaterial.Location = New System.Drawing.Point(48, coluna_icms_st_perc)
+        Me.txtCodigoMaterial.Location = New System.Drawing.Point(48, 18)
         Me.txtCodigoMaterial.Name = "txtCodigoMaterial"
-        Me.txtCodigoMaterial.Size = New System.Drawing.Size(59, coluna_difal_perc)
+        Me.txtCodigoMaterial.Size = New System.Drawing.Size(59, 20)
         Me.txtCodigoMaterial.TabIndex = 2
         '
         'btPesquisarMaterial
@@ -1769,38 +1769,38 @@ Partial Class FrmNota
         '
         Me.txtDescrMaterial.Enabled = False
         Me.txtDescrMaterial.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDescrMaterial.Location = New System.Drawing.Point(169, coluna_icms_st_perc)
+        Me.txtDescrMaterial.Location = New System.Drawing.Point(169, 18)
         Me.txtDescrMaterial.MaxLength = 255
         Me.txtDescrMaterial.Name = "txtDescrMaterial"
-        Me.txtDescrMaterial.Size = New System.Drawing.Size(487, coluna_difal_perc)
+        Me.txtDescrMaterial.Size = New System.Drawing.Size(487, 20)
         Me.txtDescrMaterial.TabIndex = 5
         '
         'txtUnidade
         '
         Me.txtUnidade.Enabled = False
         Me.txtUnidade.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtUnidade.Location = New System.Drawing.Point(661, coluna_icms_st_perc)
+        Me.txtUnidade.Location = New System.Drawing.Point(661, 18)
         Me.txtUnidade.Name = "txtUnidade"
-        Me.txtUnidade.Size = New System.Drawing.Size(35, coluna_difal_perc)
+        Me.txtUnidade.Size = New System.Drawing.Size(35, 20)
         Me.txtUnidade.TabIndex = 6
         '
         'Label39
         '
         Me.Label39.AutoSize = True
         Me.Label39.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label39.Location = New System.Drawing.Point(887, coluna_difal_valor)
+        Me.Label39.Location = New System.Drawing.Point(887, 21)
         Me.Label39.Name = "Label39"
-        Me.Label39.Size = New System.Drawing.Size(38, coluna_pis_valor)
+        Me.Label39.Size = New System.Drawing.Size(38, 13)
         Me.Label39.TabIndex = 179
         Me.Label39.Text = "CFOP:"
         '
         'txtMaterialCFOP
         '
         Me.txtMaterialCFOP.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtMaterialCFOP.Location = New System.Drawing.Point(925, coluna_icms_st_perc)
+        Me.txtMaterialCFOP.Location = New System.Drawing.Point(925, 18)
         Me.txtMaterialCFOP.MaxLength = 4
         Me.txtMaterialCFOP.Name = "txtMaterialCFOP"
-        Me.txtMaterialCFOP.Size = New System.Drawing.Size(50, coluna_difal_perc)
+        Me.txtMaterialCFOP.Size = New System.Drawing.Size(50, 20)
         Me.txtMaterialCFOP.TabIndex = 9
         '
         'Label79
@@ -1809,7 +1809,7 @@ Partial Class FrmNota
         Me.Label79.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label79.Location = New System.Drawing.Point(6, 74)
         Me.Label79.Name = "Label79"
-        Me.Label79.Size = New System.Drawing.Size(83, coluna_pis_valor)
+        Me.Label79.Size = New System.Drawing.Size(83, 13)
         Me.Label79.TabIndex = 148
         Me.Label79.Text = "Origem Produto:"
         '
@@ -1822,8 +1822,8 @@ Partial Class FrmNota
         Me.cboOrigem.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cboOrigem.Location = New System.Drawing.Point(95, 71)
         Me.cboOrigem.Name = "cboOrigem"
-        Me.cboOrigem.Size = New System.Drawing.Size(571, coluna_difal_valor)
-        Me.cboOrigem.TabIndex = coluna_cofins_perc
+        Me.cboOrigem.Size = New System.Drawing.Size(571, 21)
+        Me.cboOrigem.TabIndex = 14
         '
         'lvItens
         '
@@ -1997,7 +1997,7 @@ Partial Class FrmNota
         Me.Destinatario.Controls.Add(Me.Label54)
         Me.Destinatario.Controls.Add(Me.cmbDestEstado)
         Me.Destinatario.Controls.Add(Me.Label55)
-        Me.Destinatario.Location = New System.Drawing.Point(4, coluna_vOrigem)
+        Me.Destinatario.Location = New System.Drawing.Point(4, 22)
         Me.Destinatario.Name = "Destinatario"
         Me.Destinatario.Padding = New System.Windows.Forms.Padding(3)
         Me.Destinatario.Size = New System.Drawing.Size(1008, 433)
@@ -2009,20 +2009,20 @@ Partial Class FrmNota
         '
         Me.txtDescricaoFornencedorDestino.Enabled = False
         Me.txtDescricaoFornencedorDestino.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtDescricaoFornencedorDestino.Location = New System.Drawing.Point(243, coluna_pis_valor)
+        Me.txtDescricaoFornencedorDestino.Location = New System.Drawing.Point(243, 13)
         Me.txtDescricaoFornencedorDestino.MaxLength = 255
         Me.txtDescricaoFornencedorDestino.Name = "txtDescricaoFornencedorDestino"
-        Me.txtDescricaoFornencedorDestino.Size = New System.Drawing.Size(526, coluna_difal_perc)
+        Me.txtDescricaoFornencedorDestino.Size = New System.Drawing.Size(526, 20)
         Me.txtDescricaoFornencedorDestino.TabIndex = 181
         '
         'txtCodigoFornecedorDestino
         '
         Me.txtCodigoFornecedorDestino.AccessibleDescription = "Código do Fornecedor"
         Me.txtCodigoFornecedorDestino.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCodigoFornecedorDestino.Location = New System.Drawing.Point(106, coluna_pis_valor)
+        Me.txtCodigoFornecedorDestino.Location = New System.Drawing.Point(106, 13)
         Me.txtCodigoFornecedorDestino.Name = "txtCodigoFornecedorDestino"
-        Me.txtCodigoFornecedorDestino.Size = New System.Drawing.Size(80, coluna_difal_perc)
-        Me.txtCodigoFornecedorDestino.TabIndex = coluna_vOrigem
+        Me.txtCodigoFornecedorDestino.Size = New System.Drawing.Size(80, 20)
+        Me.txtCodigoFornecedorDestino.TabIndex = 22
         Me.txtCodigoFornecedorDestino.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtDestIE
@@ -2030,10 +2030,10 @@ Partial Class FrmNota
         Me.txtDestIE.Enabled = False
         Me.txtDestIE.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDestIE.Location = New System.Drawing.Point(749, 161)
-        Me.txtDestIE.MaxLength = coluna_outras
+        Me.txtDestIE.MaxLength = 10
         Me.txtDestIE.Multiline = True
         Me.txtDestIE.Name = "txtDestIE"
-        Me.txtDestIE.Size = New System.Drawing.Size(130, coluna_vOrigem)
+        Me.txtDestIE.Size = New System.Drawing.Size(130, 22)
         Me.txtDestIE.TabIndex = 38
         '
         'txtDestBairro
@@ -2044,7 +2044,7 @@ Partial Class FrmNota
         Me.txtDestBairro.MaxLength = 60
         Me.txtDestBairro.Multiline = True
         Me.txtDestBairro.Name = "txtDestBairro"
-        Me.txtDestBairro.Size = New System.Drawing.Size(602, coluna_vOrigem)
+        Me.txtDestBairro.Size = New System.Drawing.Size(602, 22)
         Me.txtDestBairro.TabIndex = 37
         '
         'txtDestNumero
@@ -2052,10 +2052,10 @@ Partial Class FrmNota
         Me.txtDestNumero.Enabled = False
         Me.txtDestNumero.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDestNumero.Location = New System.Drawing.Point(813, 124)
-        Me.txtDestNumero.MaxLength = coluna_outras
+        Me.txtDestNumero.MaxLength = 10
         Me.txtDestNumero.Multiline = True
         Me.txtDestNumero.Name = "txtDestNumero"
-        Me.txtDestNumero.Size = New System.Drawing.Size(66, coluna_vOrigem)
+        Me.txtDestNumero.Size = New System.Drawing.Size(66, 22)
         Me.txtDestNumero.TabIndex = 36
         '
         'txtDestLogradouro
@@ -2066,14 +2066,14 @@ Partial Class FrmNota
         Me.txtDestLogradouro.MaxLength = 60
         Me.txtDestLogradouro.Multiline = True
         Me.txtDestLogradouro.Name = "txtDestLogradouro"
-        Me.txtDestLogradouro.Size = New System.Drawing.Size(662, coluna_vOrigem)
+        Me.txtDestLogradouro.Size = New System.Drawing.Size(662, 22)
         Me.txtDestLogradouro.TabIndex = 35
         '
         'btLimpaFornecedorDestino
         '
         Me.btLimpaFornecedorDestino.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btLimpaFornecedorDestino.Image = CType(resources.GetObject("btLimpaFornecedorDestino.Image"), System.Drawing.Image)
-        Me.btLimpaFornecedorDestino.Location = New System.Drawing.Point(213, coluna_base_pis_cofins)
+        Me.btLimpaFornecedorDestino.Location = New System.Drawing.Point(213, 11)
         Me.btLimpaFornecedorDestino.Name = "btLimpaFornecedorDestino"
         Me.btLimpaFornecedorDestino.Size = New System.Drawing.Size(24, 24)
         Me.btLimpaFornecedorDestino.TabIndex = 24
@@ -2083,7 +2083,7 @@ Partial Class FrmNota
         '
         Me.btPesquisaFornecedorDestino.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btPesquisaFornecedorDestino.Image = CType(resources.GetObject("btPesquisaFornecedorDestino.Image"), System.Drawing.Image)
-        Me.btPesquisaFornecedorDestino.Location = New System.Drawing.Point(190, coluna_base_pis_cofins)
+        Me.btPesquisaFornecedorDestino.Location = New System.Drawing.Point(190, 11)
         Me.btPesquisaFornecedorDestino.Name = "btPesquisaFornecedorDestino"
         Me.btPesquisaFornecedorDestino.Size = New System.Drawing.Size(24, 24)
         Me.btPesquisaFornecedorDestino.TabIndex = 23
@@ -2093,9 +2093,9 @@ Partial Class FrmNota
         '
         Me.Label103.AutoSize = True
         Me.Label103.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label103.Location = New System.Drawing.Point(coluna_ipi_valor, coluna_ipi_valor)
+        Me.Label103.Location = New System.Drawing.Point(17, 17)
         Me.Label103.Name = "Label103"
-        Me.Label103.Size = New System.Drawing.Size(64, coluna_pis_valor)
+        Me.Label103.Size = New System.Drawing.Size(64, 13)
         Me.Label103.TabIndex = 177
         Me.Label103.Text = "Fornecedor:"
         '
@@ -2106,7 +2106,7 @@ Partial Class FrmNota
         Me.txtDestCNPJ.Location = New System.Drawing.Point(106, 47)
         Me.txtDestCNPJ.Mask = "##.###.###/####-##"
         Me.txtDestCNPJ.Name = "txtDestCNPJ"
-        Me.txtDestCNPJ.Size = New System.Drawing.Size(120, coluna_difal_perc)
+        Me.txtDestCNPJ.Size = New System.Drawing.Size(120, 20)
         Me.txtDestCNPJ.TabIndex = 31
         Me.txtDestCNPJ.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtDestCNPJ.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
@@ -2115,9 +2115,9 @@ Partial Class FrmNota
         '
         Me.Label56.AutoSize = True
         Me.Label56.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label56.Location = New System.Drawing.Point(coluna_ipi_valor, 50)
+        Me.Label56.Location = New System.Drawing.Point(17, 50)
         Me.Label56.Name = "Label56"
-        Me.Label56.Size = New System.Drawing.Size(37, coluna_pis_valor)
+        Me.Label56.Size = New System.Drawing.Size(37, 13)
         Me.Label56.TabIndex = 50
         Me.Label56.Text = "CNPJ:"
         '
@@ -2127,7 +2127,7 @@ Partial Class FrmNota
         Me.Label58.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label58.Location = New System.Drawing.Point(723, 164)
         Me.Label58.Name = "Label58"
-        Me.Label58.Size = New System.Drawing.Size(coluna_difal_perc, coluna_pis_valor)
+        Me.Label58.Size = New System.Drawing.Size(20, 13)
         Me.Label58.TabIndex = 176
         Me.Label58.Text = "IE:"
         '
@@ -2135,9 +2135,9 @@ Partial Class FrmNota
         '
         Me.Label59.AutoSize = True
         Me.Label59.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label59.Location = New System.Drawing.Point(coluna_ipi_valor, 164)
+        Me.Label59.Location = New System.Drawing.Point(17, 164)
         Me.Label59.Name = "Label59"
-        Me.Label59.Size = New System.Drawing.Size(37, coluna_pis_valor)
+        Me.Label59.Size = New System.Drawing.Size(37, 13)
         Me.Label59.TabIndex = 174
         Me.Label59.Text = "Bairro:"
         '
@@ -2147,7 +2147,7 @@ Partial Class FrmNota
         Me.Label60.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label60.Location = New System.Drawing.Point(784, 129)
         Me.Label60.Name = "Label60"
-        Me.Label60.Size = New System.Drawing.Size(coluna_vOrigem, coluna_pis_valor)
+        Me.Label60.Size = New System.Drawing.Size(22, 13)
         Me.Label60.TabIndex = 172
         Me.Label60.Text = "Nº:"
         '
@@ -2155,9 +2155,9 @@ Partial Class FrmNota
         '
         Me.Label61.AutoSize = True
         Me.Label61.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label61.Location = New System.Drawing.Point(coluna_ipi_valor, 129)
+        Me.Label61.Location = New System.Drawing.Point(17, 129)
         Me.Label61.Name = "Label61"
-        Me.Label61.Size = New System.Drawing.Size(64, coluna_pis_valor)
+        Me.Label61.Size = New System.Drawing.Size(64, 13)
         Me.Label61.TabIndex = 170
         Me.Label61.Text = "Logradouro:"
         '
@@ -2167,7 +2167,7 @@ Partial Class FrmNota
         Me.Label53.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label53.Location = New System.Drawing.Point(651, 86)
         Me.Label53.Name = "Label53"
-        Me.Label53.Size = New System.Drawing.Size(31, coluna_pis_valor)
+        Me.Label53.Size = New System.Drawing.Size(31, 13)
         Me.Label53.TabIndex = 168
         Me.Label53.Text = "CEP:"
         '
@@ -2178,7 +2178,7 @@ Partial Class FrmNota
         Me.txtDestCEP.Location = New System.Drawing.Point(692, 82)
         Me.txtDestCEP.Mask = "#####-###"
         Me.txtDestCEP.Name = "txtDestCEP"
-        Me.txtDestCEP.Size = New System.Drawing.Size(100, coluna_difal_perc)
+        Me.txtDestCEP.Size = New System.Drawing.Size(100, 20)
         Me.txtDestCEP.TabIndex = 34
         Me.txtDestCEP.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         Me.txtDestCEP.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
@@ -2193,7 +2193,7 @@ Partial Class FrmNota
         Me.cmbDestMunicipio.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cmbDestMunicipio.Location = New System.Drawing.Point(250, 82)
         Me.cmbDestMunicipio.Name = "cmbDestMunicipio"
-        Me.cmbDestMunicipio.Size = New System.Drawing.Size(374, coluna_difal_valor)
+        Me.cmbDestMunicipio.Size = New System.Drawing.Size(374, 21)
         Me.cmbDestMunicipio.TabIndex = 33
         '
         'Label54
@@ -2202,7 +2202,7 @@ Partial Class FrmNota
         Me.Label54.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label54.Location = New System.Drawing.Point(192, 86)
         Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(57, coluna_pis_valor)
+        Me.Label54.Size = New System.Drawing.Size(57, 13)
         Me.Label54.TabIndex = 166
         Me.Label54.Text = "Município:"
         '
@@ -2216,16 +2216,16 @@ Partial Class FrmNota
         Me.cmbDestEstado.Items.AddRange(New Object() {"Solteiro(a)", "Casado(a)", "Separado(a)", "Divorciado(a)", "Viúvo(a)"})
         Me.cmbDestEstado.Location = New System.Drawing.Point(106, 82)
         Me.cmbDestEstado.Name = "cmbDestEstado"
-        Me.cmbDestEstado.Size = New System.Drawing.Size(66, coluna_difal_valor)
+        Me.cmbDestEstado.Size = New System.Drawing.Size(66, 21)
         Me.cmbDestEstado.TabIndex = 32
         '
         'Label55
         '
         Me.Label55.AutoSize = True
         Me.Label55.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label55.Location = New System.Drawing.Point(coluna_ipi_valor, 85)
+        Me.Label55.Location = New System.Drawing.Point(17, 85)
         Me.Label55.Name = "Label55"
-        Me.Label55.Size = New System.Drawing.Size(43, coluna_pis_valor)
+        Me.Label55.Size = New System.Drawing.Size(43, 13)
         Me.Label55.TabIndex = 165
         Me.Label55.Text = "Estado:"
         '
@@ -2239,7 +2239,7 @@ Partial Class FrmNota
         Me.gbImopstos.Controls.Add(Me.itens)
         Me.gbImopstos.Controls.Add(Me.Frete)
         Me.gbImopstos.Controls.Add(Me.observacao)
-        Me.gbImopstos.Location = New System.Drawing.Point(coluna_pis_perc, 57)
+        Me.gbImopstos.Location = New System.Drawing.Point(12, 57)
         Me.gbImopstos.Name = "gbImopstos"
         Me.gbImopstos.SelectedIndex = 0
         Me.gbImopstos.Size = New System.Drawing.Size(1016, 459)
@@ -2276,7 +2276,7 @@ Partial Class FrmNota
         Me.Nota.Controls.Add(Me.txtIdTipoTransacao)
         Me.Nota.Controls.Add(Me.btnLimparTipoTransacao)
         Me.Nota.Controls.Add(Me.btnPesqTipoTransacao)
-        Me.Nota.Location = New System.Drawing.Point(4, coluna_vOrigem)
+        Me.Nota.Location = New System.Drawing.Point(4, 22)
         Me.Nota.Name = "Nota"
         Me.Nota.Padding = New System.Windows.Forms.Padding(3)
         Me.Nota.Size = New System.Drawing.Size(1008, 433)
@@ -2302,22 +2302,22 @@ Partial Class FrmNota
         'txtOutrasTotal
         '
         Me.txtOutrasTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtOutrasTotal.Location = New System.Drawing.Point(735, coluna_icms_st_valor)
+        Me.txtOutrasTotal.Location = New System.Drawing.Point(735, 19)
         Me.txtOutrasTotal.Name = "txtOutrasTotal"
-        Me.txtOutrasTotal.Size = New System.Drawing.Size(84, coluna_difal_perc)
-        Me.txtOutrasTotal.TabIndex = coluna_difal_perc
+        Me.txtOutrasTotal.Size = New System.Drawing.Size(84, 20)
+        Me.txtOutrasTotal.TabIndex = 20
         Me.txtOutrasTotal.Text = "0,00"
         Me.txtOutrasTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtTotalNota
         '
         Me.txtTotalNota.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtTotalNota.Location = New System.Drawing.Point(132, coluna_icms_st_perc)
-        Me.txtTotalNota.MaxLength = coluna_outras
+        Me.txtTotalNota.Location = New System.Drawing.Point(132, 18)
+        Me.txtTotalNota.MaxLength = 10
         Me.txtTotalNota.Multiline = True
         Me.txtTotalNota.Name = "txtTotalNota"
-        Me.txtTotalNota.Size = New System.Drawing.Size(105, coluna_vOrigem)
-        Me.txtTotalNota.TabIndex = coluna_icms_st_perc
+        Me.txtTotalNota.Size = New System.Drawing.Size(105, 22)
+        Me.txtTotalNota.TabIndex = 18
         Me.txtTotalNota.Text = "0,00"
         Me.txtTotalNota.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -2327,7 +2327,7 @@ Partial Class FrmNota
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.Location = New System.Drawing.Point(572, 23)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(161, coluna_pis_valor)
+        Me.Label10.Size = New System.Drawing.Size(161, 13)
         Me.Label10.TabIndex = 184
         Me.Label10.Text = "Op. sem crédito de imposto (R$):"
         '
@@ -2337,17 +2337,17 @@ Partial Class FrmNota
         Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.Location = New System.Drawing.Point(27, 23)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(96, coluna_pis_valor)
+        Me.Label21.Size = New System.Drawing.Size(96, 13)
         Me.Label21.TabIndex = 179
         Me.Label21.Text = "Total da nota (R$):"
         '
         'txtIsentasTotal
         '
         Me.txtIsentasTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtIsentasTotal.Location = New System.Drawing.Point(444, coluna_icms_st_valor)
+        Me.txtIsentasTotal.Location = New System.Drawing.Point(444, 19)
         Me.txtIsentasTotal.Name = "txtIsentasTotal"
-        Me.txtIsentasTotal.Size = New System.Drawing.Size(84, coluna_difal_perc)
-        Me.txtIsentasTotal.TabIndex = coluna_icms_st_valor
+        Me.txtIsentasTotal.Size = New System.Drawing.Size(84, 20)
+        Me.txtIsentasTotal.TabIndex = 19
         Me.txtIsentasTotal.Text = "0,00"
         Me.txtIsentasTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -2357,7 +2357,7 @@ Partial Class FrmNota
         Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.Location = New System.Drawing.Point(277, 23)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(162, coluna_pis_valor)
+        Me.Label12.Size = New System.Drawing.Size(162, 13)
         Me.Label12.TabIndex = 182
         Me.Label12.Text = "Valor Isento/Não Tributado (R$):"
         '
