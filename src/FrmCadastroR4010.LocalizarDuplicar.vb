@@ -25,7 +25,7 @@ Partial Public Class FrmCadastroR4010
         ' a previously loaded record from showing.
         Call LimparForm(Me)
 
-        strSQL = "SELECT * FROM `pagamento_beneficiario` WHERE `id` = " & CStr(id) & " "
+        strSQL = "SELECT * FROM `pagamento_beneficiario` WHERE `id` = " & id & " "
 
         If Consultar(strSQL, rs, True, True) Then
             If rs.RecordCount > 0 Then
@@ -134,7 +134,7 @@ Partial Public Class FrmCadastroR4010
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 dgvDependente.Rows.Clear()
 
-                strSQL = "SELECT * FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario = " & CStr(id) & " "
+                strSQL = "SELECT * FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario = " & id & " "
 
                 If Consultar(strSQL, rs_dependende, True, True) Then
                     If rs_dependende.RecordCount > 0 Then
