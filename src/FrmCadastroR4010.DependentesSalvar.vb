@@ -113,9 +113,7 @@ Partial Public Class FrmCadastroR4010
             ret = False
             mensagem = mensagem & "O Campo CPF é obrigátorio" & vbCrLf
         Else
-            Dim ret_validCPF As Boolean
-            ret_validCPF = Calc_CPF(txtCpfFilho.Text)
-            If Not ret_validCPF Then
+            If Not Calc_CPF(txtCpfFilho.Text) Then
                 ret = False
                 mensagem = mensagem & "Número CPF inválido !" & vbCrLf
             End If
@@ -407,9 +405,7 @@ Partial Public Class FrmCadastroR4010
             ret = False
             mensagem = mensagem & "O Campo CPF é obrigátorio" & vbCrLf
         Else
-            Dim ret_validCPF As Boolean
-            ret_validCPF = Calc_CPF(txtCPF.Text)
-            If Not ret_validCPF Then
+            If Not Calc_CPF(txtCPF.Text) Then
                 ret = False
                 mensagem = mensagem & "Número CPF inválido !" & vbCrLf
             End If
@@ -468,9 +464,7 @@ Partial Public Class FrmCadastroR4010
 
         ' VERIFICA SE CNPJ DO PLANO DE SAUDE ESTA CORRETO
         If Replace(DesFormatar(txtCNPJ_PS_Titular.Text), " ", "") <> "" Then
-            Dim ret_validCnpj As Boolean
-            ret_validCnpj = efetivaValidacao(DesFormatar(txtCNPJ_PS_Titular.Text))
-            If ret_validCnpj = False Then
+            If Not efetivaValidacao(DesFormatar(txtCNPJ_PS_Titular.Text)) Then
                 ret = False
                 mensagem = mensagem & "Número CNPJ da operadora de plano de saúde para o títular inválido !" & vbCrLf
             Else
