@@ -14,8 +14,6 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         Dim rst As Recordset = New Recordset
         Dim strsql As String
         Dim nfsDevolucao As String = ModPrincipal.getConfig("empresa.fiscal.rio", "")
-        Dim vl_unitario As Double
-        Dim Total As Double
 
         ' txtMesAno.Text must hold the month in the first two characters and the year in the next
         ' four. A literal separator in the text would shift these slices.
@@ -66,10 +64,6 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
         If Consultar(strsql, rst, True, True) Then
             If rst.RecordCount > 0 Then
                 Do While Not rst.EOF
-
-                    Total = IIf(IsDBNull(rst.Fields("v_VL_ICMS").Value), "0", rst.Fields("v_VL_ICMS").Value)
-
-                    vl_unitario = IIf(IsDBNull(rst.Fields("v_VALOR_UNITARIO_C170").Value), "0", rst.Fields("v_VALOR_UNITARIO_C170").Value)
 
                     cod_item = IIf(IsDBNull(rst.Fields("v_COD_ITEM_C170").Value), "", rst.Fields("v_COD_ITEM_C170").Value)
                     descr_compl = IIf(IsDBNull(rst.Fields("v_DESCR_COMPL_C170").Value), "", rst.Fields("v_DESCR_COMPL_C170").Value)

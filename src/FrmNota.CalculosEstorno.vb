@@ -349,7 +349,6 @@ Partial Public Class FrmNota
             "WHERE id = '" & EscaparSQL(codigoMaterial) & "'"
         If Modulos.classMySQL.Consultar(SQL, rstAux, True, True) Then
             If rstAux.RecordCount > 0 Then
-                Dim idProduto As String = rstAux.Fields("id").Value
                 descricaoProduto = IIf(IsDBNull(rstAux.Fields("descricao").Value), "<Descrição não encontrada; Verifique o cadastro do material!>", rstAux.Fields("descricao").Value)
                 unidadeProduto = IIf(IsDBNull(rstAux.Fields("unidade").Value), "", rstAux.Fields("unidade").Value)
                 resultado = True
