@@ -21,67 +21,67 @@ Partial Public Class FrmCadastroR4010
     ''' rather than returning False.
     ''' </summary>
     Private Function efetivaValidacao(ByVal cnpj As String) As Boolean
-        Dim multiplicadores() As Integer = New Integer(13) {}
-        Dim ft1, sum As Integer
+        Dim digitos() As Integer = New Integer(13) {}
+        Dim soma, resto As Integer
         Dim dv1, dv2 As Integer
 
-        For count = 0 To multiplicadores.Length - 1
-            multiplicadores(count) = CInt(cnpj.Substring(count, 1))
+        For count = 0 To digitos.Length - 1
+            digitos(count) = CInt(cnpj.Substring(count, 1))
         Next
 
         ' First check digit: the first 12 digits are weighted 5,4,3,2,9,8,7,6,5,4,3,2 and summed.
-        ft1 = (multiplicadores(0) * 5) +
-                       (multiplicadores(1) * 4) +
-                       (multiplicadores(2) * 3) +
-                       (multiplicadores(3) * 2) +
-                       (multiplicadores(4) * 9) +
-                       (multiplicadores(5) * 8) +
-                       (multiplicadores(6) * 7) +
-                       (multiplicadores(7) * 6) +
-                       (multiplicadores(8) * 5) +
-                       (multiplicadores(9) * 4) +
-                       (multiplicadores(10) * 3) +
-                       (multiplicadores(11) * 2)
+        soma = (digitos(0) * 5) +
+                       (digitos(1) * 4) +
+                       (digitos(2) * 3) +
+                       (digitos(3) * 2) +
+                       (digitos(4) * 9) +
+                       (digitos(5) * 8) +
+                       (digitos(6) * 7) +
+                       (digitos(7) * 6) +
+                       (digitos(8) * 5) +
+                       (digitos(9) * 4) +
+                       (digitos(10) * 3) +
+                       (digitos(11) * 2)
 
         ' Remainder of the sum divided by 11. For example, 105 - 11*9 = 6 gives digit 11 - 6 = 5.
         ' A sum of 100 leaves remainder 1, which gives digit 0.
-        sum = ft1 - (11 * Int(ft1 / 11))
+        resto = soma - (11 * Int(soma / 11))
 
-        If sum = 0 Or sum = 1 Then
+        If resto = 0 Or resto = 1 Then
             dv1 = 0
         Else
-            dv1 = 11 - sum
+            dv1 = 11 - resto
         End If
 
         ' The second digit is only worked out when the first one matches. A wrong first digit
         ' fails at once.
-        If dv1 = multiplicadores(12) Then
+        If dv1 = digitos(12) Then
 
             ' Second check digit: the weights move up by one (6,5,4,3,2,9..2) and cover 13 digits,
             ' including the first check digit at weight 2.
-            ft1 = (multiplicadores(0) * 6) +
-                  (multiplicadores(1) * 5) +
-                  (multiplicadores(2) * 4) +
-                  (multiplicadores(3) * 3) +
-                  (multiplicadores(4) * 2) +
-                  (multiplicadores(5) * 9) +
-                  (multiplicadores(6) * 8) +
-                  (multiplicadores(7) * 7) +
-                  (multiplicadores(8) * 6) +
-                  (multiplicadores(9) * 5) +
-                  (multiplicadores(10) * 4) +
-                  (multiplicadores(11) * 3) +
-                  (multiplicadores(12) * 2)
+            soma = (digitos(0) * 6) +
+                  (digitos(1) * 5) +
+                  (digitos(2) * 4) +
+                  (digitos(3) * 3) +
+                  (digitos(4) * 2) +
+                  (digitos(5) * 9) +
+                  (digitos(6) * 8) +
+                  (digitos(7) * 7) +
+                  (digitos(8) * 6) +
+                  (digitos(9) * 5) +
+                  (digitos(10) * 4) +
+                  (digitos(11) * 3) +
+                  (digitos(12) * 2)
 
-            sum = ft1 - (11 * Int(ft1 / 11))
+            resto = soma - (11 * Int(soma / 11))
 
-            If sum = 0 Or sum = 1 Then
+            If resto = 0 Or resto = 1 Then
                 dv2 = 0
             Else
-                dv2 = 11 - sum
+                dv2 = 11 - resto
             End If
 
-            If dv2 = multiplicadores(13) Then
+            If dv2 = digitos(13) Then
                 Return True
             Else
                 Return False
