@@ -128,11 +128,11 @@ Partial Public Class FrmRegistroServico
         End If
 
         ' Both start at zero, and livro = 0 means no configuration was found for the month.
-        Dim livro, pengina As Integer
+        Dim livro, pagina As Integer
 
-        Call buscarLivroPagina(livro, pengina)
+        Call buscarLivroPagina(livro, pagina)
         If livro > 0 Then
-            imprimirNotas(livro, pengina)
+            imprimirNotas(livro, pagina)
         Else
             MsgBox("Falta fazer a configuração do livro e pagina.", MsgBoxStyle.Exclamation, "Fiscal.NET")
             Dim frm As New FrmCriarLivro(Mid(txtMesAno.Text, 3, 4))
