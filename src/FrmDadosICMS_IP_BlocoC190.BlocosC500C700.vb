@@ -277,14 +277,14 @@ Partial Public Class FrmDadosICMS_IP_BlocoC190
     Private Sub carregarCompetencia()
         Dim rcs As New ADODB.Recordset
         Try
-            Dim msg As String = String.Empty
+            Dim sql As String = String.Empty
             Dim _mes As String = String.Empty
             Dim _ano As String = String.Empty
 
             ' Only competences not yet closed are read, with a NULL fechado counting as open. If
             ' several are open, the first row returned is used.
-            msg = "Select * from fechamento_competencia where ifnull(fechado,0)=0 "
-            If classMySQL.Consultar(msg, rcs, True, True) Then
+            sql = "Select * from fechamento_competencia where ifnull(fechado,0)=0 "
+            If classMySQL.Consultar(sql, rcs, True, True) Then
                 If rcs.RecordCount > 0 Then
                     If Not rcs.EOF Then
                         _mes = IIf(IsDBNull(rcs.Fields("mes").Value), "", rcs.Fields("mes").Value)
