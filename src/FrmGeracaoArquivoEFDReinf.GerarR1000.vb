@@ -499,7 +499,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & ") Values ( "
             ' Each text value sits inside a quoted MySQL literal, so backslashes and single quotes
             ' are doubled before concatenation.
-            sql = sql & "'" & Replace(Replace(CStr(ideEmpregadortpInsc), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' The empty-value check above already returns, so this column always receives
             ' cnpjeSocial1310EMPREGADOR.
             If cnpjeSocial1310EMPREGADOR <> String.Empty Then
@@ -520,7 +520,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & "'" & Replace(Replace(cMotivo, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(caminho_xml_assinado, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
-            sql = sql & "'" & Replace(Replace(CStr(arquivo_xml_gerado), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(ultimo_recibo, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(identificacao_evento, "\", "\\"), "'", "''") & "' "
             sql = sql & ") "

@@ -630,7 +630,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 sql = sql & "'" & Replace(Replace(ideClasstrib, "\", "\\"), "'", "''") & "', "
                 sql = sql & "'" & Replace(Replace(proc_id, "\", "\\"), "'", "''") & "', "
-                sql = sql & "'" & Replace(Replace(CStr(classPrincipal.usuario.login), "\", "\\"), "'", "''") & "', "
+                sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
                 ' The timestamp comes from the client's clock.
                 sql = sql & "'" & Format(System.DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
                 sql = sql & "'" & recibo_gerado & "', "

@@ -408,7 +408,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' MySQL treats a backslash as an escape inside string literals, so backslashes are
             ' doubled as well as quotes. The Windows path stored in diretorio_geracao depends on
             ' this.
-            sql += "'" & Replace(Replace(CStr(ideEmpregadortpInsc), "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' The formatted CNPJ is stored when present. Otherwise the 8-character root is stored.
             If vCnpjEmpregadorFilial <> String.Empty Then
                 sql += "'" & Replace(Replace(vCnpjEmpregadorFilial, "\", "\\"), "'", "''") & "', "
@@ -417,13 +417,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
             sql += "'" & Replace(Replace(vClassificacaoTributaria, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(vid, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(CStr(classPrincipal.usuario.login), "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql += "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql += "'" & resposta & "', "
             sql += "'" & Replace(Replace(MsgEventoCadastrado, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(arquivo, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(CStr(arquivo_xml_gerado), "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
             sql += "NULL, "
             sql += "'" & Replace(Replace(vidEvento, "\", "\\"), "'", "''") & "' "
             sql += ") "

@@ -330,7 +330,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             If vId_Evento > 0 Then
                 'atualizar tabela de eventos do reinf
                 sql = "Update " & mySqlDataBase & ".eventos_reinf "
-                sql = sql & "SET id_evento_reinf = '" & CStr(vId_Evento) & "', evento_arquivo_reinf = '2098' "
+                sql = sql & "SET id_evento_reinf = '" & vId_Evento & "', evento_arquivo_reinf = '2098' "
                 ' Only rows whose pkey equals vPkey are updated. With the default empty vPkey,
                 ' that means rows whose pkey is empty.
                 sql = sql & "WHERE pkey = '" & EscaparSql(vPkey) & "' "

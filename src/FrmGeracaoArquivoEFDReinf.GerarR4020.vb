@@ -1209,7 +1209,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & ") Values ( "
             ' MySQL treats backslash as an escape inside string literals under its default
             ' mode, so backslashes are doubled along with single quotes.
-            sql = sql & "'" & Replace(Replace(CStr(ideEmpregadortpInsc), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
 
             ' The formatted CNPJ is stored when present. Otherwise the 8-digit root is stored.
             If vSigla <> String.Empty Then
@@ -1220,13 +1220,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             sql = sql & "'" & Replace(Replace(vClassTrib, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vIdeEventoTotCont, "\", "\\"), "'", "''") & "', "
-            sql = sql & "'" & Replace(Replace(CStr(classPrincipal.usuario.login), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql = sql & "'" & vVlrStatus & "', "
             sql = sql & "'" & Replace(Replace(vVlrDescricao, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(vVlrNomeArquivoXML, "\", "\\") & "', "
             sql = sql & "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
-            sql = sql & "'" & Replace(Replace(CStr(arquivo_xml_gerado), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vVlrIdLote, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vIdentificacaoEvento, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vNome, "\", "\\"), "'", "''") & "' "

@@ -347,7 +347,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             'perApur_5
-            vConteudo = "perApur_5=" & Strings.Right(CStr(vPerApur), 4) & "-" & Mid(CStr(vPerApur), 4, 2)
+            vConteudo = "perApur_5=" & Strings.Right(vPerApur, 4) & "-" & Mid(vPerApur, 4, 2)
             PrintLine(1, TAB(0), vConteudo)
             'tpAmb_6
             vConteudo = "tpAmb_6=" & CInt(vAmbiente)
@@ -400,7 +400,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             vConteudo = "INCLUIRINFOREC_27"
             PrintLine(1, TAB(0), vConteudo)
             'dtFG_16
-            vConteudo = "dtFG_16=" & Strings.Right(CStr(vDtFG), 4) & "-" & Mid(CStr(vDtFG), 4, 2) & "-" & Strings.Left(CStr(vDtFG), 2)
+            vConteudo = "dtFG_16=" & Strings.Right(vDtFG, 4) & "-" & Mid(vDtFG, 4, 2) & "-" & Strings.Left(vDtFG, 2)
             PrintLine(1, TAB(0), vConteudo)
             'vlrBruto_17
             vConteudo = "vlrBruto_17=" & vVlrBruto
@@ -579,7 +579,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & "identificacao_evento "
             sql = sql & ") Values ( "
             ' Backslashes and single quotes are doubled so that MySQL stores the text as written.
-            sql = sql & "'" & Replace(Replace(CStr(ideEmpregadortpInsc), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' The formatted CNPJ is preferred, and the 8-digit root is stored only when no
             ' formatted value exists.
             If vCNPJEmpregador <> String.Empty Then
@@ -589,7 +589,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
             sql = sql & "'" & Replace(Replace(vClassTributaria, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vIdRetencaoRecebimento, "\", "\\"), "'", "''") & "', "
-            sql = sql & "'" & Replace(Replace(CStr(classPrincipal.usuario.login), "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql = sql & "'" & vStatusImportacao & "', "
             sql = sql & "'" & Replace(Replace(vMsgImportacao, "\", "\\"), "'", "''") & "', "
