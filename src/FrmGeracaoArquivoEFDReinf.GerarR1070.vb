@@ -30,15 +30,15 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Dim vRst As New ADODB.Recordset
             Dim Linha As String = String.Empty
-            Dim recibo_gerado As String = String.Empty
-            Dim msgDsc As String = String.Empty
+            Dim codigoGeracao As String = String.Empty
+            Dim descricaoGeracao As String = String.Empty
             Dim vResposta As String = String.Empty
-            Dim arquivo_retorno As String = String.Empty
-            Dim mskId As String = String.Empty
-            Dim guidProduto As String = String.Empty
+            Dim caminhoXmlAssinado As String = String.Empty
+            Dim idLote As String = String.Empty
+            Dim registro As String = String.Empty
             Dim msgInformacao As String = String.Empty
-            Dim msgMSG As String = String.Empty
-            Dim msgInformacao2 As String = String.Empty
+            Dim id1 As String = String.Empty
+            Dim identificacaoEvento As String = String.Empty
             Dim idReinf As String = String.Empty
             Dim idEvento As String = String.Empty
             Dim ideEventoprocEmi As String = "1"
@@ -240,20 +240,20 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
 
-            msgMSG = "ID1"
+            id1 = "ID1"
             If Len(idEmpregadornrInsc) = 8 Then
                 zero = New String("0", 6)
-                msgMSG = msgMSG & idEmpregadornrInsc & zero
+                id1 = id1 & idEmpregadornrInsc & zero
             Else
-                msgMSG = msgMSG & idEmpregadornrInsc
+                id1 = id1 & idEmpregadornrInsc
             End If
-            msgMSG = msgMSG & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString().PadLeft(2, "0")
+            id1 = id1 & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString().PadLeft(2, "0")
 
-            msgMSG = msgMSG & TimeOfDay.Hour.ToString().PadLeft(2, "0") & TimeOfDay.Minute.ToString().PadLeft(2, "0") &
+            id1 = id1 & TimeOfDay.Hour.ToString().PadLeft(2, "0") & TimeOfDay.Minute.ToString().PadLeft(2, "0") &
                 TimeOfDay.Second.ToString().PadLeft(2, "0")
 
             zero = New String("0", 5)
-            msgMSG = msgMSG & zero
+            id1 = id1 & zero
 
             ' The moment is captured once, so every path built below points to the same day
             ' folder.
@@ -319,192 +319,192 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' with SALVARR1070. The order of the lines is the order the converter reads them.
             If vTipoDeEvento = 1 Then
 
-                guidProduto = "INCLUIRR1070"
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "INCLUIRR1070"
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "procEmi_5=" & ideEventoprocEmi
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "procEmi_5=" & ideEventoprocEmi
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
+                PrintLine(1, TAB(0), registro)
 
                 ' Dates are cut by position and assume text laid out as dd/MM/yyyy with no time
                 ' part. Characters 4-5 give the month and the last four give the year, producing
                 ' "yyyy-MM".
-                guidProduto = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpProc_16=" & proc_tpProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpProc_16=" & proc_tpProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrProc_17=" & proc_nrProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrProc_17=" & proc_nrProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indAutoria_27=" & proc_indAutoria
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indAutoria_27=" & proc_indAutoria
+                PrintLine(1, TAB(0), registro)
 
                 ' This line opens the suspension group, and SALVARINFOSUSP_18 closes it. Keys 19
                 ' to 22 must stay between the two lines.
-                guidProduto = "INCLUIRINFOSUSP_18"
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "INCLUIRINFOSUSP_18"
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "codSusp_19=" & proc_codSusp
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "codSusp_19=" & proc_codSusp
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indSusp_20=" & proc_indSusp
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indSusp_20=" & proc_indSusp
+                PrintLine(1, TAB(0), registro)
 
                 ' The same positional cut yields "yyyy-MM-dd"; the first two characters supply the
                 ' day.
-                guidProduto = "dtDecisao_21=" & Microsoft.VisualBasic.Right(proc_dtDecisao, 4) & "-" & Mid(proc_dtDecisao, 4, 2) & "-" & Microsoft.VisualBasic.Left(proc_dtDecisao, 2) ' Somente a data, sem tempo!
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "dtDecisao_21=" & Microsoft.VisualBasic.Right(proc_dtDecisao, 4) & "-" & Mid(proc_dtDecisao, 4, 2) & "-" & Microsoft.VisualBasic.Left(proc_dtDecisao, 2) ' Somente a data, sem tempo!
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indDeposito_22=" & proc_indDeposito
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indDeposito_22=" & proc_indDeposito
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "SALVARINFOSUSP_18" ' --> O componente faz a verificação do limite 
-                PrintLine(1, TAB(0), guidProduto) ' de informações suspensivas do evento e salva 
+                registro = "SALVARINFOSUSP_18" ' --> O componente faz a verificação do limite 
+                PrintLine(1, TAB(0), registro) ' de informações suspensivas do evento e salva 
                 ' as informações.
 
-                guidProduto = "ufVara_24=" & proc_ufVara
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "ufVara_24=" & proc_ufVara
+                PrintLine(1, TAB(0), registro)
 
                 ' Keys 24 to 26 follow SALVARINFOSUSP_18, so they are written outside the
                 ' suspension group.
-                guidProduto = "codMunic_25=" & proc_codMunic
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "codMunic_25=" & proc_codMunic
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "idVara_26=" & proc_idVara
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "idVara_26=" & proc_idVara
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
-                PrintLine(1, TAB(0), guidProduto) ' já esteja completo.
+                registro = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
+                PrintLine(1, TAB(0), registro) ' já esteja completo.
 
             End If
 
             If vTipoDeEvento = 2 Then
 
-                guidProduto = "ALTERARR1070"
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "ALTERARR1070"
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "procEmi_5=" & ideEventoprocEmi
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "procEmi_5=" & ideEventoprocEmi
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpProc_16=" & proc_tpProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpProc_16=" & proc_tpProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrProc_17=" & proc_nrProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrProc_17=" & proc_nrProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indAutoria_27=" & proc_indAutoria
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indAutoria_27=" & proc_indAutoria
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "INCLUIRINFOSUSP_18"
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "INCLUIRINFOSUSP_18"
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "codSusp_19=" & proc_codSusp
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "codSusp_19=" & proc_codSusp
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indSusp_20=" & proc_indSusp
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indSusp_20=" & proc_indSusp
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "dtDecisao_21=" & Microsoft.VisualBasic.Right(proc_dtDecisao, 4) & "-" & Mid(proc_dtDecisao, 4, 2) & "-" & Microsoft.VisualBasic.Left(proc_dtDecisao, 2) ' Somente a data, sem tempo!
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "dtDecisao_21=" & Microsoft.VisualBasic.Right(proc_dtDecisao, 4) & "-" & Mid(proc_dtDecisao, 4, 2) & "-" & Microsoft.VisualBasic.Left(proc_dtDecisao, 2) ' Somente a data, sem tempo!
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "indDeposito_22=" & proc_indDeposito
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "indDeposito_22=" & proc_indDeposito
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "SALVARINFOSUSP_18" ' --> O componente faz a verificação do limite 
-                PrintLine(1, TAB(0), guidProduto) ' de informações suspensivas do evento e salva 
+                registro = "SALVARINFOSUSP_18" ' --> O componente faz a verificação do limite 
+                PrintLine(1, TAB(0), registro) ' de informações suspensivas do evento e salva 
                 ' as informações.
 
-                guidProduto = "ufVara_24=" & proc_ufVara
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "ufVara_24=" & proc_ufVara
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "codMunic_25=" & proc_codMunic
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "codMunic_25=" & proc_codMunic
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "idVara_26=" & proc_idVara
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "idVara_26=" & proc_idVara
+                PrintLine(1, TAB(0), registro)
 
                 ' An alteration also carries keys 28 and 29, the new validity period. Here they
                 ' receive the same month values as keys 13 and 14.
-                guidProduto = "iniValid_28=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "iniValid_28=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "fimValid_29=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "fimValid_29=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
-                PrintLine(1, TAB(0), guidProduto) ' já esteja completo.
+                registro = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
+                PrintLine(1, TAB(0), registro) ' já esteja completo.
             End If
 
             If vTipoDeEvento = 3 Then
 
                 ' An exclusion carries only the identification and the process keys, with no
                 ' suspension or court data.
-                guidProduto = "EXCLUIRR1070"
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "EXCLUIRR1070"
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpAmb_4=" & CInt(vAmbiente) ' 1 = Produção / 2 = Homologação
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "procEmi_5=" & ideEventoprocEmi
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "procEmi_5=" & ideEventoprocEmi
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "verProc_6=" & ideEventoverProc 'Fiscal.Net + versão do Fiscal.Net (Controle interno)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpInsc_8=" & ideEmpregadortpInsc ' 1 = CNPJ
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrInsc_9=" & idEmpregadornrInsc ' CNPJ 8 Dígitos
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "tpProc_16=" & proc_tpProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "tpProc_16=" & proc_tpProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "nrProc_17=" & proc_nrProc
-                PrintLine(1, TAB(0), guidProduto)
+                registro = "nrProc_17=" & proc_nrProc
+                PrintLine(1, TAB(0), registro)
 
-                guidProduto = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
-                PrintLine(1, TAB(0), guidProduto) ' já esteja completo.
+                registro = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
+                PrintLine(1, TAB(0), registro) ' já esteja completo.
             End If
 
 
@@ -552,47 +552,47 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             '5.2. LOTE É UMA STRING COM ERRO: “C|CÓDIGO|MENSAGEM” -> RETORNO DE ERRO DE SCHEMA
             '5.3. LOTE É UMA STRING COM ERRO: “xxx|C|CÓDIGO|MENSAGEM” – RETORNO DE ERRO DE VALIDAÇÃO
 
-            recibo_gerado = "1"
-            msgDsc = "ARQUIVO GERADO"
+            codigoGeracao = "1"
+            descricaoGeracao = "ARQUIVO GERADO"
             Try
                 ' The signer writes its output as the stem plus "_as.XML", and that signed file is
                 ' what goes to the service. A reply other than "500" is split at the first "|":
                 ' the text before it becomes the lot id and the rest becomes the description. For
-                ' example, "P|D" gives mskId "P" and msgDsc "D".
+                ' example, "P|D" gives idLote "P" and descricaoGeracao "D".
                 vResposta = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R1070\" & Format(dataReinf, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
 
                 If vResposta = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
-                    recibo_gerado = "500"
-                    msgDsc = "Erro no serviço"
-                    mskId = ""
+                    codigoGeracao = "500"
+                    descricaoGeracao = "Erro no serviço"
+                    idLote = ""
                 Else
                     ' Any reply other than "500" is recorded with code 201.
-                    recibo_gerado = "201"
-                    msgDsc = Trim(Mid(vResposta, InStr(vResposta, "|") + 1, Len(vResposta)))
-                    mskId = Trim(Mid(vResposta, 1, InStr(vResposta, "|") - 1))
+                    codigoGeracao = "201"
+                    descricaoGeracao = Trim(Mid(vResposta, InStr(vResposta, "|") + 1, Len(vResposta)))
+                    idLote = Trim(Mid(vResposta, 1, InStr(vResposta, "|") - 1))
                 End If
 
                 ' The lot is consulted only when a lot id was parsed.
-                If mskId <> String.Empty Then
-                    vResposta = tecnospeed_consultar_lote_eventos_reinf(mskId, "1070", 0, False)
+                If idLote <> String.Empty Then
+                    vResposta = tecnospeed_consultar_lote_eventos_reinf(idLote, "1070", 0, False)
                 End If
 
                 ' The signed file's path is what gets stored as diretorio_geracao.
-                arquivo_retorno = Diretorio & "\R1070\" & Format(dataReinf, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-                Dim nrContadorArq As Integer = 0
+                caminhoXmlAssinado = Diretorio & "\R1070\" & Format(dataReinf, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+                Dim erroLeitura As Integer = 0
 
                 ' A second reader is tried only when the first returns "ERRO". If both fail, the
                 ' run stops before anything is written to the database.
-                msgInformacao2 = ObterIdentificacaoEvento(arquivo_retorno)
+                identificacaoEvento = ObterIdentificacaoEvento(caminhoXmlAssinado)
 
-                If msgInformacao2 = "ERRO" Then nrContadorArq = 1
+                If identificacaoEvento = "ERRO" Then erroLeitura = 1
 
-                If nrContadorArq = 1 Then
+                If erroLeitura = 1 Then
 
-                    msgInformacao2 = ObterIdentificacaoEventoReinf(arquivo_retorno)
+                    identificacaoEvento = ObterIdentificacaoEventoReinf(caminhoXmlAssinado)
 
-                    If msgInformacao2 = "ERRO" Then
+                    If identificacaoEvento = "ERRO" Then
                         MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                         Me.Cursor = Cursors.Default
                         Return False
@@ -633,15 +633,15 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
                 ' The timestamp comes from the client's clock.
                 sql = sql & "'" & Format(System.DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
-                sql = sql & "'" & recibo_gerado & "', "
-                sql = sql & "'" & Replace(Replace(msgDsc, "\", "\\"), "'", "''") & "', "
-                sql = sql & "'" & Replace(Replace(arquivo_retorno, "\", "\\"), "'", "''") & "', "
+                sql = sql & "'" & codigoGeracao & "', "
+                sql = sql & "'" & Replace(Replace(descricaoGeracao, "\", "\\"), "'", "''") & "', "
+                sql = sql & "'" & Replace(Replace(caminhoXmlAssinado, "\", "\\"), "'", "''") & "', "
                 ' The name holds only letters, digits, "_" and ".", so it is inserted without
                 ' escaping.
                 sql = sql & "'" & Replace(NomeArquivo, ".TX2", "_as.XML") & "', "
                 sql = sql & "'" & arquivo_xml_gerado & "', "
-                sql = sql & "'" & Replace(Replace(mskId, "\", "\\"), "'", "''") & "', "
-                sql = sql & "'" & Replace(Replace(msgInformacao2, "\", "\\"), "'", "''") & "' "
+                sql = sql & "'" & Replace(Replace(idLote, "\", "\\"), "'", "''") & "', "
+                sql = sql & "'" & Replace(Replace(identificacaoEvento, "\", "\\"), "'", "''") & "' "
                 sql = sql & ") "
 
                 If Executar(sql, True, True, 0) = False Then
@@ -686,7 +686,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Executar("COMMIT;", True, True, 0)
                     ' A batch that was not sent (500) keeps its code, so the error branch below runs
                     ' and the event stays pending.
-                    If recibo_gerado <> "500" Then recibo_gerado = 1
+                    If codigoGeracao <> "500" Then codigoGeracao = 1
 
                 Else
                     MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
@@ -696,7 +696,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
 
 
-                If recibo_gerado <> "1" Then
+                If codigoGeracao <> "1" Then
                     MsgBox("Erro na geração do arquivo. " & NomeArquivo.Trim & ".", MsgBoxStyle.Critical, "Fiscal.Net")
                     Me.Cursor = Cursors.Default
                     Return False
@@ -726,9 +726,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' This handler rolls back, resets locals and shows nothing. The function then ends
                 ' with the default Boolean, False.
                 Executar("ROLLBACK;", True, True, 0)
-                recibo_gerado = "500"
-                msgDsc = "Erro no serviço"
-                mskId = ""
+                codigoGeracao = "500"
+                descricaoGeracao = "Erro no serviço"
+                idLote = ""
             End Try
 
         Catch ex As Exception
