@@ -25,27 +25,27 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim rst As Recordset = New Recordset
             Dim vTxt As String = String.Empty
             Dim var_status As String = String.Empty
-            Dim var_evento_reinf As String = String.Empty
-            Dim var_seq_retono As String = String.Empty
+            Dim var_descricao As String = String.Empty
+            Dim var_retorno As String = String.Empty
             Dim var_recibo As String = String.Empty
-            Dim var_xml_retono As String = String.Empty
-            Dim vIdReinfR1000 As String = String.Empty
+            Dim var_id_lote As String = String.Empty
+            Dim vIdEvento As String = String.Empty
             Dim vIdentificacaoArquivoGerado As String = String.Empty
-            Dim vLinha1 As String = String.Empty
+            Dim vCaminhoXmlAssinado As String = String.Empty
             Dim vId_evento_reinf_registro As String = String.Empty
             Dim vIndicadorDeRetificacao As String = "1" 'Arquivo Original
-            Dim vCPFDoTitular As String = String.Empty
-            Dim vIDDeidedtEntDeclarante As String = String.Empty
+            Dim vCNPJCompleto As String = String.Empty
+            Dim vIdEntidadeLigada As String = String.Empty
             Dim vNaturezajuridica As String = String.Empty
             Dim vClassTributaria As String = String.Empty
             Dim vCNPJ As String = String.Empty
-            Dim vDadosEmpresaCNPJ As String = String.Empty
+            Dim vCNPJFormatado As String = String.Empty
             Dim vDadosEmpresaID As String = String.Empty
             Dim vTipoDeEntidadeLigada As String = String.Empty
             Dim vCNPJEntidadeLigada As String = String.Empty
             Dim vDataFimValidade As String = String.Empty
             Dim vDataInicio As String = String.Empty
-            Dim New_data As DateTime
+            Dim vDataAtual As DateTime
 
             'Conferindo Recibo
             If vTipoDeEvento = "2" Or vTipoDeEvento = "3" Then
@@ -64,9 +64,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' nrInsc uses only the first 8 characters of the stored CNPJ. For example,
                     ' "12345678000190" gives "12345678".
                     vCNPJ = Mid(rst.Fields("cnpj").Value.ToString().Trim, 1, 8)
-                    vCPFDoTitular = rst.Fields("cnpj").Value.ToString().Trim
+                    vCNPJCompleto = rst.Fields("cnpj").Value.ToString().Trim
                     vClassTributaria = IIf(IsDBNull(rst.Fields("class_tributaria").Value), "", rst.Fields("class_tributaria").Value)
-                    vDadosEmpresaCNPJ = rst.Fields("cnpj_formatado").Value.ToString().Trim
+                    vCNPJFormatado = rst.Fields("cnpj_formatado").Value.ToString().Trim
                     vDadosEmpresaID = rst.Fields("id").Value.ToString().Trim
                 End If
             End If
@@ -83,7 +83,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Cursor = System.Windows.Forms.Cursors.Default
                 Return False
             End If
-            If vCPFDoTitular = String.Empty Then
+            If vCNPJCompleto = String.Empty Then
                 MsgBox("Empregador não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Cursor = System.Windows.Forms.Cursors.Default
                 Return False
@@ -104,7 +104,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' Only the first matching row is used. The end date is optional here and required
                 ' only when altering.
                 If rst.EOF = False Then
-                    vIDDeidedtEntDeclarante = IIf(IsDBNull(rst.Fields("id").Value) = True, "0", rst.Fields("id").Value)
+                    vIdEntidadeLigada = IIf(IsDBNull(rst.Fields("id").Value) = True, "0", rst.Fields("id").Value)
                     vTipoDeEntidadeLigada = IIf(IsDBNull(rst.Fields("tpEntLig").Value) = True, "", rst.Fields("tpEntLig").Value)
                     vCNPJEntidadeLigada = IIf(IsDBNull(rst.Fields("cnpjLig").Value) = True, "", rst.Fields("cnpjLig").Value)
                     ' The dates are later cut as dd/MM/yyyy text. The last 4 characters give the
@@ -149,26 +149,26 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             'Gerar ID do evento -----------------------------------------------------------------
-            vIdReinfR1000 = "ID1"
+            vIdEvento = "ID1"
             If Len(vCNPJ) = 8 Then
                 zero = New String("0"c, 6)
-                vIdReinfR1000 = vIdReinfR1000 & vCNPJ & zero
+                vIdEvento = vIdEvento & vCNPJ & zero
             Else
-                vIdReinfR1000 = vIdReinfR1000 & vCNPJ
+                vIdEvento = vIdEvento & vCNPJ
             End If
-            vIdReinfR1000 = vIdReinfR1000 & Today.Year.ToString() & Today.Month.ToString().PadLeft(2, "0"c) & Today.Day.ToString().PadLeft(2, "0"c)
-            vIdReinfR1000 = vIdReinfR1000 & TimeOfDay.Hour.ToString().PadLeft(2, "0"c) & TimeOfDay.Minute.ToString().PadLeft(2, "0"c) & TimeOfDay.Second.ToString().PadLeft(2, "0"c)
+            vIdEvento = vIdEvento & Today.Year.ToString() & Today.Month.ToString().PadLeft(2, "0"c) & Today.Day.ToString().PadLeft(2, "0"c)
+            vIdEvento = vIdEvento & TimeOfDay.Hour.ToString().PadLeft(2, "0"c) & TimeOfDay.Minute.ToString().PadLeft(2, "0"c) & TimeOfDay.Second.ToString().PadLeft(2, "0"c)
             zero = New String("0"c, 5)
-            vIdReinfR1000 = vIdReinfR1000 & zero
+            vIdEvento = vIdEvento & zero
             'Fim gerar ID do evento ------------------------------------------------------------
 
             'preparar diretório
-            New_data = System.DateTime.Now
-            If System.IO.Directory.Exists(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") = False Then
-                System.IO.Directory.CreateDirectory(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
+            vDataAtual = System.DateTime.Now
+            If System.IO.Directory.Exists(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") = False Then
+                System.IO.Directory.CreateDirectory(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
             End If
-            If File.Exists(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
-                File.Delete(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
+            If File.Exists(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+                File.Delete(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
             End If
 
             'Configurações do Reinf
@@ -197,7 +197,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             'fechar o arquivo
             Try : FileClose(1) : Catch ex As Exception : End Try
             'monta arquivo
-            FileOpen(1, Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
+            FileOpen(1, Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
             ' Each operation writes its own block of keys, and the numeric suffixes differ between
             ' blocks (14-17, 20-23, 29-31). Keep each suffix as written for its operation. A type
             ' other than 1, 2 or 3 leaves the file empty.
@@ -363,7 +363,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             'fechar o arquivo
             Try : FileClose(1) : Catch ex As Exception : End Try
             'Gerar arquivo XML
-            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
                 MsgBox("Erro na conversão do arquivo TXT em XML. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Cursor = System.Windows.Forms.Cursors.Default
                 Return False
@@ -371,64 +371,64 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             'fechar o arquivo
             Try : FileClose(1) : Catch ex As Exception : End Try
             'Assinar arquivo XML
-            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
+            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
                 MsgBox("Erro na assinatura do arquivo XML. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Cursor = System.Windows.Forms.Cursors.Default
                 Return False
             End If
 
             var_status = "1"
-            var_evento_reinf = "ARQUIVO GERADO"
+            var_descricao = "ARQUIVO GERADO"
             ' A failed send does not stop the method. The row is still inserted, with status 500
             ' and an empty id_lote, so the failure stays on record.
             Try
-                var_seq_retono = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+                var_retorno = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
                 ' A result of "500" means the service could not be reached. Any other result is
                 ' split at its first "|": the text before it is the batch id and the text after it
-                ' is the description. For example, "123|recebido" gives var_xml_retono = "123" and
-                ' var_evento_reinf = "recebido".
-                If var_seq_retono = "500" Then
+                ' is the description. For example, "123|recebido" gives var_id_lote = "123" and
+                ' var_descricao = "recebido".
+                If var_retorno = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     var_status = "500"
-                    var_evento_reinf = "Erro no serviço"
+                    var_descricao = "Erro no serviço"
                     var_recibo = ""
-                    var_xml_retono = ""
+                    var_id_lote = ""
                 Else
                     var_status = "201"
-                    var_evento_reinf = Trim(Mid(var_seq_retono, InStr(var_seq_retono, "|") + 1, Len(var_seq_retono)))
+                    var_descricao = Trim(Mid(var_retorno, InStr(var_retorno, "|") + 1, Len(var_retorno)))
                     var_recibo = ""
                     ' If the result has no "|", InStr returns 0 and Mid gets a length of -1 and
                     ' throws. The Catch below then records the send as status 500 with no batch
                     ' id.
-                    var_xml_retono = Trim(Mid(var_seq_retono, 1, InStr(var_seq_retono, "|") - 1))
+                    var_id_lote = Trim(Mid(var_retorno, 1, InStr(var_retorno, "|") - 1))
                 End If
             Catch e As Exception
                 var_status = "500"
-                var_evento_reinf = "Erro no serviço"
+                var_descricao = "Erro no serviço"
                 var_recibo = ""
-                var_xml_retono = ""
+                var_id_lote = ""
             End Try
 
 
             'Se conseguir enviar será gerado um número do recibo que consultaremos agora
-            If var_xml_retono <> String.Empty Then
+            If var_id_lote <> String.Empty Then
                 ' The batch is queried only when the send returned a batch id.
-                var_seq_retono = tecnospeed_consultar_lote_eventos_reinf(var_xml_retono, "1050", 0, False)
+                var_retorno = tecnospeed_consultar_lote_eventos_reinf(var_id_lote, "1050", 0, False)
             End If
 
             'Obtendo a descrição do retorno do arquivo enviado ----------------------------------
-            vLinha1 = Diretorio & "\R1050\" & Format(New_data, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-            Dim print_contador As Integer = 0
+            vCaminhoXmlAssinado = Diretorio & "\R1050\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            Dim vErroLeitura As Integer = 0
 
             ' If ObterIdentificacaoEvento returns "ERRO", ObterIdentificacaoEventoReinf is tried
             ' on the same signed file. If both fail, the method returns before any database write,
             ' even though the event has already been sent.
-            vIdentificacaoArquivoGerado = ObterIdentificacaoEvento(vLinha1)
+            vIdentificacaoArquivoGerado = ObterIdentificacaoEvento(vCaminhoXmlAssinado)
             If vIdentificacaoArquivoGerado = "ERRO" Then
-                print_contador = 1
+                vErroLeitura = 1
             End If
-            If print_contador = 1 Then
-                vIdentificacaoArquivoGerado = ObterIdentificacaoEventoReinf(vLinha1)
+            If vErroLeitura = 1 Then
+                vIdentificacaoArquivoGerado = ObterIdentificacaoEventoReinf(vCaminhoXmlAssinado)
                 If vIdentificacaoArquivoGerado = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     Cursor = System.Windows.Forms.Cursors.Default
@@ -457,22 +457,22 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql += ") Values ( "
             sql += "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' inscricao prefers the formatted CNPJ and falls back to the 8-character root.
-            If vDadosEmpresaCNPJ <> String.Empty Then
-                sql += "'" & Replace(Replace(vDadosEmpresaCNPJ, "\", "\\"), "'", "''") & "', "
+            If vCNPJFormatado <> String.Empty Then
+                sql += "'" & Replace(Replace(vCNPJFormatado, "\", "\\"), "'", "''") & "', "
             Else
                 sql += "'" & Replace(Replace(vCNPJ, "\", "\\"), "'", "''") & "', "
             End If
             sql += "'" & Replace(Replace(vClassTributaria, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(vIDDeidedtEntDeclarante, "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(vIdEntidadeLigada, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             ' The generation time comes from this machine's clock.
             sql += "'" & Format(System.DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql += "'" & Replace(Replace(var_status, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(var_evento_reinf, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(vLinha1, "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(var_descricao, "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(vCaminhoXmlAssinado, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(var_xml_retono, "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(var_id_lote, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(vIdentificacaoArquivoGerado, "\", "\\"), "'", "''") & "' "
             sql += ") "
             If classMySQL.Executar(sql, True, True, 0) = False Then
