@@ -30,7 +30,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             NomeArquivo = NomeArquivo & ".TX2"
             Dim oRst As New ADODB.Recordset
             Dim tpEventoArquivo As String = String.Empty
-            Dim nCount As String = String.Empty
+            Dim codigoGeracao As String = String.Empty
             Dim descricaoGeracao As String = String.Empty
             Dim vRetornoEnviarLote As String = String.Empty
             Dim arquivoXmlAssinado As String = String.Empty
@@ -38,13 +38,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim idLote As String = String.Empty
             Dim Linha As String = String.Empty
             Dim tpAmb As String = String.Empty
-            Dim codigo_geracao As String = String.Empty
+            Dim id1 As String = String.Empty
             Dim identificacao_evento As String = String.Empty
             Dim vIDEvento As String = String.Empty
             Dim verProc As String = String.Empty
             Dim procEmi As String = "1"
             Dim cnpj As String = String.Empty
-            Dim inscEstabtpInsc As String = String.Empty
+            Dim nrInscEstab As String = String.Empty
             Dim natJur As String = String.Empty
             Dim cnpj_formatado As String = String.Empty
             Dim class_tributaria As String = String.Empty
@@ -94,7 +94,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' nrInsc takes only the 8-digit CNPJ root, while the establishment fields
                     ' below use the full number.
                     cnpj = Mid(oRst.Fields("cnpj").Value.ToString.Trim, 1, 8) 'Pegar só 8 primeiros digitos
-                    inscEstabtpInsc = oRst.Fields("cnpj").Value.ToString.Trim
+                    nrInscEstab = oRst.Fields("cnpj").Value.ToString.Trim
                     class_tributaria = IIf(IsDBNull(oRst.Fields("class_tributaria").Value), "", oRst.Fields("class_tributaria").Value)
                     cnpj_formatado = oRst.Fields("cnpj_formatado").Value.ToString.Trim
                     mEmpresaId = oRst.Fields("id").Value.ToString.Trim
@@ -117,7 +117,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            If inscEstabtpInsc = String.Empty Then
+            If nrInscEstab = String.Empty Then
                 MsgBox("Empregador não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -188,17 +188,17 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            codigo_geracao = "ID1"
+            id1 = "ID1"
             If Len(cnpj) = 8 Then
                 zero = New String("0", 6)
-                codigo_geracao = codigo_geracao & cnpj & zero
+                id1 = id1 & cnpj & zero
             Else
-                codigo_geracao = codigo_geracao & cnpj
+                id1 = id1 & cnpj
             End If
-            codigo_geracao = codigo_geracao & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
-            codigo_geracao = codigo_geracao & Hour(TimeOfDay).ToString.PadLeft(2, "0") & Minute(TimeOfDay).ToString.PadLeft(2, "0") & Second(TimeOfDay).ToString.PadLeft(2, "0")
+            id1 = id1 & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            id1 = id1 & Hour(TimeOfDay).ToString.PadLeft(2, "0") & Minute(TimeOfDay).ToString.PadLeft(2, "0") & Second(TimeOfDay).ToString.PadLeft(2, "0")
             zero = New String("0", 5)
-            codigo_geracao = codigo_geracao & zero
+            id1 = id1 & zero
 
             ''GERAR ARQUIVO TXT
             Dim vData As Date = System.DateTime.Now
@@ -275,7 +275,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             PrintLine(1, TAB(0), Linha)
             Linha = "tpInscEstab_15=" & ideEmpregadortpInsc
             PrintLine(1, TAB(0), Linha)
-            Linha = "nrInscEstab_16=" & inscEstabtpInsc
+            Linha = "nrInscEstab_16=" & nrInscEstab
             PrintLine(1, TAB(0), Linha)
             Linha = "indObra_17=" & indObra
             PrintLine(1, TAB(0), Linha)
@@ -458,7 +458,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             ''ENVIO DO MÉTODO ENVIAR LOTE
-            nCount = "1"
+            codigoGeracao = "1"
             descricaoGeracao = "ARQUIVO GERADO"
 
             Try
@@ -470,18 +470,18 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' exception and is handled by the catch below as a 500.
                 If vRetornoEnviarLote = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
-                    nCount = "500"
+                    codigoGeracao = "500"
                     descricaoGeracao = "Erro no serviço"
                     protocolo = ""
                     idLote = ""
                 Else
-                    nCount = "201"
+                    codigoGeracao = "201"
                     descricaoGeracao = Trim(Mid(vRetornoEnviarLote, InStr(vRetornoEnviarLote, "|") + 1, Len(vRetornoEnviarLote)))
                     protocolo = ""
                     idLote = Trim(Mid(vRetornoEnviarLote, 1, InStr(vRetornoEnviarLote, "|") - 1))
                 End If
             Catch excErr As Exception
-                nCount = "500"
+                codigoGeracao = "500"
                 descricaoGeracao = "Erro no serviço"
                 protocolo = ""
                 idLote = ""
@@ -496,11 +496,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             ''IDENTIFICAÇÃO DO EVENTO
             arquivoXmlAssinado = (Diretorio & "\R2010\" & Format(vData, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
-            Dim validarIdentificaoEvento As Integer = 0
+            Dim erroLeitura As Integer = 0
             ' Falls back to the Reinf-specific reader only when the first reader returns "ERRO".
             identificacao_evento = ObterIdentificacaoEvento(arquivoXmlAssinado)
-            If identificacao_evento = "ERRO" Then validarIdentificaoEvento = 1
-            If validarIdentificaoEvento = 1 Then
+            If identificacao_evento = "ERRO" Then erroLeitura = 1
+            If erroLeitura = 1 Then
                 identificacao_evento = ObterIdentificacaoEventoReinf(arquivoXmlAssinado)
                 If identificacao_evento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
@@ -540,7 +540,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql &= "'" & Format(System.DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             ' codigo_geracao stores the send status: 201 when a batch id came back, 500 on a
             ' communication error.
-            sql &= "'" & nCount & "', "
+            sql &= "'" & codigoGeracao & "', "
             ' Backslashes and quotes are doubled so the text stays inside the MySQL string
             ' literal.
             sql &= "'" & Replace(Replace(descricaoGeracao, "\", "\\"), "'", "''") & "', "
@@ -591,7 +591,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 classMySQL.Executar("COMMIT;")
 
                 ' A batch that was not sent (500) keeps its code, so the check below fails.
-                If nCount <> "500" Then nCount = 1
+                If codigoGeracao <> "500" Then codigoGeracao = 1
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 classMySQL.Executar("ROLLBACK;")
@@ -599,7 +599,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            If nCount <> "1" Then
+            If codigoGeracao <> "1" Then
                 MsgBox("Erro na geração do arquivo. " & NomeArquivo.Trim & ".", MsgBoxStyle.Critical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
