@@ -35,7 +35,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim idEvento As String = ""
             Dim sNR_LOTE As String = ""
             Dim sReg As String = ""
-            Dim sIdLoteEnvio As String = ""
+            Dim sId1 As String = ""
             Dim sidEvento As String = ""
             Dim sPerApuracao As String = ""
             Dim sTipoDeProcesso As String = "1"
@@ -115,17 +115,17 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             ' --------------------------------------------------------------------------------------------------------------------------------------
-            sIdLoteEnvio = "ID1"
+            sId1 = "ID1"
             If Len(sNRInscEmpregador) = 8 Then
                 zero = New String("0"c, 6)
-                sIdLoteEnvio = sIdLoteEnvio & sNRInscEmpregador & zero
+                sId1 = sId1 & sNRInscEmpregador & zero
             Else
-                sIdLoteEnvio = sIdLoteEnvio & sNRInscEmpregador
+                sId1 = sId1 & sNRInscEmpregador
             End If
-            sIdLoteEnvio = sIdLoteEnvio & Date.Today.Year & Date.Today.Month.ToString.PadLeft(2, "0") & Date.Today.Day.ToString.PadLeft(2, "0")
-            sIdLoteEnvio = sIdLoteEnvio & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
+            sId1 = sId1 & Date.Today.Year & Date.Today.Month.ToString.PadLeft(2, "0") & Date.Today.Day.ToString.PadLeft(2, "0")
+            sId1 = sId1 & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
             zero = New String("0"c, 5)
-            sIdLoteEnvio = sIdLoteEnvio & zero
+            sId1 = sId1 & zero
 
             ' The date is read once so every path built below points to the same ddMMyyyy folder,
             ' even if midnight passes mid-run.
@@ -421,16 +421,16 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 sRespostaDoEnvio = tecnospeed_consultar_lote_eventos_reinf(sNR_LOTE, "2020", 0, False)
             End If
 
-            Dim flag As Integer = 0
+            Dim erroLeitura As Integer = 0
 
             Dim sXML_ENVIO As String = Diretorio & "\R2020\" & Format(dataFolder, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" + Replace(NomeArquivo, ".TX2", "_as.XML")
             ' Both readers return "ERRO" on failure. The second is tried only when the first
             ' fails, and the run stops only if both fail.
             sidEvento = ObterIdentificacaoEvento(sXML_ENVIO)
             If sidEvento = "ERRO" Then
-                flag = 1
+                erroLeitura = 1
             End If
-            If flag = 1 Then
+            If erroLeitura = 1 Then
                 sidEvento = ObterIdentificacaoEventoReinf(sXML_ENVIO)
                 If sidEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
