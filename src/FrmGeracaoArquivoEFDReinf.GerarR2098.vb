@@ -35,15 +35,15 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim rst As New Recordset
             Dim vCodigoResultado As String = String.Empty
             Dim vDescricaoResultado As String = String.Empty
-            Dim Caminho As String = String.Empty
+            Dim vId1 As String = String.Empty
             Dim arquivo_as_xml As String = String.Empty
             Dim vCodigoResultadoRetorno As String = String.Empty
             Dim vDescricaoResultadoRetorno As String = String.Empty
-            Dim vTipoEvento As String = String.Empty
+            Dim vRetornoEnvio As String = String.Empty
             Dim vCodigoEvento As String = String.Empty
             Dim vLinha As String = String.Empty
             Dim vNrLote As String = String.Empty
-            Dim vControle As Integer
+            Dim vErroLeitura As Integer
             Dim vId_Evento As Long = 0
             Dim vNatureza_juridica As String = String.Empty
             Dim vIdentificadorEvento As String = String.Empty
@@ -104,28 +104,28 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             '00000000000000
-            Caminho = "ID1"
+            vId1 = "ID1"
             If Len(vCNPJ) = 8 Then
                 zero = New String("0", 6) 'Completar com 0 a esquerda
-                Caminho = Caminho & vCNPJ & zero
+                vId1 = vId1 & vCNPJ & zero
             Else
-                Caminho = Caminho & vCNPJ
+                vId1 = vId1 & vCNPJ
             End If
-            Caminho = Caminho & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString().PadLeft(2, "0")
-            Caminho = Caminho & TimeOfDay.Hour.ToString().PadLeft(2, "0") & TimeOfDay.Minute.ToString().PadLeft(2, "0") & TimeOfDay.Second.ToString().PadLeft(2, "0")
+            vId1 = vId1 & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString().PadLeft(2, "0")
+            vId1 = vId1 & TimeOfDay.Hour.ToString().PadLeft(2, "0") & TimeOfDay.Minute.ToString().PadLeft(2, "0") & TimeOfDay.Second.ToString().PadLeft(2, "0")
             zero = New String("0", 5) 'Completar com 0 a esquerda para consecutivo
-            Caminho = Caminho & zero
+            vId1 = vId1 & zero
 
-            Dim vDiretorio As Date = Date.Now()
-            ' vDiretorio is read once, so every path below uses the same ddMMyyyy folder even if
+            Dim vDataAtual As Date = Date.Now()
+            ' vDataAtual is read once, so every path below uses the same ddMMyyyy folder even if
             ' the clock passes midnight during the run.
-            If Not System.IO.Directory.Exists(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
-                System.IO.Directory.CreateDirectory(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
+            If Not System.IO.Directory.Exists(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
+                System.IO.Directory.CreateDirectory(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
             End If
 
             '-- se o arquivo existir, apaga para gerar novamente --'
-            If IO.File.Exists(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) = True Then
-                IO.File.Delete(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
+            If IO.File.Exists(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) = True Then
+                IO.File.Delete(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
             End If
 
             '-- verifica qual é o ambiente --'
@@ -160,7 +160,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Catch ex As Exception
 
             End Try
-            FileOpen(1, Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
+            FileOpen(1, Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
 
             vLinha = "INCLUIRR2098"
             PrintLine(1, TAB(0), vLinha)
@@ -205,7 +205,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End Try
             ' The component writes the .XML next to the .TX2 under the same base name, and the
             ' signing step below opens it by that name.
-            If tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) = False Then
+            If tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) = False Then
                 MsgBox("Erro na conversão do arquivo TXT em XML. Não é possível prosseguir.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -216,7 +216,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Catch ex As Exception
 
             End Try
-            If tecnospeed_assinar_evento_reinf(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) = False Then
+            If tecnospeed_assinar_evento_reinf(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) = False Then
                 MsgBox("Erro na assinatura do arquivo XML. Não é possível prosseguir.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -226,8 +226,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             vDescricaoResultado = "ARQUIVO GERADO"
 
             'Enviar o XML para o Web Services
-            vTipoEvento = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
-            If vTipoEvento = "500" Then
+            vRetornoEnvio = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+            If vRetornoEnvio = "500" Then
                 MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Fiscal.Net")
                 vCodigoResultado = "500"
                 vDescricaoResultado = "Erro no serviço"
@@ -238,28 +238,28 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' Any reply other than "500" is expected as "batch|description" and is split at
                 ' the first "|". Without a "|", InStr returns 0, Mid gets a length of -1 and
                 ' throws, which the outer Catch turns into False.
-                vDescricaoResultado = Trim(Mid(vTipoEvento, InStr(vTipoEvento, "|") + 1, Len(vTipoEvento)))
+                vDescricaoResultado = Trim(Mid(vRetornoEnvio, InStr(vRetornoEnvio, "|") + 1, Len(vRetornoEnvio)))
                 vCodigoEvento = ""
-                vNrLote = Trim(Mid(vTipoEvento, 1, InStr(vTipoEvento, "|") - 1))
+                vNrLote = Trim(Mid(vRetornoEnvio, 1, InStr(vRetornoEnvio, "|") - 1))
             End If
 
             ' The batch is queried only when the send returned a batch number, which never happens
             ' after a "500".
             If vNrLote <> String.Empty Then
                 'Consultar Evento
-                vTipoEvento = tecnospeed_consultar_lote_eventos_reinf(vNrLote, "2098", 0, False)
+                vRetornoEnvio = tecnospeed_consultar_lote_eventos_reinf(vNrLote, "2098", 0, False)
             End If
 
-            arquivo_as_xml = Diretorio & "\R2098\" & Format(vDiretorio, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-            vControle = 0
+            arquivo_as_xml = Diretorio & "\R2098\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            vErroLeitura = 0
             ' ObterIdentificacaoEvento signals failure with the text "ERRO". Only in that case is
             ' the Reinf-specific reader tried, and a second "ERRO" aborts before anything is
             ' written to the database.
             vIdentificadorEvento = ObterIdentificacaoEvento(arquivo_as_xml)
             If vIdentificadorEvento = "ERRO" Then
-                vControle = 1
+                vErroLeitura = 1
             End If
-            If vControle = 1 Then
+            If vErroLeitura = 1 Then
                 vIdentificadorEvento = ObterIdentificacaoEventoReinf(arquivo_as_xml)
                 If vIdentificadorEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Fiscal.Net")
