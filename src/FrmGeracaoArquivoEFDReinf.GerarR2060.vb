@@ -20,15 +20,15 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim mRegistro2060 As New ADODB.Recordset
 
             Dim vEvento As String = ""
-            Dim resposta As String = ""
-            Dim MsgEventoCadastrado As String = ""
-            Dim lote As String = ""
+            Dim codigoGeracao As String = ""
+            Dim descricaoGeracao As String = ""
+            Dim retornoEnvio As String = ""
             Dim arquivo As String = ""
             Dim Identificacao As String = ""
             Dim protocolo As String = ""
             Dim s As String = ""
             Dim log As String = ""
-            Dim vCnpjCompleto As String = ""
+            Dim vId1 As String = ""
             Dim vidEvento As String = ""
             Dim id As String = ""
             Dim vPerApuracao As String = ""
@@ -36,7 +36,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim vCnpjEmpregador As String = ""
             Dim vNumeroInscricaoEstabelecimento As String = ""
             Dim vnatureza_juridica As String = ""
-            Dim vCnpjEmpregadorFilial As String = ""
+            Dim vCnpjFormatado As String = ""
             Dim vClassificacaoTributaria As String = ""
             Dim vId_Empresa As String = ""
             Dim vid As String = ""
@@ -71,7 +71,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vCnpjEmpregador = Mid(mRegistro2060.Fields("cnpj").Value.ToString.Trim, 1, 8)
                     vNumeroInscricaoEstabelecimento = mRegistro2060.Fields("cnpj").Value.ToString.Trim
                     vClassificacaoTributaria = IIf(IsDBNull(mRegistro2060.Fields("class_tributaria").Value), "", mRegistro2060.Fields("class_tributaria").Value)
-                    vCnpjEmpregadorFilial = mRegistro2060.Fields("cnpj_formatado").Value.ToString.Trim
+                    vCnpjFormatado = mRegistro2060.Fields("cnpj_formatado").Value.ToString.Trim
                     vId_Empresa = mRegistro2060.Fields("id").Value.ToString.Trim
                 End If
             End If
@@ -148,27 +148,27 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            vCnpjCompleto = "ID1"
+            vId1 = "ID1"
             If Len(vCnpjEmpregador) = 8 Then
                 zero = New String("0", 6)
-                vCnpjCompleto = vCnpjCompleto & vCnpjEmpregador & zero
+                vId1 = vId1 & vCnpjEmpregador & zero
             Else
-                vCnpjCompleto = vCnpjCompleto & vCnpjEmpregador
+                vId1 = vId1 & vCnpjEmpregador
             End If
-            vCnpjCompleto = vCnpjCompleto & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
-            vCnpjCompleto = vCnpjCompleto & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
+            vId1 = vId1 & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            vId1 = vId1 & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
             zero = New String("0", 5)
-            vCnpjCompleto = vCnpjCompleto & zero
+            vId1 = vId1 & zero
 
             ' The time is captured once so every path built below lands in the same ddMMyyyy
             ' folder even if midnight passes during the run. The layout is
             ' Diretorio\R2060\ddMMyyyy\vIdArquivo\Envio\.
-            Dim vDataPostagem1 As Date = DateTime.Now
-            If Not System.IO.Directory.Exists(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
-                System.IO.Directory.CreateDirectory(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
+            Dim vDataAtual As Date = DateTime.Now
+            If Not System.IO.Directory.Exists(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
+                System.IO.Directory.CreateDirectory(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
             End If
-            If System.IO.File.Exists(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
-                System.IO.File.Delete(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
+            If System.IO.File.Exists(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+                System.IO.File.Delete(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
             End If
 
             sql = "Select * From configuracoes_reinf "
@@ -205,7 +205,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Catch ex As Exception
             End Try
 
-            FileOpen(1, Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
+            FileOpen(1, Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
 
             ' Each INCLUIR<block> line opens a block and the matching SALVAR<block> line closes
             ' it. TIPOAJUSTE_36 and INFOPROC_43 must close inside TIPOCOD_23, which closes inside
@@ -317,7 +317,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Catch ex As Exception
 
             End Try
-            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
                 MsgBox("Erro na conversão do arquivo TXT em XML. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                 Cursor = Cursors.Default
                 Return False
@@ -327,7 +327,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Catch ex As Exception
 
             End Try
-            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
+            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
                 MsgBox("Erro na assinatura do arquivo XML. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                 Cursor = Cursors.Default
                 Return False
@@ -338,46 +338,46 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' at the first "|". A reply with no "|" makes the Mid length -1, which throws. The
             ' catch then records the send as a service error. A failed send is still stored below
             ' with codigo_geracao 500.
-            resposta = "1"
-            MsgEventoCadastrado = "ARQUIVO GERADO"
+            codigoGeracao = "1"
+            descricaoGeracao = "ARQUIVO GERADO"
             Try
-                lote = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
-                If lote = "500" Then
+                retornoEnvio = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+                If retornoEnvio = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
-                    resposta = "500"
-                    MsgEventoCadastrado = "Erro no serviço"
+                    codigoGeracao = "500"
+                    descricaoGeracao = "Erro no serviço"
                     Identificacao = ""
                     protocolo = ""
                 Else
-                    resposta = "201"
-                    MsgEventoCadastrado = Trim(Mid(lote, InStr(lote, "|") + 1, Len(lote)))
+                    codigoGeracao = "201"
+                    descricaoGeracao = Trim(Mid(retornoEnvio, InStr(retornoEnvio, "|") + 1, Len(retornoEnvio)))
                     Identificacao = ""
-                    protocolo = Trim(Mid(lote, 1, InStr(lote, "|") - 1))
+                    protocolo = Trim(Mid(retornoEnvio, 1, InStr(retornoEnvio, "|") - 1))
                 End If
 
             Catch ex As Exception
 
-                resposta = "500"
-                MsgEventoCadastrado = "Erro no serviço"
+                codigoGeracao = "500"
+                descricaoGeracao = "Erro no serviço"
                 Identificacao = ""
                 protocolo = ""
             End Try
 
             ' The batch is looked up only when a protocol came back.
             If Not protocolo = String.Empty Then
-                lote = tecnospeed_consultar_lote_eventos_reinf(protocolo, "2060", 0, False)
+                retornoEnvio = tecnospeed_consultar_lote_eventos_reinf(protocolo, "2060", 0, False)
             End If
 
-            arquivo = Diretorio & "\R2060\" & Format((vDataPostagem1), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-            Dim vTipoEnvio As Integer = 0
+            arquivo = Diretorio & "\R2060\" & Format((vDataAtual), "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            Dim vErroLeitura As Integer = 0
             ' The event Id is read from the signed file. If the first reader returns "ERRO", the
             ' Reinf-specific reader is tried. If both fail, the run stops before any database
             ' write.
             vidEvento = ObterIdentificacaoEvento(arquivo)
             If vidEvento = "ERRO" Then
-                vTipoEnvio = 1
+                vErroLeitura = 1
             End If
-            If vTipoEnvio = 1 Then
+            If vErroLeitura = 1 Then
                 vidEvento = ObterIdentificacaoEventoReinf(arquivo)
                 If vidEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
@@ -410,8 +410,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' this.
             sql += "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' The formatted CNPJ is stored when present. Otherwise the 8-character root is stored.
-            If vCnpjEmpregadorFilial <> String.Empty Then
-                sql += "'" & Replace(Replace(vCnpjEmpregadorFilial, "\", "\\"), "'", "''") & "', "
+            If vCnpjFormatado <> String.Empty Then
+                sql += "'" & Replace(Replace(vCnpjFormatado, "\", "\\"), "'", "''") & "', "
             Else
                 sql += "'" & Replace(Replace(vCnpjEmpregador, "\", "\\"), "'", "''") & "', "
             End If
@@ -419,8 +419,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql += "'" & Replace(Replace(vid, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql += "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
-            sql += "'" & resposta & "', "
-            sql += "'" & Replace(Replace(MsgEventoCadastrado, "\", "\\"), "'", "''") & "', "
+            sql += "'" & codigoGeracao & "', "
+            sql += "'" & Replace(Replace(descricaoGeracao, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(arquivo, "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
             sql += "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
@@ -480,7 +480,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 sql += "NULL, "
                 ' The status column holds the send message, so it shows the protocol reply or
                 ' "Erro no serviço".
-                sql += "'" & Replace(Replace(MsgEventoCadastrado, "\", "\\"), "'", "''") & "', "
+                sql += "'" & Replace(Replace(descricaoGeracao, "\", "\\"), "'", "''") & "', "
                 sql += "'" & Replace(Replace(vId_Empresa, "\", "\\"), "'", "''") & "' "
                 sql += ") "
 
@@ -493,7 +493,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 End If
                 classMySQL.Executar("COMMIT;")
 
-                If resposta <> "500" Then resposta = 1
+                If codigoGeracao <> "500" Then codigoGeracao = 1
 
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
@@ -502,7 +502,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                 Return False
             End If
-            If resposta <> "1" Then
+            If codigoGeracao <> "1" Then
                 MsgBox("Erro na geração do arquivo. " & NomeArquivo.Trim & ".", MsgBoxStyle.Critical, "Fiscal.Net")
                 Cursor = Cursors.Default
                 Return False
