@@ -30,7 +30,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim vIdEventoReinf As Long = 0
             Dim mCodigoRetorno As String = String.Empty
             Dim mDescricaoRetorno As String = String.Empty
-            Dim mDiretorioImportacao As String = String.Empty
+            Dim mCaminhoXmlAssinado As String = String.Empty
             Dim mTipoInscricao As String = String.Empty
             Dim mCnpjParaSalvar As String = String.Empty
             Dim mCnpjFormatado As String = String.Empty
@@ -47,16 +47,16 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim mCidadeLogradouro As String = String.Empty
             Dim mCepLogradouro As String = String.Empty
             Dim mCodigoCidadeMun As String = String.Empty
-            Dim mIdSequencial As String = String.Empty
-            Dim mIdNumerica As String = String.Empty
+            Dim mIdLote As String = String.Empty
+            Dim mIdentificacaoEvento As String = String.Empty
             Dim mIdComplementar As String = String.Empty
             Dim mCodigoFilial As String = "0"
             Dim mStatusGeracao As String = String.Empty
-            Dim vDateTemp As DateTime
+            Dim vDataAtual As DateTime
             Dim mEventoExistente As Integer = 0
 
             Dim mMsgBody As String = String.Empty
-            Dim mIdReferencia As String = String.Empty
+            Dim mId1 As String = String.Empty
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -140,36 +140,36 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            mIdReferencia = "ID1"
+            mId1 = "ID1"
 
             ' Layout is "ID1" + 14-digit inscription + yyyyMMddHHmmss + "00000", giving 3+14+14+5
             ' = 36 characters. An 8-digit root 12345678 becomes 12345678000000.
             If Len(mCnpjParaSalvar) = 8 Then
                 zero = New String("0"c, 6)
-                mIdReferencia = mIdReferencia & mCnpjParaSalvar & zero
+                mId1 = mId1 & mCnpjParaSalvar & zero
             Else
-                mIdReferencia = mIdReferencia & mCnpjParaSalvar
+                mId1 = mId1 & mCnpjParaSalvar
             End If
 
-            mIdReferencia = mIdReferencia & Today.Year.ToString & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
-            mIdReferencia = mIdReferencia & Now.Hour.ToString.PadLeft(2, "0") & Now.Minute.ToString.PadLeft(2, "0") & Now.Second.ToString.PadLeft(2, "0")
+            mId1 = mId1 & Today.Year.ToString & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            mId1 = mId1 & Now.Hour.ToString.PadLeft(2, "0") & Now.Minute.ToString.PadLeft(2, "0") & Now.Second.ToString.PadLeft(2, "0")
 
 
             zero = New String("0"c, 5)
-            mIdReferencia = mIdReferencia & zero
+            mId1 = mId1 & zero
 
-            vDateTemp = Date.Now
+            vDataAtual = Date.Now
 
-            ' vDateTemp is read once, so every later path uses the same ddMMyyyy folder even if
+            ' vDataAtual is read once, so every later path uses the same ddMMyyyy folder even if
             ' the run crosses midnight.
-            If Not Directory.Exists(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
-                Directory.CreateDirectory(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
+            If Not Directory.Exists(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\") Then
+                Directory.CreateDirectory(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\")
             End If
 
             ' The name only changes once per second, so a file left by an earlier run in the same
             ' second is removed first.
-            If File.Exists(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
-                File.Delete(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
+            If File.Exists(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+                File.Delete(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo)
             End If
 
             sql = "Select * From configuracoes_reinf "
@@ -231,7 +231,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             ' The TX2 layout must be fully written and closed before the component converts it.
-            FileOpen(1, Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
+            FileOpen(1, Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo, OpenMode.Output)
 
             'início do evento
             linha = "INCLUIRR2099"
@@ -302,7 +302,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             ' Conversion reads the .TX2 file. Signing reads the .XML name, and the send step reads
             ' the _as.XML name, so each step depends on the previous one's output name.
-            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
+            If Not tecnospeed_gerar_xml_por_tx2_reinf(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & NomeArquivo) Then
                 MsgBox("Erro na conversão do arquivo TXT em XML. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -314,7 +314,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             End Try
 
-            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
+            If Not tecnospeed_assinar_evento_reinf(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", ".XML")) Then
                 MsgBox("Erro na assinatura do arquivo XML. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -325,7 +325,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             mCodigoRetorno = "1"
             mDescricaoRetorno = "ARQUIVO GERADO"
 
-            resposta = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+            resposta = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
 
             ' "500" marks a communication failure. A row is still recorded, with code 500 and an
             ' empty lote ID, so no lote query is made.
@@ -334,7 +334,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 mCodigoRetorno = "500"
                 mDescricaoRetorno = "Erro no serviço"
                 mMsgBody = ""
-                mIdSequencial = ""
+                mIdLote = ""
             Else
                 ' Any other answer must be "<lote id>|<description>", e.g. "123|texto" gives ID
                 ' "123". Without a "|", the length passed to Mid is -1 and the call throws, ending
@@ -342,31 +342,31 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 mCodigoRetorno = "201"
                 mDescricaoRetorno = Trim(Mid(resposta, InStr(resposta, "|") + 1, Len(resposta)))
                 mMsgBody = ""
-                mIdSequencial = Trim(Mid(resposta, 1, InStr(resposta, "|") - 1))
+                mIdLote = Trim(Mid(resposta, 1, InStr(resposta, "|") - 1))
 
             End If
 
-            If mIdSequencial <> String.Empty Then
-                resposta = tecnospeed_consultar_lote_eventos_reinf(mIdSequencial, "2099", 0, False)
+            If mIdLote <> String.Empty Then
+                resposta = tecnospeed_consultar_lote_eventos_reinf(mIdLote, "2099", 0, False)
             End If
 
-            mDiretorioImportacao = Diretorio & "\R2099\" & Format(vDateTemp, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            mCaminhoXmlAssinado = Diretorio & "\R2099\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
 
-            Dim mExistePastaFilial As Integer = 0
+            Dim mErroLeitura As Integer = 0
 
             ' The signed file is read by one reader first. ObterIdentificacaoEventoReinf is tried
             ' only when the first returns "ERRO", and "ERRO" from both stops before the database
             ' is touched.
-            mIdNumerica = ObterIdentificacaoEvento(mDiretorioImportacao)
+            mIdentificacaoEvento = ObterIdentificacaoEvento(mCaminhoXmlAssinado)
 
-            If mIdNumerica = "ERRO" Then
-                mExistePastaFilial = 1
+            If mIdentificacaoEvento = "ERRO" Then
+                mErroLeitura = 1
             End If
 
-            If mExistePastaFilial = 1 Then
-                mIdNumerica = ObterIdentificacaoEventoReinf(mDiretorioImportacao)
+            If mErroLeitura = 1 Then
+                mIdentificacaoEvento = ObterIdentificacaoEventoReinf(mCaminhoXmlAssinado)
 
-                If mIdNumerica = "ERRO" Then
+                If mIdentificacaoEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                     Me.Cursor = Cursors.Default
                     Return False
@@ -405,11 +405,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql += "'" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql += "'" & mCodigoRetorno & "', "
             sql += "'" & Replace(Replace(mDescricaoRetorno, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(mDiretorioImportacao, "\", "\\") & "', "
+            sql += "'" & Replace(mCaminhoXmlAssinado, "\", "\\") & "', "
             sql += "'" & Replace(NomeArquivo, ".TX2", "_as.XML") & "', "
             sql += "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(mIdSequencial, "\", "\\"), "'", "''") & "', "
-            sql += "'" & Replace(Replace(mIdNumerica, "\", "\\"), "'", "''") & "' "
+            sql += "'" & Replace(Replace(mIdLote, "\", "\\"), "'", "''") & "', "
+            sql += "'" & Replace(Replace(mIdentificacaoEvento, "\", "\\"), "'", "''") & "' "
             sql += ") "
 
 
