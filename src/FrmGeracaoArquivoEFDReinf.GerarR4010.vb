@@ -93,8 +93,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim nrInscReembDep As String = String.Empty
             Dim vlrDedSusp As String = String.Empty
 
-            Dim mesAnoReferenciaInicial As String = ""
-            Dim mesAnoReferenciaFinal As String = ""
+            Dim anoReferencia As String = ""
+            Dim mesReferencia As String = ""
             Dim ultimoDiaMes As Integer = 0
             Dim dataInicialIdePeriodo As String = ""
             Dim dataFinalIdePeriodo As String = ""
@@ -106,22 +106,22 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 ' "02", DaysInMonth returns 29, and the period runs from 2024-02-01 to 2024-02-29.
                 ' The strings are converted to Integer implicitly, so non-numeric text throws into
                 ' the outer Catch.
-                mesAnoReferenciaInicial = Mid(Me.txtMesAno.Text, 3, 4)
-                mesAnoReferenciaFinal = Mid(Me.txtMesAno.Text, 1, 2)
-                ultimoDiaMes = DateTime.DaysInMonth(mesAnoReferenciaInicial, mesAnoReferenciaFinal)
+                anoReferencia = Mid(Me.txtMesAno.Text, 3, 4)
+                mesReferencia = Mid(Me.txtMesAno.Text, 1, 2)
+                ultimoDiaMes = DateTime.DaysInMonth(anoReferencia, mesReferencia)
 
-                dataInicialIdePeriodo = mesAnoReferenciaInicial & "-" & mesAnoReferenciaFinal & "-01"
-                dataFinalIdePeriodo = mesAnoReferenciaInicial & "-" & mesAnoReferenciaFinal & "-" & ultimoDiaMes
+                dataInicialIdePeriodo = anoReferencia & "-" & mesReferencia & "-01"
+                dataFinalIdePeriodo = anoReferencia & "-" & mesReferencia & "-" & ultimoDiaMes
             Else
                 If vInfComplementar.Length > 0 Then
                     ' vInfComplementar uses the opposite order to the text box, yyyyMM. For
                     ' example, "202402" gives year "2024" and month "02".
-                    mesAnoReferenciaInicial = Mid(vInfComplementar, 1, 4)
-                    mesAnoReferenciaFinal = Mid(vInfComplementar, 5, 2)
-                    ultimoDiaMes = DateTime.DaysInMonth(mesAnoReferenciaInicial, mesAnoReferenciaFinal)
+                    anoReferencia = Mid(vInfComplementar, 1, 4)
+                    mesReferencia = Mid(vInfComplementar, 5, 2)
+                    ultimoDiaMes = DateTime.DaysInMonth(anoReferencia, mesReferencia)
 
-                    dataInicialIdePeriodo = mesAnoReferenciaInicial & "-" & mesAnoReferenciaFinal & "-01"
-                    dataFinalIdePeriodo = mesAnoReferenciaInicial & "-" & mesAnoReferenciaFinal & "-" & ultimoDiaMes
+                    dataInicialIdePeriodo = anoReferencia & "-" & mesReferencia & "-01"
+                    dataFinalIdePeriodo = anoReferencia & "-" & mesReferencia & "-" & ultimoDiaMes
                 Else
                     ' A missing period is fatal only for an original event (type 1). A
                     ' rectification with neither source continues, because the period written to
