@@ -28,12 +28,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim vVlrStatus As String = String.Empty
             Dim vVlrDescricao As String = String.Empty
             Dim vVlrRetorno As String = String.Empty
-            Dim vVlrNomeArquivoXML As String = String.Empty
+            Dim vCaminhoXmlAssinado As String = String.Empty
             Dim vVlrIdentificacaoEvento As String = String.Empty
             Dim vVlrIdLote As String = String.Empty
             Dim vConteudo As String = String.Empty
             Dim vTextoXml As String = String.Empty
-            Dim vNumeroDeDocumento As String = String.Empty
+            Dim vId1 As String = String.Empty
             Dim vIdentificacaoEvento As String = String.Empty
             Dim vVlrIdEventoReinf As String = String.Empty
             Dim vPerApur As String = String.Empty
@@ -280,17 +280,17 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            vNumeroDeDocumento = "ID1"
+            vId1 = "ID1"
             If Len(vNrInsc) = 8 Then
                 zero = New String("0", 6)
-                vNumeroDeDocumento = vNumeroDeDocumento & vNrInsc & zero
+                vId1 = vId1 & vNrInsc & zero
             Else
-                vNumeroDeDocumento = vNumeroDeDocumento & vNrInsc
+                vId1 = vId1 & vNrInsc
             End If
-            vNumeroDeDocumento = vNumeroDeDocumento & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
-            vNumeroDeDocumento = vNumeroDeDocumento & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
+            vId1 = vId1 & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            vId1 = vId1 & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
             zero = New String("0", 5)
-            vNumeroDeDocumento = vNumeroDeDocumento & zero
+            vId1 = vId1 & zero
 
             ' The date is captured once so that every path built below uses the same ddMMyyyy
             ' folder, even if midnight passes during the run.
@@ -1165,21 +1165,21 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 vVlrRetorno = tecnospeed_consultar_lote_eventos_reinf(vVlrIdLote, "4020", 0, False)
             End If
 
-            vVlrNomeArquivoXML = Diretorio & "\R4020\" & Format(vDataGeracao, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            vCaminhoXmlAssinado = Diretorio & "\R4020\" & Format(vDataGeracao, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
 
             ' The identification is read from the signed XML file, not from the service reply,
             ' so it is available even after a failed send.
-            Dim vTipoIdentificacao As Integer = 0
+            Dim vErroLeitura As Integer = 0
 
             ' "ERRO" is the failure sentinel. The Reinf-specific reader is tried next, and a
             ' second "ERRO" stops the run before any database write.
-            vIdentificacaoEvento = ObterIdentificacaoEvento(vVlrNomeArquivoXML)
+            vIdentificacaoEvento = ObterIdentificacaoEvento(vCaminhoXmlAssinado)
             If vIdentificacaoEvento = "ERRO" Then
-                vTipoIdentificacao = 1
+                vErroLeitura = 1
             End If
 
-            If vTipoIdentificacao = 1 Then
-                vIdentificacaoEvento = ObterIdentificacaoEventoReinf(vVlrNomeArquivoXML)
+            If vErroLeitura = 1 Then
+                vIdentificacaoEvento = ObterIdentificacaoEventoReinf(vCaminhoXmlAssinado)
                 If vIdentificacaoEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação Do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
                     Me.Cursor = Cursors.Default
@@ -1224,7 +1224,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql = sql & "'" & vVlrStatus & "', "
             sql = sql & "'" & Replace(Replace(vVlrDescricao, "\", "\\"), "'", "''") & "', "
-            sql = sql & "'" & Replace(vVlrNomeArquivoXML, "\", "\\") & "', "
+            sql = sql & "'" & Replace(vCaminhoXmlAssinado, "\", "\\") & "', "
             sql = sql & "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vVlrIdLote, "\", "\\"), "'", "''") & "', "
