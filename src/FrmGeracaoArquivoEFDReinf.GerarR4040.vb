@@ -499,9 +499,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             Dim vstatus As String = "1"
-            Dim verro As String = "ARQUIVO GERADO"
+            Dim vdescricao As String = "ARQUIVO GERADO"
             Dim varquivoxmlreinf As String = ""
-            Dim varquivoxmllote As String = ""
+            Dim vlote As String = ""
 
             Try
                 vretorno_lote = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R4040\" & Format(data_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
@@ -511,47 +511,47 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 If vretorno_lote = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     vstatus = "500"
-                    verro = "Erro no serviço"
+                    vdescricao = "Erro no serviço"
                     varquivoxmlreinf = ""
-                    varquivoxmllote = ""
+                    vlote = ""
 
                 Else
                     vstatus = "201"
                     ' A reply without "|" makes InStr return 0, so the Mid below gets length -1
                     ' and throws. The Catch then records status 500 with empty lot and message.
-                    verro = Trim(Mid(vretorno_lote, InStr(vretorno_lote, "|") + 1, Len(vretorno_lote)))
+                    vdescricao = Trim(Mid(vretorno_lote, InStr(vretorno_lote, "|") + 1, Len(vretorno_lote)))
                     varquivoxmlreinf = ""
-                    varquivoxmllote = Trim(Mid(vretorno_lote, 1, InStr(vretorno_lote, "|") - 1))
+                    vlote = Trim(Mid(vretorno_lote, 1, InStr(vretorno_lote, "|") - 1))
 
                 End If
             Catch ex As Exception
                 vstatus = "500"
-                verro = "Erro no serviço"
+                vdescricao = "Erro no serviço"
                 varquivoxmlreinf = ""
-                varquivoxmllote = ""
+                vlote = ""
             End Try
 
 
-            If varquivoxmllote <> String.Empty Then
+            If vlote <> String.Empty Then
                 ' The lot is queried only when the send produced a lot id.
-                vretorno_lote = tecnospeed_consultar_lote_eventos_reinf(varquivoxmllote, "4040", 0, False)
+                vretorno_lote = tecnospeed_consultar_lote_eventos_reinf(vlote, "4040", 0, False)
             End If
 
-            Dim varquivoretorno As String = Diretorio & "\R4040\" & Format(data_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            Dim varquivoassinado As String = Diretorio & "\R4040\" & Format(data_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
             Dim vchavexml As String = ""
-            Dim vquant_id As Integer = 0
+            Dim verroleitura As Integer = 0
             Dim vtiporetornoevento As String = String.Empty
 
             ' The event id is read from the signed file. "ERRO" marks failure and triggers the
             ' second reader before giving up.
-            vchavexml = ObterIdentificacaoEvento(varquivoretorno)
+            vchavexml = ObterIdentificacaoEvento(varquivoassinado)
 
             If vchavexml = "ERRO" Then
-                vquant_id = 1
+                verroleitura = 1
             End If
 
-            If vquant_id = 1 Then
-                vchavexml = ObterIdentificacaoEventoReinf(varquivoretorno)
+            If verroleitura = 1 Then
+                vchavexml = ObterIdentificacaoEventoReinf(varquivoassinado)
 
                 If vchavexml = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
@@ -598,11 +598,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql &= "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql &= "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql &= "'" & vstatus & "', "
-            sql &= "'" & Replace(Replace(verro, "\", "\\"), "'", "''") & "', "
-            sql &= "'" & Replace(Replace(varquivoretorno, "\", "\\"), "'", "''") & "', "
+            sql &= "'" & Replace(Replace(vdescricao, "\", "\\"), "'", "''") & "', "
+            sql &= "'" & Replace(Replace(varquivoassinado, "\", "\\"), "'", "''") & "', "
             sql &= "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
             sql &= "'" & Replace(Replace(arquivo_xml_gerado, "\", "\\"), "'", "''") & "', "
-            sql &= "'" & Replace(Replace(varquivoxmllote, "\", "\\"), "'", "''") & "', "
+            sql &= "'" & Replace(Replace(vlote, "\", "\\"), "'", "''") & "', "
             sql &= "'" & Replace(Replace(vchavexml, "\", "\\"), "'", "''") & "' "
             sql &= ") "
 
