@@ -78,9 +78,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim vVlrDepIR As String = String.Empty
             Dim vIdRetencaoRecebimento As String = String.Empty
             Dim vCodTipoPagamento As String = String.Empty
-            Dim vIdTagGeral As String = String.Empty
+            Dim vId1 As String = String.Empty
             Dim ProtocoloEnvio As String = String.Empty
-            Dim nrRecibo As String = String.Empty
+            Dim vIdLote As String = String.Empty
             Dim vIdEventoReinf As String = String.Empty
 
             ' Event type 2 is a rectification and must carry the receipt of the event it corrects.
@@ -255,21 +255,21 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
 
             'MONTAR ID TAG GERAL
-            vIdTagGeral = "ID1"
+            vId1 = "ID1"
             'CNPJ/CPF DO TRANSMISSOR 1:14
             If Len(vNumeroInscricao) = 8 Then
                 zero = New String("0", 6)
-                vIdTagGeral = vIdTagGeral & vNumeroInscricao & zero
+                vId1 = vId1 & vNumeroInscricao & zero
             Else
-                vIdTagGeral = vIdTagGeral & vNumeroInscricao
+                vId1 = vId1 & vNumeroInscricao
             End If
             'DATA 15:8
-            vIdTagGeral = vIdTagGeral & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            vId1 = vId1 & Today.Year & Today.Month.ToString.PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
             'HORA 23:6
-            vIdTagGeral = vIdTagGeral & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
+            vId1 = vId1 & TimeOfDay.Hour.ToString.PadLeft(2, "0") & TimeOfDay.Minute.ToString.PadLeft(2, "0") & TimeOfDay.Second.ToString.PadLeft(2, "0")
             'SEQUENCIAL 29:5
             zero = New String("0", 5)
-            vIdTagGeral = vIdTagGeral & zero
+            vId1 = vId1 & zero
 
             'VERIFICAR SE O DIRETORIO EXISTE
             Dim data_hora_atual As DateTime = DateTime.Now
@@ -495,45 +495,45 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
 
             'ENVIAR ARQUIVO AO RECEITA FEDERAL
-            Dim vVerificaWebService As String
+            Dim vRetornoEnvio As String
             Dim vVerificaWebService2 As String
-            Dim vStatusImportacao As String = "1"
-            Dim vMsgImportacao As String = "ARQUIVO GERADO"
+            Dim vStatusGeracao As String = "1"
+            Dim vMsgGeracao As String = "ARQUIVO GERADO"
 
             Try
 
                 ' A reply is read as "receipt|message", split at the first "|"; for example
                 ' "ABC|OK" gives receipt "ABC" and message "OK". A reply without "|" makes the Mid
                 ' length -1, Mid throws, and the Catch below records it as a service error.
-                vVerificaWebService = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R4080\" & Format(data_hora_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+                vRetornoEnvio = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\R4080\" & Format(data_hora_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
 
                 ' A communication failure does not stop the run: the reply code 500 and an empty
                 ' receipt are still stored in the row inserted below.
-                If vVerificaWebService = "500" Then
+                If vRetornoEnvio = "500" Then
 
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
-                    vStatusImportacao = "500"
-                    vMsgImportacao = "Erro no serviço"
+                    vStatusGeracao = "500"
+                    vMsgGeracao = "Erro no serviço"
                     ProtocoloEnvio = ""
-                    nrRecibo = ""
+                    vIdLote = ""
                 Else
                     'SUCESSO
-                    vStatusImportacao = "201"
-                    vMsgImportacao = Trim(Mid(vVerificaWebService, InStr(vVerificaWebService, "|") + 1, Len(vVerificaWebService)))
+                    vStatusGeracao = "201"
+                    vMsgGeracao = Trim(Mid(vRetornoEnvio, InStr(vRetornoEnvio, "|") + 1, Len(vRetornoEnvio)))
                     ProtocoloEnvio = ""
-                    nrRecibo = Trim(Mid(vVerificaWebService, 1, InStr(vVerificaWebService, "|") - 1))
+                    vIdLote = Trim(Mid(vRetornoEnvio, 1, InStr(vRetornoEnvio, "|") - 1))
                 End If
 
             Catch ex As Exception
-                vStatusImportacao = "500"
-                vMsgImportacao = "Erro no serviço"
+                vStatusGeracao = "500"
+                vMsgGeracao = "Erro no serviço"
                 ProtocoloEnvio = ""
-                nrRecibo = ""
+                vIdLote = ""
             End Try
 
             'SE O RECIBO NÃO ESTIVER VAZIO, ENTAO FAZEMOS A CONSULTA PARA AVISARMOS AO USUARIO SE ESTA TUDO OK
-            If nrRecibo <> String.Empty Then
-                vVerificaWebService = tecnospeed_consultar_lote_eventos_reinf(nrRecibo, "4080", 0, False)
+            If vIdLote <> String.Empty Then
+                vRetornoEnvio = tecnospeed_consultar_lote_eventos_reinf(vIdLote, "4080", 0, False)
             End If
 
             Dim vArquivoAssinado As String = Diretorio & "\R4080\" & Format(data_hora_atual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
@@ -591,12 +591,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql = sql & "'" & Replace(Replace(vIdRetencaoRecebimento, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(classPrincipal.usuario.login, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', "
-            sql = sql & "'" & vStatusImportacao & "', "
-            sql = sql & "'" & Replace(Replace(vMsgImportacao, "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & vStatusGeracao & "', "
+            sql = sql & "'" & Replace(Replace(vMsgGeracao, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vArquivoAssinado, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(Replace(NomeArquivo, ".TX2", "_as.XML"), "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & arquivo_xml_gerado & "', "
-            sql = sql & "'" & Replace(Replace(nrRecibo, "\", "\\"), "'", "''") & "', "
+            sql = sql & "'" & Replace(Replace(vIdLote, "\", "\\"), "'", "''") & "', "
             sql = sql & "'" & Replace(Replace(vIdentificacaoEvento, "\", "\\"), "'", "''") & "' "
             sql = sql & ") "
 
@@ -645,7 +645,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     classMySQL.Executar("COMMIT;", True, True, 0)
                     ' A batch that was not sent (500) keeps its code, so the check below fails and
                     ' the event stays pending.
-                    If vStatusImportacao <> "500" Then vStatusImportacao = 1
+                    If vStatusGeracao <> "500" Then vStatusGeracao = 1
                 End If
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
@@ -654,7 +654,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            If vStatusImportacao <> "1" Then
+            If vStatusGeracao <> "1" Then
                 MsgBox("Erro na geração do arquivo. " & NomeArquivo.Trim & ".", MsgBoxStyle.Critical, "Fiscal.Net")
                 Cursor = Cursors.Default
                 Return False
