@@ -24,12 +24,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Dim vProcStatus As String = String.Empty
             Dim vProcStatusDescr As String = String.Empty
-            Dim vRetURL As String = String.Empty
-            Dim vPathRetorno As String = String.Empty
+            Dim vRetornoEnvio As String = String.Empty
+            Dim vCaminhoXmlAssinado As String = String.Empty
             Dim vRetXML As String = String.Empty
             Dim vProtocolo As String = String.Empty
             Dim vLinha As String = String.Empty
-            Dim vNumeroIdArquivo As String = String.Empty
+            Dim vId1 As String = String.Empty
             Dim vIdentificacaoEvento As String = String.Empty
             Dim vIdEvento As String = String.Empty
             Dim vPeriodo As String = String.Empty
@@ -160,19 +160,19 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            vNumeroIdArquivo = "ID1"
+            vId1 = "ID1"
 
             If Len(vEmpregadornrInsc) = 8 Then
                 zero = New String("0", 6)
-                vNumeroIdArquivo = vNumeroIdArquivo & vEmpregadornrInsc & zero
+                vId1 = vId1 & vEmpregadornrInsc & zero
             Else
-                vNumeroIdArquivo = vNumeroIdArquivo & vEmpregadornrInsc
+                vId1 = vId1 & vEmpregadornrInsc
             End If
 
-            vNumeroIdArquivo = vNumeroIdArquivo & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
-            vNumeroIdArquivo = vNumeroIdArquivo & Microsoft.VisualBasic.TimeOfDay.Hour.ToString().PadLeft(2, "0") & Microsoft.VisualBasic.TimeOfDay.Minute.ToString().PadLeft(2, "0") & Microsoft.VisualBasic.TimeOfDay.Second.ToString().PadLeft(2, "0")
+            vId1 = vId1 & Today.Year & Today.Month.ToString().PadLeft(2, "0") & Today.Day.ToString.PadLeft(2, "0")
+            vId1 = vId1 & Microsoft.VisualBasic.TimeOfDay.Hour.ToString().PadLeft(2, "0") & Microsoft.VisualBasic.TimeOfDay.Minute.ToString().PadLeft(2, "0") & Microsoft.VisualBasic.TimeOfDay.Second.ToString().PadLeft(2, "0")
             zero = New String("0", 5)
-            vNumeroIdArquivo = vNumeroIdArquivo & zero
+            vId1 = vId1 & zero
 
             Dim vDataAtual As DateTime = DateTime.Now
 
@@ -302,9 +302,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Try
 
-                vRetURL = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\" & "R4099" & "\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+                vRetornoEnvio = tecnospeed_enviar_lote_eventos_reinf(Diretorio & "\" & "R4099" & "\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
 
-                If vRetURL = "500" Then
+                If vRetornoEnvio = "500" Then
 
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     vProcStatus = "500"
@@ -314,12 +314,12 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Else
 
                     vProcStatus = "201"
-                    vProcStatusDescr = Trim(Mid(vRetURL, InStr(vRetURL, "|", CompareMethod.Binary) + 1, Len(vRetURL)))
+                    vProcStatusDescr = Trim(Mid(vRetornoEnvio, InStr(vRetornoEnvio, "|", CompareMethod.Binary) + 1, Len(vRetornoEnvio)))
                     vRetXML = ""
                     ' If the reply has no "|", InStr returns 0 and Mid gets a length of -1, which
                     ' throws; the Catch below then records the run as "500". A reply like
                     ' "ABC|Lote recebido" gives protocol "ABC" and description "Lote recebido".
-                    vProtocolo = Trim(Mid(vRetURL, 1, InStr(vRetURL, "|", CompareMethod.Binary) - 1))
+                    vProtocolo = Trim(Mid(vRetornoEnvio, 1, InStr(vRetornoEnvio, "|", CompareMethod.Binary) - 1))
 
                 End If
 
@@ -334,22 +334,22 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             ' The lot is consulted only when the send returned a protocol.
             If vProtocolo <> String.Empty Then
-                vRetURL = tecnospeed_consultar_lote_eventos_reinf(vProtocolo, "4099", 0, False)
+                vRetornoEnvio = tecnospeed_consultar_lote_eventos_reinf(vProtocolo, "4099", 0, False)
             End If
 
             ' The signed file's path is saved as diretorio_geracao, and the event identification
             ' is read from that file.
-            vPathRetorno = Diretorio & "\" & "R4099" & "\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-            Dim xmlAnaliseIdent As Integer = 0
+            vCaminhoXmlAssinado = Diretorio & "\" & "R4099" & "\" & Format(vDataAtual, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
+            Dim vErroLeitura As Integer = 0
             ' If the general reader returns "ERRO", the Reinf-specific reader is tried. The run
             ' stops only if both fail.
-            vIdentificacaoEvento = ObterIdentificacaoEvento(vPathRetorno)
+            vIdentificacaoEvento = ObterIdentificacaoEvento(vCaminhoXmlAssinado)
             If vIdentificacaoEvento = "ERRO" Then
-                xmlAnaliseIdent = 1
+                vErroLeitura = 1
             End If
 
-            If xmlAnaliseIdent = 1 Then
-                vIdentificacaoEvento = ObterIdentificacaoEventoReinf(vPathRetorno)
+            If vErroLeitura = 1 Then
+                vIdentificacaoEvento = ObterIdentificacaoEventoReinf(vCaminhoXmlAssinado)
                 If vIdentificacaoEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                     Me.Cursor = Cursors.Default
@@ -389,7 +389,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql &= "'" & Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss") & "', "
             sql &= "'" & EscaparTextoSql(vProcStatus) & "', "
             sql &= "'" & Replace(Replace(vProcStatusDescr, "\", "\\"), "'", "''") & "', "
-            sql &= "'" & EscaparTextoSql(vPathRetorno) & "', "
+            sql &= "'" & EscaparTextoSql(vCaminhoXmlAssinado) & "', "
             sql &= "'" & EscaparTextoSql(Replace(NomeArquivo, ".TX2", "_as.XML")) & "', "
             sql &= "'" & EscaparTextoSql(arquivo_xml_gerado) & "', "
             sql &= "'" & Replace(Replace(vProtocolo, "\", "\\"), "'", "''") & "', "
