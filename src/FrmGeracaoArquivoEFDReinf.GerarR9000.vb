@@ -16,13 +16,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
     Public Function GerarR9000(vTipoDeEvento As String, vRecibo As String, vPerApur As String, vIdArquivo As String, Optional ByVal vPkey As String = "") As Boolean
         Dim rst As Recordset
         Dim vId As String
-        Dim retornoEnvio As String
+        Dim codigoGeracao As String
         Dim descricaoRetorno As String
-        Dim arquivoRetorno As String
+        Dim respostaEnvio As String
         Dim arquivoGerado As String
         Dim arquivoXml As String
         Dim vidLote As String
-        Dim texto As String
+        Dim registro As String
         Dim codigoRetorno As String
         Dim id As String
         Dim identificacaoEvento As String
@@ -46,13 +46,13 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             rst = New Recordset
             vId = String.Empty
-            retornoEnvio = String.Empty
+            codigoGeracao = String.Empty
             descricaoRetorno = String.Empty
-            arquivoRetorno = String.Empty
+            respostaEnvio = String.Empty
             arquivoGerado = String.Empty
             arquivoXml = String.Empty
             vidLote = String.Empty
-            texto = String.Empty
+            registro = String.Empty
             codigoRetorno = String.Empty
             id = String.Empty
             identificacaoEvento = String.Empty
@@ -192,39 +192,39 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             ' A TX2 record starts with INCLUIRR9000 and ends with SALVARR9000. Each line in
             ' between is name_N=value.
-            texto = "INCLUIRR9000"
-            PrintLine(1, TAB(0), texto)
+            registro = "INCLUIRR9000"
+            PrintLine(1, TAB(0), registro)
 
-            texto = "tpAmb_4=" & CInt(vAmbiente)
-            PrintLine(1, TAB(0), texto)
+            registro = "tpAmb_4=" & CInt(vAmbiente)
+            PrintLine(1, TAB(0), registro)
 
-            texto = "procEmi_5=" & procEmi
-            PrintLine(1, TAB(0), texto)
+            registro = "procEmi_5=" & procEmi
+            PrintLine(1, TAB(0), registro)
 
-            texto = "verProc_6=" & ideEventoverProc
-            PrintLine(1, TAB(0), texto)
+            registro = "verProc_6=" & ideEventoverProc
+            PrintLine(1, TAB(0), registro)
 
             ' ideEmpregadortpInsc is not assigned in this method. Whatever the field holds, even
             ' empty, is written here and in tipo_inscricao.
-            texto = "tpInsc_8=" & ideEmpregadortpInsc
-            PrintLine(1, TAB(0), texto)
+            registro = "tpInsc_8=" & ideEmpregadortpInsc
+            PrintLine(1, TAB(0), registro)
 
-            texto = "nrInsc_9=" & cnpjEstab
-            PrintLine(1, TAB(0), texto)
+            registro = "nrInsc_9=" & cnpjEstab
+            PrintLine(1, TAB(0), registro)
 
-            texto = "tpEvento_11=" & vTipoDeEvento
-            PrintLine(1, TAB(0), texto)
+            registro = "tpEvento_11=" & vTipoDeEvento
+            PrintLine(1, TAB(0), registro)
 
-            texto = "nrRecEvt_12=" & vRecibo
-            PrintLine(1, TAB(0), texto)
+            registro = "nrRecEvt_12=" & vRecibo
+            PrintLine(1, TAB(0), registro)
 
             ' vPerApur is read as yyyyMM. For example, "202403" becomes "2024-03". A shorter value
             ' yields a truncated period.
-            texto = "perApur_13=" & Strings.Left(vPerApur, 4) & "-" & Mid(vPerApur, 5, 2)
-            PrintLine(1, TAB(0), texto)
+            registro = "perApur_13=" & Strings.Left(vPerApur, 4) & "-" & Mid(vPerApur, 5, 2)
+            PrintLine(1, TAB(0), registro)
 
-            texto = "SALVARR9000"
-            PrintLine(1, TAB(0), texto)
+            registro = "SALVARR9000"
+            PrintLine(1, TAB(0), registro)
 
             'FINALIZAR ARQUIVOS ABERTOS
             Try
@@ -267,52 +267,52 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            retornoEnvio = "1"
+            codigoGeracao = "1"
             descricaoRetorno = "ARQUIVO GERADO"
             Try
-                arquivoRetorno = tecnospeed_enviar_lote_eventos_reinf(Me.Diretorio & "\R9000\" & Format(data_geracao, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
+                respostaEnvio = tecnospeed_enviar_lote_eventos_reinf(Me.Diretorio & "\R9000\" & Format(data_geracao, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML"))
                 ' The service call returns either "500" for a communication error or text shaped
                 ' as "lote|descricao". For example, "123|Em processamento" gives vidLote "123" and
                 ' the description "Em processamento". If there is no "|", InStr gives 0 and Mid
                 ' gets a length of -1, which throws; the Catch below then records it as "500".
-                If arquivoRetorno = "500" Then
+                If respostaEnvio = "500" Then
                     MsgBox("Erro de comunicação ao web services. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
-                    retornoEnvio = "500"
+                    codigoGeracao = "500"
                     descricaoRetorno = "Erro no serviço"
                     arquivoXml = ""
                     vidLote = ""
                 Else
-                    retornoEnvio = "201"
-                    descricaoRetorno = Trim(Mid(arquivoRetorno, InStr(arquivoRetorno, "|") + 1, Len(arquivoRetorno)))
+                    codigoGeracao = "201"
+                    descricaoRetorno = Trim(Mid(respostaEnvio, InStr(respostaEnvio, "|") + 1, Len(respostaEnvio)))
                     arquivoXml = ""
-                    vidLote = Trim(Mid(arquivoRetorno, 1, InStr(arquivoRetorno, "|") - 1))
+                    vidLote = Trim(Mid(respostaEnvio, 1, InStr(respostaEnvio, "|") - 1))
                 End If
             Catch ex As Exception
                 ' A send failure does not stop the method; a row is still inserted with
                 ' codigo_geracao "500" and an empty id_lote.
-                retornoEnvio = "500"
+                codigoGeracao = "500"
                 descricaoRetorno = "Erro no serviço"
                 arquivoXml = ""
                 vidLote = ""
             End Try
 
             If vidLote <> String.Empty Then
-                arquivoRetorno = tecnospeed_consultar_lote_eventos_reinf(vidLote, "4080", 0, False)
+                respostaEnvio = tecnospeed_consultar_lote_eventos_reinf(vidLote, "4080", 0, False)
             End If
 
             arquivoGerado = Me.Diretorio & "\R9000\" & Format(data_geracao, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
 
-            Dim boloCampoExiste As Integer
-            boloCampoExiste = 0
+            Dim erroLeitura As Integer
+            erroLeitura = 0
 
             ' Two readers are tried in turn, and each returns "ERRO" on failure. The method stops
             ' only when both fail.
             identificacaoEvento = ObterIdentificacaoEvento(arquivoGerado)
             If identificacaoEvento = "ERRO" Then
-                boloCampoExiste = 1
+                erroLeitura = 1
             End If
 
-            If boloCampoExiste = 1 Then
+            If erroLeitura = 1 Then
                 identificacaoEvento = ObterIdentificacaoEventoReinf(arquivoGerado)
                 If identificacaoEvento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
@@ -352,7 +352,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             sql += "'" & EscaparTextoSql(vIdArquivo) & "', " 'id_arquivo
             sql += "'" & EscaparTextoSql(classPrincipal.usuario.login) & "', " 'usuario
             sql += "'" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "', " 'data_geracao
-            sql += "'" & EscaparTextoSql(retornoEnvio) & "', " 'codigo_geracao
+            sql += "'" & EscaparTextoSql(codigoGeracao) & "', " 'codigo_geracao
             sql += "'" & EscaparTextoSql(descricaoRetorno) & "', " 'descricao_geracao
             sql += "'" & EscaparTextoSql(arquivoGerado) & "', " 'diretorio_geracao
             sql += "'" & EscaparTextoSql(Replace(NomeArquivo, ".TX2", "_as.XML")) & "', " 'nome_arquivo
@@ -398,7 +398,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     Return False
                 Else
                     classMySQL.Executar("COMMIT;", True, True, 0)
-                    If retornoEnvio <> "500" Then retornoEnvio = 1
+                    If codigoGeracao <> "500" Then codigoGeracao = 1
                 End If
             Else
                 MsgBox("Erro na obtenção do ID do evento. Não é possível prosseguir.", vbCritical, "Fiscal.Net")
@@ -407,7 +407,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
 
-            If retornoEnvio <> "1" Then
+            If codigoGeracao <> "1" Then
                 MsgBox("Erro na geração do arquivo. " & Me.NomeArquivo.Trim & ".", vbCritical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
