@@ -459,15 +459,15 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             End If
             '
             caminho_xml_assinado = Diretorio & "\R1000\" & Format(currentTime, "ddMMyyyy") & "\" & vIdArquivo & "\Envio\" & Replace(NomeArquivo, ".TX2", "_as.XML")
-            Dim atualizado As Integer = 0
+            Dim erroLeitura As Integer = 0
             ' The second reader is tried only when the first returns "ERRO". The method stops only
             ' if both fail, and that happens before any database write.
             identificacao_evento = ObterIdentificacaoEvento(caminho_xml_assinado)
             If identificacao_evento = "ERRO" Then
-                atualizado = 1
+                erroLeitura = 1
             End If
             '
-            If atualizado = 1 Then
+            If erroLeitura = 1 Then
                 identificacao_evento = ObterIdentificacaoEventoReinf(caminho_xml_assinado)
                 If identificacao_evento = "ERRO" Then
                     MsgBox("Erro na obtenção da identificação do evento. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
