@@ -25,7 +25,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Dim vRstAux As New Recordset
             Dim vID_EVENTOS As Integer = 0
-            Dim vID_EVENTOS_CODNYC As Integer = 0
+            Dim vNumeroRetificacao As Integer = 0
 
             Dim vInfoComplementar As String = String.Empty
             Dim vid_EventoDeclaracao As String = String.Empty
@@ -85,7 +85,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' Assigning this text to an Integer raises a conversion error for non-numeric
                     ' text, and the Catch at the end of the method ends the whole run with an
                     ' error message.
-                    vID_EVENTOS_CODNYC = item.SubItems(10).Text.ToString.Trim 'recupera o numero para retificação
+                    vNumeroRetificacao = item.SubItems(10).Text.ToString.Trim 'recupera o numero para retificação
                     vCompetencia = item.SubItems(13).Text.ToString.Trim 'recupera a competência
 
                     ' Comparison ignores case, so "Autorizado" and "AUTORIZADO" both pass.
