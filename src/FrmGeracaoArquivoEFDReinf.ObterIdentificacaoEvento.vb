@@ -15,8 +15,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim loteList As XmlNodeList = xmlDoc.GetElementsByTagName("loteEventos")
             ' Takes the first attribute of the first child, in document order; a missing element
             ' or attribute throws and ends as "ERRO".
-            Dim hasch As String = loteList.Item(0).FirstChild.Attributes(0).InnerXml
-            Return hasch
+            Return loteList.Item(0).FirstChild.Attributes(0).InnerXml
         Catch ex As Exception
             Return "ERRO"
         End Try
@@ -28,8 +27,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             xmlDoc.Load(var_nome_completo)
             Dim loteList As XmlNodeList = xmlDoc.GetElementsByTagName("Reinf")
             ' Same lookup as above, but under the Reinf root.
-            Dim hasch As String = loteList.Item(0).FirstChild.Attributes(0).InnerXml
-            Return hasch
+            Return loteList.Item(0).FirstChild.Attributes(0).InnerXml
         Catch ex As Exception
             Return "ERRO"
         End Try
