@@ -25,9 +25,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim xmlDoc As New XmlDocument()
             xmlDoc.XmlResolver = Nothing
             xmlDoc.Load(var_nome_completo)
-            Dim loteList As XmlNodeList = xmlDoc.GetElementsByTagName("Reinf")
+            Dim reinfList As XmlNodeList = xmlDoc.GetElementsByTagName("Reinf")
             ' Same lookup as above, but under the Reinf root.
-            Return loteList.Item(0).FirstChild.Attributes(0).InnerXml
+            Return reinfList.Item(0).FirstChild.Attributes(0).InnerXml
         Catch ex As Exception
             Return "ERRO"
         End Try
