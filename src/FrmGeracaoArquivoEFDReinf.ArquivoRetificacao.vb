@@ -520,8 +520,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Dim vFrmVisualizadorXML As New FrmVisualizadorXML
             ' Uri needs an absolute path, which StartupPath provides.
-            Dim vWebTest As New Uri(vArquivoXMLGerar)
-            vFrmVisualizadorXML.WebB1.Url = vWebTest
+            Dim vUrl As New Uri(vArquivoXMLGerar)
+            vFrmVisualizadorXML.WebB1.Url = vUrl
             vFrmVisualizadorXML.Text = If(xId_Lote = String.Empty, "Visualizador de Arquivo Gerado (não enviado) para o Reinf no formato XML", "Visualizador de Arquivo Enviado ao Reinf no formato XML")
             ' The viewer is shown without blocking, and the next export deletes the file it
             ' displays.
