@@ -496,7 +496,6 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             'ENVIAR ARQUIVO AO RECEITA FEDERAL
             Dim vRetornoEnvio As String
-            Dim vVerificaWebService2 As String
             Dim vStatusGeracao As String = "1"
             Dim vMsgGeracao As String = "ARQUIVO GERADO"
 
