@@ -40,7 +40,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim cnpj_plano_saude As String = String.Empty
             Dim nome_arquivo As String = String.Empty
             Dim matriz_filial As String = String.Empty
-            Dim cpfResp As String = String.Empty
+            Dim reciboAutorizacao As String = String.Empty
             Dim dReferencia As String = String.Empty
 
             Dim status As String = String.Empty
@@ -67,7 +67,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 info_complementar = x.SubItems(13).Text
                 dReferencia = x.SubItems(14).Text
                 tipoEventoExclusao = x.SubItems(15).Text
-                cpfResp = x.SubItems(16).Text
+                reciboAutorizacao = x.SubItems(16).Text
 
             Next
 
@@ -169,7 +169,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     ' The row is marked 'Enviado' with a send time only when generation returns
                     ' True. On False it stays pending with no data_envio.
-                    If GerarR1000(1, chavePKey, cpfResp) = True Then
+                    If GerarR1000(1, chavePKey, reciboAutorizacao) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -252,7 +252,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
                     ' R-2010 is generated from identificador, for the period (yyyyMM) in info_complementar.
-                    If GerarR2010(identificador, 1, cpfResp, chavePKey, info_complementar) = True Then
+                    If GerarR2010(identificador, 1, reciboAutorizacao, chavePKey, info_complementar) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -298,7 +298,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     ' The reference date comes from the list item, not from the stored row.
                     ' info_complementar is read but not passed.
-                    If GerarR2098(dReferencia, 1, cpfResp, chavePKey) = True Then
+                    If GerarR2098(dReferencia, 1, reciboAutorizacao, chavePKey) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -326,7 +326,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     ' R-2099 takes the list item's reference date and also the stored
                     ' info_complementar as its last argument.
-                    If GerarR2099(dReferencia, 1, cpfResp, chavePKey, info_complementar) = True Then
+                    If GerarR2099(dReferencia, 1, reciboAutorizacao, chavePKey, info_complementar) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -355,7 +355,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     identificador = recordBaixado.Fields("identificador").Value.ToString.Trim
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
-                    If GerarR4010(info_complementar, 1, cpfResp, chavePKey, "") = True Then
+                    If GerarR4010(info_complementar, 1, reciboAutorizacao, chavePKey, "") = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -380,7 +380,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     identificador = recordBaixado.Fields("identificador").Value.ToString.Trim
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
-                    If GerarR4020(info_complementar, 1, cpfResp, chavePKey) = True Then
+                    If GerarR4020(info_complementar, 1, reciboAutorizacao, chavePKey) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -406,7 +406,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     identificador = recordBaixado.Fields("identificador").Value.ToString.Trim
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
-                    If GerarR4040(info_complementar, 1, cpfResp, chavePKey) = True Then
+                    If GerarR4040(info_complementar, 1, reciboAutorizacao, chavePKey) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -432,7 +432,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     identificador = recordBaixado.Fields("identificador").Value.ToString.Trim
                     info_complementar = recordBaixado.Fields("info_complementar").Value.ToString.Trim
 
-                    If GerarR4080(info_complementar, 1, cpfResp, chavePKey) = True Then
+                    If GerarR4080(info_complementar, 1, reciboAutorizacao, chavePKey) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
@@ -460,7 +460,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
                     ' Unlike the other generators, the second argument is the list item's
                     ' reference date instead of the fixed 1.
-                    If GerarR4099(info_complementar, dReferencia, cpfResp, chavePKey) = True Then
+                    If GerarR4099(info_complementar, dReferencia, reciboAutorizacao, chavePKey) = True Then
                         lcSQL = "Update eventos_reinf SET status = 'Enviado', data_envio = '" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss") & "' WHERE pkey = '" & chavePKey & "' "
                         Call Executar(lcSQL, True, True, 0)
                     End If
