@@ -3,7 +3,6 @@ Imports Microsoft.VisualBasic.FileIO
 Imports Apoio
 Imports Apoio.MsgBox
 Imports Modulos
-Imports ADODO = ADODB
 
 Partial Public Class FrmGeracaoArquivoEFDReinf
     Inherits System.Windows.Forms.Form
@@ -197,7 +196,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
         Dim vSql As String
 
-        Dim Rst As ADODO.Recordset
+        Dim Rst As ADODB.Recordset
 
         Dim vNumero_Recibo As String
         Dim vProcessamento As String
@@ -214,7 +213,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         Try
 
             vSql = ""
-            Rst = New ADODO.Recordset
+            Rst = New ADODB.Recordset
             vNumero_Recibo = ""
             vProcessamento = ""
             vData_Apuracao_Mensal = ""
@@ -357,7 +356,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
         Dim vSql As String
 
-        Dim Retorno_Rst As ADODO.Recordset
+        Dim Retorno_Rst As ADODB.Recordset
 
         Dim vProcessamento As String
         Dim vRecibo As String
@@ -366,7 +365,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
         Try
 
             vSql = ""
-            Retorno_Rst = New ADODO.Recordset
+            Retorno_Rst = New ADODB.Recordset
 
             vProcessamento = ""
             vRecibo = ""
