@@ -36,7 +36,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim id1 As String = String.Empty
             Dim cnpjEMPREGADOR As String = String.Empty
             Dim natureza_juridica As String = String.Empty
-            Dim cnpjeSocial1310EMPREGADOR As String = String.Empty
+            Dim inscricaoEMPREGADOR As String = String.Empty
             Dim classificacao_tributaria As String = String.Empty
             Dim CLASSTRIB As String = String.Empty
             Dim INDESCRITURACAO As String = "0"
@@ -72,10 +72,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                         ' the formatted CNPJ is stored.
                         If InStr(texto, natureza_juridica) = 1 Then
                             cnpjEMPREGADOR = Mid(rsEmitente.Fields("cnpj").Value.ToString.Trim, 1, 8)
-                            cnpjeSocial1310EMPREGADOR = Mid(rsEmitente.Fields("cnpj").Value.ToString.Trim, 1, 8)
+                            inscricaoEMPREGADOR = Mid(rsEmitente.Fields("cnpj").Value.ToString.Trim, 1, 8)
                         Else
                             cnpjEMPREGADOR = rsEmitente.Fields("cnpj").Value.ToString.Trim
-                            cnpjeSocial1310EMPREGADOR = rsEmitente.Fields("cnpj_formatado").Value.ToString.Trim
+                            inscricaoEMPREGADOR = rsEmitente.Fields("cnpj_formatado").Value.ToString.Trim
                         End If
                     End If
                     '
@@ -111,7 +111,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 Return False
             End If
             '
-            If cnpjeSocial1310EMPREGADOR = String.Empty Then
+            If inscricaoEMPREGADOR = String.Empty Then
                 MsgBox("Empregador não localizado. Não é possível prosseguir.", MsgBoxStyle.Critical, "Fiscal.Net")
                 Me.Cursor = Cursors.Default
                 Return False
@@ -501,9 +501,9 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             ' are doubled before concatenation.
             sql = sql & "'" & Replace(Replace(ideEmpregadortpInsc, "\", "\\"), "'", "''") & "', "
             ' The empty-value check above already returns, so this column always receives
-            ' cnpjeSocial1310EMPREGADOR.
-            If cnpjeSocial1310EMPREGADOR <> String.Empty Then
-                sql = sql & "'" & Replace(Replace(cnpjeSocial1310EMPREGADOR, "\", "\\"), "'", "''") & "', "
+            ' inscricaoEMPREGADOR.
+            If inscricaoEMPREGADOR <> String.Empty Then
+                sql = sql & "'" & Replace(Replace(inscricaoEMPREGADOR, "\", "\\"), "'", "''") & "', "
             Else
                 sql = sql & "'" & Replace(Replace(cnpjEMPREGADOR, "\", "\\"), "'", "''") & "', "
             End If
