@@ -66,11 +66,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     ' If the legal nature is empty, no CNPJ is read either, so the nature check
                     ' below is the one that reports the failure.
                     If natureza_juridica <> String.Empty Then
-                        ' When texto starts with the legal-nature code, only the first 8
+                        ' When naturezasJuridicas starts with the legal-nature code, only the first 8
                         ' characters of the CNPJ (the root) are used, both for the event and for
                         ' the stored inscricao. Otherwise the full CNPJ goes into the event and
                         ' the formatted CNPJ is stored.
-                        If InStr(texto, natureza_juridica) = 1 Then
+                        If InStr(naturezasJuridicas, natureza_juridica) = 1 Then
                             cnpjEMPREGADOR = Mid(rsEmitente.Fields("cnpj").Value.ToString.Trim, 1, 8)
                             inscricaoEMPREGADOR = Mid(rsEmitente.Fields("cnpj").Value.ToString.Trim, 1, 8)
                         Else

@@ -64,10 +64,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                                                                   "",
                                                                   rst.Fields("natureza_juridica").Value)
                     If vNatureza_juridica <> String.Empty Then
-                        ' The caller must set texto beforehand. When texto begins with the
+                        ' The caller must set naturezasJuridicas beforehand. When naturezasJuridicas begins with the
                         ' company's legal nature code, only the 8-digit CNPJ root is reported;
                         ' otherwise the full CNPJ and its formatted form are used.
-                        If InStr(texto, vNatureza_juridica) = 1 Then
+                        If InStr(naturezasJuridicas, vNatureza_juridica) = 1 Then
                             'Matriz
                             vCNPJ = Mid(rst.Fields("cnpj").Value.ToString.Trim, 1, 8)
                             vCNPJ_Formatado = Mid(rst.Fields("cnpj").Value.ToString.Trim, 1, 8)

@@ -66,10 +66,10 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     mNaturezaJuridica = IIf(IsDBNull(rst.Fields("natureza_juridica").Value), "", rst.Fields("natureza_juridica").Value)
 
                     If mNaturezaJuridica <> String.Empty Then
-                        ' InStr = 1 means texto starts with the natureza jurídica code. In that
+                        ' InStr = 1 means naturezasJuridicas starts with the natureza jurídica code. In that
                         ' case only the first 8 characters of the CNPJ are kept, for both saving
                         ' and display.
-                        If InStr(texto, mNaturezaJuridica) = 1 Then
+                        If InStr(naturezasJuridicas, mNaturezaJuridica) = 1 Then
                             mCnpjParaSalvar = Mid(rst.Fields("cnpj").Value.ToString.Trim, 1, 8)
                             mCnpjFormatado = Mid(rst.Fields("cnpj").Value.ToString.Trim, 1, 8)
                         Else

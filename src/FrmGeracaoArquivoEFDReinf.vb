@@ -32,7 +32,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
 	Public data_inclusao As String = String.Empty
 
-    Public texto As String = "1015,1040,1074,1104,1139,1163,1198,1252,1287,1317,1341"
+    Public naturezasJuridicas As String = "1015,1040,1074,1104,1139,1163,1198,1252,1287,1317,1341"
 
 	Public versao_manual As String = "2.1.02"
 
