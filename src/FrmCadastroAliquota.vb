@@ -73,12 +73,12 @@ Public Class FrmCadastroAliquota
         ' The field checks must run before VerificarCodigo, which converts txtMesAno with CInt and
         ' would fail on an empty box.
         If VerificarCampos(mensagem) = False Then
-            MsgBox(mensagem, 48, "Informação requerida")
+            MsgBox(mensagem, MsgBoxStyle.Exclamation, "Informação requerida")
             Exit Sub
         End If
 
         If VerificarCodigo(mensagem) = False Then
-            MsgBox(mensagem, 48, "Informação requerida")
+            MsgBox(mensagem, MsgBoxStyle.Exclamation, "Informação requerida")
             Exit Sub
         End If
 

@@ -64,7 +64,7 @@ Public Class FrmCadastroCosumoProprio
     Private Sub Salvar()
         Dim msg, strSQL As String
         If Not VerificarCampos(msg) Then
-            MsgBox(msg, 48 + 0, "Informação requerida")
+            MsgBox(msg, vbExclamation + vbOKOnly, "Informação requerida")
 
             Exit Sub
         End If
@@ -73,7 +73,7 @@ Public Class FrmCadastroCosumoProprio
         ' The duplicate check runs only after the required fields pass. msg is reset first so
         ' earlier text is not carried into this message.
         If Not VerificarCodigo(msg) Then
-            MsgBox(msg, 48 + 0, "Informação requerida")
+            MsgBox(msg, vbExclamation + vbOKOnly, "Informação requerida")
             Exit Sub
         End If
 
@@ -89,7 +89,7 @@ Public Class FrmCadastroCosumoProprio
         ' On failure it returns without clearing, so the user keeps the entered data.
         If Not classMySQL.Executar(strSQL, True, True, 0) Then Exit Sub
 
-        MsgBox("Empresa do consumo proprio configurado com sucesso.", 64 + 0, "Sucesso ao salvar")
+        MsgBox("Empresa do consumo proprio configurado com sucesso.", vbInformation + vbOKOnly, "Sucesso ao salvar")
         carregarLista()
         limparCampos()
     End Sub
@@ -181,11 +181,11 @@ Public Class FrmCadastroCosumoProprio
             id = dgvBloco1.Item(0, dgvBloco1.CurrentRow.Index).Value
             If Not classMySQL.Executar("DELETE FROM `empresa_consumo_proprio` WHERE `id`=" & id, True, True, 0) Then Exit Sub
 
-            MsgBox("Registro excluído com sucesso.", 64 + 0, "Confirmação")
+            MsgBox("Registro excluído com sucesso.", vbInformation + vbOKOnly, "Confirmação")
             carregarLista()
             limparCampos()
         Else
-            MsgBox("Não existe itens para exclusão !", 64 + 0, "Atenção")
+            MsgBox("Não existe itens para exclusão !", vbInformation + vbOKOnly, "Atenção")
         End If
 
     End Sub
