@@ -172,42 +172,42 @@ Public Class FrmCadastroDadosFinanceiro
         ' year) must be typed for Salvar to build a valid ano_mes key.
         If txtMesAno.Text.Length < 6 OrElse Not IsNumeric(txtMesAno.Text) Then
             StrRetorno = False
-            mensagem = "O Campo competência é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo competência é obrigátorio." & vbCrLf
         End If
 
         If txtAplicacaoFinanceira.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo valor da aplicação financeira é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo valor da aplicação financeira é obrigátorio." & vbCrLf
         End If
 
         If txtBaixaRenda.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo valor do consumidor baixa renda é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo valor do consumidor baixa renda é obrigátorio." & vbCrLf
         End If
 
         If txtCDE.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo valor CDE é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo valor CDE é obrigátorio." & vbCrLf
         End If
 
         If txtIdFornecedor.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo fornecedor é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo fornecedor é obrigátorio." & vbCrLf
         End If
 
         If txtIdContaAplicacao.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo conta da aplicação é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo conta da aplicação é obrigátorio." & vbCrLf
         End If
 
         If txtIdContaBaixaRenda.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo conta do baixa renda é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo conta do baixa renda é obrigátorio." & vbCrLf
         End If
 
         If txtIdContaCDE.Text.Length <= 0 Then
             StrRetorno = False
-            mensagem = "O Campo conta do CDE é obrigátorio." & Chr(13) & Chr(10)
+            mensagem = "O Campo conta do CDE é obrigátorio." & vbCrLf
         End If
 
         Return StrRetorno

@@ -89,10 +89,10 @@ Public Class FrmCadastroTipoCliente
         ' ElseIf reports one missing field at a time, even though the second message is appended.
         If txtIdCliente.Text.Length <= 0 Then
             resultado = False
-            mensagem = "O Campo código é obrigátorio" & Chr(13) & Chr(10)
+            mensagem = "O Campo código é obrigátorio" & vbCrLf
         ElseIf txtCliente.Text.Length <= 0 Then
             resultado = False
-            mensagem = mensagem & "O Campo forncedor é obrigátorio" & Chr(13) & Chr(10)
+            mensagem = mensagem & "O Campo forncedor é obrigátorio" & vbCrLf
         End If
 
         VerificarCampos = resultado

@@ -391,48 +391,48 @@ Public Class FrmcadastroR4080
         VerificarCampos = True
         If Not Me.txtMesAno.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo mês/ano é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo mês/ano é obrigátorio" & vbCrLf
         End If
         If Not Me.txtCNPJ.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo CNPJ é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo CNPJ é obrigátorio" & vbCrLf
         Else
             Dim cnpjN As Boolean = efetivaValidacao(DesFormatar(Me.txtCNPJ.Text))
             If Not cnpjN Then
                 VerificarCampos = False
-                mensagem &= "Número CNPJ inválido !" & Chr(13) & Chr(10)
+                mensagem &= "Número CNPJ inválido !" & vbCrLf
             End If
         End If
         If Not Me.txtCodigoNaturezaRedimento.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo natureza do rendimento é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo natureza do rendimento é obrigátorio" & vbCrLf
         End If
         If Not Me.txtValorBruto.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo valor bruto é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo valor bruto é obrigátorio" & vbCrLf
         Else
             ' CDbl uses the current culture, so "0,00" reads as 0 and is rejected here.
             If CDbl(Me.txtValorBruto.Text) = 0 Then
                 VerificarCampos = False
-                mensagem &= "O campo valor bruto não pode ser 0,00" & Chr(13) & Chr(10)
+                mensagem &= "O campo valor bruto não pode ser 0,00" & vbCrLf
             End If
         End If
         If Not Me.txtValorBase.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo valor base de IR é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo valor base de IR é obrigátorio" & vbCrLf
         Else
             If CDbl(Me.txtValorBase.Text) = 0 Then
                 VerificarCampos = False
-                mensagem &= "O campo valor base de IR não pode ser 0,00" & Chr(13) & Chr(10)
+                mensagem &= "O campo valor base de IR não pode ser 0,00" & vbCrLf
             End If
         End If
         If Not Me.txtValorImposto.Text.Length > 0 Then
             VerificarCampos = False
-            mensagem &= "O campo valor do imposto é obrigátorio" & Chr(13) & Chr(10)
+            mensagem &= "O campo valor do imposto é obrigátorio" & vbCrLf
         Else
             If CDbl(Me.txtValorImposto.Text) = 0 Then
                 VerificarCampos = False
-                mensagem &= "O campo valor do imposto não pode ser 0,00" & Chr(13) & Chr(10)
+                mensagem &= "O campo valor do imposto não pode ser 0,00" & vbCrLf
             End If
         End If
     End Function
