@@ -128,10 +128,8 @@ Public Class FrmCadastroAliquota
         If rs.RecordCount > 0 Then
             resultado = False
             mensagem = "Existe um registro cadastrado com essa competência."
-            rs.Close()
-        Else
-            rs.Close()
         End If
+        rs.Close()
 
         Return resultado
     End Function

@@ -125,11 +125,8 @@ Public Class FrmCadastroCosumoProprio
         If consulta.RecordCount > 0 Then
             controle = False
             mensagem = "Existe uma empresa cadastrada com esse código"
-            consulta.Close()
-
-        Else
-            consulta.Close()
         End If
+        consulta.Close()
 
         Return controle
 

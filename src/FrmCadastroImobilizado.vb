@@ -159,10 +159,8 @@ Public Class FrmCadastroImobilizado
         If rst.RecordCount > 0 Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
-            rst.Close()
-        Else
-            rst.Close()
         End If
+        rst.Close()
 
         Exit Function
     End Function

@@ -123,11 +123,8 @@ Public Class FrmCadastroReceitaBruta
         If (valor > 0) Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
-            Rst.Close()
-
-        Else
-            Rst.Close()
         End If
+        Rst.Close()
     End Function
 
     Private Sub btExcluir_Click(sender As Object, e As EventArgs) Handles btExcluir.Click

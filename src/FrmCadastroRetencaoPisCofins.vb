@@ -118,10 +118,8 @@ Public Class FrmCadastroRetencaoPisCofins
         If rst.RecordCount > 0 Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
-            rst.Close()
-        Else
-            rst.Close()
         End If
+        rst.Close()
     End Function
 
 
