@@ -110,7 +110,6 @@ Public Class FrmCadastroReceitaBruta
     Private Function VerificarCodigo(ByRef mensagem As String) As Boolean
         Dim Rst As New Recordset
         Dim Consulta As String
-        Dim valor As Integer
         VerificarCodigo = True
         ' Same MMYYYY to YYYYMM conversion as in Salvar, so the duplicate check uses the key that
         ' will be inserted.
@@ -118,9 +117,7 @@ Public Class FrmCadastroReceitaBruta
         Consulta = "SELECT `ano_mes` FROM `renda_bruta` WHERE `ano_mes` = " & referencia
         Call Consultar(Consulta, Rst, True, True)
 
-        valor = Rst.RecordCount
-
-        If (valor > 0) Then
+        If (Rst.RecordCount > 0) Then
             VerificarCodigo = False
             mensagem = "Existe um registro cadastrado com essa competência."
         End If
