@@ -324,7 +324,7 @@ Public Class FrmApuracaoE110
     Private Sub salvar()
 
         Dim sql As String
-        Dim erro As Boolean
+        Dim sucesso As Boolean
         Dim linhaAfetada As Integer
         Dim valido As Boolean = True
 
@@ -360,9 +360,9 @@ Public Class FrmApuracaoE110
 
         ' A True result counts as success here, and False shows the failure message. linhaAfetada
         ' is filled but not checked.
-        erro = Modulos.classMySQL.Executar(sql, True, True, linhaAfetada)
+        sucesso = Modulos.classMySQL.Executar(sql, True, True, linhaAfetada)
 
-        If Not (erro) Then
+        If Not (sucesso) Then
             MsgBox("Problemas ao atualizar a apuração E-110.", MsgBoxStyle.Exclamation, "Processo cancelado")
             Exit Sub
         Else

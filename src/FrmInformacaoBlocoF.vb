@@ -86,11 +86,11 @@ Public Class FrmInformacaoBlocoF
         ' Taking the month's last day from DaysInMonth keeps the range correct for short months,
         ' for example 29 for month 02 of a leap year. CInt requires both parts to be digits, so an
         ' empty or partial entry raises an exception out of this method.
-        Dim int As Integer = Date.DaysInMonth(CInt(strAno), CInt(strMes))
+        Dim ultimoDia As Integer = Date.DaysInMonth(CInt(strAno), CInt(strMes))
         ' The mask forces a two-digit month, so the bounds come out zero-padded, for example
         ' "-03-01".
         Dim vData1 As String = strAno & "-" & strMes & "-01"
-        Dim vData2 As String = strAno & "-" & strMes & "-" & CStr(int)
+        Dim vData2 As String = strAno & "-" & strMes & "-" & CStr(ultimoDia)
         Dim strUC As String = strAno & strMes
 
         dgvBlocoF100.Rows.Clear()
@@ -216,9 +216,9 @@ Public Class FrmInformacaoBlocoF
         Dim rs As New ADODB.Recordset
         Dim strAno As String = Mid(txtMesAno.Text, 3, 4)
         Dim strMes As String = Mid(txtMesAno.Text, 1, 2)
-        Dim int As Integer = Date.DaysInMonth(CInt(strAno), CInt(strMes))
+        Dim ultimoDia As Integer = Date.DaysInMonth(CInt(strAno), CInt(strMes))
         Dim vData1 As String = strAno & "-" & strMes & "-01"
-        Dim vData2 As String = strAno & "-" & strMes & "-" & CStr(int)
+        Dim vData2 As String = strAno & "-" & strMes & "-" & CStr(ultimoDia)
         Dim vDT_RET_F600 As String = ""
         Dim vVL_BC_RET_F600, vVL_RET_F600 As Double
         Dim vCNPJ_F600 As String = ""

@@ -125,10 +125,10 @@ Public Class FrmcadastroR4080
                 txtValorBase.Text = Format(rsPrincipal.Fields("vlrBaseIR").Value, "Standard")
                 txtValorImposto.Text = Format(rsPrincipal.Fields("vlrIR").Value, "Standard")
                 If Not IsDBNull(rsPrincipal.Fields("tpProcRet").Value) Then
-                    Dim year As Integer = CInt(rsPrincipal.Fields("tpProcRet").Value)
+                    Dim tipoProcesso As Integer = CInt(rsPrincipal.Fields("tpProcRet").Value)
                     ' Selects the item whose text starts with the stored code followed by " - ".
                     ' FindString returns -1 when there is no match, and that clears the selection.
-                    Me.cboTipoProcesso.SelectedIndex = Me.cboTipoProcesso.FindString(Format(year, "0") + " - ")
+                    Me.cboTipoProcesso.SelectedIndex = Me.cboTipoProcesso.FindString(Format(tipoProcesso, "0") + " - ")
                 End If
                 txtNumeroProcesso.Text = rsPrincipal.Fields("nrProcRet").Value
                 txtCodigoSuspensao.Text = rsPrincipal.Fields("codSusp").Value

@@ -55,19 +55,18 @@ Public Class FrmConsultaIPITransportes
         dgvBlocoD100.Rows.Clear()
 
         ' The mask excludes prompts and literals, so Text is "MMYYYY" with no slash. For "032024",
-        ' dtInicial gets the year "2024" and dtFinal gets the month "03", whatever the names
-        ' suggest.
-        Dim dtInicial As String = Mid(txtMesAno.Text, 3, 4)
-        Dim dtFinal As String = Mid(txtMesAno.Text, 1, 2)
+        ' strAno gets the year "2024" and strMes gets the month "03".
+        Dim strAno As String = Mid(txtMesAno.Text, 3, 4)
+        Dim strMes As String = Mid(txtMesAno.Text, 1, 2)
 
         ' The strings are converted to Integer as (year, month). For 02/2024 this gives 29. A
         ' month outside 1 to 12 raises an exception here, before any query runs.
-        Dim iDiaFinal As Integer = DateTime.DaysInMonth(dtInicial, dtFinal)
+        Dim iDiaFinal As Integer = DateTime.DaysInMonth(strAno, strMes)
 
         ' This builds an inclusive range, e.g. '2024-03-01' to '2024-03-31', used by both queries
         ' below.
-        Dim dataAux_Inicial As String = dtInicial & "-" & dtFinal & "-01"
-        Dim dataAux_Final As String = dtInicial & "-" & dtFinal & "-" & iDiaFinal
+        Dim dataAux_Inicial As String = strAno & "-" & strMes & "-01"
+        Dim dataAux_Final As String = strAno & "-" & strMes & "-" & iDiaFinal
 
         ' DADOS DE CONHECIMENTOS D100
         Dim idEntrada As String = String.Empty
