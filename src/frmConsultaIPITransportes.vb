@@ -47,8 +47,7 @@ Public Class FrmConsultaIPITransportes
     Private Sub buscarD100()
         Dim rs As Recordset = New Recordset
         Dim sSql As String
-        ' Nothing for an Integer is 0, so the count starts at zero.
-        Dim iContItemD100 As Integer = Nothing
+        Dim iContItemD100 As Integer = 0
 
         ' Clearing the grid first makes each search replace the previous results instead of
         ' appending to them.
