@@ -235,7 +235,7 @@ Partial Public Class FrmUnidade
                 If txtCodigoPrincipal.Text.Length <= 0 Then
                     ' Pads like Localizar, so "12" becomes "00012". The next save then updates
                     ' this record.
-                    txtCodigoPrincipal.Text = CStr(txtCodigo.Text).PadLeft(5, "0"c)
+                    txtCodigoPrincipal.Text = txtCodigo.Text.PadLeft(5, "0"c)
                     txtCodigo.Text = txtCodigoPrincipal.Text
                 End If
 
