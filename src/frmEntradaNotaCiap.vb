@@ -142,9 +142,9 @@ Public Class FrmEntradaNotaCiap
         For Each row As DataGridViewRow In dgvGrupos.Rows
             ' A row whose entry date was null or 01/01/1900 shows a blank date and is never saved.
             If row.Cells(0).Value.ToString <> "" Then
+                ' Items with no installment count or a zero installment value get no schedule.
                 If Not IsNumeric(row.Cells(8).Value) Then
                     MsgBox("A nota " + row.Cells(1).Value.ToString + " - material " + row.Cells(3).Value.ToString + " está sem quantidade de parcelas.", MsgBoxStyle.Critical, "CIAP - FISCAL")
-                    ' Items with a zero installment value get no schedule.
                 ElseIf CDbl(row.Cells(9).Value.ToString) > 0 Then
 
                     Dim verificacao As Boolean = verificarParcelaAnteriorPaga(CInt(row.Cells(3).Value.ToString), row.Cells(1).Value.ToString)
