@@ -117,7 +117,7 @@ Public Class FrmInformacaoBlocoF
 
         If Consultar(sql, rs, True, True) Then
             If rs.RecordCount > 0 Then
-                Dim vIND_OPER_F100, vCOD_PART_F100, vCOD_ITEM_F100, vDT_OPER_F100, vCST_PIS_F100, vCST_COFINS_F100, vDESC_DOC_OPER_F100 As String
+                Dim vCOD_PART_F100, vDT_OPER_F100, vCST_PIS_F100, vCST_COFINS_F100, vDESC_DOC_OPER_F100 As String
                 Dim vVL_OPER_F100, vVL_BC_PIS_F100, vALIQ_PIS_F100, vVL_PIS_F100, vVL_BC_COFINS_F100, vALIQ_COFINS_F100, vVL_COFINS_F100 As Double
 
                 While Not rs.EOF

@@ -108,7 +108,6 @@ Public Class FrmcadastroR4080
     Public Sub Localizar(id As Double)
         Dim Select_Principal As String
         Dim rsPrincipal As New Recordset
-        Dim aux As New Recordset
         LimparForm(Me)
         Select_Principal = "SELECT * FROM `retencao_recebimento` WHERE `id` = " & id & " "
         If Consultar(Select_Principal, rsPrincipal, True, True) Then
@@ -141,7 +140,7 @@ Public Class FrmcadastroR4080
     End Sub
     Private Function efetivaValidacao(ByVal cnpj As String) As Boolean
         Dim mult(13) As Integer
-        Dim soma, resto As Integer
+        Dim soma As Integer
         Dim dig13, dig14 As Integer
 
         ' Expects 14 digits after DesFormatar. Shorter text or a position that is not a digit is

@@ -161,7 +161,6 @@ Public Class FrmEntradaNotaCiap
 
                         Dim anoMesParcela As Integer
                         Dim valorDemaisParcelas As Double
-                        Dim valorTotalRecalculado As Double
                         Dim dif As Double
                         Dim valorUltimaParcela As Double
 
