@@ -68,7 +68,6 @@ Public Class FrmCadastroAliquota
     Private Sub Salvar()
         Dim strSQL As String = ""
         Dim mensagem As String = ""
-        Dim rs As ADODB.Recordset = New ADODB.Recordset
 
         ' The field checks must run before VerificarCodigo, which converts txtMesAno with CInt and
         ' would fail on an empty box.

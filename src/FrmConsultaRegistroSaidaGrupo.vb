@@ -154,9 +154,6 @@ Public Class FrmConsultaRegistroSaidaGrupo
 
         Dim rsConsulta As New ADODB.Recordset
 
-        Dim Ano As String = Mid(txtMesAno.Text, 3, 4)
-        Dim Mes As String = Mid(txtMesAno.Text, 1, 2)
-
         Dim dataCompetencia As Integer = dataCompetenciaGrupos
 
         Dim strData, strStatus, totalParcela As String

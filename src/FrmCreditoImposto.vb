@@ -240,7 +240,6 @@ Public Class FrmCreditoImposto
     End Sub
 
     Function ExisteTabela(varNomeTabela, Optional varNomeBanco = "") As Boolean
-        Dim tbUsers As New DataSet
         Dim YEsTabela As New Recordset
         Dim blnResultado As Boolean
         Dim ComandoSQL

@@ -103,7 +103,7 @@ Public Class FrmInformacaoBlocoE
     Private Sub buscarE116()
 
         Dim sql As String
-        Dim rstb, rst As New ADODB.Recordset
+        Dim rst As New ADODB.Recordset
 
         Dim strAno As String = Mid(txtMesAno.Text, 3, 4)
         Dim strMes As String = Mid(txtMesAno.Text, 1, 2)

@@ -91,7 +91,6 @@ Public Class FrmInformacaoBlocoF
         ' "-03-01".
         Dim vData1 As String = strAno & "-" & strMes & "-01"
         Dim vData2 As String = strAno & "-" & strMes & "-" & CStr(ultimoDia)
-        Dim strUC As String = strAno & strMes
 
         dgvBlocoF100.Rows.Clear()
 

@@ -27,9 +27,7 @@ Public Class FrmNaturezaOperacao
 
     Private Sub Salvar()
         Dim Sql As String = ""
-        Dim Complemento As String = ""
         Dim Retorno As Integer = 0
-        Dim Valido As Boolean = True
         Dim CodigoNumerico As Long
 
         If (txtCodigo.Text.Length <= 0) Then

@@ -293,14 +293,12 @@ Public Class FrmcadastroR4080
                 Else
                     idInsert = CInt(Me.txtCodigoPrincipal.Text)
                 End If
-                Dim id As Integer = 0
                 Dim id_empresa As Integer = 0
                 Dim id_eventos_reinf As Integer = 0
                 Dim id_evento_reinf As Integer = 0
                 Dim status As String = "PendenteEnvio"
                 Dim chave As String = String.Empty
                 Dim rs As New Recordset
-                Dim gerarEvento As Boolean = True
                 chave = "SELECT MAX(IFNULL(`id`,0)) id FROM `empresa` "
                 Consultar(chave, rs, True, True)
                 ' MAX on an empty table returns NULL. CInt then throws, and the exception is
