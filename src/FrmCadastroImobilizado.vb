@@ -142,7 +142,6 @@ Public Class FrmCadastroImobilizado
             VerificarCampos = False
             mensagem = mensagem & "O Campo valor não pode ser 0,00 (zero)." & vbCrLf
         End If
-        Exit Function
     End Function
 
     Private Function VerificarCodigo(ByRef mensagem As String) As Boolean
@@ -161,8 +160,6 @@ Public Class FrmCadastroImobilizado
             mensagem = "Existe um registro cadastrado com essa competência."
         End If
         rst.Close()
-
-        Exit Function
     End Function
 
     Private Sub btnPesqConta_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPesqConta.Click
