@@ -51,8 +51,6 @@ Module modEventosReinf
                 Else
                     Return 1 ' Documento não está fechado nessa competência
                 End If
-            Else
-
             End If
 
         Catch ex As Exception
