@@ -425,7 +425,7 @@ Partial Public Class frmGeracaoArquivoICMS115
 
             If Consultar(sqlConv, rsConv, True, True) Then
 
-                If rsConv.State = 1 Then
+                If rsConv.State = ADODB.ObjectStateEnum.adStateOpen Then
 
                     If rsConv.RecordCount > 0 Then
 

@@ -297,7 +297,7 @@ Partial Public Class frmGeracaoArquivoICMS115
             If Consultar(sSql, objArquivo, True, True) Then
 
 
-                If objArquivo.State = 1 Then
+                If objArquivo.State = ADODB.ObjectStateEnum.adStateOpen Then
                     If objArquivo.RecordCount > 0 Then
 
                         While objArquivo.EOF = False
@@ -529,7 +529,7 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                             If Consultar(sSql, rsTemp, True, True) Then
 
-                                If rsTemp.State = 1 Then
+                                If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then
                                     If rsTemp.RecordCount > 0 Then
                                         While rsTemp.EOF = False
                                             vQuantVariavel = vQuantVariavel + 1
@@ -773,7 +773,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                                                 With objItens
 
 
-                                                    If .State = 1 Then
+                                                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
 
                                                         If .RecordCount > 0 Then
                                                             Verificar = IIf(IsDBNull(.Fields("hash").Value), "", .Fields("hash").Value)

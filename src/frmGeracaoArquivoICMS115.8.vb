@@ -50,7 +50,7 @@ Partial Public Class frmGeracaoArquivoICMS115
             vSQL &= ")"
             If Not Modulos.classMySQL.Executar(vSQL, True, True, 0) Then
                 MsgBox("Problemas ao salvar o log.", MsgBoxStyle.Exclamation, "Erro")
-                If myRecordLog.State = 1 Then myRecordLog.Close()
+                If myRecordLog.State = ADODB.ObjectStateEnum.adStateOpen Then myRecordLog.Close()
                 Exit Sub
             End If
             ' Each logged file is offered for approval (frmAprovacaoArquivoICMS115).
@@ -316,7 +316,7 @@ Partial Public Class frmGeracaoArquivoICMS115
         If Consultar(vStrCMD_Hash, myRecord_aux, True, True) Then
             With myRecord_aux
                 ' State 1 is adStateOpen. A closed recordset leaves vHash empty.
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     If .RecordCount > 0 Then
                         vHash = IIf(IsDBNull(.Fields("hash").Value), "", .Fields("hash").Value)
                     Else

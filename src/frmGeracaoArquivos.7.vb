@@ -59,7 +59,7 @@ Partial Public Class frmGeracaoArquivos
             strSQL = strSQL & "ORDER BY `referencia` DESC LIMIT 0, 2 "
             If Consultar(strSQL, regEACodigos, True, True) Then
                 With regEACodigos
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             If aintTipoTarifa = 0 Then
                                 curValorAtual = IIf(IsDBNull(.Fields("valor").Value), 0, .Fields("valor").Value)
@@ -162,7 +162,7 @@ Partial Public Class frmGeracaoArquivos
                     strSQL = strSQL & "ORDER BY vigencia DESC LIMIT 0, 2 "
                     If Consultar(strSQL, regEACodigos, True, True) Then
                         With regEACodigos
-                            If .State = 1 Then
+                            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                 If .RecordCount > 0 Then
                                     dteVigBandeira = IIf(IsDBNull(.Fields("vigencia").Value), "1951-01-01", .Fields("vigencia").Value)
                                     lngBandeira = IIf(IsDBNull(.Fields("idtipo_bandeira").Value), 1, .Fields("idtipo_bandeira").Value)
@@ -245,7 +245,7 @@ Partial Public Class frmGeracaoArquivos
             strSQL = strSQL & "WHERE nomepar = '" & Replace(Replace(astrParametro, "\", "\\"), "'", "\'") & "';"
             If Consultar(strSQL, regEACodigos, True, True) Then
                 With regEACodigos
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         ' Zero matching rows or more than one both give "-1". A failed query gives
                         ' "".
                         If .RecordCount = 1 Then
@@ -285,7 +285,7 @@ Partial Public Class frmGeracaoArquivos
             sqlSelect = sqlSelect & "CONVERT(CURRENT_TIME USING latin1) hora_bd"
             If Consultar(sqlSelect, mit_rsSelect, True, True) = True Then
                 With mit_rsSelect
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Date and time come from the server. A NULL part falls back to the
                             ' local clock, and so does any exception.
@@ -362,7 +362,7 @@ Partial Public Class frmGeracaoArquivos
             lcldbStr = lcldbStr & "WHERE num = '" & Replace(Replace(vCodigo, "\", "\\"), "'", "\'") & "' "
             If Consultar(lcldbStr, vrsCodigo, True, True) = True Then
                 With vrsCodigo
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' An unknown code gives "N" and class "0699". If the query fails, ""
                             ' is returned and vClasIte is left unchanged.

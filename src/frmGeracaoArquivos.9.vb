@@ -167,7 +167,7 @@ Partial Public Class frmGeracaoArquivos
             strSql &= "ORDER BY numnf ASC "
             If Consultar(strSql, rst, True, True) Then
                 With rst
-                    If .State = 1 Then ' 1=aberto
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             Do While Not .EOF
@@ -207,7 +207,7 @@ Partial Public Class frmGeracaoArquivos
                                 strSql &= "AND conta = '" & EscaparSql(strConta) & "' "
                                 If Consultar(strSql, rstClientes, True, True) Then
                                     With rstClientes
-                                        If .State = 1 Then ' 1=aberto
+                                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                             If .RecordCount > 0 Then
 
                                                 ' Pegar campos da tabela cliente
@@ -263,7 +263,7 @@ Partial Public Class frmGeracaoArquivos
                                 strSql &= "WHERE consreg = " & strCodUsuario
                                 If Consultar(strSql, rstClientesCadastro, True, True) Then
                                     With rstClientesCadastro
-                                        If .State = 1 Then ' 1=aberto
+                                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                                             If .RecordCount > 0 Then
 
                                                 ' Pegar campos da tabela cliente
@@ -413,7 +413,7 @@ Erro:
                 GeraHash = String.Empty
             End If
 
-            If rst.State = 1 Then rst.Close()
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
 
         Catch ex As System.Exception
             GeraHash = String.Empty
