@@ -1,5 +1,3 @@
-Imports Modulos
-
 Partial Module modLocal
 
     ''' <summary>
