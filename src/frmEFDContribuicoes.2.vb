@@ -166,7 +166,6 @@ Partial Public Class frmEFDContribuicoes
 
         ' Bloco F: the F100 operations (as FrmInformacaoBlocoF shows them) and the retentions of the public clients (F600).
         Dim inicioF = linhasEFD.Count + 1
-        Dim linhasF As New List(Of String)
         Registro("F001", "0")
         Registro("F010", cnpj)
         If classMySQL.Consultar(FrmInformacaoBlocoF.sqlBlocoF100(Format(inicio, "yyyy-MM-dd"), Format(fim, "yyyy-MM-dd")), rs, True, True) Then

@@ -293,7 +293,7 @@ Final:
                 strSqlReg0000 &= "'" & NomeArquivo & "', "
                 strSqlReg0000 &= "'" & ChaveArquivo & "', "
                 strSqlReg0000 &= CInt(Mid(cmbTipoArquivo.SelectedItem, 1, 3)) & ", "
-                strSqlReg0000 &= If(IsNumeric(VerificarNome), CStr(VerificarNome), CStr(Val(Mid(NomeArquivo, InStrRev(NomeArquivo, ".") + 1)))) & ", "
+                strSqlReg0000 &= If(IsNumeric(VerificarNome), VerificarNome, CStr(Val(Mid(NomeArquivo, InStrRev(NomeArquivo, ".") + 1)))) & ", "
                 strSqlReg0000 &= "'" & UF & "', "
                 strSqlReg0000 &= "0)"
 

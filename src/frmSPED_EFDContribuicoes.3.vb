@@ -231,7 +231,7 @@ Partial Public Class frmSPED_EFDContribuicoes
     Private Sub C590(ByVal c190 As FrmDadosICMS_IP_BlocoC190, ByVal tipo As Integer, ByVal numero As Object)
         c190.buscarC590(tipo, numero)
         For Each v In Valores(c190.dgvBlocoC590)
-            If CStr(v(0) & "") <> "" Then Registro(10, "C590", v(0), v(1), v(4), v(2), v(3), v(5), v(6), v(7), v(8), v(9))
+            If v(0) & "" <> "" Then Registro(10, "C590", v(0), v(1), v(4), v(2), v(3), v(5), v(6), v(7), v(8), v(9))
         Next
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class frmSPED_EFDContribuicoes
         Dim lista As New List(Of Object)
         For Each grade In grades
             For Each r In grade
-                If CStr(r(coluna) & "") <> "" AndAlso Not lista.Contains(CStr(r(coluna))) Then lista.Add(CStr(r(coluna)))
+                If r(coluna) & "" <> "" AndAlso Not lista.Contains(CStr(r(coluna))) Then lista.Add(CStr(r(coluna)))
             Next
         Next
         Return lista
