@@ -47,7 +47,7 @@ Partial Public Class frmGeracaoArquivoICMS115
             Dim vSubClasseConsumo As String = String.Empty
             Dim vClasseConsumo As String = String.Empty
             Dim vVerificaLinha As String = String.Empty
-            Dim lAnuSoci As Long = 0
+            Dim NumeroArquivo As Long = 0
             Dim vConsId As Long = 0
             Dim vUnidId As Long = 0
             Dim vEndereco As String = String.Empty
@@ -136,7 +136,7 @@ Partial Public Class frmGeracaoArquivoICMS115
             ' as the whole file name below.
             VerificarNome = VerificarNomeArquivo(vEstado, "I")
             If IsNumeric(VerificarNome) Then
-                lAnuSoci = VerificarNome
+                NumeroArquivo = VerificarNome
             End If
 
 #End Region 'Verifica se os nomes dos arquivos serão sequenciais
@@ -1018,7 +1018,7 @@ Partial Public Class frmGeracaoArquivoICMS115
                             'CHAVE
                             sSql &= "'" & conteudoHash & "', "
                             'NUMERO_ARQUIVO
-                            sSql &= "" & lAnuSoci & ", "
+                            sSql &= "" & NumeroArquivo & ", "
 
                             'UF
                             sSql &= "'" & EstadoFixo & "', "
