@@ -4,8 +4,6 @@ Imports Modulos.classMySQL
 Partial Public Class frmGeracaoArquivos
     Inherits System.Windows.Forms.Form
 
-#Region "Moved from frmGeracaoArquivos"
-
     Public Function TarifaProporcional(ByVal adteLeitAnterior As Date, ByVal adteLeitAtual As Date,
                                 ByVal astrCodTarifa As String, ByVal aintTipoBandeira As Integer,
                                 Optional ByVal astrTexto As String = "", Optional ByVal aintTipoTarifa As Integer = 0) As Double
@@ -451,7 +449,5 @@ Partial Public Class frmGeracaoArquivos
         Catch ex As Exception
         End Try
     End Function
-
-#End Region
 
 End Class
