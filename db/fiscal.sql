@@ -1655,7 +1655,7 @@ INSERT IGNORE INTO `configuracoes` (`nome`, `tipo`, `valorPar`, `descricao`) VAL
   ('integracao.bd.ContabSELTEZA', 'String', 'ctb', 'Banco de dados da contabilidade'),
   ('gia.diretorio', 'String', '/tmp/GIA/', 'Pasta dos arquivos GIA');
 
--- frmGeracaoArquivoICMS115.7 reads `nf` and `consum` without naming the billing database.
+-- frmGeracaoArquivoICMS115.ArquivoControleIdentificacao reads `nf` and `consum` without naming the billing database.
 CREATE OR REPLACE VIEW `nf` AS SELECT * FROM `faturamento`.`nf`;
 CREATE OR REPLACE VIEW `consum` AS SELECT * FROM `faturamento`.`consum`;
 

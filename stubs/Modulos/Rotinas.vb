@@ -1,5 +1,5 @@
 ' Stand-in for the maker's billing routines (fiscal.Rotinas), which can't be had here: what the ICMS 115 and energy-file
-' jobs ask of an invoice of the billing database. A module in namespace fiscal, so that frmGeracaoArquivos.6 reaches it
+' jobs ask of an invoice of the billing database. A module in namespace fiscal, so that frmGeracaoArquivos.ICMS115Item reaches it
 ' through "Imports fiscal.Rotinas" and the other forms (namespace fiscal.NET) through their enclosing namespace.
 ' Class codes (nf.codclas) as the program itself reads them (FrmConsultaIPIFaturas, PegaCodClasse): 0000-3999 industrial,
 ' 4000-4999 commercial (42xx transport, 43xx communication), 5xxx rural, 61xx-63xx public bodies, 64xx public lighting,
