@@ -64,9 +64,9 @@ Partial Public Class frmGeracaoArquivos
             Dim strNomeUsuario As String = String.Empty
             Dim strCnpjUsuario As String = String.Empty
             Dim strInscricaoUsuario As String = String.Empty
-            Dim strDataEmissao As Date = Nothing
-            Dim sngTotalFatura As Double = 0
-            Dim strCodigoVerificador As Double = 0
+            Dim datDataEmissao As Date = Nothing
+            Dim dblNumNF As Double = 0
+            Dim dblCodigoIBGE As Double = 0
 
             Dim strMesAnoReferencia As String = String.Empty
             Dim strMesAnoReferenciaFormatado As String = String.Empty
@@ -188,10 +188,10 @@ Partial Public Class frmGeracaoArquivos
                                 strCnpjUsuario = Trim(IIf(IsDBNull(.Fields("cpf_cnpj").Value), "", .Fields("cpf_cnpj").Value))
 
                                 ' A NULL emission date is written as 19000101.
-                                strDataEmissao = CDate(IIf(IsDBNull(.Fields("dataem").Value), "1900-01-01", .Fields("dataem").Value))
+                                datDataEmissao = CDate(IIf(IsDBNull(.Fields("dataem").Value), "1900-01-01", .Fields("dataem").Value))
                                 ' This holds numnf, which is written as the 9-digit field of the
                                 ' record.
-                                sngTotalFatura = IIf(IsDBNull(.Fields("numnf").Value), 0, .Fields("numnf").Value)
+                                dblNumNF = IIf(IsDBNull(.Fields("numnf").Value), 0, .Fields("numnf").Value)
 
                                 ' --------------------------------------------------------------------------------
                                 ' Pegando dados do uc_faturamento
@@ -235,7 +235,7 @@ Partial Public Class frmGeracaoArquivos
                                                 ' The code is stored as a number, so the NULL
                                                 ' default "0000000" becomes 0 and is padded back to
                                                 ' seven zeros in the record.
-                                                strCodigoVerificador = IIf(IsDBNull(.Fields("ibge").Value), "0000000", .Fields("ibge").Value).ToString.Trim
+                                                dblCodigoIBGE = IIf(IsDBNull(.Fields("ibge").Value), "0000000", .Fields("ibge").Value).ToString.Trim
                                             Else
                                                 ' A missing service address ends the whole run, not
                                                 ' just this invoice.
@@ -303,11 +303,11 @@ Partial Public Class frmGeracaoArquivos
                                         strLinha &= strChaveUsuario.ToString.Trim.PadLeft(12, "0")
                                         strLinha &= "".ToString.Trim.PadRight(12, " ")
                                         strLinha &= "".ToString.Trim.PadRight(2, " ")
-                                        strLinha &= Format(strDataEmissao, "yyyyMMdd").ToString.PadLeft(8, " ")
+                                        strLinha &= Format(datDataEmissao, "yyyyMMdd").ToString.PadLeft(8, " ")
                                         strLinha &= "06"
                                         strLinha &= "UUU"
-                                        strLinha &= CStr(sngTotalFatura).ToString.PadLeft(9, "0")
-                                        strLinha &= CStr(strCodigoVerificador).ToString.PadLeft(7, "0")
+                                        strLinha &= CStr(dblNumNF).ToString.PadLeft(9, "0")
+                                        strLinha &= CStr(dblCodigoIBGE).ToString.PadLeft(7, "0")
                                         strLinha &= "".ToString.Trim.PadRight(5, " ")
                                         ' The hash is 32 upper-case hex characters computed by
                                         ' MySQL. An empty result is written as 32 spaces.
