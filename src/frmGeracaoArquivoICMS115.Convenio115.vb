@@ -468,7 +468,7 @@ Partial Public Class frmGeracaoArquivoICMS115
 
     End Sub
 
-    Private Sub btGerar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGerar.Click
+    Private Sub btGerar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btGerar.Click
         Try
             Dim mensagem As String = ""
             If Not VerificarCampos(mensagem) Then
@@ -488,7 +488,7 @@ Partial Public Class frmGeracaoArquivoICMS115
         End Try
     End Sub
 
-    Private Sub btFechar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
     End Sub
 
