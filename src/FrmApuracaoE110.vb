@@ -324,7 +324,6 @@ Public Class FrmApuracaoE110
     Private Sub salvar()
 
         Dim sql As String
-        Dim sucesso As Boolean
         Dim linhaAfetada As Integer
         Dim valido As Boolean = True
 
@@ -360,13 +359,11 @@ Public Class FrmApuracaoE110
 
         ' A True result counts as success here, and False shows the failure message. linhaAfetada
         ' is filled but not checked.
-        sucesso = Modulos.classMySQL.Executar(sql, True, True, linhaAfetada)
+        salvoOk = Modulos.classMySQL.Executar(sql, True, True, linhaAfetada)
 
-        If Not (sucesso) Then
+        If Not (salvoOk) Then
             MsgBox("Problemas ao atualizar a apuração E-110.", MsgBoxStyle.Exclamation, "Processo cancelado")
             Exit Sub
-        Else
-            salvoOk = True
         End If
 
     End Sub
