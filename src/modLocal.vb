@@ -5,8 +5,9 @@ Imports Modulos
 Partial Module modLocal
     Public launchedByLauncher As Boolean = False
 
-    Public senha_admin As String = "<ADMIN_PASSWORD>"
-    Public senha_selteza As String = "selteza" & Now.Year & "*"
+    ' As the proxy password, the admin and support passwords are settings of this machine, not written in the program.
+    Public senha_admin As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\New Service System\Fiscal.NET", "SenhaAdmin", Nothing)
+    Public senha_selteza As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\New Service System\Fiscal.NET", "SenhaSuporte", Nothing)
 
     Public nomeSistema As String = "Fiscal.NET"
 
