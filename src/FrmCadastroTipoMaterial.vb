@@ -42,6 +42,7 @@ Public Class FrmCadastroTipoMaterial
         End If
 
         ' excluir tipo de material, para não duplicar informação
+        classMySQL.Executar("START TRANSACTION;", True, True, 0)
         strSQL = "delete from tipo_material"
         Executar(strSQL, True, True, 0)
 
@@ -52,8 +53,10 @@ Public Class FrmCadastroTipoMaterial
         strSQL = strSQL & "`descricao`='" & Replace(Replace(txtDescricaoArquivo.Text.Trim, "\", "\\"), "'", "''") & "'"
 
         If Not Executar(strSQL, True, True, 0) Then
+            classMySQL.Executar("ROLLBACK;", True, True, 0)
             Exit Sub
         End If
+        classMySQL.Executar("COMMIT;", True, True, 0)
 
         MsgBox("Material configurado com sucesso.", MsgBoxStyle.Information, "Sucesso ao salvar")
 

@@ -176,7 +176,13 @@ Public Class ConfiguracaoTests
             frm.txtDescricaoArquivo.Text = "Tipo do teste 17"
             ResponderMensagens(Sub() frm.btSalvar.PerformClick())
             Assert.Equal("17|Tipo do teste 17", Sql("SELECT GROUP_CONCAT(CONCAT(id, '|', descricao)) FROM tipo_material"))
+            ' The server refuses the next one: the type saved before stays.
+            Sql("ALTER TABLE tipo_material ADD CONSTRAINT recusa_tipo_17 CHECK (descricao <> 'Recusado 17')")
+            frm.txtDescricaoArquivo.Text = "Recusado 17"
+            ResponderMensagens(Sub() frm.btSalvar.PerformClick())
+            Assert.Equal("17|Tipo do teste 17", Sql("SELECT GROUP_CONCAT(CONCAT(id, '|', descricao)) FROM tipo_material"))
         Finally
+            Sql("ALTER TABLE tipo_material DROP CONSTRAINT IF EXISTS recusa_tipo_17")
             Sql("DELETE FROM tipo_material")
             If antes IsNot Nothing AndAlso antes IsNot DBNull.Value Then
                 Dim p = CStr(antes).Split("|"c)
