@@ -48,7 +48,7 @@ Public Class FrmCadastroTipoCliente
             Dim strDelete As String
             iId = dgvBloco1.Rows(dgvBloco1.CurrentRow.Index).Cells(0).Value
             strDelete = "delete from tipo_cliente where id=" & iId
-            classMySQL.Executar(strDelete, True, True, 0)
+            If Not classMySQL.Executar(strDelete, True, True, 0) Then Exit Sub
             MsgBox("Registro excluído com sucesso.", MsgBoxStyle.Information, "Confirmação")
             carregarLista()
             limparCampos()

@@ -61,8 +61,14 @@ Public Class ContribuicoesCadastrosTests
             Clicar(frm.btSalvar)
             Assert.Contains("9182", Coluna(frm.dgvBloco1, 0))
             Assert.Equal("Cliente D'Ávila 918", Sql("SELECT descricao FROM tipo_cliente WHERE id=9182"))
+            ' A row that refers to it keeps the delete from happening: no success is told.
+            Sql("CREATE TABLE uso_cliente_918 (id_cliente INT, FOREIGN KEY (id_cliente) REFERENCES tipo_cliente (id))")
+            Sql("INSERT INTO uso_cliente_918 SET id_cliente=9182")
+            frm.dgvBloco1.CurrentCell = frm.dgvBloco1.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "9182").Cells(0)
+            Assert.DoesNotContain(Clicar(frm.btExcluir), Function(m) m.Contains("excluído com sucesso"))
             frm.Close()
         Finally
+            Sql("DROP TABLE IF EXISTS uso_cliente_918")
             Sql("DELETE FROM tipo_cliente WHERE id=9182")
             Sql("DELETE FROM faturamento.consum WHERE consreg=9182")
             main.Close()
