@@ -6,6 +6,12 @@ Public Class FrmInformacaoBlocoF
 
 
     Private Sub btImportar_Click(sender As Object, e As EventArgs) Handles btImportar.Click
+        ' The queries build their date range from txtMesAno, so it must hold a whole month (MMYYYY).
+        Dim mes, ano As Integer
+        If Not Integer.TryParse(Mid(txtMesAno.Text, 1, 2), mes) OrElse Not Integer.TryParse(Mid(txtMesAno.Text, 3, 4), ano) OrElse mes < 1 OrElse mes > 12 OrElse ano < 1 Then
+            MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
+            Exit Sub
+        End If
         Dim f As New Apoio.UI.frmAguarde
         ' The wait form is shown modeless with this form as owner while the queries run on the UI
         ' thread.
@@ -201,6 +207,12 @@ Public Class FrmInformacaoBlocoF
             id = dgvBlocoF600Empresa(0, dgvBlocoF600Empresa.CurrentRow.Index).Value
         Else
             MsgBox("Não existe itens para visualização !", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Atenção")
+            Exit Sub
+        End If
+        ' The queries build their date range from txtMesAno, so it must hold a whole month (MMYYYY).
+        Dim mes, ano As Integer
+        If Not Integer.TryParse(Mid(txtMesAno.Text, 1, 2), mes) OrElse Not Integer.TryParse(Mid(txtMesAno.Text, 3, 4), ano) OrElse mes < 1 OrElse mes > 12 OrElse ano < 1 Then
+            MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
             Exit Sub
         End If
 

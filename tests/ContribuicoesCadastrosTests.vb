@@ -141,6 +141,11 @@ Public Class ContribuicoesCadastrosTests
         Dim main = AbrirJanelaPrincipal()
         Try
             Dim frm = Abrir(Of Global.fiscal.NET.FrmInformacaoBlocoF)(main, main.menuInformacoesBlocoFToolStripMenuItem)
+            ' A partial month loads nothing: the program says so and the form stays usable.
+            frm.txtMesAno.Text = "11"
+            Assert.Contains("ERRO: Competência em formato incorreto.", Clicar(frm.btImportar))
+            Assert.True(frm.Enabled)
+            Assert.Empty(frm.OwnedForms.OfType(Of Apoio.UI.frmAguarde)())
             frm.txtMesAno.Text = "111901"
             Clicar(frm.btImportar)
             Dim f100 = frm.dgvBlocoF100.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "Fornecedor F100 918")
@@ -149,9 +154,12 @@ Public Class ContribuicoesCadastrosTests
             frm.gbImopstos.SelectedTab = frm.f600
             Dim empresa = frm.dgvBlocoF600Empresa.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "9184")
             frm.dgvBlocoF600Empresa.CurrentCell = empresa.Cells(0)
-            ResponderMensagens(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvBlocoF600Empresa, {EventArgs.Empty}))
+            Dim clicarEmpresa As Action = Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.dgvBlocoF600Empresa, {EventArgs.Empty})
+            ResponderMensagens(clicarEmpresa)
             Dim f600 = frm.dgvBlocoF600detalhe.Rows(0)
             Assert.Equal({"82,60", "91800000000184", "15,00", "67,60"}, {f600.Cells(3).Value, f600.Cells(6).Value, f600.Cells(7).Value, f600.Cells(8).Value})
+            frm.txtMesAno.Text = ""
+            Assert.Contains("ERRO: Competência em formato incorreto.", ResponderMensagens(clicarEmpresa))
             frm.Close()
         Finally
             LimparBlocoF()
