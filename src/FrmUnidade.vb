@@ -86,8 +86,10 @@ Partial Public Class FrmUnidade
         ' The table is emptied only when the chosen path exists.
         If IO.File.Exists(PathArquivo) Then
 
+            ' The delete and the inserts are one transaction, so a failed line leaves the table as it was.
+            ' ANALYZE TABLE commits at once, so it runs after the COMMIT.
+            Executar("START TRANSACTION;", True, True, 0)
             Executar("delete from unidade", True, True, 0)
-            Executar("analyze table unidade", True, True, 0)
 
             Using arq As New System.IO.StreamReader(PathArquivo, System.Text.Encoding.UTF8)
 
@@ -102,7 +104,7 @@ Partial Public Class FrmUnidade
                 buffer = arq.ReadLine()
 
                 ' A blank line ends the import, and any lines after it are ignored. A non-numeric
-                ' id or unit field throws from CDbl/CInt, leaving the rows before it inserted.
+                ' id or unit field throws from CDbl/CInt, and the Catch rolls the import back.
                 If buffer <> "" Then
                     codigo = CDbl(Mid(buffer, 1, 4))
                     iunidade = CInt(Mid(buffer, 5, 6))
@@ -114,7 +116,7 @@ Partial Public Class FrmUnidade
 
                     sSQL = sSQL & "descricao='" & TextoSQL(descricao) & "'"
 
-                    If Not Executar(sSQL, True, True, 0) Then Exit Sub
+                    If Not Executar(sSQL, True, True, 0) Then Executar("ROLLBACK;", True, True, 0) : Exit Sub
 
                 Else
                     Exit While
@@ -124,9 +126,13 @@ Partial Public Class FrmUnidade
             End While
             End Using
 
+            Executar("COMMIT;", True, True, 0)
+            Executar("analyze table unidade", True, True, 0)
+
         End If
 
         Catch ex As Exception
+            Executar("ROLLBACK;", True, True, 0)
             MsgBox("Erro na importação: " & ex.Message, MsgBoxStyle.Critical, "Importação")
             Exit Sub
         Finally

@@ -139,6 +139,34 @@ Public Class CadastroImportacaoTests
     End Sub
 
     <Fact>
+    Public Sub UnidadesComLinhaNaoNumericaMantemATabela()
+        ' The second line's unit field is not a number: the import stops with a message, the form is usable again and
+        ' the table keeps the rows it had, without those of the file.
+        Sql("DELETE FROM unidade WHERE id = 9876")
+        Sql("INSERT INTO unidade SET id = 9876, unidade = 'IMP', descricao = 'Unidade ImportacaoTests'")
+        Dim tabela = "SELECT GROUP_CONCAT(CONCAT_WS('|', id, unidade, descricao) ORDER BY id SEPARATOR '/') FROM unidade"
+        Dim antes = Sql(tabela)
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "CadastroImportacaoTests-unidade-invalida.txt")
+        IO.File.WriteAllText(arquivo, "0012     3Caixa" & vbCrLf & "0014   abcPacote" & vbCrLf, New Text.UTF8Encoding(False))
+        Dim principal = Global.fiscal.NET.My.MyProject.Forms.frmPrincipal
+        Try
+            ResponderMensagens(Sub() principal.Show())
+            Dim frm = AbrirPeloMenu(Of FrmUnidade)(principal, principal.UnidadeToolStripMenuItem)
+            Dim visivel = frm.btImportar.Available
+            frm.btImportar.Available = True
+            Dim mensagens = NotaTests.ResponderArquivo(arquivo, Sub() frm.btImportar.PerformClick())
+            frm.btImportar.Available = visivel
+            Assert.DoesNotContain("Importação: Importação realizada com sucesso.", mensagens)
+            Assert.True(frm.Enabled)
+            Assert.Equal(antes, Sql(tabela))
+        Finally
+            principal.Close()
+            IO.File.Delete(arquivo)
+            Sql("DELETE FROM unidade WHERE id = 9876")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportacaoCanceladaMantemATabela()
         Sql("DELETE FROM unidade WHERE id = 9876")
         Sql("INSERT INTO unidade SET id = 9876, unidade = 'IMP', descricao = 'Unidade ImportacaoTests'")
