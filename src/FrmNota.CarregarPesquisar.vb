@@ -264,11 +264,18 @@ Partial Public Class FrmNota
             Exit Sub
         End If
         ' The items are deleted before the invoice header, so no notaProdutos rows are left
-        ' referring to a removed nota.
+        ' referring to a removed nota. Both deletes are one transaction: when either fails, the
+        ' items come back and the form keeps the note.
+        classMySQL.Executar("START TRANSACTION", True, True, 0)
         sql = "delete from `notaProdutos` where `id_nota`=" & idNota
-        classMySQL.Executar(sql, True, True, 0)
+        Dim ok As Boolean = classMySQL.Executar(sql, True, True, 0)
         sql = "delete from `nota` where `id`=" & idNota
-        classMySQL.Executar(sql, True, True, 0)
+        ok = ok AndAlso classMySQL.Executar(sql, True, True, 0)
+        If Not ok Then
+            classMySQL.Executar("ROLLBACK", True, True, 0)
+            Exit Sub
+        End If
+        classMySQL.Executar("COMMIT", True, True, 0)
 
 
         ' The form is cleared so the deleted invoice's id cannot be used again by Save or Delete.

@@ -165,6 +165,25 @@ Public Class NotaTests
     End Sub
 
     <Fact>
+    Public Sub ExclusaoQueFalhaNoCabecalhoMantemOsItens()
+        Dim frm = AbrirNota()
+        Dim id = CriarNota(frm, Nothing)
+        ResponderMensagens(Sub() frm.btEstornar.PerformClick())
+        ' Another table that refers to the note makes the header's delete fail on its foreign key.
+        Sql("CREATE TABLE notatests_vinculo (id_nota INT, FOREIGN KEY (id_nota) REFERENCES nota (id))")
+        Try
+            Sql("INSERT INTO notatests_vinculo VALUES (@p0)", id)
+            Dim mensagens = ResponderMensagens(Sub() frm.btExcluir.PerformClick())
+            Assert.DoesNotContain(mensagens, Function(m) m.Contains("Nota excluída com sucesso"))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM nota WHERE id = @p0", id))
+            Assert.Equal(2L, Sql("SELECT COUNT(*) FROM notaprodutos WHERE id_nota = @p0", id))
+            Assert.Equal(CStr(id), frm.txtCodigoPrincipal.Text)
+        Finally
+            Sql("DROP TABLE notatests_vinculo")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportaUmXmlDeNFe()
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "NotaTests-nfe.xml")
         IO.File.WriteAllText(arquivo, NFeDeExemplo)
