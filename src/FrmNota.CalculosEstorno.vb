@@ -382,6 +382,13 @@ Partial Public Class FrmNota
         Dim Outras_Saida_Aliquota As Double = 0
         Dim Outras_Saida_CFOP As Double = 0
 
+        ' Only a posted note (loaded with bloquear = 1, so Salvar is disabled) has amounts in the
+        ' summaries; a new or already reversed note would take them off again.
+        If btSalvar.Enabled Then
+            MsgBox("Somente uma nota lançada pode ser estornada.", MsgBoxStyle.Exclamation, "Fiscal")
+            Exit Sub
+        End If
+
         'atualizar o relatório de saidas por aliquota
         SQL = "SELECT * FROM `resumo_aliquota` " & _
         "WHERE `ano_mes` = " & ano & mes & " AND `aliquota` = 0"

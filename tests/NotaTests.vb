@@ -118,6 +118,16 @@ Public Class NotaTests
     End Sub
 
     <Fact>
+    Public Sub SegundoEstornoNaoTiraOsValoresDeNovo()
+        Dim frm = AbrirNota()
+        Dim id = CriarNota(frm, Nothing)
+        ResponderMensagens(Sub() frm.btEstornar.PerformClick())
+        ResponderMensagens(Sub() frm.btEstornar.PerformClick())
+        Assert.Equal(0D, Resumo("resumo_aliquota"))
+        Assert.Equal(0D, Resumo("resumo_cfop"))
+    End Sub
+
+    <Fact>
     Public Sub AlteraUmItemDaNotaEstornada()
         Dim frm = AbrirNota()
         Dim id = CriarNota(frm, Nothing)
