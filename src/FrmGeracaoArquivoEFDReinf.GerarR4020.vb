@@ -386,7 +386,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 vConteudo = "nrInsc_10=" & vNrInsc
                 PrintLine(1, TAB(0), vConteudo)
 
-                vConteudo = "natJur_11="
+                vConteudo = "natJur_11=" & vnatJur
                 PrintLine(1, TAB(0), vConteudo)
 
                 vConteudo = "tpInscEstab_12=1"

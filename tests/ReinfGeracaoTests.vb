@@ -39,6 +39,7 @@ Public Class ReinfGeracaoTests
         Sql("DELETE FROM almox.fornecedor WHERE nome = 'REINFGER PRESTADOR'")
         Sql("DELETE FROM retencao_recebimento WHERE id BETWEEN 987401 AND 987499 OR nrprocret LIKE 'REINFGER%'")
         Sql("DELETE FROM natureza_rendimento_4080 WHERE codigo = 99802")
+        Sql("DELETE FROM pagamento_beneficiario_juridico WHERE nmbenef LIKE 'REINFGER%'")
         Sql("DELETE FROM processos_adm_judiciais WHERE numero_processo LIKE 'REINFGER%'")
         Sql("DELETE FROM configuracoes_reinf WHERE certificado = 'CERTIFICADO REINFGER'")
         Sql("DELETE FROM empresa WHERE razao_social = 'REINFGER TESTE LTDA'")
@@ -486,6 +487,36 @@ Public Class ReinfGeracaoTests
             Dim mensagens = Gerar(frm, "R-4010").Concat(Gerar(frm, "R-4020")).ToList()
             Assert.DoesNotContain(mensagens, Function(m) m.Contains("Arquivos gerados"))
             Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM eventos_reinf WHERE id IN (987412, 987413) AND status = 'PendenteEnvio'")))
+            frm.Close()
+        Finally
+            Apagar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GerarR4020EscreveANaturezaJuridicaEADataDaEscrituracaoDoPagamento()
+        Arranjar()
+        Try
+            AbrirPrincipal()
+            main.R4020PagamentoscreditosABeneficiárioPessoaJurídicaToolStripMenuItem.PerformClick()
+            Dim pagamento = main.OwnedForms.OfType(Of FrmCadastroR4020).Last()
+            Dim inicio = New Date(Date.Today.Year, Date.Today.Month, 1)
+            pagamento.txtMesAno.Text = mesAno
+            pagamento.txtCnpj.Text = "11222333000181"
+            pagamento.txtNome.Text = "REINFGER BENEFICIARIO"
+            pagamento.txtNatRend.Text = "12052"
+            pagamento.txtDataFG.Value = inicio
+            pagamento.txtDataEscrCont.Text = Format(inicio.AddDays(1), "dd/MM/yyyy")
+            pagamento.txtVlrBruto.Text = "1.000,00"
+            Assert.Contains("Registro salvo com sucesso.", String.Join("|", ResponderMensagens(Sub() pagamento.btSalvar.PerformClick())))
+            pagamento.Close()
+            Dim id = CInt(Sql("SELECT id FROM eventos_reinf WHERE evento LIKE 'R-4020%REINFGER BENEFICIARIO'"))
+            Dim frm = AbrirGeracao()
+            Assert.Contains(Gerar(frm, "R-4020"), Function(m) m.Contains("Lote não enviado"))
+            Dim xml = ArquivoGerado(id, "4020")(1)
+            Assert.Contains("<natJur>2062</natJur>", xml)
+            Assert.Contains("<dtFG>" & Format(inicio, "yyyy-MM-dd") & "</dtFG>", xml)
+            Assert.Contains("<dtEscrCont>" & Format(inicio.AddDays(1), "yyyy-MM-dd") & "</dtEscrCont>", xml)
             frm.Close()
         Finally
             Apagar()
