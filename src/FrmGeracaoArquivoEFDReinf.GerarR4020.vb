@@ -197,7 +197,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                     vVlrBruto = CDbl(IIf(Convert.ToString(objTemp.Fields("vlrBruto").Value) = "", "0,00", objTemp.Fields("vlrBruto").Value)).ToString("N2").Replace(".", "")
                     vVlrBaseIR = CDbl(IIf(Convert.ToString(objTemp.Fields("vlrBase").Value) = "", "0,00", objTemp.Fields("vlrBase").Value)).ToString("N2").Replace(".", "")
                     vVlrIR = CDbl(IIf(Convert.ToString(objTemp.Fields("vlrImposto").Value) = "", "0,00", objTemp.Fields("vlrImposto").Value)).ToString("N2").Replace(".", "")
-                    vDtEscrCont = IIf(IsDBNull(objTemp.Fields("dtFG").Value) = True, "", objTemp.Fields("dtFG").Value)
+                    vDtEscrCont = IIf(IsDBNull(objTemp.Fields("dtEscrCont").Value) = True, "", objTemp.Fields("dtEscrCont").Value)
                     vTpProcRet = IIf(IsDBNull(objTemp.Fields("tpProcRet").Value) = True, "", objTemp.Fields("tpProcRet").Value)
                     vNrProcRet = IIf(IsDBNull(objTemp.Fields("nrProcRet").Value) = True, "", objTemp.Fields("nrProcRet").Value)
                     vNrProc = IIf(IsDBNull(objTemp.Fields("nrProc").Value) = True, "", objTemp.Fields("nrProc").Value)
