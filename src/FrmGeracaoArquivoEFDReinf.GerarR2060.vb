@@ -31,7 +31,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
             Dim vId1 As String = ""
             Dim vidEvento As String = ""
             Dim id As String = ""
-            Dim vPerApuracao As String = ""
+            ' The period of the screen (MMyyyy) as 01/MM/yyyy, the form perApur_6 is cut from.
+            Dim vPerApuracao As String = "01/" & Strings.Left(txtMesAno.Text, 2) & "/" & Strings.Right(txtMesAno.Text, 4)
             Dim vTipoEventoEmissaoString As String = "1"
             Dim vCnpjEmpregador As String = ""
             Dim vNumeroInscricaoEstabelecimento As String = ""
