@@ -444,6 +444,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
             Call classMySQL.Executar(sqlGeral, True, True, 0)
 
+            ' Committed as the other generators commit, so the transaction does not stay open on the
+            ' shared connection. A batch that was not sent (500) returns False and the event stays pending.
+            Call classMySQL.Executar("COMMIT;", True, True, 0)
+            Me.Cursor = Cursors.Default
+            Return sCodigoDeRetorno <> "500"
 
         Catch ex As Exception
             ' Any unhandled error in the steps above is shown to the user and reported as False.
