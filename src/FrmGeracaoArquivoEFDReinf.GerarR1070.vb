@@ -723,9 +723,11 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
 
 
             Catch ex As Exception
-                ' This handler rolls back, resets locals and shows nothing. The function then ends
+                ' This handler rolls back, shows the error and resets locals. The function then ends
                 ' with the default Boolean, False.
                 Executar("ROLLBACK;", True, True, 0)
+                MessageBox.Show(ex.Message, "Erro", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Me.Cursor = Cursors.Default
                 codigoGeracao = "500"
                 descricaoGeracao = "Erro no serviço"
                 idLote = ""
