@@ -209,6 +209,96 @@ Public Class ArquivosGiaIcms115Tests
         End Try
     End Sub
 
+    ''' <summary>The supplier (almox, in AM), its municipality and the ST occurrence the GIA cases attach to their purchases.</summary>
+    Private fornecedorGia, ocorrenciaGia As Object
+
+    Private Sub LimparGia()
+        Sql("DELETE FROM almox.fornecedor WHERE nome = 'ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM bsmunicipio WHERE nome = 'ArquivosGiaIcms115Tests'")
+        Sql("DELETE FROM ocorrencias_st WHERE f_legal = 'ArquivosGiaIcms115Tests'")
+        Limpar()
+    End Sub
+
+    Private Sub ArrumarGia(ByVal ramo As String)
+        LimparGia()
+        Arrumar()
+        Sql("UPDATE empresa SET ramo = @p0 WHERE razao_social = 'Empresa ArquivosGiaIcms115Tests'", ramo)
+        Sql("INSERT INTO bsmunicipio (codibge, codigo_sefaz, nome) VALUES (9871150, '98711', 'ArquivosGiaIcms115Tests')")
+        fornecedorGia = Sql("INSERT INTO almox.fornecedor (nome, cnpj, descricao_estado, id_estado, id_municipio) VALUES ('ArquivosGiaIcms115Tests', '44555666000177', 'AM', 255, 9871150); SELECT LAST_INSERT_ID()")
+        ocorrenciaGia = Sql("INSERT INTO ocorrencias_st (codigo_sub_item, f_legal, ocorrencia, operacao) VALUES ('00999', 'ArquivosGiaIcms115Tests', 'TESTE', '0'); SELECT LAST_INSERT_ID()")
+    End Sub
+
+    ''' <summary>A purchase of 07/05/2091 (number 987115, from the test's supplier) of one item worth valor (book value and base) under cfop (registered here) from uf, with its DIPAM and RE codes.</summary>
+    Private Sub EntradaGia(ByVal cfop As Integer, ByVal uf As String, ByVal valor As Decimal, Optional ByVal dipam As String = Nothing, Optional ByVal re As String = Nothing)
+        Sql("INSERT INTO cfop (cfop, descricao) VALUES (@p0, 'ArquivosGiaIcms115Tests')", cfop)
+        Dim entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado, id_fornecedor, total_basecalculo, codigo_dipam, codigo_re) VALUES (@p0, '2091-05-07', 987115, @p1, @p2, @p3, @p4, @p5); SELECT LAST_INSERT_ID()", cfop, uf, fornecedorGia, valor, dipam, re)
+        Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo, codigo_dipam, id_ocorrencias_st) VALUES (@p0, 1, @p1, @p1, @p2, @p3)", entrada, valor, dipam, ocorrenciaGia)
+    End Sub
+
+    ''' <summary>Opens Geração - GIA from the main window, generates 05/2091 (CPR 1200) into the test directory and returns the file's lines.</summary>
+    Private Function GerarGia() As String()
+        Dim pasta = MudarConfiguracao("gia.diretorio", Diretorio)
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
+            frm.txtMesAno.Text = "052091"
+            frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
+            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
+            Assert.Contains("Ok: O arquivo GIA, com o nome " & frm.NomeArquivo & " foi salvo com sucesso.", mensagens)
+            frm.btFechar.PerformClick()
+            Return IO.File.ReadAllLines(IO.Path.Combine(Diretorio, frm.NomeArquivo))
+        Finally
+            MudarConfiguracao("gia.diretorio", pasta)
+        End Try
+    End Function
+
+    ''' <summary>Record 30 (DIPAM) of a transport company with no 7301-7349 row and of an energy company's 5252 sale
+    ''' under its total code: each writes the row's 100,00 once.</summary>
+    <Theory>
+    <InlineData("TRANSPORTES", 5301, "22")>
+    <InlineData("ENERGIA ELETRICA", 5252, "25")>
+    Public Sub GiaRegistro30ContaCadaLinhaUmaVez(ByVal ramo As String, ByVal cfop As Integer, ByVal dipam As String)
+        ArrumarGia(ramo)
+        Try
+            EntradaGia(cfop, "SP", 100D, dipam)
+            Assert.Equal({"30" & dipam & "98711" & "10000".PadLeft(15, "0"c)}, GerarGia().Where(Function(l) l.StartsWith("30")))
+        Finally
+            LimparGia()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GiaComReSemDipamGravaORegistro31()
+        ArrumarGia("ENERGIA ELETRICA")
+        Try
+            EntradaGia(1949, "RJ", 500D, re:="2091000001")
+            Dim linhas = GerarGia()
+            ' Record 05 announces no DIPAM (record 30) and one RE (record 31).
+            Assert.EndsWith("0000" & "0001", linhas(1))
+            Assert.Equal({"31" & "2091000001".PadLeft(15, "0"c)}, linhas.Where(Function(l) l.StartsWith("31")))
+        Finally
+            LimparGia()
+        End Try
+    End Sub
+
+    ''' <summary>Record 14, one line per CFOP and state, ends in the benefit and zona franca flags; record 18 lists the
+    ''' invoices of the AM supplier when any record 14 line is zona franca, whatever the last line.</summary>
+    <Fact>
+    Public Sub GiaZonaFrancaMarcaSoASuaLinha14EGravaORegistro18()
+        ArrumarGia("ENERGIA ELETRICA")
+        Try
+            EntradaGia(6106, "AM", 100D)
+            EntradaGia(6107, "SP", 200D)
+            EntradaGia(6949, "SP", 300D)
+            Dim linhas = GerarGia()
+            Assert.Equal({"1404" & "11", "1426" & "00", "1426" & "10"}, linhas.Where(Function(l) l.StartsWith("14")).Select(Function(l) l.Substring(0, 4) & l.Substring(l.Length - 2)))
+            Assert.Equal(3, linhas.Count(Function(l) l.StartsWith("18" & "987115".PadLeft(9, "0"c))))
+        Finally
+            LimparGia()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub GiaSemCprAvisaENaoGera()
         Dim principal = AbrirJanelaPrincipal()
