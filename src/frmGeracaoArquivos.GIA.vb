@@ -1499,7 +1499,7 @@ Partial Public Class frmGeracaoArquivos
                             codigo_dipam30 = DesFormatar(rst.Fields("codigo_dipam").Value)
                             cod_municipio30 = DesFormatar(rst.Fields("id_municipio").Value)
 
-                            If cfop30 >= 5153 Or cfop30 <= 6153 Then
+                            If cfop30 = 5153 Or cfop30 = 6153 Then
                                 Imp_Faturado += base30 + isentas30 + outrasDed30
                                 qtdFaturado += 1
                             End If
