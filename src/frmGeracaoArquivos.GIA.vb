@@ -1326,7 +1326,8 @@ Partial Public Class frmGeracaoArquivos
                             valor30 = 0
 
                             If qtdFaturado > 0 Or qtdCociente > 0 Or qtdProporcao > 0 Then
-                                vlQ26Valor = ((Imp_Faturado + ValorCociente) / (qtdFaturado + qtdCociente)) + (ValorProporcao / qtdProporcao)
+                                ' An empty group adds nothing: its 0 / 0 would be NaN and zero every line.
+                                vlQ26Valor = If(qtdFaturado + qtdCociente > 0, (Imp_Faturado + ValorCociente) / (qtdFaturado + qtdCociente), 0) + If(qtdProporcao > 0, ValorProporcao / qtdProporcao, 0)
 
                                 If vlQ26Valor > 0 Then
                                     ' DIPAM code "23" writes the running total of the three sums
