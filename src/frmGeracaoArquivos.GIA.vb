@@ -1557,40 +1557,40 @@ Partial Public Class frmGeracaoArquivos
                     End If
 
                 End If
-                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                '
-                '---- Aba 31
-                If CDbl(q31) > 0 Then
+            End If
+            '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            '
+            '---- Aba 31
+            If CDbl(q31) > 0 Then
 
-                    Sql = "Select Distinct(n.codigo_re) As codigo_re "
-                    Sql &= "From entrada n "
-                    Sql &= "Inner Join entrada_det np ON n.id = np.id_entrada "
-                    Sql &= "Where n.data_entrada Between '" & Format(entidade, "yyyy-MM-dd") & "' And '" & Format(dtEntrada, "yyyy-MM-dd") & "' "
-                    Sql &= "And Ifnull(n.codigo_re,0) <> 0 "
-                    Sql &= "Order By n.codigo_re "
+                Sql = "Select Distinct(n.codigo_re) As codigo_re "
+                Sql &= "From entrada n "
+                Sql &= "Inner Join entrada_det np ON n.id = np.id_entrada "
+                Sql &= "Where n.data_entrada Between '" & Format(entidade, "yyyy-MM-dd") & "' And '" & Format(dtEntrada, "yyyy-MM-dd") & "' "
+                Sql &= "And Ifnull(n.codigo_re,0) <> 0 "
+                Sql &= "Order By n.codigo_re "
 
-                    If classMySQL.Consultar(Sql, rst, True, True) Then
-                        While Not rst.EOF
-                            q31Codigo = DesFormatar(rst.Fields("codigo_re").Value)
+                If classMySQL.Consultar(Sql, rst, True, True) Then
+                    While Not rst.EOF
+                        q31Codigo = DesFormatar(rst.Fields("codigo_re").Value)
 
-                            tipoLinha = String.Empty
+                        tipoLinha = String.Empty
 
-                            tipoLinha += "31" ' TIPO REGISTRO
-                            tipoLinha += q31Codigo.PadLeft(15, "0")
+                        tipoLinha += "31" ' TIPO REGISTRO
+                        tipoLinha += q31Codigo.PadLeft(15, "0")
 
-                            PrintLine(1, TAB(0), tipoLinha)
-                            rst.MoveNext()
-                        End While
-                    End If
-
+                        PrintLine(1, TAB(0), tipoLinha)
+                        rst.MoveNext()
+                    End While
                 End If
 
-                'Finaliza o RecordSet
-                Try
-                    If rst IsNot Nothing Then rst.Close()
-                Catch ex As Exception
-                End Try
             End If
+
+            'Finaliza o RecordSet
+            Try
+                If rst IsNot Nothing Then rst.Close()
+            Catch ex As Exception
+            End Try
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
             FileClose(1) 'Fecha o arquivo para liberação e uso de outros processamentos sobre o mesmo
 
