@@ -828,6 +828,8 @@ Partial Public Class frmGeracaoArquivos
 
                             ' 6107 and 6108 never get the benefit flag. Any other CFOP starting
                             ' with 6 gets "1", and CFOPs starting with anything else get "0".
+                            ' The zona franca flag is per line too: "0" unless set below.
+                            q14ZonaFranca = "0"
                             If q14CFOP = "6107" Or q14CFOP = "6108" Then
                                 q14Beneficio = "0"
                             Else
@@ -880,8 +882,8 @@ Partial Public Class frmGeracaoArquivos
             '
             '---- Aba 18
             If q14ZonaFranca = String.Empty Then q14ZonaFranca = 0
-            ' Record 18 is written only when the zona franca flag from record 14 is set.
-            If CDbl(q14ZonaFranca) > 0 Then
+            ' Record 18 is written only when some record 14 line was flagged zona franca.
+            If CDbl(q14QtdZonaFranca) > 0 Then
                 Sql = "Select n.numero_nf, "
                 Sql &= "n.data_entrada, "
                 Sql &= "Replace(Cast(Ifnull(n.total_BaseCalculo, 0) As Char(13)),',','.') As valor_nf, "
