@@ -312,9 +312,9 @@ Public Class FrmConsultaIPIFaturas
                     ' Group A invoices look up their key in temp_fatura_nf3e_a, and all others in
                     ' temp_fatura_nf3e_b.
                     If dgv_legenda = "A" Then
-                        buscarChaveEletronicaA(dgv_nota, chaveEletronica)
+                        buscarChaveEletronicaA(dgv_nota, Rst.Fields("zona").Value, Rst.Fields("livro").Value, Rst.Fields("conta").Value, chaveEletronica)
                     Else
-                        buscarChaveEletronica(dgv_nota, chaveEletronica)
+                        buscarChaveEletronica(dgv_nota, Rst.Fields("zona").Value, Rst.Fields("livro").Value, Rst.Fields("conta").Value, chaveEletronica)
                     End If
 
                     ' Both lookups assign chaveEletronica on every path that returns, so a key
@@ -399,9 +399,10 @@ Public Class FrmConsultaIPIFaturas
 
     ''' <summary>
     ''' Fetches the stored response JSON for a group A invoice sent as NF3e (enviadonf3e = 1) in the
-    ''' selected month. It extracts chNF3e, or returns "" when nothing is found.
+    ''' selected month, of the given account (zona, livro, conta). It extracts chNF3e, or returns ""
+    ''' when nothing is found.
     ''' </summary>
-    Private Sub buscarChaveEletronicaA(num_nf As Integer, ByRef chaveEletronica As String)
+    Private Sub buscarChaveEletronicaA(num_nf As Integer, zona As Object, livro As Object, conta As Object, ByRef chaveEletronica As String)
         Dim rst As New Recordset
         Dim sql As String
         Dim json As String = ""
@@ -418,9 +419,9 @@ Public Class FrmConsultaIPIFaturas
         sql &= "LEFT JOIN `" & strBD_Faturamento & "`.`temp_fatura_nf3e_a` `b` ON (`a`.`numnf` = `b`.`numnf` AND `a`.`livro` = `b`.`livro` AND `a`.`zona` = `b`.`zona` AND `a`.`conta` = `b`.`conta`) " & vbCrLf
         ' The condition on b.numnf drops rows with no match in b, so the LEFT JOIN returns only
         ' matched invoices. Only the first returned row is read.
-        sql &= "WHERE (`a`.`anomes_fat` = " & txtAno & txtMes & " Or `a`.`mesano_ref` = " & txtAno & txtMes & ")  AND `b`.`numnf` = " & num_nf & " AND `b`.`enviadonf3e` = 1 "
+        sql &= "WHERE (`a`.`anomes_fat` = " & txtAno & txtMes & " Or `a`.`mesano_ref` = " & txtAno & txtMes & ")  AND `b`.`numnf` = " & num_nf & " AND `b`.`enviadonf3e` = 1 AND `a`.`zona` = @p0 AND `a`.`livro` = @p1 AND `a`.`conta` = @p2 "
 
-        Call classMySQL.Consultar(sql, rst, True, True)
+        Call classMySQL.Consultar(sql, rst, True, True, {zona, livro, conta})
 
         If rst.RecordCount > 0 Then
             If Not IsDBNull(rst.Fields("jsondadossefaz").Value) Then
@@ -451,7 +452,7 @@ Public Class FrmConsultaIPIFaturas
     ''' Same as buscarChaveEletronicaA, but it reads temp_fatura_nf3e_b, which is used for invoices
     ''' outside group A.
     ''' </summary>
-    Private Sub buscarChaveEletronica(num_nf As Integer, ByRef chaveEletronica As String)
+    Private Sub buscarChaveEletronica(num_nf As Integer, zona As Object, livro As Object, conta As Object, ByRef chaveEletronica As String)
         Dim rst As New Recordset
         Dim sql As String
         Dim json As String = ""
@@ -466,9 +467,9 @@ Public Class FrmConsultaIPIFaturas
         sql = "SELECT `b`.`jsondadossefaz` " & vbCrLf
         sql &= "FROM `" & strBD_Faturamento & "`.`nf` `a` " & vbCrLf
         sql &= "LEFT JOIN `" & strBD_Faturamento & "`.`temp_fatura_nf3e_b` `b` ON (`a`.`numnf` = `b`.`numnf` AND `a`.`livro` = `b`.`livro` AND `a`.`zona` = `b`.`zona` AND `a`.`conta` = `b`.`conta`) " & vbCrLf
-        sql &= "WHERE (`a`.`anomes_fat` = " & txtAno & txtMes & " Or `a`.`mesano_ref` = " & txtAno & txtMes & ")  AND `b`.`numnf` = " & num_nf & " AND `b`.`enviadonf3e` = 1 "
+        sql &= "WHERE (`a`.`anomes_fat` = " & txtAno & txtMes & " Or `a`.`mesano_ref` = " & txtAno & txtMes & ")  AND `b`.`numnf` = " & num_nf & " AND `b`.`enviadonf3e` = 1 AND `a`.`zona` = @p0 AND `a`.`livro` = @p1 AND `a`.`conta` = @p2 "
 
-        Call classMySQL.Consultar(sql, rst, True, True)
+        Call classMySQL.Consultar(sql, rst, True, True, {zona, livro, conta})
 
         If rst.RecordCount > 0 Then
             If Not IsDBNull(rst.Fields("jsondadossefaz").Value) Then

@@ -265,6 +265,36 @@ Public Class ConsultasTests
     End Sub
 
     <Fact>
+    Public Sub FaturasDeContasDiferentesComOMesmoNumeroMostramCadaUmaSuaChave()
+        Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ConsultasTests'")
+        Sql("DELETE FROM faturamento.nf WHERE numnf = 987503")
+        Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf = 987503")
+        Sql("INSERT INTO empresa (razao_social, descricao_estado) VALUES ('Empresa ConsultasTests', 'sc')")
+        ' Two accounts, in zones 1 and 2, whose invoices of the month share the number 987503.
+        Sql("INSERT INTO faturamento.nf (numnf, anomes_fat, mesano_ref, grupo, uf, ibge, dataem, livro, zona, conta, valortot, flgst, codclas, itensserv) VALUES " &
+            "(987503, 203103, '203103', 'B', 'SC', 4205407, '2031-03-05', 1, 1, 7, 30, 'N', 9101, '0302030001?30,00;'), " &
+            "(987503, 203103, '203103', 'B', 'SC', 4205407, '2031-03-05', 1, 2, 7, 40, 'N', 9101, '0302030001?40,00;')")
+        Sql("INSERT INTO faturamento.temp_fatura_nf3e_b (numnf, livro, zona, conta, enviadonf3e, jsondadossefaz) VALUES " &
+            "(987503, 1, 1, 7, 1, '{""chNF3e"":""42310300000000000000660010009875031000000011""}'), " &
+            "(987503, 1, 2, 7, 1, '{""chNF3e"":""42310300000000000000660010009875032000000022""}')")
+        Try
+            Dim main = AbrirJanelaPrincipal()
+            Dim frm = Abrir(Of FrmConsultaIPIFaturas)(main, main.BlocoC500FaturasToolStripMenuItem)
+            Buscar(frm, "032031")
+            Dim linhas = frm.dgvBlocoC500.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(0).Value) = "987503")
+            ' Each row shows the key of its own zone (column 5).
+            Assert.Equal({"1|42310300000000000000660010009875031000000011", "2|42310300000000000000660010009875032000000022"},
+                         linhas.Select(Function(r) r.Cells(5).Value & "|" & r.Cells(31).Value).OrderBy(Function(t) t))
+            frm.Close()
+            main.Close()
+        Finally
+            Sql("DELETE FROM empresa WHERE razao_social = 'Empresa ConsultasTests'")
+            Sql("DELETE FROM faturamento.nf WHERE numnf = 987503")
+            Sql("DELETE FROM faturamento.temp_fatura_nf3e_b WHERE numnf = 987503")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BlocoEMostraOPeriodoEOsImpostosLancadosDoMes()
         Sql("DELETE FROM imposto_lancado WHERE anomes = 203103")
         Sql("INSERT INTO imposto_lancado (anomes, data_vencto, id_receita, mes_ano_formatado, observacao, tipo_imposto, valor) VALUES " &
