@@ -622,7 +622,9 @@ Partial Public Class frmGeracaoArquivoICMS115
                                             'Inserir o ICMS no arquivo
                                             If vAliquotaICMS > 0 Then
                                                 If ICMSsegRegra Then
-                                                    If vCodGrupoPrincipal = "ICMS" Then
+                                                    ' The item described as ICMS takes the base left by the invoice's
+                                                    ' totals; the others take their own value.
+                                                    If vServicoPrestado = "ICMS" Then
                                                         vBCICMS = vVLICMSTot - (vVLICMSAlt + vVLDeducao + vVLRETPISCONFINS)
                                                         vrICMS = Arredondar(vBCICMS * (vAliquotaICMS / 100), 2)
                                                     Else

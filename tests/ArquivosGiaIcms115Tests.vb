@@ -176,6 +176,23 @@ Public Class ArquivosGiaIcms115Tests
     End Sub
 
     <Fact>
+    Public Sub ItemIcmsDeClasse9104TemABaseDoQueRestaDaFatura()
+        Arrumar()
+        ' Class 9104, with ICMS demand 10,00 and consumption deductions 40,00; its one item is the one described as ICMS.
+        Sql("UPDATE faturamento.nf SET codclas = 9104, itensserv = CONCAT(itensserv, '0302020029?10.00$;0302020030?40.00$;') WHERE numnf = 987115")
+        Sql("UPDATE consumomes SET descricao_consumo = 'ICMS' WHERE num_nf = 987115")
+        Try
+            Dim frm = GerarIcms115()
+            ' ICMS base 1.234,56 - (10,00 + 40,00) = 1.184,56 and ICMS 18% of it = 213,22 (cents).
+            Dim item = IO.File.ReadAllLines(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("I.")), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Assert.Equal({"00000118456", "00000021322"}, {(167, 11), (178, 11)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
+            frm.btFechar.PerformClick()
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GeraArquivoGiaDoMes()
         Arrumar()
         ' Two purchases of 05/2091 (CFOP 1949: 1.000,00 + 234,56, base 450,30, tax 150,00; CFOP 2949: 2.345,67); the file goes to the folder set in gia.diretorio.
