@@ -533,6 +533,9 @@ Partial Public Class frmGeracaoArquivoICMS115
                                     If rsTemp.RecordCount > 0 Then
                                         While rsTemp.EOF = False
                                             vQuantVariavel = vQuantVariavel + 1
+                                            ' Each item starts from the invoice's rate, so an item
+                                            ' below that zeroes it does so for its own line only.
+                                            vAliquotaICMS = BuscaValorItem(vItenServico, "0302030002")
                                             vCodVariavel = rsTemp.Fields("num").Value
                                             vCodVariavel115 = vCodVariavel
 

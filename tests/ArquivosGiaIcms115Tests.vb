@@ -193,6 +193,24 @@ Public Class ArquivosGiaIcms115Tests
     End Sub
 
     <Fact>
+    Public Sub ItemDeConsumoDepoisDeArrecadacaoDeTerceirosGuardaOIcms()
+        Arrumar()
+        ' A third-party collection of 10,50 listed before the consumption item.
+        Sql("UPDATE faturamento.nf SET itensserv = CONCAT(itensserv, '9030000001?10.50$;') WHERE numnf = 987115")
+        Sql("DELETE FROM consumomes WHERE num_nf = 987115")
+        Sql("INSERT INTO consumomes (num_nf, num, descricao_consumo, valor) VALUES (987115, '9030000001', 'ARRECADACAO TERCEIROS', 10.50), (987115, '0302020001', 'VALOR CONSUMO', 1234.56)")
+        Try
+            Dim frm = GerarIcms115()
+            ' The consumption line still has its ICMS base, ICMS and rate 18,00 (cents).
+            Dim item = IO.File.ReadAllLines(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("I.")), Text.Encoding.GetEncoding("ISO-8859-1")).Single(Function(l) Mid(l, 50, 10) = "0302020001")
+            Assert.Equal({"00000123456", "00000022222", "1800"}, {(167, 11), (178, 11), (211, 4)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
+            frm.btFechar.PerformClick()
+        Finally
+            Limpar()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GeraArquivoGiaDoMes()
         Arrumar()
         ' Two purchases of 05/2091 (CFOP 1949: 1.000,00 + 234,56, base 450,30, tax 150,00; CFOP 2949: 2.345,67); the file goes to the folder set in gia.diretorio.
