@@ -113,6 +113,11 @@ Partial Public Class frmGeracaoArquivoICMS115
 
                 End With
 
+            Else
+
+                ' A failed query goes to the caller like any other failure, not as a zero tariff.
+                Throw New Exception("Erro ao buscar a tarifa " & astrCodTarifa & ", não é possível prosseguir.")
+
             End If
 
             '2 - Pega proporcionalmente
@@ -230,6 +235,10 @@ Partial Public Class frmGeracaoArquivoICMS115
                             End If
 
                         End With
+
+                    Else
+
+                        Throw New Exception("Erro ao buscar as bandeiras, não é possível prosseguir.")
 
                     End If
 
