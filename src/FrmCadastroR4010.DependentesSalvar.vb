@@ -234,7 +234,7 @@ Partial Public Class FrmCadastroR4010
         sql &= "`vlrDeducao`=" & NumeroSql(Replace(Replace(txtDeducao.Text, ".", ""), ",", ".")) & ", "
         sql &= "`tpIsencao`=" & Modulos.classPrincipal.GetValorComboBoxDDS(cboTpIsencao, 0) & ","
         ' VALOR ISENCAO
-        sql &= "`vlrIsento`=" & NumeroSql(Replace(txtIsento.Text, ",", ".")) & ", "
+        sql &= "`vlrIsento`=" & NumeroSql(Replace(Replace(txtIsento.Text, ".", ""), ",", ".")) & ", "
         If cboTipoProcesso.Text.Length > 0 Then
             sql &= "`tpProcRRA`=" & Mid(cboTipoProcesso.SelectedItem, 1, 1) & ","
         End If
@@ -356,6 +356,7 @@ Partial Public Class FrmCadastroR4010
     End Function
 
     Private Shared Function NumeroSql(valor As String) As String
+        If Trim(valor) = "" Then Return "0"
         Dim numero As Decimal = Decimal.Parse(valor.Trim(), System.Globalization.NumberStyles.Number, System.Globalization.CultureInfo.InvariantCulture)
         Return numero.ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
