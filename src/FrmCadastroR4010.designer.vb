@@ -1063,7 +1063,7 @@ Partial Class FrmCadastroR4010
         '
         Me.txtValorFilho.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorFilho.Location = New System.Drawing.Point(47, 29)
-        Me.txtValorFilho.MaxLength = 6
+        Me.txtValorFilho.MaxLength = 16
         Me.txtValorFilho.Name = "txtValorFilho"
         Me.txtValorFilho.Size = New System.Drawing.Size(85, 20)
         Me.txtValorFilho.TabIndex = 106
@@ -1095,7 +1095,7 @@ Partial Class FrmCadastroR4010
         '
         Me.txtValorDeducao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorDeducao.Location = New System.Drawing.Point(24, 22)
-        Me.txtValorDeducao.MaxLength = 6
+        Me.txtValorDeducao.MaxLength = 16
         Me.txtValorDeducao.Name = "txtValorDeducao"
         Me.txtValorDeducao.Size = New System.Drawing.Size(85, 20)
         Me.txtValorDeducao.TabIndex = 108
@@ -1128,7 +1128,7 @@ Partial Class FrmCadastroR4010
         '
         Me.txtValorPlano.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorPlano.Location = New System.Drawing.Point(27, 21)
-        Me.txtValorPlano.MaxLength = 6
+        Me.txtValorPlano.MaxLength = 16
         Me.txtValorPlano.Name = "txtValorPlano"
         Me.txtValorPlano.Size = New System.Drawing.Size(85, 20)
         Me.txtValorPlano.TabIndex = 111

@@ -359,7 +359,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorBruto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorBruto.Location = New System.Drawing.Point(89, 249)
-        Me.txtValorBruto.MaxLength = 6
+        Me.txtValorBruto.MaxLength = 16
         Me.txtValorBruto.Name = "txtValorBruto"
         Me.txtValorBruto.Size = New System.Drawing.Size(85, 20)
         Me.txtValorBruto.TabIndex = 11
@@ -380,7 +380,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorBase.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorBase.Location = New System.Drawing.Point(269, 249)
-        Me.txtValorBase.MaxLength = 6
+        Me.txtValorBase.MaxLength = 16
         Me.txtValorBase.Name = "txtValorBase"
         Me.txtValorBase.Size = New System.Drawing.Size(85, 20)
         Me.txtValorBase.TabIndex = 12
@@ -401,7 +401,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorImposto.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorImposto.Location = New System.Drawing.Point(456, 248)
-        Me.txtValorImposto.MaxLength = 6
+        Me.txtValorImposto.MaxLength = 16
         Me.txtValorImposto.Name = "txtValorImposto"
         Me.txtValorImposto.Size = New System.Drawing.Size(85, 20)
         Me.txtValorImposto.TabIndex = 13
@@ -493,7 +493,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorDepositoSusp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorDepositoSusp.Location = New System.Drawing.Point(522, 57)
-        Me.txtValorDepositoSusp.MaxLength = 6
+        Me.txtValorDepositoSusp.MaxLength = 16
         Me.txtValorDepositoSusp.Name = "txtValorDepositoSusp"
         Me.txtValorDepositoSusp.Size = New System.Drawing.Size(85, 20)
         Me.txtValorDepositoSusp.TabIndex = 242
@@ -514,7 +514,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorRetencaoSusp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorRetencaoSusp.Location = New System.Drawing.Point(283, 58)
-        Me.txtValorRetencaoSusp.MaxLength = 6
+        Me.txtValorRetencaoSusp.MaxLength = 16
         Me.txtValorRetencaoSusp.Name = "txtValorRetencaoSusp"
         Me.txtValorRetencaoSusp.Size = New System.Drawing.Size(85, 20)
         Me.txtValorRetencaoSusp.TabIndex = 240
@@ -535,7 +535,7 @@ Partial Class FrmcadastroR4080
         '
         Me.txtValorBaseSusp.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtValorBaseSusp.Location = New System.Drawing.Point(84, 58)
-        Me.txtValorBaseSusp.MaxLength = 6
+        Me.txtValorBaseSusp.MaxLength = 16
         Me.txtValorBaseSusp.Name = "txtValorBaseSusp"
         Me.txtValorBaseSusp.Size = New System.Drawing.Size(85, 20)
         Me.txtValorBaseSusp.TabIndex = 238
