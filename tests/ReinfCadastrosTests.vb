@@ -20,6 +20,15 @@ Public Class ReinfCadastrosTests
         Return String.Join("|", ResponderMensagens(Sub() botao.PerformClick()))
     End Function
 
+    ''' <summary>Types texto into the box key by key, as the keyboard does (its KeyPress handler and MaxLength apply).</summary>
+    Private Sub Digitar(ByVal caixa As TextBox, ByVal texto As String)
+        caixa.Text = ""
+        Dim wndProc = GetType(TextBoxBase).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each tecla In texto
+            wndProc.Invoke(caixa, {Message.Create(caixa.Handle, &H102, New IntPtr(AscW(tecla)), IntPtr.Zero)})
+        Next
+    End Sub
+
     Private Sub ApagarEntidadesDeTeste()
         Sql("DELETE FROM eventos_reinf WHERE evento LIKE 'R-1050%' AND evento LIKE '%99888777000166'")
         Sql("DELETE FROM entidade_ligada WHERE cnpj='99888777000166'")
@@ -142,6 +151,9 @@ Public Class ReinfCadastrosTests
             Assert.Equal("0,00", frm.txtRendimentotributaval.Text)
             frm.gbImopstos.SelectedTab = frm.Dependente
             Application.DoEvents()
+            ' A dependent's amount of a thousand or more is typed with its decimals, as the payment's are.
+            Digitar(frm.txtValorFilho, "1234,56")
+            Assert.Equal("1234,56", frm.txtValorFilho.Text)
             frm.dgvDependente.Rows.Add("FILHO A", "11144477735", "01", "FILHO", "1,00", "NÃO", "0,00", "NÃO", "0,00")
             frm.dgvDependente.Rows.Add("FILHO B", "52998224725", "01", "FILHO", "1,00", "NÃO", "0,00", "NÃO", "0,00")
             frm.dgvDependente.CurrentCell = frm.dgvDependente.Rows(0).Cells(0)
@@ -158,6 +170,8 @@ Public Class ReinfCadastrosTests
                 frm.txtValor.Text = "1.234,56"
                 frm.txtRendimentotributaval.Text = "1.234,56"
                 frm.txtRetidoIR.Text = "18,52"
+                frm.txtIsento.Text = "1.100,00"
+                frm.txtCustas.Text = ""
                 Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
                 ids.Add(frm.txtCodigoPrincipal.Text)
                 Clicar(frm.btNovo)
@@ -165,6 +179,8 @@ Public Class ReinfCadastrosTests
             Next
             Assert.Equal(1L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario=@p0 AND cpf_dep='52998224725'", ids(0)))
             Assert.Equal(0L, Sql("SELECT COUNT(*) FROM pagamento_beneficiario_dependente WHERE id_pagamento_beneficiario=@p0", ids(1)))
+            ' The exempt amount is read with its thousands dot, as the other amounts are; emptied costs are saved as zero.
+            Assert.Equal("1100.00|0.00", Sql("SELECT CONCAT_WS('|',vlrIsento,vlrDespCustas) FROM pagamento_beneficiario WHERE id=@p0", ids(0)))
         Finally
             principal.Close()
             apagar()
@@ -330,20 +346,22 @@ Public Class ReinfCadastrosTests
             frm.txtMesAno.Text = "032024"
             frm.txtCNPJ.Text = "1122233300"
             frm.LocalizarNaturezaRendimento(99801)
-            frm.txtValorBruto.Text = "2.000,00"
-            frm.txtValorBase.Text = "2.000,00"
+            ' Amounts of a thousand or more are typed with their decimals.
+            Digitar(frm.txtValorBruto, "2345,67")
+            Digitar(frm.txtValorBase, "2345,67")
             frm.txtValorImposto.Text = "30,00"
+            Digitar(frm.txtValorBaseSusp, "1500,25")
             frm.txtNumeroProcesso.Text = "REINFTESTE-4080"
             ' A CNPJ typed only in part is refused as invalid.
             Assert.Contains("Número CNPJ inválido !", Clicar(frm.btSalvar))
             frm.txtCNPJ.Text = "11222333000181"
             Assert.Contains("Registro salvo com sucesso.", Clicar(frm.btSalvar))
             Dim id = frm.txtCodigoPrincipal.Text
-            Assert.Equal("202403|11222333000181|99801|2000.00|30.00", Sql("SELECT CONCAT_WS('|',ano_mes,cnpjfont,natrend,vlrbruto,vlrir) FROM retencao_recebimento WHERE id=@p0", id))
+            Assert.Equal("202403|11222333000181|99801|2345.67|2345.67|30.00|1500.25", Sql("SELECT CONCAT_WS('|',ano_mes,cnpjfont,natrend,vlrbruto,vlrbaseir,vlrir,vlrbasesuspir) FROM retencao_recebimento WHERE id=@p0", id))
             Assert.Equal(1L, Sql(EventoPendenteDoMes, "R-4080", id, "202403"))
             Clicar(frm.btNovo)
             frm.Localizar(CDbl(id))
-            Assert.Equal("2.000,00", frm.txtValorBruto.Text)
+            Assert.Equal("2.345,67", frm.txtValorBruto.Text)
             frm.txtValorImposto.Text = "31,00"
             Clicar(frm.btSalvar)
             Assert.Equal("31.00", Sql("SELECT vlrir FROM retencao_recebimento WHERE id=@p0", id).ToString.Replace(",", "."))
