@@ -117,14 +117,16 @@ Public Class DimeTests
             Assert.Contains(mensagens, Function(m) m.Contains("gravado com sucesso"))
             Assert.Equal(1234.56D, Sql("SELECT grupo80_estoque_inicial FROM livro_inventario_dime WHERE mesano_ref = '209107'"))
 
+            ' A column left NULL loads as zero, and the boxes after it are still filled.
+            Sql("UPDATE livro_inventario_dime SET grupo80_estoque_final = NULL WHERE mesano_ref = '209107'")
             Dim carregado = "", limpo = ""
             NoDialogo(Of Global.fiscal.NET.frmCadastroDimeLivroInventario)(dime, Sub(inv)
-                                                                                     carregado = inv.txtGrupo80_EstoqueIni.Text
+                                                                                     carregado = inv.txtGrupo80_EstoqueIni.Text & "|" & inv.txtGrupo80_EstoqueFin.Text & "|" & inv.txtGrupo84_ProLabore.Text
                                                                                      inv.btLimpar.PerformClick()
                                                                                      limpo = inv.txtGrupo80_EstoqueIni.Text
                                                                                  End Sub)
             ResponderMensagens(Sub() dime.btGrupoInventario.PerformClick())
-            Assert.Equal("1234.56", carregado)
+            Assert.Equal("1234.56|0.00|300.00", carregado)
             Assert.Equal("0,00", limpo)
 
             ResponderMensagens(Sub() dime.btGerar.PerformClick())
@@ -199,6 +201,15 @@ Public Class DimeTests
     ''' <summary>Runs acao inside the modal loop the next dialog opens, then closes that dialog.</summary>
     Private Sub NoDialogo(Of T As Form)(ByVal dono As Form, ByVal acao As Action(Of T))
         dono.BeginInvoke(Sub()
+                             ' A message box the dialog's Load opened is answered first.
+                             If Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name.Contains("MessageBox")) Then
+                                 Dim espera As New Timer With {.Interval = 200, .Enabled = True}
+                                 AddHandler espera.Tick, Sub()
+                                                             espera.Stop()
+                                                             NoDialogo(dono, acao)
+                                                         End Sub
+                                 Return
+                             End If
                              Dim dlg = Application.OpenForms.OfType(Of T)().Last()
                              Try
                                  acao(dlg)
