@@ -6,12 +6,7 @@ Public Class FrmInformacaoBlocoF
 
 
     Private Sub btImportar_Click(sender As Object, e As EventArgs) Handles btImportar.Click
-        ' The queries build their date range from txtMesAno, so it must hold a whole month (MMYYYY).
-        Dim mes, ano As Integer
-        If Not Integer.TryParse(Mid(txtMesAno.Text, 1, 2), mes) OrElse Not Integer.TryParse(Mid(txtMesAno.Text, 3, 4), ano) OrElse mes < 1 OrElse mes > 12 OrElse ano < 1 Then
-            MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
-            Exit Sub
-        End If
+        If Not CompetenciaValida() Then Exit Sub
         Dim f As New Apoio.UI.frmAguarde
         ' The wait form is shown modeless with this form as owner while the queries run on the UI
         ' thread.
@@ -209,12 +204,7 @@ Public Class FrmInformacaoBlocoF
             MsgBox("Não existe itens para visualização !", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Atenção")
             Exit Sub
         End If
-        ' The queries build their date range from txtMesAno, so it must hold a whole month (MMYYYY).
-        Dim mes, ano As Integer
-        If Not Integer.TryParse(Mid(txtMesAno.Text, 1, 2), mes) OrElse Not Integer.TryParse(Mid(txtMesAno.Text, 3, 4), ano) OrElse mes < 1 OrElse mes > 12 OrElse ano < 1 Then
-            MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
-            Exit Sub
-        End If
+        If Not CompetenciaValida() Then Exit Sub
 
         buscarDetalheEmpresa(id)
 
@@ -322,5 +312,16 @@ Public Class FrmInformacaoBlocoF
         sql = sql & "WHERE `r`.`dataemissao` BETWEEN '" & vData1 & "' AND '" & vData2 & "' AND `f`.`associado` = 'N' " & vbCrLf
         sql = sql & "AND `c`.`idChave` = 17 ORDER BY `r`.`idLancamento` "
         Return sql
+    End Function
+
+    ''' <summary>
+    ''' The queries build their date range from txtMesAno, so it must hold a whole month (MMYYYY);
+    ''' otherwise the user is told and False is returned.
+    ''' </summary>
+    Private Function CompetenciaValida() As Boolean
+        Dim mes, ano As Integer
+        If Integer.TryParse(Mid(txtMesAno.Text, 1, 2), mes) AndAlso Integer.TryParse(Mid(txtMesAno.Text, 3, 4), ano) AndAlso mes >= 1 AndAlso mes <= 12 AndAlso ano >= 1 Then Return True
+        MsgBox("Competência em formato incorreto.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "ERRO")
+        Return False
     End Function
 End Class
