@@ -219,27 +219,15 @@ Public Class ArquivosGiaIcms115Tests
         Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo, totaltributos) VALUES (@p0, 1, 1000.00, 450.30, 150.00), (@p0, 1, 234.56, 0, 0)", entrada)
         entrada = Sql("INSERT INTO entrada (cfop, data_entrada, numero_nf, descricao_estado) VALUES (2949, '2091-05-20', 987115, 'SP'); SELECT LAST_INSERT_ID()")
         Sql("INSERT INTO entrada_det (id_entrada, id_ncm, valor_contabil, base_calculo) VALUES (@p0, 1, 2345.67, 2345.67)", entrada)
-        Dim pasta = MudarConfiguracao("gia.diretorio", Diretorio)
         Try
-            Dim principal = AbrirJanelaPrincipal()
-            ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
-            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
-            frm.txtMesAno.Text = "052091"
-            frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
-            Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
-            Dim nome = frm.NomeArquivo
-            Assert.Contains("Ok: O arquivo GIA, com o nome " & nome & " foi salvo com sucesso.", mensagens)
-            Dim linhas = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, nome))
+            Dim linhas = GerarGia()
             Assert.Matches("^0101\d{14}00000210" & "0001$", linhas(0))
             Assert.StartsWith("05" & "123456789".PadLeft(12, "0"c) & "11222333000181", linhas(1))
             Assert.Equal("209105", linhas(1).Substring(37, 6))
             ' Record 10, one per CFOP: book value, base and tax in cents.
             Assert.StartsWith("10" & "194900" & "123456".PadLeft(15, "0"c) & "45030".PadLeft(15, "0"c) & "15000".PadLeft(15, "0"c), linhas(2))
             Assert.StartsWith("10" & "294900" & "234567".PadLeft(15, "0"c) & "234567".PadLeft(15, "0"c), linhas(3))
-            Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(nome, ".bak"))))
-            frm.btFechar.PerformClick()
         Finally
-            MudarConfiguracao("gia.diretorio", pasta)
             Limpar()
         End Try
     End Sub
@@ -281,6 +269,7 @@ Public Class ArquivosGiaIcms115Tests
             frm.cmbCPR.SelectedIndex = frm.cmbCPR.FindString("1200")
             Dim mensagens = ResponderMensagens(Sub() frm.btGerar.PerformClick())
             Assert.Contains("Ok: O arquivo GIA, com o nome " & frm.NomeArquivo & " foi salvo com sucesso.", mensagens)
+            Assert.True(IO.File.Exists(IO.Path.Combine(Diretorio, "Backup", IO.Path.ChangeExtension(frm.NomeArquivo, ".bak"))))
             frm.btFechar.PerformClick()
             Return IO.File.ReadAllLines(IO.Path.Combine(Diretorio, frm.NomeArquivo))
         Finally
