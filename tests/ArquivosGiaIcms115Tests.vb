@@ -74,6 +74,11 @@ Public Class ArquivosGiaIcms115Tests
         Return frm
     End Function
 
+    ''' <summary>The lines of the generated file of the given kind ("I." item, "M." master), read as ISO-8859-1.</summary>
+    Private Function LinhasIcms115(ByVal tipo As String) As String()
+        Return IO.File.ReadAllLines(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains(tipo)), Text.Encoding.GetEncoding("ISO-8859-1"))
+    End Function
+
     <Fact>
     Public Sub GeraArquivosIcms115DoMesLeDeVoltaEAprova()
         Arrumar()
@@ -96,11 +101,11 @@ Public Class ArquivosGiaIcms115Tests
                 Next
             Next
             ' The item: consumer, issue date, number, code, class 0601 in KWH, value, ICMS base and ICMS (cents).
-            Dim item = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("I."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Dim item = LinhasIcms115("I.").Single()
             Assert.Equal({"00012345678901", "20910510", "000987115", "0302020001", "0601", "KWH   ", "00000123456", "00000123456", "00000022222"},
                          {(1, 14), (21, 8), (34, 9), (50, 10), (100, 4), (104, 6), (134, 11), (167, 11), (178, 11)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
             ' The master, 425 characters: issue date, number, total, ICMS base, ICMS and the two reading dates.
-            Dim mestre = IO.File.ReadAllLines(IO.Path.Combine(Diretorio, arquivos.Single(Function(a) a.Contains("M."))), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Dim mestre = LinhasIcms115("M.").Single()
             Assert.Equal(425, mestre.Length)
             Assert.Equal({"20910510", "000987115", "000000123456", "000000123456", "000000022222", "20910408", "20910508"},
                          {(82, 8), (95, 9), (136, 12), (148, 12), (160, 12), (285, 8), (293, 8)}.Select(Function(c) Mid(mestre, c.Item1, c.Item2)))
@@ -184,7 +189,7 @@ Public Class ArquivosGiaIcms115Tests
         Try
             Dim frm = GerarIcms115()
             ' ICMS base 1.234,56 - (10,00 + 40,00) = 1.184,56 and ICMS 18% of it = 213,22 (cents).
-            Dim item = IO.File.ReadAllLines(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("I.")), Text.Encoding.GetEncoding("ISO-8859-1")).Single()
+            Dim item = LinhasIcms115("I.").Single()
             Assert.Equal({"00000118456", "00000021322"}, {(167, 11), (178, 11)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
             frm.btFechar.PerformClick()
         Finally
@@ -202,7 +207,7 @@ Public Class ArquivosGiaIcms115Tests
         Try
             Dim frm = GerarIcms115()
             ' The consumption line still has its ICMS base, ICMS and rate 18,00 (cents).
-            Dim item = IO.File.ReadAllLines(IO.Directory.GetFiles(Diretorio).Single(Function(a) IO.Path.GetFileName(a).Contains("I.")), Text.Encoding.GetEncoding("ISO-8859-1")).Single(Function(l) Mid(l, 50, 10) = "0302020001")
+            Dim item = LinhasIcms115("I.").Single(Function(l) Mid(l, 50, 10) = "0302020001")
             Assert.Equal({"00000123456", "00000022222", "1800"}, {(167, 11), (178, 11), (211, 4)}.Select(Function(c) Mid(item, c.Item1, c.Item2)))
             frm.btFechar.PerformClick()
         Finally
