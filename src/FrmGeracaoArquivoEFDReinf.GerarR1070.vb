@@ -343,7 +343,8 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
                 PrintLine(1, TAB(0), registro)
 
-                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                ' A process with no end of validity gets the key with no value.
+                registro = "fimValid_14=" & If(proc_fimValid = String.Empty, "", Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2))
                 PrintLine(1, TAB(0), registro)
 
                 registro = "tpProc_16=" & proc_tpProc
@@ -417,7 +418,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
                 PrintLine(1, TAB(0), registro)
 
-                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                registro = "fimValid_14=" & If(proc_fimValid = String.Empty, "", Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2))
                 PrintLine(1, TAB(0), registro)
 
                 registro = "tpProc_16=" & proc_tpProc
@@ -462,7 +463,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 registro = "iniValid_28=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
                 PrintLine(1, TAB(0), registro)
 
-                registro = "fimValid_29=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                registro = "fimValid_29=" & If(proc_fimValid = String.Empty, "", Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2))
                 PrintLine(1, TAB(0), registro)
 
                 registro = "SALVARR1070" ' --> este passo não é necessário, caso o evento R1070 
@@ -494,7 +495,7 @@ Partial Public Class FrmGeracaoArquivoEFDReinf
                 registro = "iniValid_13=" & Microsoft.VisualBasic.Right(proc_iniValid, 4) & "-" & Mid(proc_iniValid, 4, 2)
                 PrintLine(1, TAB(0), registro)
 
-                registro = "fimValid_14=" & Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2)
+                registro = "fimValid_14=" & If(proc_fimValid = String.Empty, "", Microsoft.VisualBasic.Right(proc_fimValid, 4) & "-" & Mid(proc_fimValid, 4, 2))
                 PrintLine(1, TAB(0), registro)
 
                 registro = "tpProc_16=" & proc_tpProc

@@ -221,6 +221,8 @@ Public Class ReinfGeracaoTests
                 Assert.Equal("500", gerado(0))
                 Assert.Contains(evento.Item3, gerado(1))
             Next
+            ' The process has no end of validity: the R-1070 carries fimValid empty.
+            Assert.Contains("<fimValid></fimValid>", ArquivoGerado(r1070, "1070")(1))
             ' The R-4080 groups close inside one another: one ideRend holding one infoRec, none reopened empty.
             Dim r4080Xml = ArquivoGerado(r4080, "4080")(1)
             Assert.Equal(1, Text.RegularExpressions.Regex.Matches(r4080Xml, "<ideRend[ />]", Text.RegularExpressions.RegexOptions.IgnoreCase).Count)
