@@ -288,7 +288,8 @@ Partial Public Class frmGeracaoArquivos
                             pessoa = DesFormatar(rsEntrada("cpf_cnpj").Value)
                         End If
                         If Not IsDBNull(rsEntrada("insc").Value) Then
-                            ies = DesFormatar(rsEntrada("insc").Value)
+                            ' A blank registration gives Nothing from DesFormatar; it is written as zeros.
+                            ies = If(DesFormatar(rsEntrada("insc").Value), "")
                         End If
                         If Not IsDBNull(rsEntrada("nome").Value) Then
                             nome = rsEntrada("nome").Value
@@ -338,7 +339,7 @@ Partial Public Class frmGeracaoArquivos
                         End If
 
                         If Not IsDBNull(rsEntrada("icms_destacado").Value) Then
-                            base = BuscaValorItem(rsEntrada("icms_destacado").Value, "0302020032")
+                            base = BuscaValorItem(rsEntrada("icms_destacado").Value, "0302030009") + BuscaValorItem(rsEntrada("icms_destacado").Value, "0302030010")
                         End If
 
                         If Not IsDBNull(rsEntrada("valor_aliquota").Value) Then
@@ -508,9 +509,10 @@ Partial Public Class frmGeracaoArquivos
                         strSQL &= numnf.PadLeft(9, "0")
                         strSQL &= codhash.PadLeft(32, " ")
                         strSQL &= vlcontabil.PadLeft(12, "0")
-                        strSQL &= valor_Baseicms.PadLeft(12, "0")
-                        strSQL &= base.PadLeft(12, "0")
-                        strSQL &= isobases.PadLeft(12, "0")
+                        ' ICMS base, ICMS and exempt in cents, like outros below: 1234.56 is written as 000000123456.
+                        strSQL &= Replace(Replace(Format(CDbl(valorbcICMS), "0.00"), ",", ""), ".", "").PadLeft(12, "0")
+                        strSQL &= Replace(Replace(Format(CDbl(base), "0.00"), ",", ""), ".", "").PadLeft(12, "0")
+                        strSQL &= Replace(Replace(Format(CDbl(isobases), "0.00"), ",", ""), ".", "").PadLeft(12, "0")
 
                         ' The sign is dropped and only the first comma or dot is removed, so the
                         ' digits follow the two-decimal text form in the current culture. For example,

@@ -215,6 +215,37 @@ Public Class ArquivosGiaIcms115Tests
         End Try
     End Sub
 
+    ''' <summary>The master of the GIA form's ICMS 115 option (hidden): total, ICMS base (items 0302030001 and 0302030003),
+    ''' ICMS (items 0302030009 and 0302030010) and exempt (item 0302020032) of the invoice, each in cents.</summary>
+    <Fact>
+    Public Sub MestreIcms115DaGeracaoGiaTemBaseIcmsEIsentasDaFatura()
+        Arrumar()
+        Sql("UPDATE faturamento.nf SET itensserv = CONCAT(itensserv, '0302030010?195.22$;0302020032?1000.10$;') WHERE numnf = 987115")
+        ' The GIA form reads the invoice, its consumer and unit and the billed codes from the database strBD_FatWin.
+        Sql("INSERT INTO fatwin.nf (numnf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, codhash, cpf_cnpj, cfop, valortot, valorliq, itensserv) " &
+            "SELECT numnf, zona, livro, conta, cons_id, unid_id, grupo, mesano, mesano_ref, codclas, fase, ta, tensao, flgst, dataem, codhash, cpf_cnpj, cfop, valortot, valorliq, itensserv FROM faturamento.nf WHERE numnf = 987115")
+        Sql("INSERT INTO fatwin.consum (consreg, insc, nome) VALUES (987115, '', 'CONSUMIDOR TESTE 115')")
+        Sql("INSERT INTO fatwin.uc_faturamento (zona, livro, conta, cons_id, unid_id, uf) VALUES (987, 1, 115, 987115, 1, 'RJ')")
+        Sql("INSERT INTO fatwin.conv115 (codigovlr, codigoqtde, descri, bxrenda) VALUES ('0302020001', '030201009', 'ArquivosGiaIcms115Tests', 'S')")
+        Try
+            Dim principal = AbrirJanelaPrincipal()
+            ResponderMensagens(Sub() principal.GeraçãoToolStripMenuItem.PerformClick())
+            Dim frm = principal.OwnedForms.OfType(Of Global.fiscal.NET.frmGeracaoArquivos)().Last()
+            frm.rbICMS115.Checked = True
+            frm.txtMesAnoICMS115.Text = "052091"
+            frm.DiretorioIcms115 = Diretorio
+            Assert.Contains("Ok: Arquivo(s) gerado(s) no diretório 'C:\ICMS115'.", ResponderMensagens(Sub() frm.btGerar.PerformClick()))
+            frm.btFechar.PerformClick()
+            Assert.Contains("000000123456" & "000000123456" & "000000022222" & "000000100010", LinhasIcms115("M.").Single())
+        Finally
+            Sql("DELETE FROM fatwin.nf WHERE numnf = 987115")
+            Sql("DELETE FROM fatwin.consum WHERE consreg = 987115")
+            Sql("DELETE FROM fatwin.uc_faturamento WHERE zona = 987 AND conta = 115")
+            Sql("DELETE FROM fatwin.conv115 WHERE descri = 'ArquivosGiaIcms115Tests'")
+            Limpar()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub GeraArquivoGiaDoMes()
         Arrumar()
