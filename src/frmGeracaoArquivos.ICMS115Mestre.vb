@@ -313,7 +313,7 @@ Partial Public Class frmGeracaoArquivos
                         End If
 
                         If Not IsDBNull(rsEntrada("dataem").Value) Then
-                            dtEvento = DesFormatar(rsEntrada("dataem").Value)
+                            dtEvento = Format(rsEntrada("dataem").Value, "yyyyMMdd")
                         End If
 
                         If Not IsDBNull(rsEntrada("modelo").Value) Then

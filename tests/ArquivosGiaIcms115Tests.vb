@@ -216,7 +216,7 @@ Public Class ArquivosGiaIcms115Tests
     End Sub
 
     ''' <summary>The master of the GIA form's ICMS 115 option (hidden): total, ICMS base (items 0302030001 and 0302030003),
-    ''' ICMS (items 0302030009 and 0302030010) and exempt (item 0302020032) of the invoice, each in cents.</summary>
+    ''' ICMS (items 0302030009 and 0302030010) and exempt (item 0302020032) of the invoice, each in cents, after its issue date.</summary>
     <Fact>
     Public Sub MestreIcms115DaGeracaoGiaTemBaseIcmsEIsentasDaFatura()
         Arrumar()
@@ -236,7 +236,9 @@ Public Class ArquivosGiaIcms115Tests
             frm.DiretorioIcms115 = Diretorio
             Assert.Contains("Ok: Arquivo(s) gerado(s) no diretório 'C:\ICMS115'.", ResponderMensagens(Sub() frm.btGerar.PerformClick()))
             frm.btFechar.PerformClick()
-            Assert.Contains("000000123456" & "000000123456" & "000000022222" & "000000100010", LinhasIcms115("M.").Single())
+            ' Issue date, model, series, number and code, then total, ICMS base, ICMS and exempt.
+            Assert.Contains("20910510" & "06" & "UUU" & "000987115" & "ABCDEF0123456789ABCDEF0123456789" &
+                            "000000123456" & "000000123456" & "000000022222" & "000000100010", LinhasIcms115("M.").Single())
         Finally
             Sql("DELETE FROM fatwin.nf WHERE numnf = 987115")
             Sql("DELETE FROM fatwin.consum WHERE consreg = 987115")
