@@ -24,6 +24,10 @@ Public Class ArquivosGiaIcms115Tests
 
     Private Sub Limpar()
         Sql("DELETE FROM faturamento.nf WHERE numnf = 987115")
+        Sql("DELETE FROM fatwin.nf WHERE numnf = 987115")
+        Sql("DELETE FROM fatwin.consum WHERE consreg = 987115")
+        Sql("DELETE FROM fatwin.uc_faturamento WHERE zona = 987 AND conta = 115")
+        Sql("DELETE FROM fatwin.conv115 WHERE descri = 'ArquivosGiaIcms115Tests'")
         Sql("DELETE FROM faturamento.consum WHERE consreg = 987115")
         Sql("DELETE FROM faturamento.uc_faturamento WHERE zona = 987 AND conta = 115")
         Sql("DELETE FROM consumomes WHERE num_nf = 987115")
@@ -240,10 +244,6 @@ Public Class ArquivosGiaIcms115Tests
             Assert.Contains("20910510" & "06" & "UUU" & "000987115" & "ABCDEF0123456789ABCDEF0123456789" &
                             "000000123456" & "000000123456" & "000000022222" & "000000100010", LinhasIcms115("M.").Single())
         Finally
-            Sql("DELETE FROM fatwin.nf WHERE numnf = 987115")
-            Sql("DELETE FROM fatwin.consum WHERE consreg = 987115")
-            Sql("DELETE FROM fatwin.uc_faturamento WHERE zona = 987 AND conta = 115")
-            Sql("DELETE FROM fatwin.conv115 WHERE descri = 'ArquivosGiaIcms115Tests'")
             Limpar()
         End Try
     End Sub
